@@ -1,0 +1,7 @@
+Imports GrapeCity.ActiveReports
+Imports GrapeCity.ActiveReports.SectionReportModel
+
+Partial Public Class FedExEndOfDay
+    Inherits GrapeCity.ActiveReports.SectionReport
+
+End Class

@@ -1,0 +1,4 @@
+Partial Public Class ThreeDBox
+    Inherits GrapeCity.ActiveReports.SectionReport
+
+End Class
