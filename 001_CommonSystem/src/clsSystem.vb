@@ -23,6 +23,12 @@ Public Class clsSystem
 		DBOracle = 1
 		DBSqlServer = 2
 		DBMySQL = 3
+		MSAccess = DBAccess
+		JetDB = DBAccess
+		MSDBType = DBAccess
+		SQLServer = DBSqlServer
+		MSSQL = DBSqlServer
+		ttSQLServer = DBSqlServer
 	End Enum
 
 	Private m_intDBType As DBTypeType

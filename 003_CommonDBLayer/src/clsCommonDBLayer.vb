@@ -46,6 +46,10 @@ Public Class clsCommonDBLayer
 	Public Enum ConnectionTypeType
 		DBNetwork
 		DBInternet
+		OLEDB = DBNetwork
+		MSAccess = DBNetwork
+		MSDBType = DBNetwork
+		DAODatabaseConnection = DBNetwork
 	End Enum
 
 	Dim pintConnectionType As ConnectionTypeType

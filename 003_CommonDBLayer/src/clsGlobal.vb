@@ -82,7 +82,7 @@ Public Class clsGlobal
 	''' The arguments are (row, column), but storage is (column, row). The type argument only
 	''' affects reads.
 	''' </summary>
-	Default Public Property DataValue(ByVal v_lngRow As Long, ByVal v_lngCol As Long, ByVal v_intFType As Field.FieldType) As Object
+	Default Public Property DataValue(ByVal v_lngRow As Long, ByVal v_lngCol As Long, Optional ByVal v_intFType As Field.FieldType = Field.FieldType.adChapter) As Object
 		Get
 
 			DataValue = Me.NullCheck(m_varColData(v_lngCol, v_lngRow), v_intFType)
@@ -95,7 +95,7 @@ Public Class clsGlobal
 		End Set
 	End Property
 
-	Public Property OriginalDataValue(ByVal v_lngRow As Long, ByVal v_lngCol As Long, ByVal v_intFType As Field.FieldType) As Object
+	Public Property OriginalDataValue(ByVal v_lngRow As Long, ByVal v_lngCol As Long, Optional ByVal v_intFType As Field.FieldType = Field.FieldType.adChapter) As Object
 		Get
 
 			OriginalDataValue = Me.NullCheck(m_varOriginalColData(v_lngCol, v_lngRow), v_intFType)

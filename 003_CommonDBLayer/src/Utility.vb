@@ -490,7 +490,7 @@ Public Module Utility
         lngPlace = InStr(strString, "'")
         Do While lngPlace > 0
             strString = Left(strString, lngPlace) & "'" & Mid(strString, lngPlace + 1)
-            lngPlace = InStr(lngPlace + 2, strString, "'")
+            lngPlace = InStr(CInt(lngPlace + 2), strString, "'")
         Loop
 
         ApConv = strString
