@@ -5,8 +5,8 @@ Public Class ctlLookup
     Public objCommonDB As clsCommonDBLayer
     Public UniqueID As Object
     ''' <summary>
-    ''' Date syntax is chosen from these values. Any intDBType other than pORACLE or pACCESS gets
-    ''' the SQL Server form.
+    ''' Date syntax is chosen from these values and pMYSQL (3). Any other intDBType gets the SQL
+    ''' Server form.
     ''' </summary>
     Const pACCESS = 0, pSQLSERVER = 2, pORACLE = 1
     Public intDBType As Integer
@@ -129,6 +129,8 @@ Public Class ctlLookup
                                 strWhere = strWhere & ORADate(arrDefinitions(counter, pDEFDEFAULT), Nothing)
                             Case pACCESS
                                 strWhere = strWhere & AccessDate(arrDefinitions(counter, pDEFDEFAULT), Nothing)
+                            Case pMYSQL
+                                strWhere = strWhere & SQLDate(intDBType, arrDefinitions(counter, pDEFDEFAULT), Nothing)
                             Case Else
                                 strWhere = strWhere & SQLServerDate(arrDefinitions(counter, pDEFDEFAULT), Nothing)
                         End Select
@@ -153,9 +155,9 @@ Public Class ctlLookup
 
         If Len(Trim(DefWhereClause)) > 0 Then
             If Len(Trim(strWhere)) = 0 Then
-                strWhere = "WHERE " & DefWhereClause
+                strWhere = "WHERE " & DefWhereClause & " "
             Else
-                strWhere = strWhere & " AND " & DefWhereClause
+                strWhere = strWhere & " AND " & DefWhereClause & " "
             End If
         End If
 
@@ -194,6 +196,25 @@ NumRowsError:
             End If
         End Set
     End Property
+
+    ''' <summary>
+    ''' Picks the kind from the row count: above MaxRows the text box (or the number box when column
+    ''' 0 is numeric) with the ellipsis, otherwise the combo, which is then filled.
+    ''' </summary>
+    Public Shadows Sub Refresh()
+        If NumRows() > MaxRows Then
+            intCtlType = IIf(InStr("N|A|S", arrDefinitions(0, pDEFCTYPE)) > 0, pNUMERIC, pCHARACTER)
+        Else
+            intCtlType = pCOMBO
+        End If
+        cboField.Visible = (intCtlType = pCOMBO)
+        txtField.Visible = (intCtlType = pCHARACTER)
+        dblField.Visible = (intCtlType = pNUMERIC)
+        cmdElipse.Visible = (intCtlType <> pCOMBO)
+        cmdTree.Visible = ShowTree()
+        ResizeLookup()
+        FillCombo()
+    End Sub
 
     Private Sub FillCombo()
         Dim arrLookup
@@ -254,6 +275,8 @@ NumRowsError:
                                 tmpString = tmpString & "TO_CHAR(" & arrDefinitions(counter, pDEFCNAME) & ",'MM/DD/YYYY'), "
                             Case pACCESS
                                 tmpString = tmpString & "Format(" & arrDefinitions(counter, pDEFCNAME) & ",'MM/DD/YYYY'), "
+                            Case pMYSQL
+                                tmpString = tmpString & "DATE_FORMAT(" & arrDefinitions(counter, pDEFCNAME) & ",'%m/%d/%Y'), "
                             Case Else
                                 tmpString = tmpString & "Convert(char(10)," & arrDefinitions(counter, pDEFCNAME) & ",101), "
                         End Select

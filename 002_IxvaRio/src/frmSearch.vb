@@ -147,13 +147,15 @@ Public Class frmSearch
                 If bolEncrypt Then
                     strRetText = "'" & varText & "'"
                 Else
-                    ' intDBType 1 is Oracle, 0 is Access, and every other value is treated as SQL
-                    ' Server.
+                    ' intDBType 1 is Oracle, 0 is Access, 3 is MySQL, and every other value is
+                    ' treated as SQL Server.
                     Select Case intDBType
                         Case pORACLE
                             strRetText = Utility.ORADate(varText, Nothing)
                         Case pACCESS
                             strRetText = Utility.AccessDate(varText, Nothing)
+                        Case pMYSQL
+                            strRetText = Utility.SQLDate(intDBType, varText, Nothing)
                         Case Else
                             strRetText = Utility.SQLServerDate(varText, Nothing)
                     End Select
@@ -435,6 +437,8 @@ RecFound:
                             strColumns = strColumns & "TO_CHAR(" & arrDefinitions(intCount, pDEFCNAME) & ",'MM/DD/YYYY'), "
                         Case pACCESS
                             strColumns = strColumns & "Format(" & arrDefinitions(intCount, pDEFCNAME) & ",'MM/DD/YYYY'), "
+                        Case pMYSQL
+                            strColumns = strColumns & "DATE_FORMAT(" & arrDefinitions(intCount, pDEFCNAME) & ",'%m/%d/%Y'), "
                         Case Else
                             strColumns = strColumns & "Convert(char(10)," & arrDefinitions(intCount, pDEFCNAME) & ",101), "
                     End Select

@@ -47,7 +47,8 @@ Partial Public Class frmTree
     ' Fields Number Values. For DB Numeric fields (Some versions of DB2 for instance).
     Private Const pACCESS As Integer = 0
     ''' <summary>
-    ''' FillTree tests these values as the literals 0 and 1; any other type uses SQL Server syntax.
+    ''' FillTree tests these values as the literals 0 and 1 (and 3, MySQL); any other type uses SQL
+    ''' Server syntax.
     ''' </summary>
     Private Const pSQLSERVER As Integer = 2
     Private Const pORACLE As Integer = 1
@@ -158,6 +159,8 @@ Partial Public Class frmTree
                             strNodes = strNodes & "TO_CHAR(" & arrDefinitions(lngLoop, pDEFCNAME) & ",'MM/DD/YYYY') As Parent, "
                         Case 0
                             strNodes = strNodes & "Format(" & arrDefinitions(lngLoop, pDEFCNAME) & ",'MM/DD/YYYY') As Parent, "
+                        Case 3
+                            strNodes = strNodes & "DATE_FORMAT(" & arrDefinitions(lngLoop, pDEFCNAME) & ",'%m/%d/%Y') As Parent, "
                         Case Else
                             strNodes = strNodes & "Convert(char(10)," & arrDefinitions(lngLoop, pDEFCNAME) & ",101) As Parent, "
                     End Select
@@ -178,6 +181,8 @@ Partial Public Class frmTree
                                 strNodes = strNodes & "TO_CHAR(" & arrDefinitions(lngLoop, pDEFCNAME) & ",'MM/DD/YYYY') As ParentDescription, "
                             Case 0
                                 strNodes = strNodes & "Format(" & arrDefinitions(lngLoop, pDEFCNAME) & ",'MM/DD/YYYY') As ParentDescription, "
+                            Case 3
+                                strNodes = strNodes & "DATE_FORMAT(" & arrDefinitions(lngLoop, pDEFCNAME) & ",'%m/%d/%Y') As ParentDescription, "
                             Case Else
                                 strNodes = strNodes & "Convert(char(10)," & arrDefinitions(lngLoop, pDEFCNAME) & ",101) As ParentDescription, "
                         End Select
@@ -257,6 +262,8 @@ Partial Public Class frmTree
                             strTree1 = strTree1 & "TO_CHAR(" & arrDefinitions(lngLoop, pDEFCNAME) & ",'MM/DD/YYYY') As " & strTempColumnValue & ", "
                         Case 0
                             strTree1 = strTree1 & "Format(" & arrDefinitions(lngLoop, pDEFCNAME) & ",'MM/DD/YYYY') As " & strTempColumnValue & ", "
+                        Case 3
+                            strTree1 = strTree1 & "DATE_FORMAT(" & arrDefinitions(lngLoop, pDEFCNAME) & ",'%m/%d/%Y') As " & strTempColumnValue & ", "
                         Case Else
                             strTree1 = strTree1 & "Convert(char(10)," & arrDefinitions(lngLoop, pDEFCNAME) & ",101) As " & strTempColumnValue & ", "
                     End Select
@@ -297,6 +304,7 @@ Partial Public Class frmTree
             ' Each display column adds "+'  |  '+", which is nine characters, so this strips the
             ' last separator. Columns A and B give "A+'  |  '+B".
             strDescription = Strings.Left(strDescription, Len(strDescription) - 9)
+            If intDBType = 3 Then strDescription = "CONCAT(" & Replace(strDescription, "+'  |  '+", ",'  |  ',") & ")"
         Else
             strDescription = strColOrd
         End If

@@ -9,6 +9,7 @@ Module Utility
 	Public Const pACCESS As Integer = 0
 	Public Const pORACLE As Integer = 1
 	Public Const pSQLSERVER As Integer = 2
+	Public Const pMYSQL As Integer = 3
 
 	Public Function GetBorders(ByRef r_objForm As Form, ByRef v_lngHorizontal As Long, ByRef v_lngVertical As Long) As Boolean
 
@@ -137,7 +138,7 @@ Module Utility
 
 				While lngCounter > 0
 					strString = Left(strString, lngCounter) & "'" & Mid(strString, lngCounter + 1)
-					lngCounter = InStr(lngCounter + 2, strString, "'")
+					lngCounter = InStr(CInt(lngCounter + 2), strString, "'")
 				End While
 
 				ApConv = strString
@@ -215,6 +216,8 @@ Module Utility
 				SQLDate = ORADate(varDate, varTime)
 			Case pSQLSERVER
 				SQLDate = SQLServerDate(varDate, varTime)
+			Case pMYSQL
+				SQLDate = Replace(AccessDate(varDate, varTime), "#", "'")
 		End Select
 
 	End Function

@@ -98,7 +98,7 @@ Public Class Field
 			If Me.GlobalFields.MaxRows > -1 Then
 				If Not Me.GlobalFields.Cloned Then
 					'Replicate the data so there is an original copy for multiuser operation.
-					Me.GlobalFields.OriginalColData = Me.GlobalFields.Coldata
+					Me.GlobalFields.OriginalColData = Me.GlobalFields.Coldata.Clone()
 					Me.GlobalFields.Cloned = True
 				End If
 				' The setter ignores the type argument, so adChapter only fills the slot.
@@ -175,7 +175,7 @@ Public Class Field
 			If Me.GlobalFields.MaxRows > -1 Then
 				If Not Me.GlobalFields.Cloned Then
 					'Replicate the data so there is an original copy for multiuser operation.
-					Me.GlobalFields.OriginalColData = Me.GlobalFields.Coldata
+					Me.GlobalFields.OriginalColData = Me.GlobalFields.Coldata.Clone()
 					Me.GlobalFields.Cloned = True
 				End If
 				Me.GlobalFields.OriginalDataValue(Me.ArrPosition, Me.ColPos, FieldType.adChapter) = Value

@@ -26,6 +26,7 @@ Public Module Utility
     Public Const pACCESS = 0
     Public Const pORACLE = 1
     Public Const pSQLSERVER = 2
+    Public Const pMYSQL = 3
 
     Public Function AC(ByVal v_strWord As String) As String
         AC = IIf(Len(Trim(v_strWord)) > 0, ", ", "") & Trim(v_strWord)
@@ -805,6 +806,9 @@ Public Module Utility
             Case pORACLE
                 SQLDate = ORADate(varDate, varTime)
 
+            Case pMYSQL
+                SQLDate = "'" & Format(varDate, "yyyy-MM-dd") & If(IsNothing(varTime), "", " " & Format(varTime, "HH:mm:ss")) & "'"
+
             Case Else
                 SQLDate = SQLServerDate(varDate, varTime)
         End Select
@@ -988,5 +992,60 @@ Public Module Utility
     End Function
 
     '-----------------------------------------------------------------------------------------------------------
+
+    ' Twips per pixel; the reference screen sets it from the screen's DPI.
+    Public g_intDPIFactor As Integer = 15
+
+    Public Function Twips2Pixel(ByVal varNumeric As Object) As Long
+        Twips2Pixel = System.Math.Round((NC(varNumeric) / g_intDPIFactor), 0)
+    End Function
+
+    Public Function Pixel2Twips(ByVal varNumeric As Object) As Long
+        Pixel2Twips = (varNumeric * g_intDPIFactor)
+    End Function
+
+    Public Function GetBorders(ByRef r_objForm As Form, ByRef v_lngHorizontal As Long, ByRef v_lngVertical As Long) As Boolean
+        ' Calculate the borders of the current version of the form.
+        v_lngHorizontal = CInt((r_objForm.Width - r_objForm.ClientSize.Width) / 2)
+        v_lngVertical = r_objForm.Height - r_objForm.ClientSize.Height
+        GetBorders = True
+    End Function
+
+    Public Function CreateFont(ByVal v_strName As String, ByVal v_intSize As Double, ByVal v_blnBold As Boolean, ByVal v_blnItalic As Boolean, Optional ByVal v_blnUnderline As Boolean = False) As Font
+        Dim l_fs As FontStyle = FontStyle.Regular
+        If v_blnBold Then l_fs = l_fs Or FontStyle.Bold
+        If v_blnItalic Then l_fs = l_fs Or FontStyle.Italic
+        If v_blnUnderline Then l_fs = l_fs Or FontStyle.Underline
+        ' GDI+ takes only TrueType and OpenType families, so the legacy "MS Sans Serif" name is
+        ' mapped to "Microsoft Sans Serif".
+        CreateFont = New Font(IIf(UCase(v_strName) = "MS SANS SERIF", "Microsoft Sans Serif", v_strName).ToString, CSng(v_intSize), l_fs, GraphicsUnit.Point)
+    End Function
+
+    ' WF for a table name: square brackets for Access.
+    Public Function WF2(ByVal strTable As String, ByVal intDBType As Integer) As String
+        WF2 = IIf(intDBType = pACCESS, "[" & strTable & "]", strTable)
+    End Function
+
+    ' Soundex code of a word: its first letter and three digits, e.g. Robert -> R163.
+    Public Function Soundex(ByVal v_strWord As String) As String
+        Const strCodes As String = "01230120022455012623010202"
+        Dim strWord As String = UCase(Trim(v_strWord))
+        Dim strLast As String = ""
+        Dim strCode As String
+        Dim i As Integer
+        Soundex = ""
+        For i = 1 To Len(strWord)
+            If Mid(strWord, i, 1) Like "[A-Z]" Then
+                strCode = Mid(strCodes, Asc(Mid(strWord, i, 1)) - 64, 1)
+                If Len(Soundex) = 0 Then
+                    Soundex = Mid(strWord, i, 1)
+                ElseIf strCode <> "0" And strCode <> strLast Then
+                    Soundex = Soundex & strCode
+                End If
+                If InStr("HW", Mid(strWord, i, 1)) = 0 Then strLast = strCode
+            End If
+        Next
+        If Len(Soundex) > 0 Then Soundex = Left(Soundex & "000", 4)
+    End Function
 
 End Module

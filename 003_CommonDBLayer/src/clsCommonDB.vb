@@ -435,7 +435,8 @@ Retry_SQL:
                                 l_strConn = l_strConn & "Jet OLEDB:System database=" & M_strMSAccessSystemDB & ";User ID=" & MSAccessUserID & ";Password=" & MSAccessPassword & ";"
                             End If
                         Else
-                            l_strConn = "DSN=" & ODBCDSName & ";UID=" & ODBCUserID & ";PWD=" & ODBCPassword
+                            ' An empty UID would override the user that the DSN names.
+                            l_strConn = "DSN=" & ODBCDSName & IIf(Len(Trim(ODBCUserID)) > 0, ";UID=" & ODBCUserID & ";PWD=" & ODBCPassword, "")
                         End If
                     End If
 
@@ -462,6 +463,7 @@ Retry_SQL:
                             l_intRetry = l_intRetry + 1
                             M_blnConnEstablished = False
                             CloseConnection()
+                            Continue Do
                         Else
                             Exit Do
                         End If

@@ -106,6 +106,13 @@ Public Class clsCommonDBLayer
 		Return objCommonDB.GetPrimaryFields(v_strTableName)
 	End Function
 
+	' The Access file the layer opens (empty for the other databases).
+	Public ReadOnly Property DatabaseName() As String
+		Get
+			Return strMSAccessDBName
+		End Get
+	End Property
+
 	Public Property MSAccessDBName() As String
 		Get
 			Return strMSAccessDBName

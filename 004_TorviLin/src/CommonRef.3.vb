@@ -43,17 +43,6 @@ Partial Public Module CommonRef
 		
 	End Function
 	
-	Function CheckEncrypt(strEncrypted As String, varValue As Object, Optional bolEncrypted As Boolean = False) As Object
-		' Only an exact "Y" encrypts. Any other value, including "y" or empty, is returned
-		' unchanged.
-		If strEncrypted = "Y" Then
-			CheckEncrypt = xx_crypt(CStr(varValue))
-			bolEncrypted = True
-		Else
-			CheckEncrypt = varValue
-			bolEncrypted = False
-		End If
-	End Function
 	
 	' This function takes the link_tab_linkid and column_ref number and works out the
 	' strScatterTables string and the strScatterJoin string

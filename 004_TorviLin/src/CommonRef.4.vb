@@ -6,86 +6,11 @@ Imports CommonDBLayer
 Partial Public Module CommonRef
 
 
-    Public Const pRESIZEFIELD = 65
-
 
 #Region "SQL Functions"
 
 #End Region
 
-    Public Function SQLFieldType(ByVal varText As Object, ByVal strFieldType As String, ByVal strFieldEncrypt As String, _
-    ByVal strFieldInclTime As String, ByVal intDBType As Integer, Optional ByVal bolNoPharen As Object = Nothing,
-    Optional ByVal v_strCheckBoxType As String = "N",
-    Optional ByVal v_strMask As String = "") As String
-        Dim strTmp As String = ""
-        Dim bolCheckEnc As Boolean
-
-        bolNoPharen = IIf(Not IsNothing(bolNoPharen), bolNoPharen, False)
-        varText = CheckEncrypt(strFieldEncrypt, RTrim(varText), bolCheckEnc)
-
-        Select Case strFieldType
-            Case "C", "M"
-                If bolNoPharen Then
-                    'Masked fields dont add pharentheses
-                    If Len(Trim(v_strMask)) > 0 Then
-                        strTmp = ApConv(SU(varText))
-                    Else
-                        strTmp = ApConv(varText)
-                    End If
-                Else
-                    'Masked fields dont add pharentheses
-                    If Len(Trim(v_strMask)) > 0 Then
-                        strTmp = "'" & ApConv(SU(varText)) & "'"
-                    Else
-                        strTmp = "'" & ApConv(varText) & "'"
-                    End If
-                End If
-
-            Case "D"
-                If Not bolCheckEnc Then
-                    If strFieldInclTime = "Y" Then
-                        strTmp = SQLDate(intDBType, CDate(varText), varText)
-                    Else
-                        strTmp = SQLDate(intDBType, CDate(varText))
-                    End If
-                Else
-                    strTmp = "'" & varText & "'"
-                End If
-
-            Case "N", "S", "A"
-                If Not bolCheckEnc Or bolNoPharen Then
-                    strTmp = NCSQL(varText)
-                Else
-                    strTmp = "'" & NCSQL(varText) & "'"
-                End If
-
-            Case "B" '1 byte is saved which is ok in SQL Server
-                If VarType(varText) = vbString And Asc(varText) >= pRESIZEFIELD Then
-                    If varText = "True" Or varText = "False" Then
-                        varText = CBool(varText)
-                    Else
-                        varText = IIf(varText = "Y", 1, 0)
-                    End If
-                End If
-
-                If bolNoPharen Then
-                    strTmp = IIf(varText = 0, "N", "Y")
-                Else
-                    If v_strCheckBoxType = "Y" Then
-                        If intDBType = 0 Then
-                            strTmp = IIf(varText = 0, varText, "-1")
-                        Else
-                            strTmp = IIf(varText = 0, 0, 1)
-                        End If
-                    Else
-                        strTmp = "'" & IIf(varText = 0, "N", "Y") & "'"
-                    End If
-                End If
-        End Select
-
-        SQLFieldType = strTmp
-
-    End Function
 
     Public Function CheckDecrypt(ByVal strEncrypted As String, ByVal varValue As Object,
         Optional ByVal bolCheckDate As Object = Nothing,

@@ -94,36 +94,4 @@ exit_function:
 cleanup_exit:
     ValidRefText = bolValidRefText
 End Function
-Public Function SU(ByVal strString As String) As String
-
-'e.g. __hello_world_ -> hello_world
-
-    Dim i As Long, t As String
-
-    ' Trailing spaces are removed first so they cannot hide trailing underscores, e.g. "__ab_ "
-    ' gives "ab".
-    strString = RTrim(strString)
-
-    'pick up the index of the first non-underscore
-    For i = 1 To Len(strString)
-        t = Mid(strString, i, 1)
-        ' If every character is an underscore, i ends at Len + 1 and the result is "".
-        If t <> "_" Then Exit For
-    Next
-
-    'trim leading underscores
-    strString = Right(strString, Len(strString) - (i - 1))
-
-    'pick up the index of the last non-underscore
-    For i = Len(strString) To 1 Step -1
-        t = Mid(strString, i, 1)
-        If t <> "_" Then Exit For
-    Next
-
-    'trim trailing underscores
-    strString = Left(strString, Len(strString) - (Len(strString) - i))
-
-    SU = strString
-
-End Function
 End Module

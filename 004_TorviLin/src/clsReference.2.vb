@@ -59,7 +59,7 @@ Partial Public Class clsReference
 
         ' The ORDER BY applies to the combined result, so arrSort and arrSearch rows follow
         ' Grid_Ref order.
-        strSQL = strSQL & "ORDER BY RefGrid.Grid_Ref"
+        strSQL = strSQL & "ORDER BY Grid_Ref"
 
         'Open the recordset
         If Not objRefCommonDB.OpenSQL(strSQL, rstGridIDs, , False) Then

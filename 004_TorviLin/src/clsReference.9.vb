@@ -61,7 +61,7 @@ Partial Public Class clsReference
                                         If (arrFieldProp(intCtlField, 20) = "Y") Or _
                                                 (Not (Trim(ctlMemo.Text) = "") _
                                                 And ctlMemo.Text <> arrFieldProp(intCtlField, 19)) Then
-                                            strValuesSQL = strValuesSQL & CommonRef.SQLFieldType(ctlMemo.Text, arrFieldProp(intCtlField, 1), _
+                                            strValuesSQL = strValuesSQL & CommonSearch.SQLFieldType(ctlMemo.Text, arrFieldProp(intCtlField, 1), _
                                                 arrFieldProp(intCtlField, 12), arrFieldProp(intCtlField, 26), intDBType) & ", "
                                         Else
                                             'Handle dbase special case 
@@ -82,14 +82,14 @@ Partial Public Class clsReference
                                         If (arrFieldProp(intCtlField, 20) = "Y") Or _
                                             (Not (Trim(ctlTextBox.Text) = "") _
                                             And ctlTextBox.Text <> arrFieldProp(intCtlField, 19)) Then
-                                            strValuesSQL = strValuesSQL & CommonRef.SQLFieldType(ctlTextBox.Text, arrFieldProp(intCtlField, 1), _
+                                            strValuesSQL = strValuesSQL & CommonSearch.SQLFieldType(ctlTextBox.Text, arrFieldProp(intCtlField, 1), _
                                                 arrFieldProp(intCtlField, 12), arrFieldProp(intCtlField, 26), intDBType, , , ctlTextBox.Mask) & ", "
                                             If arrFieldProp(intCtlField, 4) = "A" Then
-                                                strSet = strSet & arrFieldProp(intCtlField, 0) & " = " & CommonRef.SQLFieldType(ctlTextBox.Text, arrFieldProp(intCtlField, 1), arrFieldProp(intCtlField, 12), arrFieldProp(intCtlField, 26), intDBType, , , ctlTextBox.Mask) & " AND "
+                                                strSet = strSet & arrFieldProp(intCtlField, 0) & " = " & CommonSearch.SQLFieldType(ctlTextBox.Text, arrFieldProp(intCtlField, 1), arrFieldProp(intCtlField, 12), arrFieldProp(intCtlField, 26), intDBType, , , ctlTextBox.Mask) & " AND "
                                             End If
                                             If arrFieldProp(intCtlField, 31) = "Y" Then
                                                 strInsSQL = strInsSQL & arrFieldProp(intCtlField, 32) & ", "
-                                                strValuesSQL = strValuesSQL & CommonRef.SQLFieldType(Utility.Soundex(ctlTextBox.Text), arrFieldProp(intCtlField, 1), arrFieldProp(intCtlField, 12), arrFieldProp(intCtlField, 26), intDBType, , , ctlTextBox.Mask) & ", "
+                                                strValuesSQL = strValuesSQL & CommonSearch.SQLFieldType(Utility.Soundex(ctlTextBox.Text), arrFieldProp(intCtlField, 1), arrFieldProp(intCtlField, 12), arrFieldProp(intCtlField, 26), intDBType, , , ctlTextBox.Mask) & ", "
                                             End If
 
                                         Else
@@ -99,10 +99,10 @@ Partial Public Class clsReference
                                         ctlLookup = arrFieldProp(intCtlField, 44)
                                         strInsSQL = strInsSQL & arrFieldProp(intCtlField, 0) & ", "
                                         If (Not (Trim(ctlLookup.Value) = "")) Or arrFieldProp(intCtlField, 20) = "Y" Then
-                                            strValuesSQL = strValuesSQL & CommonRef.SQLFieldType(ctlLookup.Value, arrFieldProp(intCtlField, 1), _
+                                            strValuesSQL = strValuesSQL & CommonSearch.SQLFieldType(ctlLookup.Value, arrFieldProp(intCtlField, 1), _
                                                 arrFieldProp(intCtlField, 12), arrFieldProp(intCtlField, 26), intDBType) & ", "
                                             If arrFieldProp(intCtlField, 4) = "A" Then
-                                                strSet = strSet & arrFieldProp(intCtlField, 0) & " = " & CommonRef.SQLFieldType(ctlLookup.Value, arrFieldProp(intCtlField, 1), arrFieldProp(intCtlField, 12), arrFieldProp(intCtlField, 26), intDBType) & " AND "
+                                                strSet = strSet & arrFieldProp(intCtlField, 0) & " = " & CommonSearch.SQLFieldType(ctlLookup.Value, arrFieldProp(intCtlField, 1), arrFieldProp(intCtlField, 12), arrFieldProp(intCtlField, 26), intDBType) & " AND "
                                             End If
                                         Else
                                             strValuesSQL = strValuesSQL & "Null, "
@@ -112,11 +112,11 @@ Partial Public Class clsReference
                                     ctlDate = arrFieldProp(intCtlField, 44)
                                     strInsSQL = strInsSQL & arrFieldProp(intCtlField, 0) & ", "
                                     If Not (IsEmptyDate(ctlDate.Value)) Then
-                                        strValuesSQL = strValuesSQL & CommonRef.SQLFieldType(ctlDate.Value, arrFieldProp(intCtlField, 1), _
+                                        strValuesSQL = strValuesSQL & CommonSearch.SQLFieldType(ctlDate.Value, arrFieldProp(intCtlField, 1), _
                                             arrFieldProp(intCtlField, 12), arrFieldProp(intCtlField, 26), intDBType) & ", "
 
                                         If arrFieldProp(intCtlField, 4) = "A" Then
-                                            strSet = strSet & arrFieldProp(intCtlField, 0) & " = " & CommonRef.SQLFieldType(ctlDate.Value, arrFieldProp(intCtlField, 1), arrFieldProp(intCtlField, 12), arrFieldProp(intCtlField, 26), intDBType) & " AND "
+                                            strSet = strSet & arrFieldProp(intCtlField, 0) & " = " & CommonSearch.SQLFieldType(ctlDate.Value, arrFieldProp(intCtlField, 1), arrFieldProp(intCtlField, 12), arrFieldProp(intCtlField, 26), intDBType) & " AND "
                                         End If
 
                                     Else
@@ -131,10 +131,10 @@ Partial Public Class clsReference
                                             'Value is required if other than empty
                                             If (ctlDouble.Value <> 0) _
                                                     Or arrFieldProp(intCtlField, 20) = "Y" Then
-                                                strValuesSQL = strValuesSQL & CommonRef.SQLFieldType(ctlDouble.Value, arrFieldProp(intCtlField, 1), _
+                                                strValuesSQL = strValuesSQL & CommonSearch.SQLFieldType(ctlDouble.Value, arrFieldProp(intCtlField, 1), _
                                                 arrFieldProp(intCtlField, 12), arrFieldProp(intCtlField, 26), intDBType) & ", "
                                                 If arrFieldProp(intCtlField, 4) = "A" Then
-                                                    strSet = strSet & arrFieldProp(intCtlField, 0) & " = " & CommonRef.SQLFieldType(ctlDouble.Value, arrFieldProp(intCtlField, 1), arrFieldProp(intCtlField, 12), arrFieldProp(intCtlField, 26), intDBType) & " AND "
+                                                    strSet = strSet & arrFieldProp(intCtlField, 0) & " = " & CommonSearch.SQLFieldType(ctlDouble.Value, arrFieldProp(intCtlField, 1), arrFieldProp(intCtlField, 12), arrFieldProp(intCtlField, 26), intDBType) & " AND "
                                                 End If
                                             Else
                                                 strValuesSQL = strValuesSQL & "Null, "
@@ -148,10 +148,10 @@ Partial Public Class clsReference
                                         If arrFieldProp(intCtlField, 1) <> "A" Then
                                             strInsSQL = strInsSQL & arrFieldProp(intCtlField, 0) & ", "
                                             If (NC(ctlLookup.Value) > 0) Or (arrFieldProp(intCtlField, 20) = "Y") Then
-                                                strValuesSQL = strValuesSQL & CommonRef.SQLFieldType(ctlLookup.Value, arrFieldProp(intCtlField, 1), _
+                                                strValuesSQL = strValuesSQL & CommonSearch.SQLFieldType(ctlLookup.Value, arrFieldProp(intCtlField, 1), _
                                                 arrFieldProp(intCtlField, 12), arrFieldProp(intCtlField, 26), intDBType) & ", "
                                                 If arrFieldProp(intCtlField, 4) = "A" Then
-                                                    strSet = strSet & arrFieldProp(intCtlField, 0) & " = " & CommonRef.SQLFieldType(ctlLookup.Value, arrFieldProp(intCtlField, 1), arrFieldProp(intCtlField, 12), arrFieldProp(intCtlField, 26), intDBType) & " AND "
+                                                    strSet = strSet & arrFieldProp(intCtlField, 0) & " = " & CommonSearch.SQLFieldType(ctlLookup.Value, arrFieldProp(intCtlField, 1), arrFieldProp(intCtlField, 12), arrFieldProp(intCtlField, 26), intDBType) & " AND "
                                                 End If
                                             Else
                                                 strValuesSQL = strValuesSQL & "Null, "
@@ -164,12 +164,12 @@ Partial Public Class clsReference
                                 Case "B"
                                     ctlRadBox = arrFieldProp(intCtlField, 44)
                                     strInsSQL = strInsSQL & arrFieldProp(intCtlField, 0) & ", "
-                                    strValuesSQL = strValuesSQL & CommonRef.SQLFieldType(ctlRadBox.Checked, _
+                                    strValuesSQL = strValuesSQL & CommonSearch.SQLFieldType(ctlRadBox.Checked, _
                                         arrFieldProp(intCtlField, 1), arrFieldProp(intCtlField, 12), _
                                         arrFieldProp(intCtlField, 26), intDBType, , _
                                         arrFieldProp(intCtlField, 28)) & ", "
                                     If arrFieldProp(intCtlField, 4) = "A" Then
-                                        strSet = strSet & arrFieldProp(intCtlField, 0) & " = " & CommonRef.SQLFieldType(ctlRadBox.Checked, arrFieldProp(intCtlField, 1), arrFieldProp(intCtlField, 12), arrFieldProp(intCtlField, 26), intDBType, , arrFieldProp(intCtlField, 28)) & " AND "
+                                        strSet = strSet & arrFieldProp(intCtlField, 0) & " = " & CommonSearch.SQLFieldType(ctlRadBox.Checked, arrFieldProp(intCtlField, 1), arrFieldProp(intCtlField, 12), arrFieldProp(intCtlField, 26), intDBType, , arrFieldProp(intCtlField, 28)) & " AND "
                                     End If
 
                                 Case "P"
@@ -203,7 +203,7 @@ Partial Public Class clsReference
                                     'If the field is a required field or not a required field but has data then...
                                     If Not (Trim(ctlMemo.Text) = "") _
                                             And ctlMemo.Text <> arrFieldProp(intCtlField, 19) Then
-                                        strInsSQL = strInsSQL & arrFieldProp(intCtlField, 0) & " = " & CommonRef.SQLFieldType(ctlMemo.Text, arrFieldProp(intCtlField, 1), _
+                                        strInsSQL = strInsSQL & arrFieldProp(intCtlField, 0) & " = " & CommonSearch.SQLFieldType(ctlMemo.Text, arrFieldProp(intCtlField, 1), _
                                             arrFieldProp(intCtlField, 12), arrFieldProp(intCtlField, 26), intDBType) & ", "
                                     Else
                                         If intDBType = 2 Then
@@ -220,11 +220,11 @@ Partial Public Class clsReference
                                     If (Not (Trim(ctlTextBox.Text) = "") _
                                             And ctlTextBox.Text <> arrFieldProp(intCtlField, 19)) _
                                             Or (arrFieldProp(intCtlField, 20) = "Y") Then
-                                        strInsSQL = strInsSQL & arrFieldProp(intCtlField, 0) & " = " & CommonRef.SQLFieldType(ctlTextBox.Text, arrFieldProp(intCtlField, 1), _
+                                        strInsSQL = strInsSQL & arrFieldProp(intCtlField, 0) & " = " & CommonSearch.SQLFieldType(ctlTextBox.Text, arrFieldProp(intCtlField, 1), _
                                                 arrFieldProp(intCtlField, 12), arrFieldProp(intCtlField, 26), intDBType, , , ctlTextBox.Mask) & ", "
 
                                         If arrFieldProp(intCtlField, 31) = "Y" Then
-                                            strInsSQL = strInsSQL & arrFieldProp(intCtlField, 32) & " = " & CommonRef.SQLFieldType(Utility.Soundex(ctlTextBox.Text), arrFieldProp(intCtlField, 1), arrFieldProp(intCtlField, 12), arrFieldProp(intCtlField, 26), intDBType, , , ctlTextBox.Mask) & ", "
+                                            strInsSQL = strInsSQL & arrFieldProp(intCtlField, 32) & " = " & CommonSearch.SQLFieldType(Utility.Soundex(ctlTextBox.Text), arrFieldProp(intCtlField, 1), arrFieldProp(intCtlField, 12), arrFieldProp(intCtlField, 26), intDBType, , , ctlTextBox.Mask) & ", "
                                         End If
                                     Else
                                         strInsSQL = strInsSQL & arrFieldProp(intCtlField, 0) & " = Null, "
@@ -233,7 +233,7 @@ Partial Public Class clsReference
                                     ctlLookup = arrFieldProp(intCtlField, 44)
                                     'If the field is a required field or not a required field but has data then...
                                     If (Not (Trim(ctlLookup.Value) = "")) Or arrFieldProp(intCtlField, 20) = "Y" Then
-                                        strInsSQL = strInsSQL & arrFieldProp(intCtlField, 0) & " = " & CommonRef.SQLFieldType(ctlLookup.Value, arrFieldProp(intCtlField, 1), _
+                                        strInsSQL = strInsSQL & arrFieldProp(intCtlField, 0) & " = " & CommonSearch.SQLFieldType(ctlLookup.Value, arrFieldProp(intCtlField, 1), _
                                             arrFieldProp(intCtlField, 12), arrFieldProp(intCtlField, 26), intDBType) & ", "
                                     Else
                                         strInsSQL = strInsSQL & arrFieldProp(intCtlField, 0) & " = Null, "
@@ -243,7 +243,7 @@ Partial Public Class clsReference
                                 'Bind the field to a datebox for convenience
                                 ctlDate = arrFieldProp(intCtlField, 44)
                                 If Not (IsEmptyDate(ctlDate.Value)) Then
-                                    strInsSQL = strInsSQL & arrFieldProp(intCtlField, 0) & " = " & CommonRef.SQLFieldType(ctlDate.Value, arrFieldProp(intCtlField, 1), _
+                                    strInsSQL = strInsSQL & arrFieldProp(intCtlField, 0) & " = " & CommonSearch.SQLFieldType(ctlDate.Value, arrFieldProp(intCtlField, 1), _
                                         arrFieldProp(intCtlField, 12), arrFieldProp(intCtlField, 26), intDBType) & ", "
                                 Else
                                     strInsSQL = strInsSQL & arrFieldProp(intCtlField, 0) & " = Null, "
@@ -255,7 +255,7 @@ Partial Public Class clsReference
                                     If arrFieldProp(intCtlField, 1) <> "A" Then
                                         'Value is required if other than empty
                                         If (ctlDouble.Value <> 0) Or arrFieldProp(intCtlField, 20) = "Y" Then
-                                            strInsSQL = strInsSQL & arrFieldProp(intCtlField, 0) & " = " & CommonRef.SQLFieldType(ctlDouble.Value, arrFieldProp(intCtlField, 1), _
+                                            strInsSQL = strInsSQL & arrFieldProp(intCtlField, 0) & " = " & CommonSearch.SQLFieldType(ctlDouble.Value, arrFieldProp(intCtlField, 1), _
                                                 arrFieldProp(intCtlField, 12), arrFieldProp(intCtlField, 26), intDBType) & ", "
                                         Else
                                             strInsSQL = strInsSQL & arrFieldProp(intCtlField, 0) & " = Null, "
@@ -266,7 +266,7 @@ Partial Public Class clsReference
                                     If arrFieldProp(intCtlField, 1) <> "A" Then
                                         'required entry for numeric lookup will be if the numeric value is not 0
                                         If (NC(ctlLookup.Value) > 0) Or (arrFieldProp(intCtlField, 20) = "Y") Then
-                                            strInsSQL = strInsSQL & arrFieldProp(intCtlField, 0) & " = " & CommonRef.SQLFieldType(ctlLookup.Value, arrFieldProp(intCtlField, 1), _
+                                            strInsSQL = strInsSQL & arrFieldProp(intCtlField, 0) & " = " & CommonSearch.SQLFieldType(ctlLookup.Value, arrFieldProp(intCtlField, 1), _
                                                 arrFieldProp(intCtlField, 12), arrFieldProp(intCtlField, 26), intDBType) & ", "
                                         Else
                                             strInsSQL = strInsSQL & arrFieldProp(intCtlField, 0) & " = Null, "
@@ -275,7 +275,7 @@ Partial Public Class clsReference
                                 End If
                             Case "B"
                                 ctlRadBox = arrFieldProp(intCtlField, 44)
-                                strInsSQL = strInsSQL & arrFieldProp(intCtlField, 0) & " = " & CommonRef.SQLFieldType(ctlRadBox.Checked, _
+                                strInsSQL = strInsSQL & arrFieldProp(intCtlField, 0) & " = " & CommonSearch.SQLFieldType(ctlRadBox.Checked, _
                                 arrFieldProp(intCtlField, 1), arrFieldProp(intCtlField, 12), _
                                 arrFieldProp(intCtlField, 26), intDBType, , arrFieldProp(intCtlField, 28)) & ", "
                             Case "P"

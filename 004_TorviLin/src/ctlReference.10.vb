@@ -47,7 +47,7 @@ Partial Public Class ctlReference
 		"INNER JOIN RefColumn ON RefGrid.Link_Tab_LinkID = RefColumn.Tab_LinkID AND RefGrid.Link_Disp_Col_ID = RefColumn.Col_ID " & _
 		"WHERE RefGrid.Tab_LinkID = " & TableNumber & " AND (RefColumn.HiddenField <> 'Y' OR RefColumn.HiddenField Is Null) "
 
-		sSQL = sSQL & "ORDER BY RefGrid.Grid_Ref"
+		sSQL = sSQL & "ORDER BY Grid_Ref"
 
 		If objRefCommonDB.OpenSQL(sSQL, rsTabInfo, Nothing, False) = False Then
 			bOK = False

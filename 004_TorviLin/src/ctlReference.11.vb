@@ -7,8 +7,6 @@ Imports CommonDBLayer
 Partial Public Class ctlReference
     Inherits System.Windows.Forms.UserControl
 
-    Public Property TableNumber As Long
-
     Private Sub fraReference_Resize(sender As Object, e As EventArgs) Handles fraReference.Resize
 
         grdReference.Width = fraReference.Width
@@ -21,7 +19,7 @@ Partial Public Class ctlReference
 
         Dim rsPartTabs As Arrayset = Nothing
         ' Rows come back in TabID order, which becomes the left-to-right order of the tabs.
-        Dim SQL As String = "SELECT TabDescription FROM RefTab WHERE Tab_LinkID = " & TableNumber & " ORDER BY TabID"
+        Dim SQL As String = "SELECT TabDescription, TabID AS TabNumber FROM RefTab WHERE Tab_LinkID = " & TableNumber & " ORDER BY TabID"
         Dim myTab As TabPage
         Dim intCurrentTab As Integer
         Dim strTabCaption As String
@@ -39,10 +37,10 @@ Partial Public Class ctlReference
                     myTab = New TabPage
                     ' DragEnter and DragDrop only fire on the page when AllowDrop is set.
                     myTab.AllowDrop = True
-                    strTabCaption = CStr(rsPartTabs.Field("TabDescription").Value)
+                    strTabCaption = CStr(rsPartTabs.DefField("TabDescription").Value)
                     myTab.Text = strTabCaption
                     myTab.Name = "tabMain" & rsPartTabs.AbsolutePosition
-                    intCurrentTab = CInt(rsPartTabs.Field("TabNumber").Value)
+                    intCurrentTab = CInt(rsPartTabs.DefField("TabNumber").Value)
 
                     AddHandler myTab.DragEnter, AddressOf PASS_DragEnter
                     AddHandler myTab.DragDrop, AddressOf PASS_DragDrop

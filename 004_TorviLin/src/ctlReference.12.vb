@@ -154,7 +154,7 @@ Partial Public Class ctlReference
             ' This turns the raw tab column zero-based before the row is passed to the control
             ' builders. It must run once per row, since a second pass would shift every control
             ' one tab left.
-            rsTemp(intCurrRow, 20) = IIf(Utility.NC(rsTemp(intCurrRow, 20)) > 0, Utility.NC(rsTemp(intCurrRow, 20)) - 1, 0)
+            rsTemp(intCurrRow, 20) = CInt(IIf(Utility.NC(rsTemp(intCurrRow, 20)) > 0, Utility.NC(rsTemp(intCurrRow, 20)) - 1, 0))
 
             'creates the lookup strings for the required tables when all the properties
             'for the lookup are present

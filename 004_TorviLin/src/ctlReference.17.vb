@@ -289,7 +289,7 @@ Partial Public Class ctlReference
             ElseIf objVariant = 0 Then
                 Return blnGood
             End If
-            If frmTemp.ValidComboText(objSWCommonDB, objRefCommonDB, lngTableNumber, arrFieldProp(v_intPropRow, 10), objVariant, arrFieldProp(v_intPropRow, 1), lngTemp, strSource, blnCancel) = False Then
+            If CommonRef.ValidComboText(objSWCommonDB, objRefCommonDB, lngTableNumber, arrFieldProp(v_intPropRow, 10), objVariant, arrFieldProp(v_intPropRow, 1), lngTemp, strSource, blnCancel) = False Then
                 ' lngTemp is the lookup's table number. A handler can clear blnCancel to suppress
                 ' the add-to-table prompt.
                 RaiseEvent CheckForAddOnTheFly(lngTemp, blnCancel)

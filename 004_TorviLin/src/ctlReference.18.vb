@@ -8,11 +8,6 @@ Partial Public Class ctlReference
 
 #End Region
 
-  ''' <summary>
-  ''' LockWindowUpdate locks one window at a time. Passing 0 releases the lock.
-  ''' </summary>
-  Friend Declare Function LockWindowUpdate Lib "user32.dll" (ByVal ByValhWndLock As IntPtr) As Boolean
-
   Public Sub ResizeControl(Optional ByVal X As Single = 0, Optional ByVal Y As Single = 0)
     'used when resizing screen in design to show form at 70%
     If lngCalcWidth > 0 And lngCalcHeight > 0 Then
@@ -21,7 +16,7 @@ Partial Public Class ctlReference
         On Error Resume Next
         ' The lock is released at the end under the same UseAsWizard test, so the two calls stay
         ' paired.
-        LockWindowUpdate(Me.Handle)
+        Me.SuspendLayout()
         On Error GoTo 0
       End If
 
@@ -104,7 +99,7 @@ Partial Public Class ctlReference
 
       If UseAsWizard = False Then 'S0440
         On Error Resume Next
-        LockWindowUpdate(0)
+        Me.ResumeLayout()
         On Error GoTo 0 'S0440
       End If
     End If

@@ -123,14 +123,14 @@ Partial Public Class ctlReference
         ' first.
         If strActivity = "NOACT" Then
             objForm = New frmRefModal
-            ' Screen updates are frozen while the controls change state, and unlocked by passing a
-            ' zero handle. Errors from either call are ignored so that UpdateControls always runs.
+            ' Layout is suspended while the controls change state. Errors from either call are
+            ' ignored so that UpdateControls always runs.
             On Error Resume Next
-            LockWindowUpdate(Me.Handle)
+            Me.SuspendLayout()
             On Error GoTo 0
             UpdateControls(True)
             On Error Resume Next
-            LockWindowUpdate(CType(0, IntPtr))
+            Me.ResumeLayout()
             On Error GoTo 0
             With objForm
                 .MyIcon = Me.ParentForm.Icon

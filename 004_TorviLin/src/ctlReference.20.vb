@@ -49,12 +49,12 @@ Partial Public Class ctlReference
             objGrid = arrGridProp(Index, 13)
 
             If IsSelectedData(objGrid, objRow) = True Then
-                LockWindowUpdate(Me.Handle)
+                Me.SuspendLayout()
 
                 sFrmRef = New frmRefModal
                 UpdateControls(True)
 
-                LockWindowUpdate(0)
+                Me.ResumeLayout()
 
                 With sFrmRef
                     .MyIcon = Me.ParentForm.Icon
@@ -239,13 +239,12 @@ Partial Public Class ctlReference
             'UPGRADE_WARNING: Couldn't resolve default property of object arrGridProp. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
             If arrGridProp(Index, 7) = "Y" Then Exit Sub
 
-            ' LockWindowUpdate(0) must always follow. Only one window can be locked at a time, and
-            ' painting stays frozen until it is released.
-            LockWindowUpdate(Me.Handle)
+            ' ResumeLayout must always follow.
+            Me.SuspendLayout()
 
             UpdateControls(True)
 
-            LockWindowUpdate(0)
+            Me.ResumeLayout()
 
             strMsg = "Do you really want to delete all selected record(s)?"
 

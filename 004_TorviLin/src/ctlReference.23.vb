@@ -13,9 +13,9 @@ Imports CDBNETCL
 Partial Public Class ctlReference
     Inherits System.Windows.Forms.UserControl
 
-    Private objSWCommonDB As CommonDBLayer.clsCommonDBLayer = New CommonDBLayer.clsCommonDBLayer
-    Private objRefCommonDB As CommonDBLayer.clsCommonDBLayer = New CommonDBLayer.clsCommonDBLayer
-    Private objQBCommonDB As CommonDBLayer.clsCommonDBLayer = New CommonDBLayer.clsCommonDBLayer
+    Public objSWCommonDB As CommonDBLayer.clsCommonDBLayer = New CommonDBLayer.clsCommonDBLayer
+    Public objRefCommonDB As CommonDBLayer.clsCommonDBLayer = New CommonDBLayer.clsCommonDBLayer
+    Public objQBCommonDB As CommonDBLayer.clsCommonDBLayer = New CommonDBLayer.clsCommonDBLayer
     Private m_blnListView As Boolean = False
     Private m_blnAuditTable As Boolean = False
     Private spVSet As VSplit = New VSplit

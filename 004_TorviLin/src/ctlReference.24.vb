@@ -16,7 +16,7 @@ Partial Public Class ctlReference
     ''' clears its flag. r_arrdata and r_blnLock are passed by reference to the fill-grid and
     ''' before-lock handlers so they can hand results back.
     ''' </summary>
-    Private Function ValidColFields(ByVal strColumnName As String, ByVal intValidType As Integer, Optional v_blnSpinUp As Boolean = False, Optional v_intPreviousTab As Integer = 0, Optional ByRef r_arrdata As Object = Nothing, Optional ByRef r_blnLock As Boolean = False) As Boolean
+    Private Function ValidCol(ByVal strColumnName As String, ByVal intValidType As Integer, Optional v_blnSpinUp As Boolean = False, Optional v_intPreviousTab As Integer = 0, Optional ByRef r_arrdata As Object = Nothing, Optional ByRef r_blnLock As Boolean = False) As Boolean
         Dim arrLookups As Object
         Dim arrDefinitions As Object
         Dim blnShowAll As Boolean
@@ -63,7 +63,7 @@ Partial Public Class ctlReference
         On Error GoTo 0
 
         ' Stays True unless the edit, unload or validation branch replaces it.
-        ValidColFields = True
+        ValidCol = True
 
         '' Fill Controls into SWControls array
         intColCount = UBound(arrFieldProp)
@@ -769,7 +769,7 @@ Partial Public Class ctlReference
                 blnValidateRow = True
                 RaiseEvent BeforeEdit(TableNumber, sw, blnValidateRow)
 
-                ValidColFields = blnValidateRow
+                ValidCol = blnValidateRow
 
             Case enumValid.eNewRecordAfterSave
                 RaiseEvent BeforeNew(TableNumber, sw, True)
@@ -807,7 +807,7 @@ Partial Public Class ctlReference
                 blnValidateRow = True
                 RaiseEvent UnLoad(TableNumber, sw, blnValidateRow)
 
-                ValidColFields = blnValidateRow
+                ValidCol = blnValidateRow
 
             Case enumValid.eValidField, enumValid.eValidBeforeField
                 ' eValidField passes True and eValidBeforeField passes False. ValidInput's answer
@@ -817,7 +817,7 @@ Partial Public Class ctlReference
 
                 RaiseEvent ValidInput(TableNumber, blnShowAll, strColumnName, sw, blnApplyFilter, strActivity)
 
-                ValidColFields = blnApplyFilter
+                ValidCol = blnApplyFilter
 
                 If blnApplyFilter And bolOK2Exit = False Then
                     RaiseEvent ReCalc(TableNumber, blnShowAll, strColumnName, sw, strActivity)

@@ -216,9 +216,9 @@ Partial Public Class ctlReference
 
         'don't show records while sorting 
         Me.Cursor = Cursors.WaitCursor
-        ' The window stays locked until LockWindowUpdate(0) below. Any early exit must release it
+        ' Layout stays suspended until ResumeLayout below. Any early exit must resume it
         ' and restore the cursor.
-        LockWindowUpdate(Me.Handle)
+        Me.SuspendLayout()
 
         ' This finds the sort slot whose element 3 matches the clicked column's element 21. If
         ' none matches, intCol ends one past UBound and nothing is re-sorted.
@@ -242,7 +242,7 @@ Partial Public Class ctlReference
             Me.arrSearch(e.Column - 1, 20) = IIf(Me.arrSearch(e.Column - 1, 20) = "A", "D", "A")
         End If
 
-        LockWindowUpdate(CType(0, IntPtr))
+        Me.ResumeLayout()
         Me.Cursor = Cursors.Default
 
     End Sub

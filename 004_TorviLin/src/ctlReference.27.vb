@@ -167,7 +167,7 @@ Partial Public Class ctlReference
 												' Only the first grid column with the field's name
 												' is used.
 												If arrFieldProp(intContainerTab, 0) = sColumn(intRow, 0) Then
-													lngReturnAssignedValue = strTableName & "." & sColumn(intRow, 0) & " = " & CommonRef.SQLFieldType(arrFieldProp(intContainerTab, 44).Text, arrFieldProp(intContainerTab, 1), arrFieldProp(intContainerTab, 12), arrFieldProp(intContainerTab, 26), intDBType, Nothing, "N", "") & " AND "
+													lngReturnAssignedValue = strTableName & "." & sColumn(intRow, 0) & " = " & CommonSearch.SQLFieldType(arrFieldProp(intContainerTab, 44).Text, arrFieldProp(intContainerTab, 1), arrFieldProp(intContainerTab, 12), arrFieldProp(intContainerTab, 26), intDBType, Nothing, "N", "") & " AND "
 													' A term already in the criteria is not added twice
 													' when several screen fields map to the same grid
 													' column. The comparison is case-sensitive.
@@ -181,7 +181,7 @@ Partial Public Class ctlReference
 											If arrFieldProp(intContainerTab, 9) = "Y" Then
 												For intRow = 0 To intRows
 													If arrFieldProp(intContainerTab, 0) = sColumn(intRow, 0) Then
-														lngReturnAssignedValue = strTableName & "." & sColumn(intRow, 0) & " = " & CommonRef.SQLFieldType(arrFieldProp(intContainerTab, 44).Value, arrFieldProp(intContainerTab, 1), arrFieldProp(intContainerTab, 12), arrFieldProp(intContainerTab, 26), intDBType, Nothing, "N", "") & " AND "
+														lngReturnAssignedValue = strTableName & "." & sColumn(intRow, 0) & " = " & CommonSearch.SQLFieldType(arrFieldProp(intContainerTab, 44).Value, arrFieldProp(intContainerTab, 1), arrFieldProp(intContainerTab, 12), arrFieldProp(intContainerTab, 26), intDBType, Nothing, "N", "") & " AND "
 														If InStr(strCriteria, lngReturnAssignedValue, CompareMethod.Binary) = 0 Then strCriteria = strCriteria & lngReturnAssignedValue
 														Exit For
 													End If
@@ -189,7 +189,7 @@ Partial Public Class ctlReference
 											Else
 												For intRow = 0 To intRows
 													If arrFieldProp(intContainerTab, 0) = sColumn(intRow, 0) Then
-														lngReturnAssignedValue = strTableName & "." & sColumn(intRow, 0) & " = " & CommonRef.SQLFieldType(arrFieldProp(intContainerTab, 44).Text, arrFieldProp(intContainerTab, 1), arrFieldProp(intContainerTab, 12), arrFieldProp(intContainerTab, 26), intDBType, Nothing, "N", "") & " AND "
+														lngReturnAssignedValue = strTableName & "." & sColumn(intRow, 0) & " = " & CommonSearch.SQLFieldType(arrFieldProp(intContainerTab, 44).Text, arrFieldProp(intContainerTab, 1), arrFieldProp(intContainerTab, 12), arrFieldProp(intContainerTab, 26), intDBType, Nothing, "N", "") & " AND "
 														If InStr(strCriteria, lngReturnAssignedValue, CompareMethod.Binary) = 0 Then strCriteria = strCriteria & lngReturnAssignedValue
 														Exit For
 													End If
@@ -199,7 +199,7 @@ Partial Public Class ctlReference
 											If arrFieldProp(intContainerTab, 9) = "Y" Then
 												For intRow = 0 To intRows
 													If arrFieldProp(intContainerTab, 0) = sColumn(intRow, 0) Then
-														lngReturnAssignedValue = strTableName & "." & sColumn(intRow, 0) & " = " & CommonRef.SQLFieldType(arrFieldProp(intContainerTab, 44).Value, arrFieldProp(intContainerTab, 1), arrFieldProp(intContainerTab, 12), arrFieldProp(intContainerTab, 26), intDBType, Nothing, "N", "") & " AND "
+														lngReturnAssignedValue = strTableName & "." & sColumn(intRow, 0) & " = " & CommonSearch.SQLFieldType(arrFieldProp(intContainerTab, 44).Value, arrFieldProp(intContainerTab, 1), arrFieldProp(intContainerTab, 12), arrFieldProp(intContainerTab, 26), intDBType, Nothing, "N", "") & " AND "
 														If InStr(strCriteria, lngReturnAssignedValue, CompareMethod.Binary) = 0 Then strCriteria = strCriteria & lngReturnAssignedValue
 														Exit For
 													End If
@@ -207,7 +207,7 @@ Partial Public Class ctlReference
 											Else
 												For intRow = 0 To intRows
 													If arrFieldProp(intContainerTab, 0) = sColumn(intRow, 0) Then
-														lngReturnAssignedValue = strTableName & "." & sColumn(intRow, 0) & " = " & CommonRef.SQLFieldType(arrFieldProp(intContainerTab, 44).Value, arrFieldProp(intContainerTab, 1), arrFieldProp(intContainerTab, 12), arrFieldProp(intContainerTab, 26), intDBType, Nothing, "N", "") & " AND "
+														lngReturnAssignedValue = strTableName & "." & sColumn(intRow, 0) & " = " & CommonSearch.SQLFieldType(arrFieldProp(intContainerTab, 44).Value, arrFieldProp(intContainerTab, 1), arrFieldProp(intContainerTab, 12), arrFieldProp(intContainerTab, 26), intDBType, Nothing, "N", "") & " AND "
 														If InStr(strCriteria, lngReturnAssignedValue, CompareMethod.Binary) = 0 Then strCriteria = strCriteria & lngReturnAssignedValue
 														Exit For
 													End If
@@ -216,7 +216,7 @@ Partial Public Class ctlReference
 										Case "D"
 											For intRow = 0 To intRows
 												If arrFieldProp(intContainerTab, 0) = sColumn(intRow, 0) Then
-													lngReturnAssignedValue = strTableName & "." & sColumn(intRow, 0) & " = " & CommonRef.SQLFieldType(arrFieldProp(intContainerTab, 44).Value, arrFieldProp(intContainerTab, 1), arrFieldProp(intContainerTab, 12), arrFieldProp(intContainerTab, 26), intDBType, Nothing, "N", "") & " AND "
+													lngReturnAssignedValue = strTableName & "." & sColumn(intRow, 0) & " = " & CommonSearch.SQLFieldType(arrFieldProp(intContainerTab, 44).Value, arrFieldProp(intContainerTab, 1), arrFieldProp(intContainerTab, 12), arrFieldProp(intContainerTab, 26), intDBType, Nothing, "N", "") & " AND "
 													If InStr(strCriteria, lngReturnAssignedValue, CompareMethod.Binary) = 0 Then strCriteria = strCriteria & lngReturnAssignedValue
 													Exit For
 												End If
@@ -226,7 +226,7 @@ Partial Public Class ctlReference
 												If arrFieldProp(intContainerTab, 0) = sColumn(intRow, 0) Then
 													' Yes/no fields pass the checkbox state and column
 													' 28 in place of "N".
-													lngReturnAssignedValue = strTableName & "." & sColumn(intRow, 0) & " = " & CommonRef.SQLFieldType(arrFieldProp(intContainerTab, 44).Checked, arrFieldProp(intContainerTab, 1), arrFieldProp(intContainerTab, 12), arrFieldProp(intContainerTab, 26), intDBType, Nothing, arrFieldProp(intContainerTab, 28), "") & " AND "
+													lngReturnAssignedValue = strTableName & "." & sColumn(intRow, 0) & " = " & CommonSearch.SQLFieldType(arrFieldProp(intContainerTab, 44).Checked, arrFieldProp(intContainerTab, 1), arrFieldProp(intContainerTab, 12), arrFieldProp(intContainerTab, 26), intDBType, Nothing, arrFieldProp(intContainerTab, 28), "") & " AND "
 													If InStr(strCriteria, lngReturnAssignedValue, CompareMethod.Binary) = 0 Then strCriteria = strCriteria & lngReturnAssignedValue
 													Exit For
 												End If

@@ -32,7 +32,7 @@ Partial Public Class ctlReference
 
 
     '17-May-2002 - Wrapper Routines
-    Public Sub WrapButtonClick(ByVal lngTableNumber As Long, ByVal strColumnName As String, ByRef r_objSW As IxvaRio.clsSW)
+    Public Sub WrapButtonClick(ByVal lngTableNumber As Long, ByVal strColumnName As String, ByRef r_objSW As TorviLin.clsSW)
         ' A Visual Basic event can only be raised from inside its declaring class. These Wrap
         ' routines let other classes raise ctlReference events to the host screen.
         RaiseEvent ButtonClick(lngTableNumber, strColumnName, r_objSW)
@@ -43,35 +43,35 @@ Partial Public Class ctlReference
     Public Sub WrapFillingOfGrid(ByVal v_lngTableNumber As Long, ByVal v_strGridName As String, ByVal v_strFieldName As String, ByRef r_objRow As Object, ByRef r_varValue As Object)
         RaiseEvent FillingOfGrid(v_lngTableNumber, v_strGridName, v_strFieldName, r_objRow, r_varValue)
     End Sub
-    Public Sub WrapJustBeforeImportOfEachRecord(ByVal lngTableNumber As Long, ByRef r_objSW As IxvaRio.clsSW, ByRef r_blnContinueWithImportOfThisRecord As Boolean)
+    Public Sub WrapJustBeforeImportOfEachRecord(ByVal lngTableNumber As Long, ByRef r_objSW As TorviLin.clsSW, ByRef r_blnContinueWithImportOfThisRecord As Boolean)
         RaiseEvent JustBeforeImportOfEachRecord(lngTableNumber, r_objSW, r_blnContinueWithImportOfThisRecord)
     End Sub
-    Public Sub WrapSpinChange(ByVal lngTableNumber As Long, ByVal strColumnName As String, ByRef r_objSW As IxvaRio.clsSW, ByVal blnSpinUp As Boolean)
+    Public Sub WrapSpinChange(ByVal lngTableNumber As Long, ByVal strColumnName As String, ByRef r_objSW As TorviLin.clsSW, ByVal blnSpinUp As Boolean)
         RaiseEvent SpinChange(lngTableNumber, strColumnName, r_objSW, blnSpinUp)
     End Sub
-    Public Sub WrapExtraButtonClick(ByVal lngTableNumber As Long, ByVal strFieldKey As String, ByVal strFieldKeyType As String, ByVal varValue As Object, r_objSW As IxvaRio.clsSW)
+    Public Sub WrapExtraButtonClick(ByVal lngTableNumber As Long, ByVal strFieldKey As String, ByVal strFieldKeyType As String, ByVal varValue As Object, r_objSW As TorviLin.clsSW)
         RaiseEvent ExtraButtonClick(lngTableNumber, strFieldKey, strFieldKeyType, varValue, r_objSW)
     End Sub
-    Public Sub WrapBeforeNew(ByVal lngTableNumber As Object, ByVal r_objSW As IxvaRio.clsSW, ByVal v_blnReplicate As Boolean)
+    Public Sub WrapBeforeNew(ByVal lngTableNumber As Object, ByVal r_objSW As TorviLin.clsSW, ByVal v_blnReplicate As Boolean)
         RaiseEvent BeforeNew(lngTableNumber, r_objSW, v_blnReplicate)
     End Sub
-    Public Sub WrapBeforeEdit(ByVal lngTableNumber As Long, ByVal r_objSW As IxvaRio.clsSW, ByVal r_blnContinueWithEdit As Boolean)
+    Public Sub WrapBeforeEdit(ByVal lngTableNumber As Long, ByVal r_objSW As TorviLin.clsSW, ByVal r_blnContinueWithEdit As Boolean)
         RaiseEvent BeforeEdit(lngTableNumber, r_objSW, r_blnContinueWithEdit)
     End Sub
     Public Sub WrapDefaultSearch(ByVal lngTableNumber As Long, ByVal arrSearch As Object)
         RaiseEvent DefaultSearch(lngTableNumber, arrSearch)
     End Sub
-    Public Sub WrapJustAfterSave(ByVal lngTableNumber As Long, ByRef r_objSW As IxvaRio.clsSW, ByVal strActivity As String)
+    Public Sub WrapJustAfterSave(ByVal lngTableNumber As Long, ByRef r_objSW As TorviLin.clsSW, ByVal strActivity As String)
         RaiseEvent JustAfterSave(lngTableNumber, r_objSW, strActivity)
     End Sub
     ''' <summary>
     ''' Every argument is ByRef so Load handlers can replace the table number, defaults, title, init
     ''' object and merge fields before the caller uses them.
     ''' </summary>
-    Public Sub WrapLoad(ByRef r_lngTableNumber As Long, ByRef r_objNewDefaults As IxvaRio.DefFields, ByRef r_Title As String, ByRef r_objSWInit As IxvaRio.clsSWInit, ByRef r_colCustomMergeFields As Collection)
+    Public Sub WrapLoad(ByRef r_lngTableNumber As Long, ByRef r_objNewDefaults As TorviLin.DefFields, ByRef r_Title As String, ByRef r_objSWInit As TorviLin.clsSWInit, ByRef r_colCustomMergeFields As Collection)
         RaiseEvent Load(r_lngTableNumber, r_objNewDefaults, r_Title, r_objSWInit, r_colCustomMergeFields)
     End Sub
-    Public Sub WrapLoadAfterInit(ByVal lngTableNumber As Long, ByRef r_objSW As IxvaRio.clsSW)
+    Public Sub WrapLoadAfterInit(ByVal lngTableNumber As Long, ByRef r_objSW As TorviLin.clsSW)
         RaiseEvent LoadAfterInit(lngTableNumber, r_objSW)
     End Sub
     ''' <summary>
@@ -90,37 +90,37 @@ Partial Public Class ctlReference
     Public Sub WrapJustBeforeReplace(ByVal lngTableNumber As Long, ByVal strFieldKey As String, ByVal strKey As String, ByVal OriginalValue As Object, ByVal NewValue As Object, ByRef OK2Merge As Boolean)
         RaiseEvent JustBeforeReplace(lngTableNumber, strFieldKey, strKey, OriginalValue, NewValue, OK2Merge)
     End Sub
-    Public Sub WrapJustBeforeSave(ByVal lngTableNumber As Long, ByRef r_objSW As IxvaRio.clsSW, ByVal strActivity As String)
+    Public Sub WrapJustBeforeSave(ByVal lngTableNumber As Long, ByRef r_objSW As TorviLin.clsSW, ByVal strActivity As String)
         RaiseEvent JustBeforeSave(lngTableNumber, r_objSW, strActivity)
     End Sub
     ''' <summary>
     ''' r_blnLock is ByRef so the handler's lock decision is returned to the caller.
     ''' </summary>
-    Public Sub WrapJustBeforeLock(ByVal lngTableNumber As Long, ByRef r_objSW As IxvaRio.clsSW, ByVal strActivity As String, ByRef r_blnLock As Boolean)
+    Public Sub WrapJustBeforeLock(ByVal lngTableNumber As Long, ByRef r_objSW As TorviLin.clsSW, ByVal strActivity As String, ByRef r_blnLock As Boolean)
         RaiseEvent JustBeforeLock(lngTableNumber, r_objSW, strActivity, r_blnLock)
     End Sub
-    Public Sub WrapUnload(ByVal lngTableNumber As Long, ByRef r_objSW As IxvaRio.clsSW, ByRef r_blnContinueWithUnload As Boolean)
+    Public Sub WrapUnload(ByVal lngTableNumber As Long, ByRef r_objSW As TorviLin.clsSW, ByRef r_blnContinueWithUnload As Boolean)
         RaiseEvent UnLoad(lngTableNumber, r_objSW, r_blnContinueWithUnload)
     End Sub
-    Public Sub WrapReCalc(ByVal lngTableNumber As Long, ByVal bolCheckAll As Boolean, ByVal strColumnName As String, ByVal r_objSW As IxvaRio.clsSW, ByVal strActivity As String)
+    Public Sub WrapReCalc(ByVal lngTableNumber As Long, ByVal bolCheckAll As Boolean, ByVal strColumnName As String, ByVal r_objSW As TorviLin.clsSW, ByVal strActivity As String)
         RaiseEvent ReCalc(lngTableNumber, bolCheckAll, strColumnName, r_objSW, strActivity)
     End Sub
-    Public Sub WrapSWGotFocus(ByVal lngTableNumber As Long, ByVal strColumnName As String, ByRef r_objSW As IxvaRio.clsSW, ByVal strActivity As String)
+    Public Sub WrapSWGotFocus(ByVal lngTableNumber As Long, ByVal strColumnName As String, ByRef r_objSW As TorviLin.clsSW, ByVal strActivity As String)
         RaiseEvent SWGotFocus(lngTableNumber, strColumnName, r_objSW, strActivity)
     End Sub
     ''' <summary>
     ''' bolValid is ByRef so a handler can mark the input invalid.
     ''' </summary>
-    Public Sub WrapValidInput(ByVal lngTableNumber As Long, ByVal bolCheckAll As Boolean, ByVal strColumnName As String, ByRef r_objSW As IxvaRio.clsSW, ByRef bolValid As Boolean, ByVal strActivity As String)
+    Public Sub WrapValidInput(ByVal lngTableNumber As Long, ByVal bolCheckAll As Boolean, ByVal strColumnName As String, ByRef r_objSW As TorviLin.clsSW, ByRef bolValid As Boolean, ByVal strActivity As String)
         RaiseEvent ValidInput(lngTableNumber, bolCheckAll, strColumnName, r_objSW, bolValid, strActivity)
     End Sub
     Public Sub WrapJustBeforeLetterMerge(ByVal v_lngTableNumber As Long, ByVal v_lngLetterID As Long, ByVal v_strRowID As String, ByVal v_strLetterSubject As String, ByVal v_strLetterBody As String, ByVal v_blnEMail As Boolean, ByVal v_blnPrint As Boolean, ByVal v_blnFirstTime As Boolean)
         RaiseEvent JustBeforeLetterMerge(v_lngTableNumber, v_lngLetterID, v_strRowID, v_strLetterSubject, v_strLetterBody, v_blnEMail, v_blnPrint, v_blnFirstTime)
     End Sub
-    Public Sub WrapJustBeforeCancel(ByVal lngTableNumber As Long, ByRef r_objSW As IxvaRio.clsSW, ByVal strActivity As String)
+    Public Sub WrapJustBeforeCancel(ByVal lngTableNumber As Long, ByRef r_objSW As TorviLin.clsSW, ByVal strActivity As String)
         RaiseEvent JustBeforeCancel(lngTableNumber, r_objSW, strActivity)
     End Sub
-    Public Sub WrapFillUDFGrid(ByVal v_lngTableNumber As Long, ByVal v_strGridName As String, ByVal r_objSW As IxvaRio.clsSW, ByRef r_arrdata As Object)
+    Public Sub WrapFillUDFGrid(ByVal v_lngTableNumber As Long, ByVal v_strGridName As String, ByVal r_objSW As TorviLin.clsSW, ByRef r_arrdata As Object)
         RaiseEvent FillUDFGrid(v_lngTableNumber, v_strGridName, r_objSW, r_arrdata)
     End Sub
     Public Sub WrapCheckForAddOnTheFly(ByVal v_lngTableNumber As Long, ByRef OK2Add As Boolean)

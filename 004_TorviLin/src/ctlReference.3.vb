@@ -109,10 +109,10 @@ Partial Public Class ctlReference
                                     Select Case arrFieldProp(i, 1)
                                         Case "C"
                                             strTemp = "UPDATE " & Me.strTableName & " SET "
-                                            strTemp = strTemp & arrFieldProp(i, 0) & " = '" & ApConv(CheckEncrypt(arrFieldProp(i, 12), .NewValue, False)) & "' "
-                                            strTemp = strTemp & "WHERE " & arrFieldProp(i, 0) & " = '" & ApConv(CheckEncrypt(arrFieldProp(i, 12), strOrigValue, False)) & "'"
+                                            strTemp = strTemp & arrFieldProp(i, 0) & " = '" & ApConv(CommonSearch.CheckEncrypt(arrFieldProp(i, 12), .NewValue, False)) & "' "
+                                            strTemp = strTemp & "WHERE " & arrFieldProp(i, 0) & " = '" & ApConv(CommonSearch.CheckEncrypt(arrFieldProp(i, 12), strOrigValue, False)) & "'"
                                             If Me.FormOnly Then
-                                                Me.WhereClause = arrFieldProp(i, 0) & " = '" & ApConv(CheckEncrypt(arrFieldProp(i, 12), .NewValue, False)) & "'"
+                                                Me.WhereClause = arrFieldProp(i, 0) & " = '" & ApConv(CommonSearch.CheckEncrypt(arrFieldProp(i, 12), .NewValue, False)) & "'"
 
                                             End If
                                         Case "D"

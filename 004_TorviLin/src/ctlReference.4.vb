@@ -103,11 +103,11 @@ Partial Public Class ctlReference
                             strSQL = "UPDATE " & arsLUFlds.DefField("TableName").Value() & _
                                 " SET " & arsLUFlds.DefField("CNAME").Value() & _
                                 " = '" & _
-                                ApConv(CheckEncrypt(arsLUFlds.DefField("Encrypt").Value(), _
+                                ApConv(CommonSearch.CheckEncrypt(arsLUFlds.DefField("Encrypt").Value(), _
                                 v_varNewValue, False)) & "' " & _
                                 "WHERE " & arsLUFlds.DefField("CNAME").Value() & _
                                 " = '" & _
-                                ApConv(CheckEncrypt(arsLUFlds.DefField("Encrypt").Value(), _
+                                ApConv(CommonSearch.CheckEncrypt(arsLUFlds.DefField("Encrypt").Value(), _
                                 v_varOldValue, False)) & "'"
 
                         Case "D"
@@ -143,7 +143,7 @@ Partial Public Class ctlReference
                         strSQL = "DELETE FROM " & arsLUFlds.DefField("TableName").Value() & _
                             " WHERE " & arsLUFlds.DefField("CNAME").Value() & _
                             " = '" & _
-                            ApConv(CheckEncrypt(arsLUFlds.DefField("Encrypt").Value(), _
+                            ApConv(CommonSearch.CheckEncrypt(arsLUFlds.DefField("Encrypt").Value(), _
                             v_varOldValue, False)) & "'"
                         objSWCommonDB.ExecuteSQL((strSQL))
                     End If

@@ -100,7 +100,7 @@ Partial Public Class ctlReference
                                 End If
                             Case "B"  'Flag
                                 chkCB = arrFieldProp(intCount, 44)
-                                strSelectList = CommonRef.SQLFieldType(chkCB.Checked, arrFieldProp(intCount, 1),
+                                strSelectList = CommonSearch.SQLFieldType(chkCB.Checked, arrFieldProp(intCount, 1),
                                                         arrFieldProp(intCount, 12), arrFieldProp(intCount, 26),
                                                         intDBType, , arrFieldProp(intCount, 28))
                         End Select

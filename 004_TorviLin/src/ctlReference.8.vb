@@ -449,7 +449,7 @@ Partial Public Class ctlReference
 
 		r_blnNothingToSearch = False
 
-		strSearchString = CommonRef.GetWhereFromQuickSearch(intDBType, arrSearch, m_blnSearchByOR, "%")
+		strSearchString = CommonSearch.GetWhereFromQuickSearch(intDBType, arrSearch, m_blnSearchByOR, "%")
 
 		If strSearchString <> "" Or bolForceSearch Then
 			If Not FillGrid(strSaveSysRowID, strSearchString, "", bolForceSearch) Then

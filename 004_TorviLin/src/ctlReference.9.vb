@@ -13,7 +13,7 @@ Partial Public Class ctlReference
 
 #Region "Database Scatter Presentation Code"
 
-    Private Function Scatter(ByRef Item As System.Windows.Forms.ListViewItem, Optional ByVal bolRewriteUDFGrid As Boolean = True) As Boolean
+    Private Function Scatter(ByVal Item As System.Windows.Forms.ListViewItem, Optional ByVal bolRewriteUDFGrid As Boolean = True) As Boolean
 
         Dim mvarSQL As String
         Dim objRS As CommonDBLayer.ArraySet = Nothing

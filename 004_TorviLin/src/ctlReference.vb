@@ -44,13 +44,6 @@ Partial Public Class ctlReference
     Friend WithEvents cmdExtraSep As ToolStripSeparator
     Friend WithEvents cmdImport As ToolStripButton
 #End Region
-    ''' <summary>
-    ''' Win32 LockWindowUpdate stops drawing of the window whose handle is passed, and passing
-    ''' IntPtr.Zero resumes drawing. Only one window can be locked at a time, so every lock needs a
-    ''' matching unlock, including on error paths.
-    ''' </summary>
-    Friend Declare Function LockWindowUpdate Lib "user32.dll" (ByValhWndLock As IntPtr) As Boolean
-
     <System.Diagnostics.DebuggerNonUserCode()>
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         ' The Finally block makes the base class release its handle and resources even if

@@ -11,7 +11,7 @@ Public Class frmAttributes
     Public SLabel As String
     Public SnapToIncr As Integer = 4
     Public Desc As String
-    Public ParentRef As IxvaRio.ctlReference
+    Public ParentRef As TorviLin.ctlReference
     Public PropRow As Integer
     Public IsGrid As Boolean
     Public OK2Save As Boolean = False

@@ -33,6 +33,10 @@ Public Class clsTextBox
         LowerCase
         ProperCase
         FirstCap
+        Upper = UpperCase
+        Proper = ProperCase
+        FirstProper = FirstCap
+        FirstCharacter = FirstCap
     End Enum
 
     Private pintCaseStyle As Integer
@@ -174,9 +178,9 @@ Public Class clsTextBox
         intLength = Len(strText)
         For intPos = 1 To intLength
 
-            ' Each character is run through the typing rules as if typed at its own position. The
-            ' context comes from the original text, not the converted result.
-            CheckCaseStyle(Asc(Mid$(strText, intPos, 1)), strText, intPos - 1, strFormatted)
+            ' Each character is run through the typing rules as if typed at its own position, after
+            ' the characters already converted.
+            CheckCaseStyle(Asc(Mid$(strText, intPos, 1)), strFormatted, intPos - 1, strFormatted)
 
         Next
 
@@ -991,7 +995,7 @@ Public Class clsTextBox
 
                         ' The shadowed Text setter is used, so case rules also apply. With no
                         ' mask, DefaultMask returns the text unchanged.
-                        Text = Utility.PadRight(strText, CInt(FillChar), CStr(MaxLength))
+                        Text = Utility.PadRight(strText, MaxLength, FillChar)
 
                         'Update the cursor position
                         SelStart = intSelStart
@@ -1017,7 +1021,7 @@ Public Class clsTextBox
             If UseFillChar And MaxLength > 0 Then
 
                 'Pad text string to it's maximum length.
-                Return Utility.PadRight(strText, CInt(FillChar), CStr(MaxLength))
+                Return Utility.PadRight(strText, MaxLength, FillChar)
 
             Else
 

@@ -1,16 +1,11 @@
 Public Class ctlDateBox
-#Region "Constants"
-    Private Const LOCALE_USER_DEFAULT = &H400
-    Private Const LOCALE_SSHORTDATE = &H1F
-    Private Const LOCALE_SLONGDATE = &H20
-#End Region
-#Region "API Calls"
-    Private Declare Function GetLocaleInfo Lib "kernel32" Alias "GetLocaleInfoA" (ByVal Locale As IntPtr, ByVal LCType As IntPtr, ByVal lpLCData As String, ByVal cchData As IntPtr) As Long
-#End Region
 #Region "Class Enums"
     Public Enum HourFormatType
         Format12Hour = 0
         Format24Hour
+        TwentyFour = Format24Hour
+        H24 = Format24Hour
+        hh24 = Format24Hour
     End Enum
     Private Enum DateTypeType
         American = 0
@@ -123,7 +118,7 @@ Public Class ctlDateBox
         If intSelected > -1 Then
             ' Text with an unfinished part cannot be stepped, so stepping starts from the current
             ' date and time.
-            If Not IsDate(txtTextBox.Text & IIf(ShowTime And (Not UseAMPM), "M", "")) Then
+            If Not IsDate(txtTextBox.Text & IIf(ShowTime And (Not UseAMPM) And HourFormat = HourFormatType.Format12Hour, "M", "")) Then
                 Value = Now
             End If
             intMove = IIf(bolUp, 1, -1)
@@ -153,8 +148,8 @@ Public Class ctlDateBox
                     strNewValue = Mid(txtTextBox.Text, 1, intPrevTotal) & Format(intPartial, "00") & Mid(txtTextBox.Text, intPrevTotal + 1 + lngChars)
                     ' If the new month lacks the current day, for example 01/31 stepped to 02/31,
                     ' the text is kept and a message is shown.
-                    If IsDate(strNewValue & IIf(ShowTime And (Not UseAMPM), "M", "")) Then
-                        If BetweenMinMax(CDate(strNewValue & IIf(ShowTime And (Not UseAMPM), "M", ""))) Then
+                    If IsDate(strNewValue & IIf(ShowTime And (Not UseAMPM) And HourFormat = HourFormatType.Format12Hour, "M", "")) Then
+                        If BetweenMinMax(CDate(strNewValue & IIf(ShowTime And (Not UseAMPM) And HourFormat = HourFormatType.Format12Hour, "M", ""))) Then
                             txtTextBox.Text = strNewValue
                         End If
                     Else
@@ -173,7 +168,7 @@ Public Class ctlDateBox
                         End If
                     End If
                     strNewValue = Mid(txtTextBox.Text, 1, intPrevTotal) & Format(intPartial, "00") & Mid(txtTextBox.Text, intPrevTotal + 1 + lngChars)
-                    If Not IsDate(strNewValue & IIf(ShowTime And (Not UseAMPM), "M", "")) Then
+                    If Not IsDate(strNewValue & IIf(ShowTime And (Not UseAMPM) And HourFormat = HourFormatType.Format12Hour, "M", "")) Then
                         ' A day of 31 that fails to parse, whether it wrapped down from 01 or rose
                         ' from 30, is pulled back to the month's last day. Any other failure came
                         ' from stepping past the month's end, so the day restarts at 01:
@@ -182,7 +177,7 @@ Public Class ctlDateBox
                             intPartial = 32
                             ' Starting one above 31 and counting down finds the last real day of
                             ' the month: for 02/31/2023 it tries 31, 30, 29 and stops at 28.
-                            While Not (IsDate(strNewValue & IIf(ShowTime And (Not UseAMPM), "M", ""))) And intPartial > 0
+                            While Not (IsDate(strNewValue & IIf(ShowTime And (Not UseAMPM) And HourFormat = HourFormatType.Format12Hour, "M", ""))) And intPartial > 0
                                 intPartial = intPartial - 1
                                 strNewValue = Mid(txtTextBox.Text, 1, intPrevTotal) & Format(intPartial, "00") & Mid(txtTextBox.Text, intPrevTotal + 1 + lngChars)
                             End While
@@ -190,8 +185,8 @@ Public Class ctlDateBox
                             strNewValue = Mid(txtTextBox.Text, 1, intPrevTotal) & Format(1, "00") & Mid(txtTextBox.Text, intPrevTotal + 1 + lngChars)
                         End If
                     End If
-                    If IsDate(strNewValue & IIf(ShowTime And (Not UseAMPM), "M", "")) Then
-                        If BetweenMinMax(CDate(strNewValue & IIf(ShowTime And (Not UseAMPM), "M", ""))) Then
+                    If IsDate(strNewValue & IIf(ShowTime And (Not UseAMPM) And HourFormat = HourFormatType.Format12Hour, "M", "")) Then
+                        If BetweenMinMax(CDate(strNewValue & IIf(ShowTime And (Not UseAMPM) And HourFormat = HourFormatType.Format12Hour, "M", ""))) Then
                             txtTextBox.Text = strNewValue
                         End If
                     Else
@@ -211,7 +206,7 @@ Public Class ctlDateBox
                         End If
                     End If
                     strNewValue = Mid(txtTextBox.Text, 1, intPrevTotal) & Format(intPartial, "0000") & Mid(txtTextBox.Text, intPrevTotal + 1 + lngChars)
-                    If BetweenMinMax(CDate(strNewValue & IIf(ShowTime And (Not UseAMPM), "M", ""))) Then
+                    If BetweenMinMax(CDate(strNewValue & IIf(ShowTime And (Not UseAMPM) And HourFormat = HourFormatType.Format12Hour, "M", ""))) Then
                         txtTextBox.Text = strNewValue
                     End If
                 Case pHOUR
@@ -573,8 +568,8 @@ Public Class ctlDateBox
                 arrDatePos(2, pLENGTH) = 4
             End If
         End If
-        If IsDate(strWork & IIf(ShowTime And (Not UseAMPM), "M", "")) Then
-            Value = CDate(strWork & IIf(ShowTime And (Not UseAMPM), "M", ""))
+        If IsDate(strWork & IIf(ShowTime And (Not UseAMPM) And HourFormat = HourFormatType.Format12Hour, "M", "")) Then
+            Value = CDate(strWork & IIf(ShowTime And (Not UseAMPM) And HourFormat = HourFormatType.Format12Hour, "M", ""))
         End If
         m_blnNoChange = False
     End Sub
@@ -646,14 +641,14 @@ Public Class ctlDateBox
                  Exit Sub
             End If
             If ShowTime Then
-                If Not IsDate(Mid(txtTextBox.Text, 13) & IIf(ShowTime And (Not UseAMPM), "M", "")) Then
+                If Not IsDate(Mid(txtTextBox.Text, 13) & IIf(ShowTime And (Not UseAMPM) And HourFormat = HourFormatType.Format12Hour, "M", "")) Then
                     txtTextBox.Text = ""
                      Exit Sub
                 End If
             End If
             ' An out-of-range date keeps its text and takes the focus back after BetweenMinMax has
             ' shown its message.
-            If Not BetweenMinMax(CDate(txtTextBox.Text & IIf(ShowTime And (Not UseAMPM), "M", ""))) Then
+            If Not BetweenMinMax(CDate(txtTextBox.Text & IIf(ShowTime And (Not UseAMPM) And HourFormat = HourFormatType.Format12Hour, "M", ""))) Then
                 txtTextBox.Focus()
             End If
             ' Reassigning rewrites the text in the mask's own format when the date is in range.
@@ -772,9 +767,9 @@ Public Class ctlDateBox
             ' The one-letter A/P marker is completed with "M" before parsing. Text that does not
             ' parse, or lies outside MinDate/MaxDate, yields the default Date, and this range
             ' check never shows a message.
-            If IsDate(txtTextBox.Text & IIf(ShowTime And (Not UseAMPM), "M", "")) Then
-                If BetweenMinMax(CDate(txtTextBox.Text & IIf(ShowTime And (Not UseAMPM), "M", "")), False) Then
-                    Value = CDate(txtTextBox.Text & IIf(ShowTime And (Not UseAMPM), "M", ""))
+            If IsDate(txtTextBox.Text & IIf(ShowTime And (Not UseAMPM) And HourFormat = HourFormatType.Format12Hour, "M", "")) Then
+                If BetweenMinMax(CDate(txtTextBox.Text & IIf(ShowTime And (Not UseAMPM) And HourFormat = HourFormatType.Format12Hour, "M", "")), False) Then
+                    Value = CDate(txtTextBox.Text & IIf(ShowTime And (Not UseAMPM) And HourFormat = HourFormatType.Format12Hour, "M", ""))
                 End If
             End If
         End Get
@@ -904,9 +899,9 @@ Public Class ctlDateBox
         End Set
     End Property
     Private Sub cmdDropDown_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdDropDown.Enter
-        If IsDate(txtTextBox.Text & IIf(ShowTime And (Not UseAMPM), "M", "")) Then
+        If IsDate(txtTextBox.Text & IIf(ShowTime And (Not UseAMPM) And HourFormat = HourFormatType.Format12Hour, "M", "")) Then
             ' Starts the calendar from the typed date, or from now when the text is incomplete.
-            cmdDropDown.Value = CDate(txtTextBox.Text & IIf(ShowTime And (Not UseAMPM), "M", ""))
+            cmdDropDown.Value = CDate(txtTextBox.Text & IIf(ShowTime And (Not UseAMPM) And HourFormat = HourFormatType.Format12Hour, "M", ""))
         Else
             cmdDropDown.Value = Now
         End If
@@ -920,12 +915,9 @@ Public Class ctlDateBox
         InitializeComponent()
         ' Add any initialization after the InitializeComponent() call.
         Dim objDateFormat As String
-        Dim lngRet As Long
-        objDateFormat = Strings.StrDup(100, Chr(32))
-        ' Reads the user's short date pattern into a 100-space buffer, and only its first
-        ' character is used. A pattern starting with lowercase "d" switches to day-first. Anything
-        ' else, including an untouched buffer, stays month-first.
-        lngRet = GetLocaleInfo(LOCALE_USER_DEFAULT, LOCALE_SSHORTDATE, objDateFormat, 99)
+        ' Only the first character of the user's short date pattern is used. A pattern starting
+        ' with lowercase "d" switches to day-first. Anything else stays month-first.
+        objDateFormat = Globalization.CultureInfo.CurrentCulture.DateTimeFormat.ShortDatePattern
         DateType = DateTypeType.American
         If Strings.Left(objDateFormat, 1) = "d" Then
             DateType = DateTypeType.International

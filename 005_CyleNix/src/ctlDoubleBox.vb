@@ -23,27 +23,27 @@ Public Class ctlDoubleBox
     ''' <summary>
     ''' KeyDown event raised when key is pressed on control
     ''' </summary>
-    Public Event KeyDown(ByVal UniqueID, ByRef e As System.Windows.Forms.KeyEventArgs)
+    Public Event KeyDown(ByVal UniqueID As Object, ByRef e As System.Windows.Forms.KeyEventArgs)
     ''' <summary>
     ''' KeyPress event raised when a character key is pressed on control
     ''' </summary>
-    Public Event KeyPress(ByVal UniqueID, ByRef KeyAscii As Integer)
+    Public Event KeyPress(ByVal UniqueID As Object, ByRef KeyAscii As Integer)
     ''' <summary>
     ''' KeyUp event raised when key is released on control
     ''' </summary>
-    Public Event KeyUp(ByVal UniqueID, ByVal KeyCode As Integer, ByVal Shift As Integer)
+    Public Event KeyUp(ByVal UniqueID As Object, ByVal KeyCode As Integer, ByVal Shift As Integer)
     ''' <summary>
     ''' MouseDown event raised when mouse button is pressed while pointer hovers the control
     ''' </summary>
-    Public Event MouseDown(ByVal UniqueID, ByVal Button As Integer, ByVal x As Single, ByVal y As Single)
+    Public Event MouseDown(ByVal UniqueID As Object, ByVal Button As Integer, ByVal x As Single, ByVal y As Single)
     ''' <summary>
     ''' MouseMove event raised when mouse pointer hovers the control
     ''' </summary>
-    Public Event MouseMove(ByVal UniqueID, ByVal Button As Integer, ByVal x As Single, ByVal y As Single)
+    Public Event MouseMove(ByVal UniqueID As Object, ByVal Button As Integer, ByVal x As Single, ByVal y As Single)
     ''' <summary>
     ''' MouseUp event raised when mouse button is released while pointer hovers the control
     ''' </summary>
-    Public Event MouseUp(ByVal UniqueID, ByVal Button As Integer, ByVal x As Single, ByVal y As Single)
+    Public Event MouseUp(ByVal UniqueID As Object, ByVal Button As Integer, ByVal x As Single, ByVal y As Single)
     ''' <summary>
     ''' ValueChanged event raised when the control value is changed
     ''' </summary>
@@ -142,7 +142,7 @@ Public Class ctlDoubleBox
                 Else
                     z = Len(txtTextBox.Text) - InStr(txtTextBox.Text, m_strDecimal)
                 End If
-                If z > -1 And l >= InStr(txtTextBox.Text, m_strDecimal) Then
+                If z > -1 And txtTextBox.SelectionStart >= InStr(txtTextBox.Text, m_strDecimal) Then
                     If (z + 1) > txtNumericBox.DecimalPlaces Then
                         KeyAscii = 0
                         KeyCode = 0
@@ -315,7 +315,7 @@ Public Class ctlDoubleBox
             txtNumericBox.Value = Value
             If MoneyFormat Then
                 ' Money format always shows two places and ignores CustomFormat.
-                Me.txtTextBox.Text = Format(Trim(Value), "0.00")
+                Me.txtTextBox.Text = Format(Value, "0.00")
             Else
                 Me.txtTextBox.Text = Trim(Value)
                 If Me.txtNumericBox.DecimalPlaces > 0 Then
@@ -544,7 +544,7 @@ Public Class ctlDoubleBox
             End If
         End If
         If MoneyFormat Then
-            Me.txtTextBox.Text = Format(Me.txtTextBox.Text, "0.00")
+            Me.txtTextBox.Text = Format(Value, "0.00")
         Else
             If Me.txtNumericBox.DecimalPlaces > 0 Then
                 Me.txtTextBox.Text = Format(Value, "0." & StrDup(Me.txtNumericBox.DecimalPlaces, "0") & "#####")
@@ -639,7 +639,7 @@ Public Class ctlDoubleBox
             ' lone "-" or "12%", raises InvalidCastException.
             Dim x As Double = txtTextBox.Text
             If MoneyFormat Then
-                y = Format(Trim(x), "0.00")
+                y = Format(x, "0.00")
             Else
                 y = Trim(x)
                 If Me.txtNumericBox.DecimalPlaces > 0 Then

@@ -68,6 +68,19 @@ Public Class ctlTextBox
        LowerCase
        ProperCase
        FirstCap
+       Normal = MixedCase
+       None = MixedCase
+       [Nothing] = MixedCase
+       AnyCase = MixedCase
+       csAnyCase = MixedCase
+       csNone = MixedCase
+       csNormal = MixedCase
+       TextCase = MixedCase
+       VALROTIA_NormalCase = MixedCase
+       LOWERCASE_LATCH = MixedCase
+       Upper = UpperCase
+       csUpper = UpperCase
+       valrotiaUpperCase = UpperCase
     End Enum
 
     ''' <summary>
@@ -156,7 +169,7 @@ Public Class ctlTextBox
        intTEXT_LENGTH = Len(strText)
 
        For intPosition = 1 To intTEXT_LENGTH
-          Call CheckCaseStyle(Asc(Mid$(strText, intPosition, 1)), strText, intPosition - 1, strOutText)
+          Call CheckCaseStyle(Asc(Mid$(strText, intPosition, 1)), strOutText, intPosition - 1, strOutText)
        Next intPosition
 
        DefaultCase = strOutText
@@ -675,7 +688,7 @@ Public Class ctlTextBox
                 Else
                    intSelStart = Len(strText)
                 End If
-                Text = Utility.PadRight(strText, FillChar, (MaxLength))
+                Text = Utility.PadRight(strText, MaxLength, FillChar)
                 SelStart = intSelStart
                 KeyAscii = 0
              End If
@@ -689,7 +702,7 @@ Public Class ctlTextBox
     Private Function AddFillChar(ByVal strText As String) As String
        If Len(Mask) = 0 Then
           If UseFillChar And (MaxLength > 0) Then
-             AddFillChar = Utility.PadRight(strText, FillChar, (MaxLength))
+             AddFillChar = Utility.PadRight(strText, MaxLength, FillChar)
           Else
              AddFillChar = strText
           End If

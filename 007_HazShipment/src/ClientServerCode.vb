@@ -7,7 +7,7 @@ Imports VB = Microsoft.VisualBasic
 
 Imports CommonDBLayer
 
-Module ClientServerCode
+Public Module ClientServerCode
 
     Public Declare Function ShellExecute Lib "shell32.dll" Alias "ShellExecuteA" (ByVal hwnd As IntPtr, ByVal lpOperation As String, ByVal lpFile As String, ByVal lpParameters As String, ByVal lpDirectory As String, ByVal nShowCmd As IntPtr) As IntPtr
     Public Declare Function HtmlHelp Lib "hhctrl.ocx" Alias "HtmlHelpA" (ByVal hwndCaller As IntPtr, ByVal pszFile As String, ByVal uCommand As IntPtr, ByVal dwData As IntPtr) As IntPtr
@@ -146,9 +146,9 @@ Module ClientServerCode
                         With adoDetail
                             If Not .IsEmptySet() Then
                                 Do While Not .EOF
-                                    .Item("IMORegsID").Value = adoRegs("IMORegsID").Value
+                                    .DefField("IMORegsID").Value = adoRegs("IMORegsID").Value
                                     ' Every copied detail row gets its own new sequence number.
-                                    .Item("IMORegsDetailID").Value = Utility.NewSeqID(Sys.objCommonDB, "IMORegsDetail", "IMORegsDetailID", "SeqNumbers", "IMORegsDetailID", True)
+                                    .DefField("IMORegsDetailID").Value = Utility.NewSeqID(Sys.objCommonDB, "IMORegsDetail", "IMORegsDetailID", "SeqNumbers", "IMORegsDetailID", True)
                                     .AddToDB("")
                                     .MoveNext()
                                 Loop
@@ -184,9 +184,9 @@ Module ClientServerCode
                         With adoDetail
                             If Not .IsEmptySet() Then
                                 Do While Not .EOF
-                                    .Item("ADRRegsID").Value = adoRegs("ADRRegsID").Value
+                                    .DefField("ADRRegsID").Value = adoRegs("ADRRegsID").Value
                                     ' Every copied detail row gets its own new sequence number.
-                                    .Item("ADRRegsDetailID").Value = Utility.NewSeqID(Sys.objCommonDB, "ADRRegsDetail", "ADRRegsDetailID", "SeqNumbers", "ADRRegsDetailID", True)
+                                    .DefField("ADRRegsDetailID").Value = Utility.NewSeqID(Sys.objCommonDB, "ADRRegsDetail", "ADRRegsDetailID", "SeqNumbers", "ADRRegsDetailID", True)
                                     .AddToDB("")
                                     .MoveNext()
                                 Loop
@@ -222,9 +222,9 @@ Module ClientServerCode
                         With adoDetail
                             If Not .IsEmptySet() Then
                                 Do While Not .EOF
-                                    .Item("CFRRegsID").Value = adoRegs("CFRRegsID").Value
+                                    .DefField("CFRRegsID").Value = adoRegs("CFRRegsID").Value
                                     ' Every copied detail row gets its own new sequence number.
-                                    .Item("CFRRegsDetailID").Value = Utility.NewSeqID(Sys.objCommonDB, "CFRRegsDetail", "CFRRegsDetailID", "SeqNumbers", "CFRRegsDetailID", True)
+                                    .DefField("CFRRegsDetailID").Value = Utility.NewSeqID(Sys.objCommonDB, "CFRRegsDetail", "CFRRegsDetailID", "SeqNumbers", "CFRRegsDetailID", True)
                                     .AddToDB("")
                                     .MoveNext()
                                 Loop

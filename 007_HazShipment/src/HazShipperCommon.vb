@@ -5,7 +5,7 @@ Imports CommonSystem.clsSystem
 ''' Most routines here return an empty or False result when their query fails or finds nothing,
 ''' rather than raising.
 ''' </summary>
-Module HazShipperCommon
+Public Module HazShipperCommon
     Public Const pDisplayVersion As String = "27.09"
     ''' <summary>
     ''' Checked by IsMasterPass against the signed-in user's password. pMASTERPASS is honoured
@@ -1392,4 +1392,28 @@ CantMessage:
             End If
         End If
     End Function
+    ' Error codes of HazShipper_Import_Errors_Table that the material rules report.
+    Public Const GE_KITS_LTD_QTY_BC As Integer = 301
+    Public Const GE_KITS_EXC_QTY_BC As Integer = 302
+    Public Const GE_OVER_5_2L_MAXQTY As Integer = 303
+    Public Const GE_OVER_5_2S_MAXQTY As Integer = 304
+    Public Const GE_OVER_FI_DEF_L_MAXQTY As Integer = 305
+    Public Const GE_OVER_FI_BC_L_MAXQTY As Integer = 306
+    Public Const GE_OVER_FI_DEF_S_MAXQTY As Integer = 307
+    Public Const GE_OVER_FI_BC_S_MAXQTY As Integer = 308
+    Public Const GE_OVER_5_2L_ONBOARD_MAXQTY As Integer = 309
+    Public Const GE_OVER_5_2S_ONBOARD_MAXQTY As Integer = 310
+    Public Const GE_OVER_5_2_ONBOARD_MAXQTY As Integer = 311
+    Public Const GE_OVER_5_2L_MAXQTY_ADR As Integer = 312
+    Public Const GE_OVER_5_2L_MAXQTY_IMDG As Integer = 313
+    Public Const GE_OVER_FI_L_ADR_MAXQTY As Integer = 314
+    Public Const GE_NO_TECH_NAME As Integer = 315
+    Public Const GE_NO_RQ_CHEM_GND_FOR_AIR As Integer = 316
+    Public Const GE_NO_ORGANIC As Integer = 317
+    Public Const GE_NO_PKG_INSTR As Integer = 318
+    Public Const GE_OVER_POWDER_LOAD As Integer = 319
+    Public Const GE_OVER_DETONATORS As Integer = 320
+    Public Const GE_NO_LITHIUM_COUNT As Integer = 321
+    Public Const GE_NO_LITHIUM_CONTENT As Integer = 322
+    Public Const GE_LITHIUM_DAMAGED_AIR As Integer = 323
 End Module

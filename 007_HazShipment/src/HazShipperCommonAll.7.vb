@@ -1,6 +1,6 @@
 Imports CS = CommonSystem
 Imports DBL = CommonDBLayer
-Imports VBP = Utility
+Imports VBP = CommonDBLayer.Utility
 Imports System.Data.SqlClient
 
 Partial Public Module HazShipperCommonAll

@@ -192,4 +192,11 @@ CommitWork:
     End Function
 #End Region
 
+	''' <summary>The class with its subsidiary risks, e.g. "3 (8, 6.1)".</summary>
+	Public Function BuildClass(ByVal v_strClass As String, ByVal v_strSubsidiary1 As String, ByVal v_strSubsidiary2 As String) As String
+		Dim strSubs As String = Trim(v_strSubsidiary1 & "")
+		If Len(Trim(v_strSubsidiary2 & "")) > 0 Then strSubs = IIf(Len(strSubs) > 0, strSubs & ", ", "") & Trim(v_strSubsidiary2)
+		Return Trim(v_strClass & "") & IIf(Len(strSubs) > 0, " (" & strSubs & ")", "")
+	End Function
+
 End Module

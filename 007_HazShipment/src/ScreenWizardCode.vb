@@ -2,7 +2,7 @@ Imports CommonSystem
 Imports CommonDBLayer
 Imports TorviLin
 
-Module ScreenWizardCode
+Public Module ScreenWizardCode
     Private Const pARRFIELD As Integer = 0
     Private Const pARRVALUE As Integer = 1
     Private Const pARRENABLED As Integer = 2
@@ -229,7 +229,7 @@ Module ScreenWizardCode
         Return l_blnValid
     End Function
 
-    Private Function GetModes(ByVal Sys As clsSystem) As String
+    Friend Function GetModes(ByVal Sys As clsSystem) As String
         Dim l_strModes As String = ""
 
         If Not Sys.g_blnUPSOnly Or Not Sys.g_blnFedEx Or Not Sys.g_blnAirborne Or Not Sys.g_blnCommon Then
@@ -801,7 +801,7 @@ Module ScreenWizardCode
             Case 22, 28, 35, 36, 77, 79, 120
                 Select Case strColumnName
                     Case "CMDSHIPMENT"
-                        HazShipment.ShowShipment(0, CLng(r_objSW.DefField("ShipmentID").Value))
+                        HazShipment.ShowShipment(Sys, 0, CLng(r_objSW.DefField("ShipmentID").Value))
                     Case "CMDMSDSFILENAME"
                         HazShipment.GetMSDSFileName(r_objRefModal, r_objSW)
                     Case "CMDMSDSGO"

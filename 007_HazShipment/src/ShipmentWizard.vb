@@ -1,4 +1,4 @@
-Module ShipmentWizard
+Public Module ShipmentWizard
 
 
     ''' <summary>

@@ -1,4 +1,4 @@
-Module VBP_Library
+Public Module VBP_Library
 
     '*** Declares used in getting special folder location.
     '*** Constants used in API calls

@@ -12,8 +12,6 @@ Partial Public Class clsChemical
     '------------------------------------------------------------
     '------------------------------------------------------------
 	'------------------------------------------------------------
-	Public Property UNNum As String
-	'------------------------------------------------------------
 	Public ReadOnly Property ShowExceptedQty() As Boolean
 		Get
 			ShowExceptedQty = False

@@ -59,7 +59,7 @@ Public Class clsSilentImport
         Sys.objSecurity = New CommonSystem.clsSecurity
         Sys.objSecurity.objCommonDB = Sys.objCommonDB
         'Login to the system
-        If Not HazShipment.LogUserIn(Sys.objCommonDB, Sys.objSecurity, UserID, Password, CompanyID, strErrMesg, False, False) Then
+        If Not LogUserIn(Sys.objCommonDB, Sys.objSecurity, UserID, Password, CompanyID, strErrMesg, False, False) Then
             InterfaceErrorDescription = strErrMesg
             ImportShipment = False
             Exit Function

@@ -16,8 +16,8 @@ Partial Public Class clsValidShip
         ' And and Or do not short-circuit, so every operand is evaluated. Shipment, Package
         ' and Sys.objSecurity must be set, and FEDEXXML is read even when the mode does not
         ' match.
-        If Not Shipment.Log2Manifest And ((Shipment.RegType = TransportType.Air And (Shipment.ModeNum = 7 Or Shipment.ModeID = 305 Or (Shipment.ModeID = 12 And Sys.Value("FEDEXXML") <> "Y"))) Or _
-           (Shipment.RegType = TransportType.Highway And (Shipment.ModeNum = 6 Or Shipment.ModeNum = 7 Or Shipment.ModeID = 304 Or (Shipment.ModeNum = 8 And Sys.Value("FEDEXXML") <> "Y")))) And _
+        If Not Shipment.Log2Manifest And ((Shipment.RegType = RegulationType.Air And (Shipment.ModeNum = 7 Or Shipment.ModeID = 305 Or (Shipment.ModeID = 12 And Sys.Value("FEDEXXML") <> "Y"))) Or _
+           (Shipment.RegType = RegulationType.Surface And (Shipment.ModeNum = 6 Or Shipment.ModeNum = 7 Or Shipment.ModeID = 304 Or (Shipment.ModeNum = 8 And Sys.Value("FEDEXXML") <> "Y")))) And _
            (InStr(Sys.objSecurity.Flags, "TALVEDEX") = 0 Or Len(Trim(Sys.objSecurity.Flags)) = 0) And Not Package.Excepted Then
             ShowLog2Manifest = True
         End If
@@ -29,8 +29,8 @@ Partial Public Class clsValidShip
         ' modes. On highway, ModeNum 9 is excluded even when ModeID is 304 or 15. InStr with
         ' an empty search string returns 1, so the Len test is what makes blank flags count as
         ' no match.
-        If ((Shipment.RegType = TransportType.Air And (Shipment.ModeNum = 7 Or Shipment.ModeID = 305 Or Shipment.ModeID = 12)) Or _
-           (Shipment.RegType = TransportType.Highway And ((Shipment.ModeNum >= 6 Or Shipment.ModeID = 304 Or Shipment.ModeID = 15) And Shipment.ModeNum <> 9))) And _
+        If ((Shipment.RegType = RegulationType.Air And (Shipment.ModeNum = 7 Or Shipment.ModeID = 305 Or Shipment.ModeID = 12)) Or _
+           (Shipment.RegType = RegulationType.Surface And ((Shipment.ModeNum >= 6 Or Shipment.ModeID = 304 Or Shipment.ModeID = 15) And Shipment.ModeNum <> 9))) And _
            (InStr("TALVEDEX|TALVEDEXAIR", Sys.objSecurity.Flags) = 0 Or Len(Trim(Sys.objSecurity.Flags)) = 0) And Not Package.Excepted Then
             AutoLog2Manifest = False
         End If
@@ -107,7 +107,7 @@ Partial Public Class clsValidShip
                 If Not CheckLowestNetQty(l_dblTotalPackageQty, l_dblTotalWeight2) Or _
                 (Chemical.PassLimits = 0 And Shipment.ModeID = 2) Or (Chemical.CargoLimits = 0 And Shipment.ModeID = 3) Then
                     CheckInnerWeight = False
-                    If Shipment.RegType = TransportType.Highway Then
+                    If Shipment.RegType = RegulationType.Surface Then
                         r_strError = GetErrorDesc(Sys, 44, "Quantity Shipped Exceeds the Lowest Permitted Maximum Net Quantity Per Package of " & Round(l_dblTotalWeight2, 3) & " " & Chemical.ShippingUnits & "!") & _
                             Chemical.ChemicalTag & vbCr
                     Else

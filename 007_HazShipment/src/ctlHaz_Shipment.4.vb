@@ -178,7 +178,7 @@ Partial Public Class ctlHaz_Shipment
                         strSQL = "SELECT Label1, Label2, Label3, Label4 " & _
                                  "FROM Hazmat " & _
                                  "WHERE Hazmat.RegType = " & RegType & " AND " & _
-                                 "HazmatID = " & rsPull.DefFields("HazMatID").Value
+                                 "HazmatID = " & rsPull.DefField("HazMatID").Value
 
                         If Me.Sys.objHazCommonDB.OpenArraySet(strSQL, aryTemp) Then
 
@@ -186,87 +186,87 @@ Partial Public Class ctlHaz_Shipment
 
                                 With aryTemp
                                     'first
-                                    If rsPull.DefFields("Plackard1").Value <> False And rsPull.DefFields("RemoveLabels").Value = False Then
+                                    If rsPull.DefField("Plackard1").Value <> False And rsPull.DefField("RemoveLabels").Value = False Then
                                         For lngCount = 1 To UBound(intLabels)
-                                            If intLabels(lngCount) = 0 Or (intLabels(lngCount) = .DefFields("Label1").Value And strLabelType(lngCount) = rsPull.DefFields("RadioLabelType").Value) Then
-                                                intLabels(lngCount) = .DefFields("Label1").Value
-                                                strClasses(lngCount) = rsPull.DefFields("Class").Value
+                                            If intLabels(lngCount) = 0 Or (intLabels(lngCount) = .DefField("Label1").Value And strLabelType(lngCount) = rsPull.DefField("RadioLabelType").Value) Then
+                                                intLabels(lngCount) = .DefField("Label1").Value
+                                                strClasses(lngCount) = rsPull.DefField("Class").Value
                                                 ' Class 6.1 in packing group III is stored as
                                                 ' "6.1III" to keep it apart from other 6.1 entries.
                                                 ' The slot's class is whatever the last chemical
                                                 ' merged into it set.
-                                                If rsPull.DefFields("Class").Value = "6.1" And rsPull.DefFields("PKGroup").Value = "III" Then
-                                                    strClasses(lngCount) = rsPull.DefFields("Class").Value & "III"
+                                                If rsPull.DefField("Class").Value = "6.1" And rsPull.DefField("PKGroup").Value = "III" Then
+                                                    strClasses(lngCount) = rsPull.DefField("Class").Value & "III"
                                                 End If
-                                                strLabelType(lngCount) = rsPull.DefFields("RadioLabelType").Value
+                                                strLabelType(lngCount) = rsPull.DefField("RadioLabelType").Value
                                                 Exit For
                                             End If
                                         Next lngCount
                                     End If
 
                                     'second 
-                                    If rsPull.DefFields("Plackard2").Value <> False And rsPull.DefFields("RemoveLabels").Value = False Then
+                                    If rsPull.DefField("Plackard2").Value <> False And rsPull.DefField("RemoveLabels").Value = False Then
                                         For lngCount = 1 To UBound(intLabels)
-                                            If intLabels(lngCount) = 0 Or intLabels(lngCount) = .DefFields("Label2").Value Then
-                                                intLabels(lngCount) = .DefFields("Label2").Value
-                                                strClasses(lngCount) = rsPull.DefFields("Class").Value
-                                                If rsPull.DefFields("Class").Value = "6.1" And rsPull.DefFields("PKGroup").Value = "III" Then
-                                                    strClasses(lngCount) = rsPull.DefFields("Class").Value & "III"
+                                            If intLabels(lngCount) = 0 Or intLabels(lngCount) = .DefField("Label2").Value Then
+                                                intLabels(lngCount) = .DefField("Label2").Value
+                                                strClasses(lngCount) = rsPull.DefField("Class").Value
+                                                If rsPull.DefField("Class").Value = "6.1" And rsPull.DefField("PKGroup").Value = "III" Then
+                                                    strClasses(lngCount) = rsPull.DefField("Class").Value & "III"
                                                 End If
-                                                strLabelType(lngCount) = rsPull.DefFields("RadioLabelType").Value
+                                                strLabelType(lngCount) = rsPull.DefField("RadioLabelType").Value
                                                 Exit For
                                             End If
                                         Next lngCount
                                     End If
 
                                     'third
-                                    If rsPull.DefFields("Plackard3").Value <> False And rsPull.DefFields("RemoveLabels").Value = False Then
+                                    If rsPull.DefField("Plackard3").Value <> False And rsPull.DefField("RemoveLabels").Value = False Then
                                         For lngCount = 1 To UBound(intLabels)
-                                            If intLabels(lngCount) = 0 Or intLabels(lngCount) = .DefFields("Label3").Value Then
-                                                intLabels(lngCount) = .DefFields("Label3").Value
-                                                strClasses(lngCount) = rsPull.DefFields("Class").Value
-                                                If rsPull.DefFields("Class").Value = "6.1" And rsPull.DefFields("PKGroup").Value = "III" Then
-                                                    strClasses(lngCount) = rsPull.DefFields("Class").Value & "III"
+                                            If intLabels(lngCount) = 0 Or intLabels(lngCount) = .DefField("Label3").Value Then
+                                                intLabels(lngCount) = .DefField("Label3").Value
+                                                strClasses(lngCount) = rsPull.DefField("Class").Value
+                                                If rsPull.DefField("Class").Value = "6.1" And rsPull.DefField("PKGroup").Value = "III" Then
+                                                    strClasses(lngCount) = rsPull.DefField("Class").Value & "III"
                                                 End If
-                                                strLabelType(lngCount) = rsPull.DefFields("RadioLabelType").Value
+                                                strLabelType(lngCount) = rsPull.DefField("RadioLabelType").Value
                                                 Exit For
                                             End If
                                         Next lngCount
                                     End If
 
                                     'fourth
-                                    If rsPull.DefFields("Plackard4").Value <> False And rsPull.DefFields("RemoveLabels").Value = False Then
+                                    If rsPull.DefField("Plackard4").Value <> False And rsPull.DefField("RemoveLabels").Value = False Then
                                         For lngCount = 1 To UBound(intLabels)
-                                            If intLabels(lngCount) = 0 Or intLabels(lngCount) = .DefFields("Label4").Value Then
-                                                intLabels(lngCount) = .DefFields("Label4").Value
-                                                strClasses(lngCount) = rsPull.DefFields("Class").Value
-                                                If rsPull.DefFields("Class").Value = "6.1" And rsPull.DefFields("PKGroup").Value = "III" Then
-                                                    strClasses(lngCount) = rsPull.DefFields("Class").Value & "III"
+                                            If intLabels(lngCount) = 0 Or intLabels(lngCount) = .DefField("Label4").Value Then
+                                                intLabels(lngCount) = .DefField("Label4").Value
+                                                strClasses(lngCount) = rsPull.DefField("Class").Value
+                                                If rsPull.DefField("Class").Value = "6.1" And rsPull.DefField("PKGroup").Value = "III" Then
+                                                    strClasses(lngCount) = rsPull.DefField("Class").Value & "III"
                                                 End If
-                                                strLabelType(lngCount) = rsPull.DefFields("RadioLabelType").Value
+                                                strLabelType(lngCount) = rsPull.DefField("RadioLabelType").Value
                                                 Exit For
                                             End If
                                         Next lngCount
                                     End If
 
                                     'fifth
-                                    If rsPull.DefFields("Plackard2").Value <> False And rsPull.DefFields("RemoveLabels").Value = False Then
+                                    If rsPull.DefField("Plackard2").Value <> False And rsPull.DefField("RemoveLabels").Value = False Then
                                         For lngCount = 1 To UBound(intLabels)
                                             ' Here the slot takes the chemical's own SubRisk value
                                             ' instead of a Hazmat label column. Matching is the
                                             ' same first-empty-or-equal rule, without the 6.1 III
                                             ' suffix.
-                                            If intLabels(lngCount) = 0 Or intLabels(lngCount) = rsPull.DefFields("SubRisk").Value Then
-                                                intLabels(lngCount) = rsPull.DefFields("SubRisk").Value
-                                                strClasses(lngCount) = rsPull.DefFields("Class").Value
-                                                strLabelType(lngCount) = rsPull.DefFields("RadioLabelType").Value
+                                            If intLabels(lngCount) = 0 Or intLabels(lngCount) = rsPull.DefField("SubRisk").Value Then
+                                                intLabels(lngCount) = rsPull.DefField("SubRisk").Value
+                                                strClasses(lngCount) = rsPull.DefField("Class").Value
+                                                strLabelType(lngCount) = rsPull.DefField("RadioLabelType").Value
                                                 Exit For
                                             End If
                                         Next lngCount
                                     End If
 
                                     'sixth
-                                    If rsPull.DefFields("RemoveLabels").Value = False And rsPull.DefFields("SubRiskRadio1").Value > 0 Then
+                                    If rsPull.DefField("RemoveLabels").Value = False And rsPull.DefField("SubRiskRadio1").Value > 0 Then
                                         For lngCount = 1 To UBound(intLabels)
                                             ' Radio sub-risks take only an empty slot and are
                                             ' never merged with an existing one. The label and
@@ -275,12 +275,12 @@ Partial Public Class ctlHaz_Shipment
                                             ' stops the search.
                                             If intLabels(lngCount) = 0 Then
                                                 'Pull the label data
-                                                strSQL = "SELECT LabelID, Class FROM Labels_Classes WHERE ClassID = " & rsPull.DefFields("SubRiskRadio1").Value
+                                                strSQL = "SELECT LabelID, Class FROM Labels_Classes WHERE ClassID = " & rsPull.DefField("SubRiskRadio1").Value
                                                 If Me.Sys.objHazCommonDB.OpenArraySet(strSQL, aryClass) Then
                                                     If Not aryClass.IsEmptySet Then
-                                                        intLabels(lngCount) = aryClass.DefFields("labelid").Value
-                                                        strClasses(lngCount) = aryClass.DefFields("Class").Value
-                                                        strLabelType(lngCount) = rsPull.DefFields("RadioLabelType").Value
+                                                        intLabels(lngCount) = aryClass.DefField("labelid").Value
+                                                        strClasses(lngCount) = aryClass.DefField("Class").Value
+                                                        strLabelType(lngCount) = rsPull.DefField("RadioLabelType").Value
                                                     End If
                                                 End If
                                                 Exit For
@@ -289,16 +289,16 @@ Partial Public Class ctlHaz_Shipment
                                     End If
 
                                     'seventh 
-                                    If rsPull.DefFields("RemoveLabels").Value = False And rsPull.DefFields("SubRiskRadio2").Value > 0 Then
+                                    If rsPull.DefField("RemoveLabels").Value = False And rsPull.DefField("SubRiskRadio2").Value > 0 Then
                                         For lngCount = 1 To UBound(intLabels)
                                             If intLabels(lngCount) = 0 Then
                                                 'Pull the label data
-                                                strSQL = "SELECT LabelID, Class FROM Labels_Classes WHERE ClassID = " & rsPull.DefFields("SubRiskRadio2").Value
+                                                strSQL = "SELECT LabelID, Class FROM Labels_Classes WHERE ClassID = " & rsPull.DefField("SubRiskRadio2").Value
                                                 If Me.Sys.objHazCommonDB.OpenArraySet(strSQL, aryClass) Then
                                                     If Not aryClass.IsEmptySet Then
-                                                        intLabels(lngCount) = aryClass.DefFields("labelid").Value
-                                                        strClasses(lngCount) = aryClass.DefFields("Class").Value
-                                                        strLabelType(lngCount) = rsPull.DefFields("RadioLabelType").Value
+                                                        intLabels(lngCount) = aryClass.DefField("labelid").Value
+                                                        strClasses(lngCount) = aryClass.DefField("Class").Value
+                                                        strLabelType(lngCount) = rsPull.DefField("RadioLabelType").Value
                                                     End If
                                                 End If
                                                 Exit For
@@ -384,8 +384,8 @@ Partial Public Class ctlHaz_Shipment
                         If Not rs.IsEmptySet Then
                             'do NonBulk First
                             strSQL = "SELECT Hazmat.Exceptions, Hazmat.BulkShip, Hazmat.NonBulk FROM Hazmat WHERE RegType = " & _
-                                         rs.DefFields("RegType").Value & " AND " & _
-                                         "HazmatID = " & rs.DefFields("HazMatID").Value & " AND " & _
+                                         rs.DefField("RegType").Value & " AND " & _
+                                         "HazmatID = " & rs.DefField("HazMatID").Value & " AND " & _
                                          "(Hazmat.ExpirationDate > " & SQLDate(0, Now, Nothing) & " or Hazmat.ExpirationDate Is Null)"
 
                             If Me.Sys.objHazCommonDB.OpenArraySet(strSQL, rs2) Then
@@ -396,12 +396,12 @@ Partial Public Class ctlHaz_Shipment
                                         ' regulation reference decides which regulations are
                                         ' shown. The message appears only when none of them
                                         ' qualify.
-                                        If rs.DefFields("ShipNonBulk").Value <> False And CBool(Len(Trim(CStr(.DefFields("NonBulk").Value)))) Then
-                                            Call HazShipment.ShowIATARegs(Me.Sys, .DefFields("NonBulk").Value)
-                                        ElseIf rs.DefFields("ShipBulk").Value <> False And CBool(Len(Trim(CStr(.DefFields("BulkShip").Value)))) Then
-                                            Call HazShipment.ShowIATARegs(Me.Sys, .DefFields("BulkShip").Value)
-                                        ElseIf rs.DefFields("ShipExc").Value <> False And CBool(Len(Trim(CStr(.DefFields("Exceptions").Value)))) Then
-                                            Call HazShipment.ShowIATARegs(Me.Sys, .DefFields("Exceptions").Value)
+                                        If rs.DefField("ShipNonBulk").Value <> False And CBool(Len(Trim(CStr(.DefField("NonBulk").Value)))) Then
+                                            Call HazShipment.ShowIATARegs(Me.Sys, .DefField("NonBulk").Value)
+                                        ElseIf rs.DefField("ShipBulk").Value <> False And CBool(Len(Trim(CStr(.DefField("BulkShip").Value)))) Then
+                                            Call HazShipment.ShowIATARegs(Me.Sys, .DefField("BulkShip").Value)
+                                        ElseIf rs.DefField("ShipExc").Value <> False And CBool(Len(Trim(CStr(.DefField("Exceptions").Value)))) Then
+                                            Call HazShipment.ShowIATARegs(Me.Sys, .DefField("Exceptions").Value)
                                         Else
                                             MsgBox("No Variations Exist!", MsgBoxStyle.Exclamation, "Haz-Shipper")
                                         End If

@@ -77,7 +77,7 @@ Partial Public Class ctlHaz_Shipment
             Sys.objSecurity = New CommonSystem.clsSecurity
             Sys.objSecurity.objCommonDB = Sys.objCommonDB
 
-            If Not HazShipment.LogUserIn(Sys.objCommonDB, Sys.objSecurity, UserID, Password, CompanyID, strLoginError, False, False) Then
+            If Not LogUserIn(Sys.objCommonDB, Sys.objSecurity, UserID, Password, CompanyID, strLoginError, False, False) Then
                 MsgBox(strLoginError, vbExclamation, "Login Error")
                 Return False
             End If
@@ -229,7 +229,7 @@ Partial Public Class ctlHaz_Shipment
             Dim strRegistration As String
             Dim strSQL As String
 
-            If Not HazShipment.LogUserIn(Sys.objCommonDB, Sys.objSecurity, UserID, Password, CompanyID, strLoginError, False, False) Then
+            If Not LogUserIn(Sys.objCommonDB, Sys.objSecurity, UserID, Password, CompanyID, strLoginError, False, False) Then
                 MsgBox(strLoginError, vbExclamation, "Login Error")
                 blnOK = False
             Else

@@ -75,10 +75,10 @@ Partial Public Class ctlHaz_Shipment
             Call fraPackage_Resize(sender, e)
         End If
 
-        ' Errors from the unlock call are ignored so that a resize never stops here.
+        ' Errors from the repaint call are ignored so that a resize never stops here.
         On Error Resume Next
-        ' Passing 0 releases any window-update lock, and DoEvents then lets pending repaints run.
-        LockWindowUpdate(0)
+        ' Marks the control for repainting, and DoEvents then lets pending repaints run.
+        Me.Invalidate(True)
         Application.DoEvents()
 
         On Error GoTo 0
@@ -130,5 +130,4 @@ Partial Public Class ctlHaz_Shipment
         y1 = e.Y
 
     End Sub
-    Private Declare Function LockWindowUpdate Lib "USER32" (ByVal hwndLock As IntPtr) As Boolean
 End Class

@@ -141,10 +141,4 @@ Partial Public Class ctlHaz_Shipment
     Private x1 As Single, y1 As Single
 
 
-    ''' <summary>
-    ''' Win32 lets only one window be locked at a time. Calling again with IntPtr.Zero releases the
-    ''' lock, and a lock left in place stops that window from repainting.
-    ''' </summary>
-    Private Declare Function LockWindowUpdate Lib "USER32" (ByVal hwndLock As IntPtr) As Boolean
-
 End Class

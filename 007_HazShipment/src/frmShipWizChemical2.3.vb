@@ -36,7 +36,7 @@ Partial Class frmShipWizChemical2
             TopPos = pnlInhallation.Top + pnlInhallation.Height
 
             strSQL = "SELECT HazardZone FROM HazardZones ORDER BY HazardZone"
-            If objCommonDB.OpenArraySet(strSQL, objDetail) Then
+            If Sys.objCommonDB.OpenArraySet(strSQL, objDetail) Then
                 If Not objDetail.IsEmptySet Then
                     objDetail.MoveFirst()
                     Do While Not objDetail.EOF
@@ -96,7 +96,7 @@ Partial Class frmShipWizChemical2
 
             'Fixed the value but now allows for non-standard values to be added.
             strSQL = "SELECT * FROM RadioActive ORDER BY Nuclide"
-            If objHazCommonDB.OpenArraySet(strSQL, objRadioActive) Then
+            If Sys.objHazCommonDB.OpenArraySet(strSQL, objRadioActive) Then
                 If Not objRadioActive.IsEmptySet Then
                     objRadioActive.MoveFirst()
                     Do While Not objRadioActive.EOF
@@ -202,8 +202,8 @@ Partial Class frmShipWizChemical2
                 Me.cboSubsidiary.Items.Clear()
                 ' Lists the explosive divisions that start with 1 but are not bare "1". DBWildChar
                 ' supplies the wildcard for the database in use.
-                strSQL = "SELECT Class As ClassDOT FROM Hazmat WHERE Class Like '1" & DBWildChar & "'  AND CLass <> '1' GROUP BY Class ORDER BY Class"
-                If objHazCommonDB.OpenArraySet(strSQL, objSubsidiary) Then
+                strSQL = "SELECT Class As ClassDOT FROM Hazmat WHERE Class Like '1" & Sys.DBWildChar & "'  AND CLass <> '1' GROUP BY Class ORDER BY Class"
+                If Sys.objHazCommonDB.OpenArraySet(strSQL, objSubsidiary) Then
                     If Not objSubsidiary.IsEmptySet Then
                         Do While Not objSubsidiary.EOF
                             Me.cboSubsidiary.Items.Add(objSubsidiary.DefField("ClassDOT").Value)

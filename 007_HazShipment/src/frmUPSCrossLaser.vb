@@ -36,7 +36,7 @@ Public Class frmUPSCrossLaser
         ' Single quotes in the company ID are doubled so the value stays inside the SQL string
         ' literal.
         Dim strSQL As String = "SELECT UseCRViewer FROM Company WHERE CompanyID = '" & Replace(Sys.objSecurity.CompanyID, "'", "''") & "'"
-        If Sys.objCommonDB.OpenArraySet(SQL:=strSQL, objSet:=objSet) = False Then Exit Sub
+        If Sys.objCommonDB.OpenArraySet(strSQL, objSet) = False Then Exit Sub
         ' If there is no company row, nothing prints and the form stays open with RanReport
         ' unchanged.
         If objSet.IsEmptySet Then Exit Sub
@@ -124,7 +124,7 @@ Public Class frmUPSCrossLaser
             "PrintPaperWork.ShipmentID = " & ShipmentID &
             " ORDER BY PrintPaperWork.OverpackID, PrintPaperWork.PackageID"
 
-        If Sys.objCommonDB.OpenArraySet(SQL:=strSQL, objSet:=objSet) = True Then
+        If Sys.objCommonDB.OpenArraySet(strSQL, objSet) = True Then
             With objSet
                 If .IsEmptySet = False Then
 
@@ -137,7 +137,7 @@ Public Class frmUPSCrossLaser
                     strSQL = "SELECT NoPhone FROM Company WHERE CompanyID = '" & Replace(Sys.objSecurity.CompanyID, "'", "''") & "'"
                     ' objSetPackage is borrowed here for the company flag and is cleared before it
                     ' is used again below.
-                    If Sys.objCommonDB.OpenArraySet(SQL:=strSQL, objSet:=objSetPackage) = True Then
+                    If Sys.objCommonDB.OpenArraySet(strSQL, objSetPackage) = True Then
                         If objSetPackage.IsEmptySet = False Then
 
                             'Use NoPhone Flag
@@ -158,7 +158,7 @@ Public Class frmUPSCrossLaser
                         ' whichever branch below runs shows it.
                         objSetPackage = Nothing
                         strSQL = "SELECT Shipments.UPSNumValvidor FROM (Shipments INNER JOIN Company ON Shipments.COMPANYID=Company.CompanyID) LEFT JOIN Departments ON Shipments.COMPANYID=Departments.COMPANYID AND Shipments.DEPARTMENT=Departments.DEPARTMENT WHERE Shipments.ShipmentID = " & NC(objSet.DefField("ShipmentID").Value(objSet.AbsolutePosition))
-                        If Sys.objCommonDB.OpenArraySet(SQL:=strSQL, objSet:=objSetPackage) = True Then
+                        If Sys.objCommonDB.OpenArraySet(strSQL, objSetPackage) = True Then
                             If objSetPackage.IsEmptySet = False Then
                                 'Update the PrintPaperWork.UPS# with the information from the UPSNumValvidor field.
                                 objSet.DefField("UPSNum").Value(objSet.AbsolutePosition) = objSetPackage.DefField("UPSNumValvidor").Value(objSetPackage.AbsolutePosition)

@@ -17,7 +17,7 @@ Public Class CheckLists
 
         Dim strSQL As String
 
-        strSQL = "SELECT RowID, Comments, EmployeeID, CreatedDate FROM CheckListsSaved WHERE CheckListType = '" & CommonSystem.Utility.ApConv(Me.CheckListType) & "' AND ShipmentID = " & Me.ShipmentID
+        strSQL = "SELECT RowID, Comments, EmployeeID, CreatedDate FROM CheckListsSaved WHERE CheckListType = '" & Utility.ApConv(Me.CheckListType) & "' AND ShipmentID = " & Me.ShipmentID
         Call Sys.objCommonDB.OpenArraySet(strSQL, Me.m_arsCheckListsSaved)
         If Not m_arsCheckListsSaved.IsEmptySet Then
             strSQL = "SELECT CheckLists_RowID, chkYes, chkNo, chkNA FROM CheckListsSavedDetail WHERE CheckListsSaved_RowID = " & m_arsCheckListsSaved.DefField("RowID").Value()
@@ -28,7 +28,7 @@ Public Class CheckLists
 
         ' The group header breaks whenever Section1 changes, so each section's items must come
         ' together in this ListOrder, SubOrder order.
-        strSQL = "SELECT RowID, Section1, ListOrder, SubOrder, Description, chkYes, chkNo, chkNA, PageBreakAfter FROM CheckLists WHERE CheckListType = '" & CommonSystem.Utility.ApConv(Me.CheckListType) & "' ORDER BY ListOrder, SubOrder"
+        strSQL = "SELECT RowID, Section1, ListOrder, SubOrder, Description, chkYes, chkNo, chkNA, PageBreakAfter FROM CheckLists WHERE CheckListType = '" & Utility.ApConv(Me.CheckListType) & "' ORDER BY ListOrder, SubOrder"
         If Sys.objHazCommonDB.OpenDataSet(strSQL, rs, "ChecklistsData") = True Then
             rs.DataSetName = "Checklists"
             Me.DataSource = rs
@@ -107,20 +107,20 @@ Public Class CheckLists
         Me.txtListOrder.Visible = True
         ' ListOrder 3 with SubOrder 2 prints "3.2", SubOrder 0 prints "3.", and a negative
         ' SubOrder hides the number.
-        Me.txtListOrder.Text = CommonSystem.Utility.CC(Me.txtListOrder.Text) & "."
-        If CommonSystem.Utility.NC(Me.txtSubOrder.Value) > 0 Then
-            Me.txtListOrder.Text &= CommonSystem.Utility.NC(Me.txtSubOrder.Value)
-        ElseIf CommonSystem.Utility.NC(Me.txtSubOrder.Value) < 0 Then
+        Me.txtListOrder.Text = Utility.CC(Me.txtListOrder.Text) & "."
+        If Utility.NC(Me.txtSubOrder.Value) > 0 Then
+            Me.txtListOrder.Text &= Utility.NC(Me.txtSubOrder.Value)
+        ElseIf Utility.NC(Me.txtSubOrder.Value) < 0 Then
             Me.txtListOrder.Visible = False
         End If
 
         ' Which boxes appear comes from the checklist definition. Whether they are filled comes
         ' from the saved answers below.
-        Me.chkYes.Visible = CommonSystem.Utility.NC(Me.txtYes.Value) <> 0
+        Me.chkYes.Visible = Utility.NC(Me.txtYes.Value) <> 0
         Me.chkYes.BackColor = Color.Transparent
-        Me.chkNo.Visible = CommonSystem.Utility.NC(Me.txtNo.Value) <> 0
+        Me.chkNo.Visible = Utility.NC(Me.txtNo.Value) <> 0
         Me.chkNo.BackColor = Color.Transparent
-        Me.chkNA.Visible = CommonSystem.Utility.NC(Me.txtNA.Value) <> 0
+        Me.chkNA.Visible = Utility.NC(Me.txtNA.Value) <> 0
         Me.chkNA.BackColor = Color.Transparent
 
         ' Answers are filled only when a saved checklist exists; otherwise every box prints empty.
@@ -129,7 +129,7 @@ Public Class CheckLists
             m_arsCheckListsSavedDetail.MoveFirst()
 
             Do While Not m_arsCheckListsSavedDetail.EOF
-                If m_arsCheckListsSavedDetail.DefField("CheckLists_RowID").Value() = CommonSystem.Utility.NC(Me.txtCheckLists_RowID.Value) Then
+                If m_arsCheckListsSavedDetail.DefField("CheckLists_RowID").Value() = Utility.NC(Me.txtCheckLists_RowID.Value) Then
                     If m_arsCheckListsSavedDetail.DefField("chkYes").Value() <> 0 Then
                         Me.chkYes.BackColor = Color.Black
                     End If
@@ -158,7 +158,7 @@ Public Class CheckLists
         ' NewPage stays set on the section between rows, so it is reset on every item. Otherwise
         ' one break would repeat after every later item.
         Me.Detail1.NewPage = SectionReportModel.NewPage.None
-        If CommonSystem.Utility.NC(Me.txtPageBreakAfter.Value) <> 0 Then
+        If Utility.NC(Me.txtPageBreakAfter.Value) <> 0 Then
             Me.Detail1.NewPage = SectionReportModel.NewPage.After
         End If
     End Sub
@@ -166,7 +166,7 @@ Public Class CheckLists
     Private Sub GroupHeader1_Format(ByVal sender As Object, ByVal e As System.EventArgs) Handles GroupHeader1.Format
         ' CanGrow is reset for each group, and a blank section name collapses the header.
         Me.GroupHeader1.CanGrow = True
-        If Len(Trim(CommonSystem.Utility.CC(Me.lblSection.Text))) = 0 Then
+        If Len(Trim(Utility.CC(Me.lblSection.Text))) = 0 Then
             Me.GroupHeader1.CanGrow = False
             Me.GroupHeader1.Height = 0
         End If
@@ -228,8 +228,8 @@ Public Class CheckLists
 
         ' field4 is compared with the saved EmployeeID passed through xx_crypt. A match replaces
         ' the employee name taken from the shipment.
-        strSQL = "SELECT fullname, title from secusers WHERE CompanyID = '" & CommonSystem.Utility.ApConv(Sys.objSecurity.CompanyID) &
-                        "' and field4 = '" & CommonSystem.Utility.ApConv(CommonSystem.Utility.xx_crypt(m_arsCheckListsSaved.DefField("EmployeeID").Value())) & "'"
+        strSQL = "SELECT fullname, title from secusers WHERE CompanyID = '" & Utility.ApConv(Sys.objSecurity.CompanyID) &
+                        "' and field4 = '" & Utility.ApConv(Utility.xx_crypt(m_arsCheckListsSaved.DefField("EmployeeID").Value())) & "'"
 
         If Sys.objCommonDB.OpenArraySet(strSQL, arsEmployee) = True AndAlso arsEmployee.IsEmptySet = True Then
             ' Nothing to do.

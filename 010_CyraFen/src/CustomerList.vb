@@ -11,6 +11,9 @@ Public Class CustomerList
     ''' </summary>
     Public Sys As clsSystem
 
+    Public Sub New()
+        InitializeComponent()
+    End Sub
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         If disposing Then
         End If

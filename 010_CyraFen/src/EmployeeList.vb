@@ -12,7 +12,7 @@ Public Class EmployeeList
     Private Sub EmployeeList_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
         Dim _SqlString As String
         Dim _DataSet As DataSet = Nothing
-        _SqlString = "SELECT * FROM SecUsers WHERE CompanyID = '" & CommonSystem.Utility.ApConv(Sys.objSecurity.CompanyID) & "' ORDER BY SOCIALSECURITYNUMBER"
+        _SqlString = "SELECT * FROM SecUsers WHERE CompanyID = '" & Utility.ApConv(Sys.objSecurity.CompanyID) & "' ORDER BY SOCIALSECURITYNUMBER"
         ' The department header and column are shown only when departments are in use.
         lblDept.Visible = (Sys.g_intDepartments > 0)
         txtDept.Visible = (Sys.g_intDepartments > 0)
@@ -28,7 +28,7 @@ Public Class EmployeeList
     Private Sub Section5_Format(sender As Object, e As EventArgs) Handles Section5.Format
         ' The bound column is NOTACTIVE, so zero prints "Y" (active) and any other value prints
         ' "N".
-        txtActive.Text = IIf(CommonSystem.Utility.NC(txtActive.Value) = 0, "Y", "N")
+        txtActive.Text = IIf(Utility.NC(txtActive.Value) = 0, "Y", "N")
 
     End Sub
 End Class

@@ -28,7 +28,7 @@ Partial Public Class Expected
 
         Dim lRst As CommonDBLayer.Arrayset = Nothing
 
-        If Sys.objCommonDB.OpenArraySet("SELECT RegType, DeptCompanyID, DeptAdd1, CompanyAdd1, DeptCity, DeptState, DeptZip, DeptCountry, CompanyCity, CompanyState, CompanyZip, CompanyCountry, Class As ClassDOT, SubsidiaryLabel, UNNum FROM PrintPaperWork WHERE ChemicalID = " & CommonSystem.Utility.NC(Me.txtChemicalID.Value), lRst) Then
+        If Sys.objCommonDB.OpenArraySet("SELECT RegType, DeptCompanyID, DeptAdd1, CompanyAdd1, DeptCity, DeptState, DeptZip, DeptCountry, CompanyCity, CompanyState, CompanyZip, CompanyCountry, Class As ClassDOT, SubsidiaryLabel, UNNum FROM PrintPaperWork WHERE ChemicalID = " & Utility.NC(Me.txtChemicalID.Value), lRst) Then
             If lRst.IsEmptySet() = False Then
 
                 ' Text is built by appending and controls keep their values between records, so it

@@ -79,7 +79,7 @@ Partial Public Class FedExEndOfDay950
         End If
 
         ' Count and box type are filled only when ShipmentCount is exactly 1.
-        If CommonSystem.Utility.NC(drData("ShipmentCount")) = 1 Then
+        If Utility.NC(drData("ShipmentCount")) = 1 Then
             txtCountAndType.Text = drData("PackageQty") & " " & drData("BoxType")
         End If
 

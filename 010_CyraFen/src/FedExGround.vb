@@ -5,6 +5,9 @@ Public Class FedExGround
     ''' load the data.
     ''' </summary>
     Public Sys As CommonSystem.clsSystem
+    Public Sub New()
+        InitializeComponent()
+    End Sub
     Public ShipmentID As Long
 
     Private m_objDataSet As System.Data.DataSet = Nothing
@@ -52,10 +55,10 @@ Public Class FedExGround
             ' Applies to what is printed in the box 5.  
             ' The CompanyFedExNum should be the default
             ' unless it is overridden by DeptFedExNum.
-            txtFedExNum.Text = CommonSystem.Utility.CC(row("CompanyFedExNum"))
+            txtFedExNum.Text = Utility.CC(row("CompanyFedExNum"))
             ' A DeptCompanyID that is only spaces counts as blank and keeps the company number.
-            If (Len(Trim(CommonSystem.Utility.CC(row("DeptCompanyID")))) > 0) Then
-                txtFedExNum.Text = CommonSystem.Utility.CC(row("DeptFedExNum"))
+            If (Len(Trim(Utility.CC(row("DeptCompanyID")))) > 0) Then
+                txtFedExNum.Text = Utility.CC(row("DeptFedExNum"))
             End If
 
         Next
@@ -81,14 +84,14 @@ Public Class FedExGround
 
             ' Each section 5 (txtUPSName) only prints info for one Chemical/Material
             ' We only select the ones for the Chem we're on
-            If row("ChemicalID") = CommonSystem.Utility.NC(txtChemicalID.Value) Then
+            If row("ChemicalID") = Utility.NC(txtChemicalID.Value) Then
 
                 If CyraFen.IsMaterialHidden(Sys, row("ShipmentID"), row("ChemicalID")) Then
 
                     bAtLeastOneVisible = True
-                    txtUPSName.Text += CommonSystem.Utility.CC(row("DOTName"))
+                    txtUPSName.Text += Utility.CC(row("DOTName"))
 
-                    If (Len(Trim(CommonSystem.Utility.CC(row("AddBasic")))) > 0) Then
+                    If (Len(Trim(Utility.CC(row("AddBasic")))) > 0) Then
                         txtUPSName.Text &= ", " & row("AddBasic")
                     End If
 
@@ -125,7 +128,7 @@ Public Class FedExGround
 
             txtClass.Text = row("ClassDOT")
             ' A class of 3 with a subsidiary label of 8 prints as "3, (8)".
-            If (Len(Trim(CommonSystem.Utility.CC(row("SubsidiaryLabel")))) > 0) Then
+            If (Len(Trim(Utility.CC(row("SubsidiaryLabel")))) > 0) Then
                 txtClass.Text &= ", (" & row("SubsidiaryLabel") & ")"
             End If
 

@@ -2,6 +2,9 @@ Imports CommonSystem
 
 Public Class FedExGroundImage
     Public Sys As CommonSystem.clsSystem
+    Public Sub New()
+        InitializeComponent()
+    End Sub
     Public ShipmentID As Long
     Private m_objDataSet As DataSet = Nothing
 

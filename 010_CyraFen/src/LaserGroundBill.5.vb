@@ -22,7 +22,7 @@ Partial Public Class LaserGroundBill
         Dim l_strSQL As String
         Dim l_rsData As DataSet
 
-        If objSecurity.Flags = "GLOBAL" Then
+        If Sys.objSecurity.Flags = "GLOBAL" Then
             txtOrderNum.Text = "SI #"
         End If
 
@@ -34,7 +34,7 @@ Partial Public Class LaserGroundBill
                    " ORDER BY PrintPaperWork.ShipmentID, PrintPaperWork.OverPackID, PrintPaperWork.PackageID"
 
         ' If the query fails, no data source is set and the report has no detail rows.
-        If objCommonDB.OpenDataSet(l_strSQL, l_rsData, "ReportData") Then
+        If Sys.objCommonDB.OpenDataSet(l_strSQL, l_rsData, "ReportData") Then
             l_rsData.DataSetName = "Report"
             Me.DataSource = l_rsData
             Me.DataMember = "ReportData"
@@ -85,7 +85,7 @@ Partial Public Class LaserGroundBill
         l_strSQL = "SELECT ShipChemical.HazardousWaste, RQ, Exceptions FROM ShipChemical WHERE ShipChemical.ChemicalID = " & NC(txtChemicalID.Value)
         ' If the chemical lookup fails or returns nothing, the row prints with its raw field text:
         ' no name suffixes, weight text or currency formatting.
-        If Not objCommonDB.OpenArraySet(l_strSQL, l_rsShipChem) Or l_rsShipChem.IsEmptySet Then
+        If Not Sys.objCommonDB.OpenArraySet(l_strSQL, l_rsShipChem) Or l_rsShipChem.IsEmptySet Then
             Exit Sub
         End If
 
@@ -255,9 +255,9 @@ Partial Public Class LaserGroundBill
         'END For Digital Signature
 
         ''***Digital Signature
-        If objSecurity.CompanyID = "DELTA" Or objSecurity.CompanyID = "DELTAIATA" Or objSecurity.Flags = "GARLAVIA" Or g_blnSignature Then
+        If Sys.objSecurity.CompanyID = "DELTA" Or Sys.objSecurity.CompanyID = "DELTAIATA" Or Sys.objSecurity.Flags = "GARLAVIA" Or Sys.g_blnSignature Then
             ' With no signature file for the employee, the typed full name stays visible.
-            If System.IO.File.Exists(SWServerPath + "Company\" + objSecurity.CompanyID + "\fsig\" + GetEmployeeID(Me, txtEmployeeID.Text) + ".jpg") Then
+            If System.IO.File.Exists(Sys.SWServerPath + "Company\" + Sys.objSecurity.CompanyID + "\fsig\" + GetEmployeeID(Sys, txtEmployeeID.Text) + ".jpg") Then
                 txtFullName.Visible = False
 
                 l_dblNewWidth = imgFacsig.Width
@@ -265,7 +265,7 @@ Partial Public Class LaserGroundBill
                 l_dblCurrentWidth = 0
                 l_dblCurrentHeight = 0
 
-                l_imgOriginal = CType(Image.FromFile(SWServerPath + "Company\" + objSecurity.CompanyID + "\fsig\" + GetEmployeeID(Me, txtEmployeeID.Text) + ".jpg"), System.Drawing.Bitmap)
+                l_imgOriginal = CType(Image.FromFile(Sys.SWServerPath + "Company\" + Sys.objSecurity.CompanyID + "\fsig\" + GetEmployeeID(Sys, txtEmployeeID.Text) + ".jpg"), System.Drawing.Bitmap)
 
                 'get current dimensions
                 l_dblCurrentWidth = l_imgOriginal.Width / l_imgOriginal.HorizontalResolution
@@ -311,9 +311,9 @@ Partial Public Class LaserGroundBill
         Field32.Text = Format(NC(Field32.Value), "Standard")
 
         l_strSQL = "SELECT Field2 As FirstName, Field3 As LastName, " & _
-                    " ShowSignature FROM SecUsers WHERE SecUsers.CompanyID = '" & ApConv(objSecurity.CompanyID) & "'" & _
-                    " AND SecUsers.Field4 = '" & xx_crypt(objSecurity.UserID) & "'"
-        If objCommonDB.OpenArraySet(l_strSQL, l_rsSecurity) Then
+                    " ShowSignature FROM SecUsers WHERE SecUsers.CompanyID = '" & ApConv(Sys.objSecurity.CompanyID) & "'" & _
+                    " AND SecUsers.Field4 = '" & xx_crypt(Sys.objSecurity.UserID) & "'"
+        If Sys.objCommonDB.OpenArraySet(l_strSQL, l_rsSecurity) Then
             If Not l_rsSecurity.IsEmptySet Then
                 ' The name is filled only when ShowSignature is non-zero. The user is matched on
                 ' the xx_crypt value of the user ID stored in Field4.

@@ -86,8 +86,8 @@ Partial Public Class LaserGroundBillPF
         ' special box, RegType is 1 or 4, the limited-quantity ID label is in use, the mode is not
         ' 2, 3 or 7, it is not a marine pollutant, and the chemical is not hazardous waste, has no
         ' RQ and has no 173.309 exception. If any one test fails, the line prints.
-        If CommonSystem.Utility.CC(txtLTDQTY.Text) = "LTD QTY" _
-            And CommonSystem.Utility.CC(txtUNNum.Text) <> "UN3373" _
+        If Utility.CC(txtLTDQTY.Text) = "LTD QTY" _
+            And Utility.CC(txtUNNum.Text) <> "UN3373" _
             And Utility.NC(txtShowSpecBox.Value) = 0 _
             And (Utility.NC(txtRegType.Value) = 1 Or Utility.NC(txtRegType.Value) = 4) _
             And Utility.NC(txtUSEIDLABELLTDQTY.Value) <> 0 _
@@ -95,9 +95,9 @@ Partial Public Class LaserGroundBillPF
             And Utility.NC(txtModeNum.Text) <> 3 _
             And Utility.NC(txtModeNum.Text) <> 7 _
             And Utility.NC(txtShipMarine.Value) = 0 _
-            And Utility.NC(l_rsRQ.Field("HazardousWaste").Value) = 0 _
-            And Trim(Utility.CC(l_rsRQ.Field("RQ").Value)) = "" _
-            And l_rsRQ.Field("Exceptions").Value <> "173.309" Then
+            And Utility.NC(l_rsRQ.DefField("HazardousWaste").Value) = 0 _
+            And Trim(Utility.CC(l_rsRQ.DefField("RQ").Value)) = "" _
+            And l_rsRQ.DefField("Exceptions").Value <> "173.309" Then
 
             Detail.CanGrow = False
             Detail.Height = 0     ' Height is set to 0
@@ -109,7 +109,7 @@ Partial Public Class LaserGroundBillPF
             ' Box type and line weight show only while at most one line is counted.
             txtBoxType.Visible = l_lngShipmentCount <= 1
 
-            txtHM.Visible = UCase(CommonSystem.Utility.CC(txtUNNum.Text)) <> "NONHAZ"
+            txtHM.Visible = UCase(Utility.CC(txtUNNum.Text)) <> "NONHAZ"
             txtPackageWeightlbs.Visible = l_lngShipmentCount <= 1
             txtChemicalCharges.Visible = Not Utility.NC(txtChemicalCharges.Value) = 0
             txtChemicalRate.Visible = Not Utility.NC(txtChemicalRate.Value) = 0
@@ -124,15 +124,15 @@ Partial Public Class LaserGroundBillPF
             End If
 
             ' A flash point of 0 counts as none. Example suffix: ", (23°C c.c.)".
-            If Not Utility.NC(txtFlashPoint.Value) = 0 And CommonSystem.Utility.CC(txtClassDOT.Text) = "3" Then
+            If Not Utility.NC(txtFlashPoint.Value) = 0 And Utility.CC(txtClassDOT.Text) = "3" Then
                 txtShippingName.Text = txtShippingName.Text & ", (" & Utility.NC(txtFlashPoint.Value) & "°C c.c.)"
             End If
 
             ' A quantity of zero prints "Empty", except for cylinders, which show the package
             ' count and box type instead.
             If Utility.NC(txtQty.Value) = 0 Then
-                If Left(CommonSystem.Utility.CC(txtBoxType.Text), 8) = "CYLINDER" Then
-                    txtQtyAndUnits.Text = "" & Utility.NC(txtPackageQty.Value) & " " & CommonSystem.Utility.CC(txtBoxType.Text)
+                If Left(Utility.CC(txtBoxType.Text), 8) = "CYLINDER" Then
+                    txtQtyAndUnits.Text = "" & Utility.NC(txtPackageQty.Value) & " " & Utility.CC(txtBoxType.Text)
                 Else
                     txtQtyAndUnits.Text = "Empty"
                 End If
@@ -151,8 +151,8 @@ Partial Public Class LaserGroundBillPF
                 txtPackageWeightlbs2.Text = "" & l_dblWeight & " kg"
             Else
 
-                txtPackageWeightlbs.Text = "" & l_dblWeight & " " & CommonSystem.Utility.CC(txtWeightType.Text)
-                txtPackageWeightlbs2.Text = "" & l_dblWeight & " " & CommonSystem.Utility.CC(txtWeightType.Text)
+                txtPackageWeightlbs.Text = "" & l_dblWeight & " " & Utility.CC(txtWeightType.Text)
+                txtPackageWeightlbs2.Text = "" & l_dblWeight & " " & Utility.CC(txtWeightType.Text)
             End If
 
             txtChemicalCharges.Text = Format(Utility.NC(txtChemicalCharges.Value), "Currency")
@@ -313,8 +313,8 @@ Partial Public Class LaserGroundBillPF
             If Not l_rsSecUsers.IsEmptySet() Then
                 ' The name is replaced only when the user record allows it. It stays hidden if a
                 ' signature image was shown.
-                If l_rsSecUsers.Field("ShowSignature").Value <> 0 Then
-                    txtFullName.Text = l_rsSecUsers.Field("FirstName").Value & " " & l_rsSecUsers.Field("LastName").Value
+                If l_rsSecUsers.DefField("ShowSignature").Value <> 0 Then
+                    txtFullName.Text = l_rsSecUsers.DefField("FirstName").Value & " " & l_rsSecUsers.DefField("LastName").Value
                 End If
             End If
         End If

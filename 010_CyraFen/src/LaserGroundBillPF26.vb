@@ -8,7 +8,7 @@ Partial Public Class LaserGroundBillPF
 
         ' Reg type 4 prints the total in kg and hides the pallet and gross rows. Any other value
         ' prints lbs and looks up the pallet weight.
-        If CommonSystem.Utility.NC(txtRegType.Value) <> 4 Then
+        If Utility.NC(txtRegType.Value) <> 4 Then
             txtTotalWeight.Text = m_dblQty & " lbs"
             'GrossWt & PlWt Added in case new LPF is used. Were on old one but just prepping in case we switch...
             strSQL = "SELECT PalletWeight FROM Shipments WHERE ShipmentID = " & ShipmentID
@@ -45,7 +45,7 @@ Partial Public Class LaserGroundBillPF
     End Sub
 
     Private Sub grpHeaderOverpackType_Format(ByVal sender As Object, ByVal e As System.EventArgs) Handles grpHeaderOverpackType.Format
-        l_lngShipmentCount = CommonSystem.Utility.NC(txtShipmentCount3.Value)
+        l_lngShipmentCount = Utility.NC(txtShipmentCount3.Value)
     End Sub
 
     Private Sub grpFooterShipmentID_Format(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -56,8 +56,8 @@ Partial Public Class LaserGroundBillPF
         Dim strSQL As String
 
         ' Only mode 15 prints a reference number, which is taken from the user field.
-        If CommonSystem.Utility.NC(txtModeID.Value) = 15 Then
-            txtReferenceNum.Text = CommonSystem.Utility.CC(txtUserField.Text)
+        If Utility.NC(txtModeID.Value) = 15 Then
+            txtReferenceNum.Text = Utility.CC(txtUserField.Text)
         End If
 
 
@@ -77,7 +77,7 @@ Partial Public Class LaserGroundBillPF
 
         If Sys.objCommonDB.OpenArraySet(strSQL, MyArray) Then
             ' The shipper name is appended to the field's existing text after a comma.
-            Field16.Text = CommonSystem.Utility.CC(Field16.Text) & ", " & MyArray.DefField("FedExShipperName").Value
+            Field16.Text = Utility.CC(Field16.Text) & ", " & MyArray.DefField("FedExShipperName").Value
         End If
     End Sub
 

@@ -3,6 +3,9 @@ Imports CommonSystem
 
 Public Class LaserLabel
     Public Sys As clsSystem
+    Public Sub New()
+        InitializeComponent()
+    End Sub
     Public ChemicalID As Long
 
     ''' <summary>

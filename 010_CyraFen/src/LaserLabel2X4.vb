@@ -8,6 +8,9 @@ Imports GrapeCity.ActiveReports
 ''' </summary>
 Public Class LaserLabel2X4
     Public Sys As clsSystem
+    Public Sub New()
+        InitializeComponent()
+    End Sub
     Public ChemicalID As Long
 
     Private Sub LaserLabel_ReportStart(sender As Object, e As EventArgs) Handles MyBase.ReportStart

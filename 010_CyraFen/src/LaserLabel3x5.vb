@@ -3,6 +3,9 @@ Imports CommonSystem
 
 Public Class LaserLabel3x5
     Public Sys As CommonSystem.clsSystem
+    Public Sub New()
+        InitializeComponent()
+    End Sub
     Public ChemicalID As Long
 
     Private Sub LaserLabel_ReportStart(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.ReportStart

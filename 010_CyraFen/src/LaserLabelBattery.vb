@@ -10,6 +10,9 @@ Public Class LaserLabelBattery
     ''' Sys and ChemicalID must be set before the report runs.
     ''' </summary>
     Public Sys As CommonSystem.clsSystem
+    Public Sub New()
+        InitializeComponent()
+    End Sub
     Public ChemicalID As Long
 
 

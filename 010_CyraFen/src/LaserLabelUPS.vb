@@ -3,6 +3,9 @@ Imports System.Windows.Forms
 Imports System.Data
 Public Class LaserLabelUPS
     Public Sys As clsSystem
+    Public Sub New()
+        InitializeComponent()
+    End Sub
     Public ChemicalID As Long
     Private Sub LaserLabel_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
         Dim mSql As String

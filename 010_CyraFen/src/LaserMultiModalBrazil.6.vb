@@ -23,66 +23,66 @@ Partial Public Class LaserMultiModalBrazil
         With Me
             ' Kept in a field so the footer handlers can test RegType after this record's fields
             ' are read.
-            m_intRegType = CommonSystem.Utility.NC(Fields("RegType").Value)
+            m_intRegType = Utility.NC(Fields("RegType").Value)
             ' With RegType 3, the DOT name text box is bound to ShippingName.
-            If CommonSystem.Utility.NC(Fields("RegType").Value) = 3 Then
+            If Utility.NC(Fields("RegType").Value) = 3 Then
                 txtDOTName.DataField = "ShippingName"
             End If
 
             'Company or Department header info
-            If Len(Trim(CommonSystem.Utility.CC(Fields("DeptCompanyID").Value))) > 0 Then
+            If Len(Trim(Utility.CC(Fields("DeptCompanyID").Value))) > 0 Then
 
                 'Print company information based on if the user is a regular or departmental user
-                txtShipper.Text = CommonSystem.Utility.CC(Fields("DeptName").Value) & vbCrLf
-                txtShipper.Text = txtShipper.Text & CommonSystem.Utility.CC(Fields("DeptAdd1").Value) & " " & CommonSystem.Utility.CC(Fields("DeptAdd2").Value) & vbCrLf
+                txtShipper.Text = Utility.CC(Fields("DeptName").Value) & vbCrLf
+                txtShipper.Text = txtShipper.Text & Utility.CC(Fields("DeptAdd1").Value) & " " & Utility.CC(Fields("DeptAdd2").Value) & vbCrLf
                 ' The country is added only for RegType 2. Otherwise the line ends after the ZIP.
-                txtShipper.Text = txtShipper.Text & CommonSystem.Utility.CC(Fields("DeptCity").Value) & ", " & CommonSystem.Utility.CC(Fields("DeptState").Value) & "  " _
-                                & CommonSystem.Utility.CC(Fields("DeptZip").Value) & " " & IIf(CommonSystem.Utility.NC(Fields("RegType").Value) = 2, CommonSystem.Utility.CC(Fields("DeptCountry").Value), "") & vbCrLf
-                txtShipper.Text = txtShipper.Text & CommonSystem.Utility.CC(Fields("DeptPhone").Value)
+                txtShipper.Text = txtShipper.Text & Utility.CC(Fields("DeptCity").Value) & ", " & Utility.CC(Fields("DeptState").Value) & "  " _
+                                & Utility.CC(Fields("DeptZip").Value) & " " & IIf(Utility.NC(Fields("RegType").Value) = 2, Utility.CC(Fields("DeptCountry").Value), "") & vbCrLf
+                txtShipper.Text = txtShipper.Text & Utility.CC(Fields("DeptPhone").Value)
 
                 'Company Name
-                txtCompanyName.Text = CommonSystem.Utility.CC(Fields("DeptName").Value)
+                txtCompanyName.Text = Utility.CC(Fields("DeptName").Value)
 
                 'Place and Date
-                txtPlaceAndDate.Text = CommonSystem.Utility.CC(Fields("DeptCity").Value) & ", " & CommonSystem.Utility.CC(Fields("DeptState").Value) & "  " _
-                                     & CommonSystem.Utility.CC(Fields("DeptZip").Value) & " " & IIf(CommonSystem.Utility.NC(Fields("RegType").Value) = 2, CommonSystem.Utility.CC(Fields("DeptCountry").Value), "") & " " _
+                txtPlaceAndDate.Text = Utility.CC(Fields("DeptCity").Value) & ", " & Utility.CC(Fields("DeptState").Value) & "  " _
+                                     & Utility.CC(Fields("DeptZip").Value) & " " & IIf(Utility.NC(Fields("RegType").Value) = 2, Utility.CC(Fields("DeptCountry").Value), "") & " " _
                                      & Format(Now(), "yyyy-MM-dd") & vbCrLf
             Else
 
                 'Print company information based on if the user is a regular or departmental user
-                txtShipper.Text = CommonSystem.Utility.CC(Fields("CompanyName").Value) & vbCrLf
-                txtShipper.Text = txtShipper.Text & CommonSystem.Utility.CC(Fields("CompanyAdd1").Value) & " " & CommonSystem.Utility.CC(Fields("CompanyAdd2").Value) & vbCrLf
+                txtShipper.Text = Utility.CC(Fields("CompanyName").Value) & vbCrLf
+                txtShipper.Text = txtShipper.Text & Utility.CC(Fields("CompanyAdd1").Value) & " " & Utility.CC(Fields("CompanyAdd2").Value) & vbCrLf
                 ' This follows the same RegType 2 country rule as the department address.
-                txtShipper.Text = txtShipper.Text & CommonSystem.Utility.CC(Fields("CompanyCity").Value) & ", " & CommonSystem.Utility.CC(Fields("CompanyState").Value) & "  " _
-                                & CommonSystem.Utility.CC(Fields("CompanyZip").Value) & " " & IIf(CommonSystem.Utility.NC(Fields("RegType").Value) = 2, CommonSystem.Utility.CC(Fields("CompanyCountry").Value), "") & vbCrLf
-                txtShipper.Text = txtShipper.Text & CommonSystem.Utility.CC(Fields("CompanyPhone").Value)
+                txtShipper.Text = txtShipper.Text & Utility.CC(Fields("CompanyCity").Value) & ", " & Utility.CC(Fields("CompanyState").Value) & "  " _
+                                & Utility.CC(Fields("CompanyZip").Value) & " " & IIf(Utility.NC(Fields("RegType").Value) = 2, Utility.CC(Fields("CompanyCountry").Value), "") & vbCrLf
+                txtShipper.Text = txtShipper.Text & Utility.CC(Fields("CompanyPhone").Value)
 
                 'Company Name
-                txtCompanyName.Text = CommonSystem.Utility.CC(Fields("CompanyName").Value)
+                txtCompanyName.Text = Utility.CC(Fields("CompanyName").Value)
 
                 'Place and Date
-                txtPlaceAndDate.Text = CommonSystem.Utility.CC(Fields("CompanyCity").Value) & ", " & CommonSystem.Utility.CC(Fields("CompanyState").Value) & "  " _
-                                     & CommonSystem.Utility.CC(Fields("CompanyZip").Value) & " " & IIf(CommonSystem.Utility.NC(Fields("RegType").Value) = 2, CommonSystem.Utility.CC(Fields("CompanyCountry").Value), "") & " " _
+                txtPlaceAndDate.Text = Utility.CC(Fields("CompanyCity").Value) & ", " & Utility.CC(Fields("CompanyState").Value) & "  " _
+                                     & Utility.CC(Fields("CompanyZip").Value) & " " & IIf(Utility.NC(Fields("RegType").Value) = 2, Utility.CC(Fields("CompanyCountry").Value), "") & " " _
                                      & Format(Now(), "yyyy-MM-dd") & vbCrLf
             End If
 
-            txtConsignee.Text = CommonSystem.Utility.CC(Fields("Name").Value) & vbCrLf
+            txtConsignee.Text = Utility.CC(Fields("Name").Value) & vbCrLf
             ' The outer Trim drops the leading space when the first name is empty.
-            txtConsignee.Text = txtConsignee.Text & Trim(RTrim(CommonSystem.Utility.CC(Fields("CustomerFirstName").Value)) & " " & CommonSystem.Utility.CC(Fields("CustomerLastName").Value) & "  " & CommonSystem.Utility.CC(Fields("PhoneNumber").Value)) & vbCrLf
-            txtConsignee.Text = txtConsignee.Text & CommonSystem.Utility.CC(Fields("Address").Value) & " " & CommonSystem.Utility.CC(Fields("Address2").Value) & vbCrLf
-            txtConsignee.Text = txtConsignee.Text & CommonSystem.Utility.CC(Fields("CITY").Value) & ", " & CommonSystem.Utility.CC(Fields("State").Value) & "  " _
-            & CommonSystem.Utility.CC(Fields("PostalCode").Value) & " " & CommonSystem.Utility.CC(Fields("COUNTRY").Value)
+            txtConsignee.Text = txtConsignee.Text & Trim(RTrim(Utility.CC(Fields("CustomerFirstName").Value)) & " " & Utility.CC(Fields("CustomerLastName").Value) & "  " & Utility.CC(Fields("PhoneNumber").Value)) & vbCrLf
+            txtConsignee.Text = txtConsignee.Text & Utility.CC(Fields("Address").Value) & " " & Utility.CC(Fields("Address2").Value) & vbCrLf
+            txtConsignee.Text = txtConsignee.Text & Utility.CC(Fields("CITY").Value) & ", " & Utility.CC(Fields("State").Value) & "  " _
+            & Utility.CC(Fields("PostalCode").Value) & " " & Utility.CC(Fields("COUNTRY").Value)
 
             ' With RegType 1 or 2, exactly one of txtPassenger and txtCargo is hidden. RegType 2
             ' decides by AirCargo and RegType 1 decides by ModeNum 3. Any other RegType leaves
             ' both visible.
-            txtPassenger.Visible = If((CommonSystem.Utility.NC(Fields("AirCargo").Value) = 0 And CommonSystem.Utility.NC(Fields("RegType").Value) = 2) Or (CommonSystem.Utility.NC(Fields("ModeNum").Value) <> 3 And CommonSystem.Utility.NC(Fields("RegType").Value) = 1), False, True)
+            txtPassenger.Visible = If((Utility.NC(Fields("AirCargo").Value) = 0 And Utility.NC(Fields("RegType").Value) = 2) Or (Utility.NC(Fields("ModeNum").Value) <> 3 And Utility.NC(Fields("RegType").Value) = 1), False, True)
 
             ' This is the mirror of the rule above, so the two labels are never hidden together.
-            txtCargo.Visible = If((CommonSystem.Utility.NC(Fields("AirCargo").Value) <> 0 And CommonSystem.Utility.NC(Fields("RegType").Value) = 2) Or (CommonSystem.Utility.NC(Fields("ModeNum").Value) = 3 And CommonSystem.Utility.NC(Fields("RegType").Value) = 1), False, True)
+            txtCargo.Visible = If((Utility.NC(Fields("AirCargo").Value) <> 0 And Utility.NC(Fields("RegType").Value) = 2) Or (Utility.NC(Fields("ModeNum").Value) = 3 And Utility.NC(Fields("RegType").Value) = 1), False, True)
 
             ' This prints as "Name / Title". Only the name is trimmed.
-            txtEmployeeNameTitle.Text = Trim(CommonSystem.Utility.CC(Fields("EmployeeName").Value)) & " / " & CommonSystem.Utility.CC(Fields("EMPLOYEETITLE").Value)
+            txtEmployeeNameTitle.Text = Trim(Utility.CC(Fields("EmployeeName").Value)) & " / " & Utility.CC(Fields("EMPLOYEETITLE").Value)
 
         End With
     End Sub
@@ -92,7 +92,7 @@ Partial Public Class LaserMultiModalBrazil
         ' so a collapse from the previous group would otherwise carry over.
         grpPackageIDFooterA.CanGrow = True
         ' A single shipment needs no package summary, so the footer collapses to zero height.
-        If CommonSystem.Utility.NC(txtShipmentCount2.Value) = 1 Then
+        If Utility.NC(txtShipmentCount2.Value) = 1 Then
             grpPackageIDFooterA.CanGrow = False
             grpPackageIDFooterA.Height = 0.0
         End If
@@ -101,7 +101,7 @@ Partial Public Class LaserMultiModalBrazil
     Private Sub grpPackageIDFooterB_Format(sender As Object, e As System.EventArgs) Handles grpPackageIDFooterB.Format
         grpPackageIDFooterB.CanGrow = True
         ' No Q sum is printed for class 6.2, when an overpack is used, or when Q is not required.
-        If CommonSystem.Utility.CC(txtClass2.Value) = "6.2" Or CommonSystem.Utility.CC(txtOverPackType2.Value) = "OverPack Used" Or CommonSystem.Utility.NC(txtQRequired.Value) = 0 Then
+        If Utility.CC(txtClass2.Value) = "6.2" Or Utility.CC(txtOverPackType2.Value) = "OverPack Used" Or Utility.NC(txtQRequired.Value) = 0 Then
             grpPackageIDFooterB.CanGrow = False
             grpPackageIDFooterB.Height = 0.0
         Else
@@ -123,16 +123,16 @@ Partial Public Class LaserMultiModalBrazil
         grpPackageIDFooterC.CanGrow = True
         ' Only overpack IDs of 1 or less get the per package gross weight. For example, 4 packages
         ' of 2.5 kg print "Total gross wt: 10 kg".
-        If (CommonSystem.Utility.NC(txtOverPackID.Value)) > 1 Then
+        If (Utility.NC(txtOverPackID.Value)) > 1 Then
             grpPackageIDFooterC.CanGrow = False
             grpPackageIDFooterC.Height = 0.0
         Else
-            txtPackageGrossWeight.Text = "Total gross wt: " & Math.Round((CommonSystem.Utility.NC(txtPackageQty.Value) * CommonSystem.Utility.NC(txtGrossWeight.Value)), 2) & " kg"
+            txtPackageGrossWeight.Text = "Total gross wt: " & Math.Round((Utility.NC(txtPackageQty.Value) * Utility.NC(txtGrossWeight.Value)), 2) & " kg"
             ' The label shows only when the IMO gross weight flag is set and RegType is 3 or 4.
-            txtPackageGrossWeight.Visible = If(CommonSystem.Utility.NC(txtIMOShowGrossWeight.Value) <> 0 And (m_intRegType = 3 Or m_intRegType = 4), True, False)
+            txtPackageGrossWeight.Visible = If(Utility.NC(txtIMOShowGrossWeight.Value) <> 0 And (m_intRegType = 3 Or m_intRegType = 4), True, False)
             ' The section is collapsed to 0.01 unless RegType is 3 and the flag is set. For
             ' RegType 4 the label is visible while the section is still collapsed here.
-            If CommonSystem.Utility.NC(txtIMOShowGrossWeight.Value) = 0 Or m_intRegType <> 3 Then
+            If Utility.NC(txtIMOShowGrossWeight.Value) = 0 Or m_intRegType <> 3 Then
                 grpPackageIDFooterC.CanGrow = False
                 grpPackageIDFooterC.Height = 0.01
             End If
@@ -142,15 +142,15 @@ Partial Public Class LaserMultiModalBrazil
     Private Sub grpOverPackIDFooterA_Format(sender As Object, e As System.EventArgs) Handles grpOverPackIDFooterA.Format
         grpOverPackIDFooterA.CanGrow = True
         ' An overpack ID of 0 means no overpack, so the footer collapses.
-        If CommonSystem.Utility.NC(txtOverPackID2.Value) = 0 Then
+        If Utility.NC(txtOverPackID2.Value) = 0 Then
             grpOverPackIDFooterA.CanGrow = False
             grpOverPackIDFooterA.Height = 0.0
         Else
             Dim strOverPack As String = "Overpack Used"
             ' A count above 1 adds a multiplier, for example "Overpack Used x 3". A count of 1
             ' prints the bare phrase.
-            If CommonSystem.Utility.NC(txtNumOverPacks.Value) > 1 Then
-                strOverPack = strOverPack & " x " & CommonSystem.Utility.NC(txtNumOverPacks.Value)
+            If Utility.NC(txtNumOverPacks.Value) > 1 Then
+                strOverPack = strOverPack & " x " & Utility.NC(txtNumOverPacks.Value)
             End If
             txtNumOverPacks.Text = strOverPack
         End If
@@ -158,7 +158,7 @@ Partial Public Class LaserMultiModalBrazil
 
     Private Sub grpOverPackIDFooterB_Format(sender As Object, e As System.EventArgs) Handles grpOverPackIDFooterB.Format
         grpOverPackIDFooterB.CanGrow = True
-        If CommonSystem.Utility.NC(txtOverPackID3.Value) = 0 Or Len(CommonSystem.Utility.CC(txtOverPackMarkings.Text)) = 0 Then
+        If Utility.NC(txtOverPackID3.Value) = 0 Or Len(Utility.CC(txtOverPackMarkings.Text)) = 0 Then
             grpOverPackIDFooterB.CanGrow = False
             grpOverPackIDFooterB.Height = 0.0
         Else
@@ -170,7 +170,7 @@ Partial Public Class LaserMultiModalBrazil
 
         grpOverPackIDFooterC.CanGrow = True
         ' Both an overpack ID and markings are required. Otherwise no weight query is run.
-        If CommonSystem.Utility.NC(txtOverPackID4.Value) = 0 Or Len(CommonSystem.Utility.CC(txtOverPackMarkings4.Text)) = 0 Then
+        If Utility.NC(txtOverPackID4.Value) = 0 Or Len(Utility.CC(txtOverPackMarkings4.Text)) = 0 Then
             grpOverPackIDFooterC.CanGrow = False
             grpOverPackIDFooterC.Height = 0.0
         Else
@@ -178,28 +178,28 @@ Partial Public Class LaserMultiModalBrazil
             ' A nonzero UseGrossWeight sums PackageQty * GrossWeight and prints "kg G". Otherwise
             ' the net sum is divided by 2.205 before printing in kg. For example, 2 packages * 5
             ' inner * 2.205 gives 22.05, which prints 10 kg.
-            If CommonSystem.Utility.NC(txtUseGrossWeight.Value) <> 0 Then
-                strSQL = "SELECT Sum(PackageQty * GrossWeight) As OverPackNetWeight FROM PrintPaperWork WHERE OverPackID = " & CommonSystem.Utility.NC(txtOverPackID4.Value)
+            If Utility.NC(txtUseGrossWeight.Value) <> 0 Then
+                strSQL = "SELECT Sum(PackageQty * GrossWeight) As OverPackNetWeight FROM PrintPaperWork WHERE OverPackID = " & Utility.NC(txtOverPackID4.Value)
             Else
-                strSQL = "SELECT Sum(PackageQty * MaterialInnerQty * ChemicalWeight) As OverPackNetWeight FROM PrintPaperWork WHERE OverPackID = " & CommonSystem.Utility.NC(txtOverPackID4.Value)
+                strSQL = "SELECT Sum(PackageQty * MaterialInnerQty * ChemicalWeight) As OverPackNetWeight FROM PrintPaperWork WHERE OverPackID = " & Utility.NC(txtOverPackID4.Value)
             End If
             ' If the query fails, returns no rows, or NumOverPacks is not at least 1,
             ' strOverPackNetWt stays empty, so the label below is blanked.
             If Sys.objCommonDB.OpenArraySet(strSQL, objArrayset) Then
                 If Not objArrayset.IsEmptySet() Then
-                    If CommonSystem.Utility.NC(txtUseGrossWeight.Value) <> 0 Then
+                    If Utility.NC(txtUseGrossWeight.Value) <> 0 Then
                         'Format over pack net weight to 3 digits just to lighten the weight added by the overpack packing
-                        If CommonSystem.Utility.NC(txtNumOverPacks.Value) = 1 Then
+                        If Utility.NC(txtNumOverPacks.Value) = 1 Then
                             ' Weights are rounded to 3 decimals. A single overpack prints a total
                             ' net quantity, while several print a quantity per overpack.
                             strOverPackNetWt = "Total net quantity " & Math.Round(objArrayset.DefField("OverPackNetWeight").Value, 3) & " kg G"
-                        ElseIf CommonSystem.Utility.NC(txtNumOverPacks.Value) > 1 Then
+                        ElseIf Utility.NC(txtNumOverPacks.Value) > 1 Then
                             strOverPackNetWt = "Total quantity per overpack " & Math.Round(objArrayset.DefField("OverPackNetWeight").Value, 3) & " kg G"
                         End If
                     Else
-                        If CommonSystem.Utility.NC(txtNumOverPacks.Value) = 1 Then
+                        If Utility.NC(txtNumOverPacks.Value) = 1 Then
                             strOverPackNetWt = "Total net quantity " & Math.Round(objArrayset.DefField("OverPackNetWeight").Value / 2.205, 3) & " kg"
-                        ElseIf CommonSystem.Utility.NC(txtNumOverPacks.Value) > 1 Then
+                        ElseIf Utility.NC(txtNumOverPacks.Value) > 1 Then
                             strOverPackNetWt = "Total quantity per overpack " & Math.Round(objArrayset.DefField("OverPackNetWeight").Value / 2.205, 3) & " kg"
                         End If
                     End If
@@ -216,12 +216,12 @@ Partial Public Class LaserMultiModalBrazil
         Dim strOverPackNetWt As String = ""
         grpOverPackIDFooterD.CanGrow = True
         ' Without an overpack ID the gross weight footer collapses and no query runs.
-        If CommonSystem.Utility.NC(txtOverPackID5.Value) = 0 Then
+        If Utility.NC(txtOverPackID5.Value) = 0 Then
             grpOverPackIDFooterD.CanGrow = False
             grpOverPackIDFooterD.Height = 0.0
         Else
             'Print total gross weight for this overpack
-            Dim strSQL As String = "SELECT Sum(PackageQty * GrossWeight) As TotalGrossWeight FROM PrintPaperWork WHERE OverPackID = " & CommonSystem.Utility.NC(txtOverPackID5.Value)
+            Dim strSQL As String = "SELECT Sum(PackageQty * GrossWeight) As TotalGrossWeight FROM PrintPaperWork WHERE OverPackID = " & Utility.NC(txtOverPackID5.Value)
             If Sys.objCommonDB.OpenArraySet(strSQL, objArrayset) Then
                 If Not objArrayset.IsEmptySet() Then
                     ' The sum is printed unrounded, unlike the 3 decimal net figure in footer C.
@@ -231,7 +231,7 @@ Partial Public Class LaserMultiModalBrazil
             txtTotalGrossWeight.Text = strOverPackNetWt
             ' Visibility follows the same flag and RegType 3 or 4 rule as the package gross
             ' weight.
-            txtTotalGrossWeight.Visible = If(CommonSystem.Utility.NC(txtIMOShowGrossWeight2.Value) <> 0 And (m_intRegType = 3 Or m_intRegType = 4), True, False)
+            txtTotalGrossWeight.Visible = If(Utility.NC(txtIMOShowGrossWeight2.Value) <> 0 And (m_intRegType = 3 Or m_intRegType = 4), True, False)
         End If
     End Sub
 End Class

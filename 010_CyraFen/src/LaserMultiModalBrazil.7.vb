@@ -12,7 +12,7 @@ Partial Public Class LaserMultiModalBrazil
 
 		Dim strAddBasic As String = ""
 
-		If Left(CommonSystem.Utility.CC(txtDOTName.Text), 2) = "RQ" Then
+		If Left(Utility.CC(txtDOTName.Text), 2) = "RQ" Then
 			' Drops the first three characters, which are "RQ" and one separator.
 			txtDOTName.Text = Mid(txtDOTName.Text, 4)
 		End If
@@ -163,6 +163,25 @@ Partial Public Class LaserMultiModalBrazil
 			End If
 		End If
 
+	End Sub
+
+	''' <summary>
+	''' No piece bound the report to its rows: this binds the shipment's PrintPaperWork rows with the PrintPaperWork2
+	''' columns it prints, in the order of its sibling LaserMultiModal, for FetchData and the group footers.
+	''' </summary>
+	Private Sub LaserMultiModalBrazil_ReportStart(sender As Object, e As EventArgs) Handles Me.ReportStart
+		Dim objData As DataSet = Nothing
+		Dim SQL As String = "SELECT PrintPaperWork.*, PrintPaperWork.Class As ClassDOT, PrintPaperWork2.MULTI2, PrintPaperWork2.MULTI5, " &
+			"PrintPaperWork2.MULTI10, PrintPaperWork2.MULTI11, PrintPaperWork2.MULTI12, PrintPaperWork2.MULTI13, PrintPaperWork2.MULTI15, " &
+			"PrintPaperWork2.MULTI16, PrintPaperWork2.MULTI17, PrintPaperWork2.MULTI18, PrintPaperWork2.MULTI19, PrintPaperWork2.MULTI201, " &
+			"PrintPaperWork2.MULTI202, PrintPaperWork2.MULTI203, PrintPaperWork2.MULTI211, PrintPaperWork2.MULTI212, " &
+			"PrintPaperWork2.IMOShowInnerQty, PrintPaperWork2.IMOShowGrossWeight, PrintPaperWork2.InnerPack " &
+			"FROM PrintPaperWork INNER JOIN PrintPaperWork2 ON PrintPaperWork2.ChemicalID = PrintPaperWork.ChemicalID " &
+			"WHERE PrintPaperWork.ShipmentID = " & ShipmentID & " ORDER BY PrintPaperWork.ShipmentID, PrintPaperWork.OverPackID DESC, PrintPaperWork.PackageID, PrintPaperWork.ChemicalID"
+		If Sys.objCommonDB.OpenDataSet(SQL, objData, "ReportData") Then
+			Me.DataSource = objData
+			Me.DataMember = "ReportData"
+		End If
 	End Sub
 
 End Class

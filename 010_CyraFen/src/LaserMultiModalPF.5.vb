@@ -114,7 +114,7 @@ Partial Public Class LaserMultiModalPF
 
         ' DataSource is assigned only when OpenDataSet reports success. On failure the report
         ' keeps whatever source it already had, and nothing is raised here.
-        If objCommonDB.OpenDataSet(strSQL, objData, "ReportData") Then
+        If Sys.objCommonDB.OpenDataSet(strSQL, objData, "ReportData") Then
             objData.DataSetName = "Report"
             Me.DataSource = objData
             ' This must match the table name passed to OpenDataSet ("ReportData"). If the two

@@ -31,7 +31,7 @@ Partial Public Class LaserMultiModalPF
             End With
             ' With the "BEAVER" flag, the signer's company, place and date come from the company
             ' even though the shipper block shows the department.
-            If objSecurity.Flags <> "BEAVER" Then
+            If Sys.objSecurity.Flags <> "BEAVER" Then
                 txtCompanyName.Text = CC(Fields("DeptName").Value)
                 txtPlaceAndDate.Text = CC(Fields("DeptCity").Value) & ", " & CC(Fields("DeptState").Value) & "  " & CC(Fields("DeptZip").Value) & " " & IIf(NC(Fields("RegType").Value) = 2, CC(Fields("DeptCountry").Value), "") & " " & Format(Now(), "yyyy-MM-dd") & vbNewLine
 
@@ -160,7 +160,7 @@ Partial Public Class LaserMultiModalPF
             Else
                 strSQL = "SELECT Sum(PackageQty * MaterialInnerQty * ChemicalWeight) As OverPackNetWeight FROM PrintPaperWork WHERE OverPackID = " & NC(txtOverPackID4.Value)
             End If
-            If objCommonDB.OpenArraySet(strSQL, arrTemp) = True Then
+            If Sys.objCommonDB.OpenArraySet(strSQL, arrTemp) = True Then
                 If arrTemp.IsEmptySet = False Then
                     If NC(txtUseGrossWeight.Value) Then
                         ' An overpack count of 0 or less, an empty result or a failed query all
@@ -194,7 +194,7 @@ Partial Public Class LaserMultiModalPF
             ' multiplying by the overpack count. For example, 2 overpacks × 4 packages × 1.5 kg =
             ' 12 kg. The sum is printed unrounded.
             Dim strSQL As String = "SELECT Sum(NumOverPacks * PackageQty * GrossWeight) As TotalGrossWeight FROM (SELECT NumOverPacks, PackageQty, GrossWeight, PackageID FROM PrintPaperWork WHERE OverPackID = " & NC(txtOverPackID5.Value) & " GROUP BY NumOverPacks, PackageQty, GrossWeight, PackageID) Temp"
-            If objCommonDB.OpenArraySet(strSQL, arrTemp) = True Then
+            If Sys.objCommonDB.OpenArraySet(strSQL, arrTemp) = True Then
                 If arrTemp.IsEmptySet = False Then
                     strTemp = "Total gross wt " & arrTemp.DefField("TotalGrossWeight").Value & " kg"
                 End If

@@ -19,7 +19,7 @@ Partial Public Class TemplateBarCodes
     End Sub
 
     Private Sub Section5_Section6_Format(sender As Object, e As EventArgs) Handles Section5_Section6.Format
-        txtMaterial.Text = CommonSystem.Utility.CC(txtMaterial.Text) & " " & CommonSystem.Utility.CC(txtTechnicalName2.Text)
-        txtPackageQty.Text = CommonSystem.Utility.NC(txtOuterQty.Value) & " X " & CommonSystem.Utility.NC(txtTotalVolume.Value) & " " & CommonSystem.Utility.CC(txtRegUnits.Value)
+        txtMaterial.Text = Utility.CC(txtMaterial.Text) & " " & Utility.CC(txtTechnicalName2.Text)
+        txtPackageQty.Text = Utility.NC(txtOuterQty.Value) & " X " & Utility.NC(txtTotalVolume.Value) & " " & Utility.CC(txtRegUnits.Value)
     End Sub
 End Class

@@ -30,7 +30,7 @@ Partial Public Class ThreeDBox
 
         ' Either query coming back empty exits before any visibility is set, so this section's
         ' controls keep whatever state the previous group left them in.
-        If (Not objCommonDB.OpenArraySet(strSQL, arsPrintPaperWork) Or arsPrintPaperWork.IsEmptySet) Then
+        If (Not Sys.objCommonDB.OpenArraySet(strSQL, arsPrintPaperWork) Or arsPrintPaperWork.IsEmptySet) Then
             Exit Sub
         End If
 
@@ -38,7 +38,7 @@ Partial Public Class ThreeDBox
 
         strSQL = "SELECT ShipChemical.HazardousWaste, LithiumCells, " & "LithiumBatteries, LithiumContentCell, LithiumContentBattery" & " FROM ShipChemical WHERE ShipChemical.ChemicalID = " & NC(arsPrintPaperWork.DefField("ChemicalID").Value)
 
-        If (Not objCommonDB.OpenArraySet(strSQL, arsShipChemical) Or arsShipChemical.IsEmptySet) Then
+        If (Not Sys.objCommonDB.OpenArraySet(strSQL, arsShipChemical) Or arsShipChemical.IsEmptySet) Then
             Exit Sub
         End If
 

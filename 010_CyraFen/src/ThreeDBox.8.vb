@@ -43,7 +43,7 @@ Partial Public Class ThreeDBox
 
         ' VB's And evaluates both sides, so Sys must be assigned before the report runs, even when
         ' the reg type is not 2.
-        lblAddressPlacement.Visible = CommonSystem.Utility.NC(txtRegType7.Value) = 2 And Sys.objSecurity.Flags = "FEDEX"
+        lblAddressPlacement.Visible = Utility.NC(txtRegType7.Value) = 2 And Sys.objSecurity.Flags = "FEDEX"
 
         ' These UN numbers are lithium batteries, which never show burst strength. This check must
         ' stay after the Select so that it overrides the Box branch.

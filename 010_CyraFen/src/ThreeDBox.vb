@@ -208,17 +208,7 @@ Partial Public Class ThreeDBox
     ''' </summary>
     Public blnUseLTDQty As Boolean
     ''' <summary>
-    ''' Members take the implicit values SingleLabel = 0 and OverPackLabel = 1. Inserting or
-    ''' reordering members changes any value stored or compared as a number. It also changes which
-    ''' member an unassigned field holds.
-    ''' </summary>
-    Enum ReportTypeType
-        SingleLabel
-        OverPackLabel
-    End Enum
-    ''' <summary>
-    ''' Starts as SingleLabel, the zero member, until a caller assigns it. A caller that never sets
-    ''' it gets SingleLabel in effect rather than an error.
+    ''' Starts as Box, the zero member of ReportTypeType, until a caller assigns it.
     ''' </summary>
     Public ReportType As ReportTypeType
 End Class

@@ -6,6 +6,9 @@ Imports CommonSystem
 ''' </summary>
 Public Class UPSCrossLaserForm
     Public Sys As clsSystem
+    Public Sub New()
+        InitializeComponent()
+    End Sub
     Public ShipmentID As Long
 
 

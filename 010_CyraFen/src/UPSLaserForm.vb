@@ -7,6 +7,9 @@ Public Class UPSLaserForm
         Canada = 1
     End Enum
     Public Sys As CommonSystem.clsSystem
+    Public Sub New()
+        InitializeComponent()
+    End Sub
     Public ShipmentID As Long
     Private m_objDataSet As DataSet
     Private m_lngRow As Long

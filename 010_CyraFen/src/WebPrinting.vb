@@ -474,9 +474,9 @@ Module WebPrinting
         If Len(Trim(Sys.objSecurity.Department)) > 0 Then
             v_strSQL = "SELECT TopMargin, BottomMargin, LeftMargin, RightMargin, PrinterName, Copies, PaperTray " & _
                         "FROM Reports" & _
-                        " WHERE CompanyID = '" & CommonSystem.Utility.ApConv(Sys.objSecurity.CompanyID) & "' AND" & _
-                        " ReportName = '" & CommonSystem.Utility.ApConv(UCase(v_strReportName)) & "' AND" & _
-                        " Department = '" & CommonSystem.Utility.ApConv(Sys.objSecurity.Department) & "'"
+                        " WHERE CompanyID = '" & Utility.ApConv(Sys.objSecurity.CompanyID) & "' AND" & _
+                        " ReportName = '" & Utility.ApConv(UCase(v_strReportName)) & "' AND" & _
+                        " Department = '" & Utility.ApConv(Sys.objSecurity.Department) & "'"
 
 
             If Sys.objCommonDB.OpenArraySet(v_strSQL, v_rstReportInfo) Then
@@ -496,10 +496,10 @@ Module WebPrinting
                         ' height stays the same. For example, a top of 0.25 raised to 0.5 takes a
                         ' bottom of 0.25 down to 0. The result is never below 0, and a smaller top
                         ' margin grows the bottom by the same amount.
-                        r_CRReport.PageSettings.Margins.Bottom = CommonSystem.Utility.Max(r_CRReport.PageSettings.Margins.Bottom - (r_CRReport.PageSettings.Margins.Top - v_dblCurTopMargin), 0)
+                        r_CRReport.PageSettings.Margins.Bottom = Utility.Max(r_CRReport.PageSettings.Margins.Bottom - (r_CRReport.PageSettings.Margins.Top - v_dblCurTopMargin), 0)
                         ' The right margin gives up whatever the left margin gained, so the
                         ' printable width stays the same. The result is never below 0.
-                        r_CRReport.PageSettings.Margins.Right = CommonSystem.Utility.Max(r_CRReport.PageSettings.Margins.Right - (r_CRReport.PageSettings.Margins.Left - v_dblCurLeftMargin), 0)
+                        r_CRReport.PageSettings.Margins.Right = Utility.Max(r_CRReport.PageSettings.Margins.Right - (r_CRReport.PageSettings.Margins.Left - v_dblCurLeftMargin), 0)
 
                         ' A blank PrinterName in Reports leaves the printer already set on the
                         ' report.
@@ -507,7 +507,7 @@ Module WebPrinting
                             r_CRReport.Document.Printer.PrinterName = v_rstReportInfo.DefField("PrinterName").Value()
                         End If
 
-                        m_lngCopies = CommonSystem.Utility.Max(m_lngCopies, v_rstReportInfo.DefField("Copies").Value())
+                        m_lngCopies = Utility.Max(m_lngCopies, v_rstReportInfo.DefField("Copies").Value())
 
                         ' A tray of 0 or less keeps the report's own paper source.
                         If v_rstReportInfo.DefField("PaperTray").Value() > 0 Then
@@ -526,8 +526,8 @@ Module WebPrinting
         ' fails.
         v_strSQL = "SELECT TopMargin, BottomMargin, LeftMargin, RightMargin, PrinterName, Copies, PaperTray " & _
                     "FROM Reports" & _
-                    " WHERE CompanyID = '" & CommonSystem.Utility.ApConv(Sys.objSecurity.CompanyID) & "' AND" & _
-                    " ReportName = '" & CommonSystem.Utility.ApConv(UCase(v_strReportName)) & "' AND" & _
+                    " WHERE CompanyID = '" & Utility.ApConv(Sys.objSecurity.CompanyID) & "' AND" & _
+                    " ReportName = '" & Utility.ApConv(UCase(v_strReportName)) & "' AND" & _
                     " (Department = 'XXXXXX' OR Department = '0' OR Department = '')"
 
         If Sys.objCommonDB.OpenArraySet(v_strSQL, v_rstReportInfo) Then
@@ -541,14 +541,14 @@ Module WebPrinting
 
                     r_CRReport.PageSettings.Margins.Top = v_dblTopMargin
                     r_CRReport.PageSettings.Margins.Left = v_dblLeftMargin
-                    r_CRReport.PageSettings.Margins.Bottom = CommonSystem.Utility.Max(r_CRReport.PageSettings.Margins.Bottom - (r_CRReport.PageSettings.Margins.Top - v_dblCurTopMargin), 0)
-                    r_CRReport.PageSettings.Margins.Right = CommonSystem.Utility.Max(r_CRReport.PageSettings.Margins.Right - (r_CRReport.PageSettings.Margins.Left - v_dblCurLeftMargin), 0)
+                    r_CRReport.PageSettings.Margins.Bottom = Utility.Max(r_CRReport.PageSettings.Margins.Bottom - (r_CRReport.PageSettings.Margins.Top - v_dblCurTopMargin), 0)
+                    r_CRReport.PageSettings.Margins.Right = Utility.Max(r_CRReport.PageSettings.Margins.Right - (r_CRReport.PageSettings.Margins.Left - v_dblCurLeftMargin), 0)
 
                     If Len(Trim(v_rstReportInfo.DefField("PrinterName").Value())) > 0 Then
                         r_CRReport.Document.Printer.PrinterName = v_rstReportInfo.DefField("PrinterName").Value()
                     End If
 
-                    m_lngCopies = CommonSystem.Utility.Max(m_lngCopies, v_rstReportInfo.DefField("Copies").Value())
+                    m_lngCopies = Utility.Max(m_lngCopies, v_rstReportInfo.DefField("Copies").Value())
 
                     If v_rstReportInfo.DefField("PaperTray").Value() > 0 Then
                         r_CRReport.PageSettings.PaperSource = v_rstReportInfo.DefField("PaperTray").Value()

@@ -7,6 +7,8 @@ Partial Public Module CommonQuery
         Main_Screen = 1
         Grids_On_Main = 2
         Grids_On_Grids_On_Main = 3
+        Basic = Main_Screen
+        Reference = All
     End Enum
 
     ''' <summary>
@@ -53,7 +55,7 @@ Partial Public Module CommonQuery
                 ' AND " afterwards, so callers must trim it or append another condition.
                 r_strWhere = r_strWhere & UCase(r_strChildTable) & "." & UCase(v_strChildField) & "(+) = " & v_strParentTable & "." & v_strParentField & " AND "
 
-            Case 0, 2
+            Case 0, 2, 3
 
                 ' This compares against the whole FROM text, so it exits only while FROM is still
                 ' exactly the child table's name.
@@ -222,7 +224,7 @@ Partial Public Module CommonQuery
                             ' "000.00".
                             strFmt = strADDFmtIntDigits & strADDFmtDecDigits
                             If Len(strFmt) > 0 Then
-                                strValue = Format(strValue, strFmt)
+                                strValue = Format(NC(strValue), strFmt)
                             End If
                             If colSelect.Item(intCounter + 1).NumChars > 0 Then
                                 ' Numbers are right-aligned. Right drops leading characters on

@@ -1,4 +1,4 @@
-Module CommonQuery2
+Public Module CommonQuery2
 
     ''' <summary>
     ''' Marks the first definition row named INCLUDEINLOOKUPLIST with "Y" in slot 7 (left empty by
@@ -70,7 +70,7 @@ Module CommonQuery2
     End Sub
 
     '/////////////////////////////////////////////////////////////////////////////////////////////////////////////////////////
-    Public Sub SetupLookup(ByVal objRefCommonDB As CommonDBLayer.clsCommonDBLayer, ByRef objSWCommonDB As CommonDBLayer.clsCommonDBLayer, ByVal v_intDBType As Integer, ByRef r_objLookup As IxvaRio.ctlLookup, ByVal v_lngTableNumber As Long, ByVal v_lngCol_ID As Long, ByVal v_strCType As String, ByVal v_lngMaxRows As Long, ByVal v_strWildChar As String, ByVal v_strFlags As String, Optional ByRef r_blnAddOnFly As Boolean = False, Optional ByRef r_lngComboTableNumber As Long = 0)
+    Public Sub SetupLookup(ByVal objRefCommonDB As CommonDBLayer.clsCommonDBLayer, ByRef objSWCommonDB As CommonDBLayer.clsCommonDBLayer, ByVal v_intDBType As Integer, ByRef r_objLookup As IxvaRio.ctlLookup, ByVal v_lngTableNumber As Long, ByVal v_lngCol_ID As Long, ByVal v_strCType As String, ByVal v_lngMaxRows As Long, ByVal v_strWildChar As String, ByVal v_strFlags As String, Optional ByRef r_blnAddOnFly As Boolean = False, Optional ByRef r_lngComboTableNumber As Long = 0, Optional ByVal v_strDefWhereClause As String = "")
         '//////////////////////////////////////////////////////////////////////////////////////////////////////////////////////
         'Purpose   : This procedure set up lookup box.
         '//////////////////////////////////////////////////////////////////////////////////////////////////////////////////////
@@ -247,6 +247,9 @@ Module CommonQuery2
             r_objLookup.DefaultOrderBy = "RefUDFCombo.SortOrder"
 
         End If
+
+        ' The caller's own clause (the search row's) narrows the list further.
+        If Len(Trim(v_strDefWhereClause)) > 0 Then strWhereClause = IIf(Len(Trim(strWhereClause)) > 0, strWhereClause & " AND ", "") & v_strDefWhereClause
 
         ' Must precede the SetLookups call below, which may overwrite this clause.
         r_objLookup.DefWhereClause = strWhereClause

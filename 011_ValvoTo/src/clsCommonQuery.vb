@@ -25,8 +25,8 @@ Public Class clsCommonQuery
             v_strQueryIDString = v_strQueryIDString & " AND QueryID = '" & Utility.ApConv(v_strQueryID) & "'"
         End If
 
-        ' An early exit here leaves the result as the "" set above.
-        If objCommonDB.OpenArraySet(v_strQueryIDString, arrQuery) = False Then Exit Function
+        ' An early exit here (no such query) leaves the result as the "" set above.
+        If objCommonDB.OpenArraySet(v_strQueryIDString, arrQuery) = False OrElse arrQuery.IsEmptySet Then Exit Function
 
         ' The RowID found here is the key that both restore calls use to load the saved query's
         ' select and where rows.

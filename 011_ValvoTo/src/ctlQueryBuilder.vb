@@ -124,7 +124,7 @@ Public Class ctlQueryBuilder
             objSelect.FieldID = treeFields.SelectedNode.Tag
             objSelect.Title = CC(objField.FieldDesc)
             objSelect.FieldName = treeFields.SelectedNode.Text
-            objSelect.FieldType = treeFields.SelectedNode.Tag
+            objSelect.FieldType = CC(objField.FieldType)
             ' FieldOrder is the 0-based index of the row just added.
             objSelect.FieldOrder = flxSelect.Rows.Count - 1
             colSelect.Add(objSelect)
@@ -440,8 +440,10 @@ Public Class ctlQueryBuilder
             fraStatus.Visible = True
             System.Windows.Forms.Application.DoEvents()
 
+            ' A local copy, as in BuildSearchSQL, so the built filter does not stay in WhereClause for the next run.
+            Dim strWhereClause As String = WhereClause
             strSQL = CommonQuery.BuildSQLString(intDBType, objRefCommonDB, TableNumber, colSelect, colWhere, objQBFields, strErrorLog,,
-                WhereClause, CrystalReportsFormatted, , UseWhereForJoins)
+                strWhereClause, CrystalReportsFormatted, , UseWhereForJoins)
 
             ' If this first query fails, the routine ends without a message. ExitRunQuery still
             ' hides the status panel and re-enables the control.
@@ -1502,6 +1504,16 @@ ExitRunQuery:
     ''' the title "Query Builder", QueryID(12) = "Sales" shows "Query Builder (Sales)", and a row ID
     ''' of 0 shows the bare title.
     ''' </summary>
+    ''' <summary>
+    ''' Names the query just opened (its QBProperties row is loaded); a named search then runs again at once.
+    ''' </summary>
+    Public WriteOnly Property QueryName() As String
+        Set(value As String)
+            QueryID(NC(m_arsQBProperties("RowID").Value)) = value
+            If SearchOnly Then BuildSearchSQL()
+        End Set
+    End Property
+
     Default Public Property QueryID(ByVal v_lngQueryRowID As Long) As String
         Get
             Return m_strQueryID

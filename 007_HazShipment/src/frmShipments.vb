@@ -101,7 +101,7 @@ Public Class frmShipments
 
     Private Sub Form_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        Me.ctlHaz_Shipment1.mdiParentForm = ProjectMain.g_mdiMain
+        Me.ctlHaz_Shipment1.mdiParentForm = Me.MdiParent
         Me.WindowState = FormWindowState.Maximized
 
     End Sub

@@ -2,7 +2,8 @@ Imports CommonSystem
 Imports GrapeCity.ActiveReports
 Imports GrapeCity.ActiveReports.Export.Pdf.Section
 
-Public Class clsWebPrinting
+Public Class frmReports
+	Inherits Form
 	Public Sys As clsSystem
 	Private M_strNameLocation As String
 	Public M_strReportName As String
@@ -20,6 +21,14 @@ Public Class clsWebPrinting
 	Public AskForCopies As Boolean
 	Public PrinterName As String
 	Private m_lngCopies As Long = 1
+	Public Property Copies As Long
+		Get
+			Return m_lngCopies
+		End Get
+		Set(value As Long)
+			m_lngCopies = value
+		End Set
+	End Property
 	Public Silent As Boolean
 	Public ReportPrinted As Boolean
 
@@ -72,5 +81,21 @@ Public Class clsWebPrinting
 
 		Return Report64str
 	End Function
+
+	' ShowDialog previews the report; its Print button prints it and closes the form.
+	Private Sub frmReports_Load(sender As Object, e As EventArgs) Handles Me.Load
+		Dim objViewer As New GrapeCity.ActiveReports.Viewer.Win.Viewer With {.Dock = DockStyle.Fill}
+		Dim cmdPrint As New Button With {.Text = "&Print", .Dock = DockStyle.Bottom}
+		Text = M_strReportTitle
+		LoadReport()
+		If m_objReport IsNot Nothing Then objViewer.Document = m_objReport.Document
+		AddHandler cmdPrint.Click, Sub()
+									 PrintReport()
+									 Close()
+								 End Sub
+		cmdPrint.Enabled = m_objReport IsNot Nothing
+		Controls.Add(objViewer)
+		Controls.Add(cmdPrint)
+	End Sub
 
 End Class

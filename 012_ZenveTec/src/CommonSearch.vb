@@ -3,7 +3,7 @@ Imports CommonDBLayer
 Imports ValvoTo.CommonFn
 Imports ValvoTo.CommonEN
 
-Partial Public Module CommonRef
+Public Module CommonSearch
 
     Public Function GetWhereFromQuickSearch(intDBType As Integer, ByRef arrSearch As Object, v_blnSearchByOR As Boolean, Optional v_strWildChar As String = "%") As String
 
@@ -110,5 +110,126 @@ Partial Public Module CommonRef
         End If
 
     End Function
+
+    Private Const pRESIZEFIELD = 65
+
+    Public Function SQLFieldType(ByVal varText As Object, ByVal strFieldType As String, ByVal strFieldEncrypt As String, _
+    ByVal strFieldInclTime As String, ByVal intDBType As Integer, Optional ByVal bolNoPharen As Object = Nothing,
+    Optional ByVal v_strCheckBoxType As String = "N",
+    Optional ByVal v_strMask As String = "") As String
+        Dim strTmp As String = ""
+        Dim bolCheckEnc As Boolean
+
+        bolNoPharen = IIf(Not IsNothing(bolNoPharen), bolNoPharen, False)
+        varText = CheckEncrypt(strFieldEncrypt, RTrim(varText), bolCheckEnc)
+
+        Select Case strFieldType
+            Case "C", "M"
+                If bolNoPharen Then
+                    'Masked fields dont add pharentheses
+                    If Len(Trim(v_strMask)) > 0 Then
+                        strTmp = ApConv(SU(varText))
+                    Else
+                        strTmp = ApConv(varText)
+                    End If
+                Else
+                    'Masked fields dont add pharentheses
+                    If Len(Trim(v_strMask)) > 0 Then
+                        strTmp = "'" & ApConv(SU(varText)) & "'"
+                    Else
+                        strTmp = "'" & ApConv(varText) & "'"
+                    End If
+                End If
+
+            Case "D"
+                If Not bolCheckEnc Then
+                    If strFieldInclTime = "Y" Then
+                        strTmp = SQLDate(intDBType, CDate(varText), varText)
+                    Else
+                        strTmp = SQLDate(intDBType, CDate(varText))
+                    End If
+                Else
+                    strTmp = "'" & varText & "'"
+                End If
+
+            Case "N", "S", "A"
+                If Not bolCheckEnc Or bolNoPharen Then
+                    strTmp = NCSQL(varText)
+                Else
+                    strTmp = "'" & NCSQL(varText) & "'"
+                End If
+
+            Case "B" '1 byte is saved which is ok in SQL Server
+                If VarType(varText) = vbString And Asc(varText) >= pRESIZEFIELD Then
+                    If varText = "True" Or varText = "False" Then
+                        varText = CBool(varText)
+                    Else
+                        varText = IIf(varText = "Y", 1, 0)
+                    End If
+                End If
+
+                If bolNoPharen Then
+                    strTmp = IIf(varText = 0, "N", "Y")
+                Else
+                    If v_strCheckBoxType = "Y" Then
+                        If intDBType = 0 Then
+                            strTmp = IIf(varText = 0, varText, "-1")
+                        Else
+                            strTmp = IIf(varText = 0, 0, 1)
+                        End If
+                    Else
+                        strTmp = "'" & IIf(varText = 0, "N", "Y") & "'"
+                    End If
+                End If
+        End Select
+
+        SQLFieldType = strTmp
+
+    End Function
+
+	Function CheckEncrypt(strEncrypted As String, varValue As Object, Optional bolEncrypted As Boolean = False) As Object
+		' Only an exact "Y" encrypts. Any other value, including "y" or empty, is returned
+		' unchanged.
+		If strEncrypted = "Y" Then
+			CheckEncrypt = xx_crypt(CStr(varValue))
+			bolEncrypted = True
+		Else
+			CheckEncrypt = varValue
+			bolEncrypted = False
+		End If
+	End Function
+
+Public Function SU(ByVal strString As String) As String
+
+'e.g. __hello_world_ -> hello_world
+
+    Dim i As Long, t As String
+
+    ' Trailing spaces are removed first so they cannot hide trailing underscores, e.g. "__ab_ "
+    ' gives "ab".
+    strString = RTrim(strString)
+
+    'pick up the index of the first non-underscore
+    For i = 1 To Len(strString)
+        t = Mid(strString, i, 1)
+        ' If every character is an underscore, i ends at Len + 1 and the result is "".
+        If t <> "_" Then Exit For
+    Next
+
+    'trim leading underscores
+    strString = Right(strString, Len(strString) - (i - 1))
+
+    'pick up the index of the last non-underscore
+    For i = Len(strString) To 1 Step -1
+        t = Mid(strString, i, 1)
+        If t <> "_" Then Exit For
+    Next
+
+    'trim trailing underscores
+    strString = Left(strString, Len(strString) - (Len(strString) - i))
+
+    SU = strString
+
+End Function
 
 End Module

@@ -362,4 +362,127 @@ Partial Public Class clsValidShip
         End If
     End Function
 
+    ''' <summary>
+    ''' The material's carrier, kit, powder and detonator rules: the first that fails sets
+    ''' r_strError.
+    ''' </summary>
+    Public Function ValidChemical2(ByRef r_strError As String) As Boolean
+        ValidChemical2 = CheckCarrierRestrictions(r_strError) AndAlso ValidKits(r_strError)
+        If ValidChemical2 And Not ValidPowder() Then
+            r_strError = HazShipperCommon.GetErrorDesc(Sys, GE_OVER_POWDER_LOAD, "") & Chemical.ChemicalTag & vbCr
+            ValidChemical2 = False
+        ElseIf ValidChemical2 And Not ValidUS1() Then
+            r_strError = HazShipperCommon.GetErrorDesc(Sys, GE_OVER_DETONATORS, "") & Chemical.ChemicalTag & vbCr
+            ValidChemical2 = False
+        End If
+    End Function
+
+    ''' <summary>A lithium battery needs its cell or battery count and content; damaged ones may not fly.</summary>
+    Public Function ValidLithiumBatteries(ByRef r_strError As String) As Boolean
+        ValidLithiumBatteries = True
+        If Not Chemical.IsLithiumBattery Then Exit Function
+        If Chemical.LithiumCells <= 0 And Chemical.LithiumBatteries <= 0 Then
+            r_strError = HazShipperCommon.GetErrorDesc(Sys, GE_NO_LITHIUM_COUNT, "") & Chemical.ChemicalTag & vbCr
+            ValidLithiumBatteries = False
+        ElseIf Chemical.LithiumContentCell <= 0 And Chemical.LithiumContentBattery <= 0 And Not Chemical.LithiumWaste Then
+            r_strError = HazShipperCommon.GetErrorDesc(Sys, GE_NO_LITHIUM_CONTENT, "") & Chemical.ChemicalTag & vbCr
+            ValidLithiumBatteries = False
+        ElseIf Chemical.LithiumDamaged And (Shipment.ModeNum = 2 Or Shipment.ModeNum = 3 Or Shipment.ModeNum = 7) Then
+            r_strError = HazShipperCommon.GetErrorDesc(Sys, GE_LITHIUM_DAMAGED_AIR, "") & Chemical.ChemicalTag & vbCr
+            ValidLithiumBatteries = False
+        End If
+    End Function
+
+    ''' <summary>The package must be filled in and hold no more than its inner limits.</summary>
+    Public Function ValidPackage(ByRef r_strError As String) As Boolean
+        ValidPackage = PackageFilled(r_strError)
+        If ValidPackage Then ValidPackage = CheckInnerWeight(r_strError)
+    End Function
+
+    ''' <summary>
+    ''' True when the staged import line names a template of its regulation type; r_lngTemplateID
+    ''' is then that template's ShipmentID, else 0.
+    ''' </summary>
+    Public Function IsImportTemplate(ByVal v_lngLineNumber As Long, ByRef r_lngTemplateID As Long) As Boolean
+        Dim rs As CommonDBLayer.Arrayset = Nothing
+
+        r_lngTemplateID = 0
+        If Sys.objCommonDB.OpenArraySet(SQLParams("SELECT Shipments.ShipmentID FROM HazShipper_Import INNER JOIN Shipments ON Shipments.TemplateName = HazShipper_Import.TemplateName " &
+                                                  "AND Shipments.RegType = HazShipper_Import.RegType WHERE HazShipper_Import.LineNumber = ? AND Shipments.Template <> 0 " &
+                                                  "AND Shipments.CompanyID = ? AND HazShipper_Import.TemplateName <> ''", v_lngLineNumber, Sys.objSecurity.CompanyID), rs) AndAlso Not rs.IsEmptySet Then
+            r_lngTemplateID = rs.DefField("ShipmentID").Value(-1)
+        End If
+        Return r_lngTemplateID > 0
+    End Function
+
+    ''' <summary>
+    ''' Fills the shipment, package and material from the staged import line, which becomes the
+    ''' shipment's ImportNum. Values the line leaves blank keep what the objects hold (a template's).
+    ''' </summary>
+    Public Sub SetImportNum(ByVal v_lngLineNumber As Long, ByVal v_blnExternal As Boolean)
+        Dim rs As CommonDBLayer.Arrayset = Nothing
+
+        If Not Sys.objCommonDB.OpenArraySet(SQLParams("SELECT * FROM HazShipper_Import WHERE LineNumber = ?", v_lngLineNumber), rs) OrElse rs.IsEmptySet Then Exit Sub
+        With Shipment
+            .Importing = True
+            .ImportNum = v_lngLineNumber
+            If NC(rs("RegType").Value(-1)) > 0 Then .RegType = NC(rs("RegType").Value(-1))
+            If NC(rs("ModeID").Value(-1)) > 0 Then .ModeID = NC(rs("ModeID").Value(-1))
+            If Len(CC(rs("CustomerID").Value(-1))) > 0 Then .CustomerID = CC(rs("CustomerID").Value(-1))
+            If Len(CC(rs("UserField").Value(-1))) > 0 Then .UserField = CC(rs("UserField").Value(-1))
+            If Len(CC(rs("AirWayBill").Value(-1))) > 0 Then .WayBill = CC(rs("AirWayBill").Value(-1))
+            If Len(CC(rs("AirportArr").Value(-1))) > 0 Then .AirportArr = CC(rs("AirportArr").Value(-1))
+            If Len(CC(rs("ReferenceNum").Value(-1))) > 0 Then .ReferenceNum = CC(rs("ReferenceNum").Value(-1))
+            If Len(CC(rs("Handling").Value(-1))) > 0 Then .Handling = CC(rs("Handling").Value(-1))
+            If Len(CC(rs("LoadNum").Value(-1))) > 0 Then .LoadNum = CC(rs("LoadNum").Value(-1))
+            If Len(CC(rs("Auth").Value(-1))) > 0 Then .Auth = CC(rs("Auth").Value(-1))
+            .PrinterName = CC(rs("PrinterName").Value(-1))
+            .LoadShipment()
+        End With
+        With Package
+            If NC(rs("OuterQty").Value(-1)) > 0 Then .OuterQty = NC(rs("OuterQty").Value(-1))
+            If NC(rs("OuterPackID").Value(-1)) > 0 Then .OuterPackID = NC(rs("OuterPackID").Value(-1))
+            If NC(rs("Weight").Value(-1)) > 0 Then .Weight = NC(rs("Weight").Value(-1))
+            If Len(CC(rs("WeightType").Value(-1))) > 0 Then .WeightType = CC(rs("WeightType").Value(-1))
+            If NC(rs("OverPackedID").Value(-1)) > 0 Then .OverPacked = True : .OverPackedID = NC(rs("OverPackedID").Value(-1))
+            .Excepted = .Excepted Or NC(rs("Excepted").Value(-1)) <> 0
+            .Ship17313 = .Ship17313 Or NC(rs("Ship17313").Value(-1)) <> 0
+        End With
+        With Chemical
+            If NC(rs("HazmatID").Value(-1)) > 0 Then .HazmatID = NC(rs("HazmatID").Value(-1))
+            If NC(rs("ShipExc").Value(-1)) + NC(rs("ShipNonBulk").Value(-1)) + NC(rs("ShipBulk").Value(-1)) <> 0 Then
+                .ShipExc = NC(rs("ShipExc").Value(-1)) <> 0
+                .ShipNonBulk = NC(rs("ShipNonBulk").Value(-1)) <> 0
+                .ShipBulk = NC(rs("ShipBulk").Value(-1)) <> 0
+            End If
+            If NC(rs("InnerQty").Value(-1)) > 0 Then .InnerQty = NC(rs("InnerQty").Value(-1))
+            If NC(rs("Qty").Value(-1)) > 0 Then .Qty = NC(rs("Qty").Value(-1))
+            If Len(CC(rs("InnerPackID").Value(-1))) > 0 Then .InnerPackID = CC(rs("InnerPackID").Value(-1))
+            If Len(CC(rs("UnitsAbbr").Value(-1))) > 0 Then .UnitsAbbr = CC(rs("UnitsAbbr").Value(-1))
+            If Len(CC(rs("TechnicalName").Value(-1))) > 0 Then .ProperName = CC(rs("TechnicalName").Value(-1))
+            If NC(rs("ChemicalWeight").Value(-1)) > 0 Then .Weight = NC(rs("ChemicalWeight").Value(-1))
+            If Len(CC(rs("ExplosiveID").Value(-1))) > 0 Then .ExplosiveID = CC(rs("ExplosiveID").Value(-1))
+            If NC(rs("FlashPoint").Value(-1)) <> 0 Then .FlashPoint = NC(rs("FlashPoint").Value(-1))
+            If Len(CC(rs("PkGroup").Value(-1))) > 0 Then .PKGroup = CC(rs("PkGroup").Value(-1))
+            If Len(CC(rs("IMOInstruction").Value(-1))) > 0 Then .IMOInstruction = CC(rs("IMOInstruction").Value(-1))
+            If Len(CC(rs("Concentration").Value(-1))) > 0 Then .Concentration = CC(rs("Concentration").Value(-1))
+            .AddSolution = .AddSolution Or NC(rs("AddSolution").Value(-1)) <> 0
+            .AddMixture = .AddMixture Or NC(rs("AddMixture").Value(-1)) <> 0
+            .ShipMarine = .ShipMarine Or NC(rs("ShipMarine").Value(-1)) <> 0
+            If .IsLithiumBattery Then
+                .LithiumType = NC(rs("LithiumType").Value(-1)) : .LithiumPosition = NC(rs("LithiumPosition").Value(-1))
+                .LithiumCells = NC(rs("LithiumCells").Value(-1)) : .LithiumBatteries = NC(rs("LithiumBatteries").Value(-1))
+                .LithiumPrototype = NC(rs("LithiumPrototype").Value(-1)) <> 0 : .LithiumDamaged = NC(rs("LithiumDamaged").Value(-1)) <> 0
+                .LithiumContentCell = NC(rs("LithiumContentCell").Value(-1)) : .LithiumContentBattery = NC(rs("LithiumContentBattery").Value(-1))
+                .LithiumWaste = NC(rs("LithiumWaste").Value(-1)) <> 0
+            End If
+            If NC(rs("NetWeight").Value(-1)) > 0 Then .NetWeight = NC(rs("NetWeight").Value(-1)) : .NetWeightType = CC(rs("NetWeightType").Value(-1))
+            If Len(CC(rs("ActivatorType").Value(-1))) > 0 Then
+                .ActivatorType = CC(rs("ActivatorType").Value(-1)) : .ActivatorWeight = NC(rs("ActivatorWeight").Value(-1))
+                .BaseWeight = NC(rs("BaseWeight").Value(-1)) : .OrganicType = NC(rs("OrganicType").Value(-1))
+            End If
+            If NC(rs("TotalHazmat").Value(-1)) > 0 Then .TotalHazmat = NC(rs("TotalHazmat").Value(-1))
+        End With
+    End Sub
+
 End Class

@@ -1,0 +1,407 @@
+-- Regulatory reference data (DSN HAZMAT): each table and column that the code's SQL reads or writes.
+
+CREATE TABLE ADRRegs (
+  ADRRegsID INT NULL,
+  UNID INT NULL
+);
+
+CREATE TABLE ADRRegsDetail (
+  ADRRegsDetailID INT NULL,
+  ADRRegsID INT NULL
+);
+
+CREATE TABLE CFRRegs (
+  CFRRegsID INT NULL,
+  FiberLimit VARCHAR(255) NULL,
+  GlassAmpLimit VARCHAR(255) NULL,
+  GlassLimit VARCHAR(255) NULL,
+  MetalLimit VARCHAR(255) NULL,
+  NoInnerLimit VARCHAR(255) NULL,
+  PaperLimit VARCHAR(255) NULL,
+  PlasticsLimit VARCHAR(255) NULL,
+  RubberLimit VARCHAR(255) NULL,
+  TextileLimit VARCHAR(255) NULL,
+  UNID INT NULL,
+  WoodLimit VARCHAR(255) NULL
+);
+
+CREATE TABLE CFRRegsDetail (
+  CFRRegsDetailID INT NULL,
+  CFRRegsID INT NULL,
+  FiberLimit VARCHAR(255) NULL,
+  GlassAmpLimit VARCHAR(255) NULL,
+  GlassLimit VARCHAR(255) NULL,
+  MetalLimit VARCHAR(255) NULL,
+  NoInnerLimit VARCHAR(255) NULL,
+  NoOuterLimit VARCHAR(255) NULL,
+  OverRideInnerLimit VARCHAR(255) NULL,
+  PaperLimit VARCHAR(255) NULL,
+  PGI VARCHAR(255) NULL,
+  PGII VARCHAR(255) NULL,
+  PGIII VARCHAR(255) NULL,
+  PGIIIOuterLimits VARCHAR(255) NULL,
+  PGIIOuterLimits VARCHAR(255) NULL,
+  PGIOuterLimits VARCHAR(255) NULL,
+  PlasticsLimit VARCHAR(255) NULL,
+  RubberLimit VARCHAR(255) NULL,
+  TextileLimit VARCHAR(255) NULL,
+  WoodLimit VARCHAR(255) NULL
+);
+
+CREATE TABLE Compatible (
+  Air VARCHAR(255) NULL,
+  Class1 VARCHAR(255) NULL,
+  Class2 VARCHAR(255) NULL,
+  Ground VARCHAR(255) NULL,
+  Rail VARCHAR(255) NULL,
+  Vessel VARCHAR(255) NULL
+);
+
+CREATE TABLE CompatibleExplosives (
+  CompatibleCFR VARCHAR(255) NULL,
+  Group1 VARCHAR(255) NULL,
+  Group2 VARCHAR(255) NULL
+);
+
+CREATE TABLE Conversions (
+  Factor VARCHAR(255) NULL,
+  RegUnits VARCHAR(255) NULL,
+  UnitUnit VARCHAR(255) NULL
+);
+
+CREATE TABLE Countries (
+  CompanyID VARCHAR(255) NULL,
+  Country VARCHAR(255) NULL
+);
+
+CREATE TABLE Excepted (
+  EInner VARCHAR(255) NULL,
+  EOuter VARCHAR(255) NULL
+);
+
+CREATE TABLE Explosive (
+  PackMethod VARCHAR(255) NULL,
+  UNNum VARCHAR(255) NULL
+);
+
+CREATE TABLE Hazmat (
+  AirG INT NULL,
+  AirGlass TEXT NULL,
+  AirMetal TEXT NULL,
+  BulkShip TEXT NULL,
+  CargoG INT NULL,
+  CargoLimits TEXT NULL,
+  Class TEXT NULL,
+  ClassDOT TEXT NULL,
+  DefaultInner TEXT NULL,
+  DefaultMode TEXT NULL,
+  DefaultOuter TEXT NULL,
+  ERAPLimit TEXT NULL,
+  ERGNum INT NULL,
+  Exceptions TEXT NULL,
+  ExpirationDate DATETIME NULL,
+  Explosive INT NULL,
+  ExplosiveID INT NULL,
+  FedExException TEXT NULL,
+  Flags TEXT NULL,
+  Forbidden INT NULL,
+  ForbiddenPassShip INT NULL,
+  HazDataPath TEXT NULL,
+  HazmatID INT NULL,
+  InhaleHazard TEXT NULL,
+  InnerMax TEXT NULL,
+  InnerPackaging_RowID INT NULL,
+  InnerVolume TEXT NULL,
+  Label1 INT NULL,
+  Label2 INT NULL,
+  Label3 INT NULL,
+  Label4 INT NULL,
+  Labels TEXT NULL,
+  LTDLimit TEXT NULL,
+  LTDQTYRestrict DOUBLE NULL,
+  Marine INT NULL,
+  Material TEXT NULL,
+  MaterialFullName TEXT NULL,
+  MaxGrossWeight DOUBLE NULL,
+  MaxGrossWeightLTDQTY DOUBLE NULL,
+  ModeID INT NULL,
+  NoCanada TEXT NULL,
+  NoFedx INT NULL,
+  NonBulk TEXT NULL,
+  NOS TEXT NULL,
+  NoUPSExc INT NULL,
+  NoUPSExcAir INT NULL,
+  NoUPSInternational INT NULL,
+  ORM TEXT NULL,
+  OuterPackID INT NULL,
+  PassLimits TEXT NULL,
+  PKGroup TEXT NULL,
+  ProperName TEXT NULL,
+  RegType INT NULL,
+  RQID INT NULL,
+  ShippingUnits TEXT NULL,
+  ShowForDemo INT NULL,
+  Special TEXT NULL,
+  SpecialDefault INT NULL,
+  SpecialUsed TEXT NULL,
+  Subsidiary TEXT NULL,
+  Subsidiary2 TEXT NULL,
+  TruckLimit TEXT NULL,
+  UNNum TEXT NULL,
+  UPSAirLimit TEXT NULL,
+  UPSAirLimit2 TEXT NULL,
+  UPSAirTotal TEXT NULL,
+  UPSCargoLimits TEXT NULL,
+  UPSDotAir INT NULL,
+  UPSDotGround INT NULL,
+  UPSInnerMax TEXT NULL,
+  UPSLTDLimit TEXT NULL,
+  UPSNoAir INT NULL,
+  UPSNoAirLTDQTY DOUBLE NULL,
+  UPSNone TEXT NULL,
+  UPSOnly TEXT NULL,
+  UPSPackLimit TEXT NULL,
+  UPSTruckTotal TEXT NULL,
+  UPSType5 INT NULL,
+  UseGrossWeight DOUBLE NULL,
+  UseGrossWeightCargo DOUBLE NULL,
+  UseGrossWeightLTDQTY DOUBLE NULL,
+  UseGrossWeightUPSCargo DOUBLE NULL,
+  UseGrossWeightUPSLTDQTY DOUBLE NULL,
+  UseGrossWeightUPSPass DOUBLE NULL,
+  Volume TEXT NULL,
+  VolumeAir TEXT NULL,
+  Wet INT NULL
+);
+
+CREATE TABLE Hazmat_IMO_Packing (
+  HazmatID INT NULL,
+  Instruction TEXT NULL,
+  InstructionType TEXT NULL
+);
+
+CREATE TABLE Hazmat_TDG_Packing (
+  HazmatID INT NULL,
+  Instruction TEXT NULL,
+  InstructionType TEXT NULL
+);
+
+CREATE TABLE HazmatActivity (
+  RowID INT NOT NULL AUTO_INCREMENT PRIMARY KEY
+);
+
+CREATE TABLE HazmatMode (
+  RowID INT NOT NULL AUTO_INCREMENT PRIMARY KEY
+);
+
+CREATE TABLE IATARegs (
+  CodeID VARCHAR(255) NULL,
+  NoInner INT NULL,
+  NoSingle INT NULL,
+  OperatorVar VARCHAR(255) NULL,
+  OuterPackagings VARCHAR(255) NULL,
+  StateVar VARCHAR(255) NULL,
+  UNID VARCHAR(255) NULL
+);
+
+CREATE TABLE IMORegs (
+  FiberLimit VARCHAR(255) NULL,
+  GlassLimit VARCHAR(255) NULL,
+  IMORegsID INT NULL,
+  MetalLimit VARCHAR(255) NULL,
+  NoInnerLimit VARCHAR(255) NULL,
+  PaperLimit VARCHAR(255) NULL,
+  PlasticsLimit VARCHAR(255) NULL,
+  RubberLimit VARCHAR(255) NULL,
+  TextileLimit VARCHAR(255) NULL,
+  UNID INT NULL,
+  WoodLimit VARCHAR(255) NULL
+);
+
+CREATE TABLE IMORegsDetail (
+  FiberLimit VARCHAR(255) NULL,
+  GlassLimit VARCHAR(255) NULL,
+  IMORegsDetailID INT NULL,
+  IMORegsID INT NULL,
+  MetalLimit VARCHAR(255) NULL,
+  NoOuterLimit VARCHAR(255) NULL,
+  OverRideInnerLimit VARCHAR(255) NULL,
+  PaperLimit VARCHAR(255) NULL,
+  PGI VARCHAR(255) NULL,
+  PGII VARCHAR(255) NULL,
+  PGIII VARCHAR(255) NULL,
+  PGIIIOuterLimits VARCHAR(255) NULL,
+  PGIIOuterLimits VARCHAR(255) NULL,
+  PGIOuterLimits VARCHAR(255) NULL,
+  PlasticsLimit VARCHAR(255) NULL,
+  RubberLimit VARCHAR(255) NULL,
+  TextileLimit VARCHAR(255) NULL,
+  WoodLimit VARCHAR(255) NULL
+);
+
+CREATE TABLE Labels_Classes (
+  Class VARCHAR(255) NULL,
+  ClassID INT NULL,
+  Description TEXT NULL,
+  I VARCHAR(255) NULL,
+  II VARCHAR(255) NULL,
+  III VARCHAR(255) NULL,
+  LabelID INT NULL,
+  RegType INT NULL
+);
+
+CREATE TABLE LTDQTY (
+  ErrorMessage TEXT NULL,
+  Glass VARCHAR(255) NULL,
+  MaxGrossWeight DOUBLE NULL,
+  MaxNetWeight DOUBLE NULL,
+  Metal VARCHAR(255) NULL,
+  UnitsAbbr VARCHAR(255) NULL
+);
+
+CREATE TABLE Modes (
+  ModeId INT NULL,
+  ModeNum INT NULL,
+  NOEXCEPTEDQTY DOUBLE NULL,
+  NOHAZARDOUSWASTE INT NULL,
+  NOLTDQTY DOUBLE NULL,
+  NOLTDQTYALLOWID8000 DOUBLE NULL,
+  NORADIOACTIVE INT NULL,
+  NORADIOACTIVEALLOWEXCEPTED INT NULL,
+  Notes TEXT NULL,
+  RegType INT NULL
+);
+
+CREATE TABLE NewExplosive (
+  InnerRec VARCHAR(255) NULL,
+  Intermediate VARCHAR(255) NULL,
+  OuterRec VARCHAR(255) NULL,
+  Packing VARCHAR(255) NULL,
+  PackMethod VARCHAR(255) NULL
+);
+
+CREATE TABLE Operators (
+  CarrierVar VARCHAR(255) NULL,
+  Variations VARCHAR(255) NULL
+);
+
+CREATE TABLE Organic (
+  MassRequired VARCHAR(255) NULL,
+  Material VARCHAR(255) NULL,
+  Notes TEXT NULL,
+  OrganicID INT NULL,
+  OrganicMass VARCHAR(255) NULL,
+  PackMethod VARCHAR(255) NULL,
+  Percentage VARCHAR(255) NULL,
+  RegType INT NULL,
+  SubRisk VARCHAR(255) NULL,
+  SubType VARCHAR(255) NULL,
+  UNNum VARCHAR(255) NULL
+);
+
+CREATE TABLE OrganicPacking (
+  Description TEXT NULL,
+  InnerLimit VARCHAR(255) NULL,
+  InnerPackID INT NULL,
+  OrganicPackID INT NULL,
+  OuterLimit VARCHAR(255) NULL,
+  OuterPackID INT NULL,
+  PackageID INT NULL,
+  PackingType VARCHAR(255) NULL,
+  RegType INT NULL
+);
+
+CREATE TABLE RadioActive (
+  A1Value VARCHAR(255) NULL,
+  A2Value VARCHAR(255) NULL,
+  Element VARCHAR(255) NULL,
+  Nuclide VARCHAR(255) NULL,
+  RadioActiveID INT NULL,
+  RQLimit VARCHAR(255) NULL,
+  T1Value VARCHAR(255) NULL,
+  T2Value VARCHAR(255) NULL
+);
+
+CREATE TABLE Regulations (
+  Description TEXT NULL,
+  RegulationID VARCHAR(255) NULL,
+  ShipPop VARCHAR(255) NULL
+);
+
+CREATE TABLE RQTable (
+  RQID INT NULL,
+  RQValue VARCHAR(255) NULL,
+  TechnicalName VARCHAR(255) NULL
+);
+
+CREATE TABLE TDGRegs (
+  FiberLimit VARCHAR(255) NULL,
+  GlassLimit VARCHAR(255) NULL,
+  MetalLimit VARCHAR(255) NULL,
+  NoInnerLimit DOUBLE NULL,
+  PaperLimit VARCHAR(255) NULL,
+  PlasticsLimit VARCHAR(255) NULL,
+  RubberLimit VARCHAR(255) NULL,
+  TDGRegsID INT NULL,
+  TextileLimit VARCHAR(255) NULL,
+  WoodLimit VARCHAR(255) NULL
+);
+
+CREATE TABLE TDGRegsDetail (
+  FiberLimit VARCHAR(255) NULL,
+  GlassLimit VARCHAR(255) NULL,
+  MetalLimit VARCHAR(255) NULL,
+  NoOuterLimit DOUBLE NULL,
+  OverRideInnerLimit VARCHAR(255) NULL,
+  PaperLimit VARCHAR(255) NULL,
+  PGI INT NULL,
+  PGII INT NULL,
+  PGIII INT NULL,
+  PGIIIOuterLimits VARCHAR(255) NULL,
+  PGIIOuterLimits VARCHAR(255) NULL,
+  PGIOuterLimits VARCHAR(255) NULL,
+  PlasticsLimit VARCHAR(255) NULL,
+  RubberLimit VARCHAR(255) NULL,
+  TextileLimit VARCHAR(255) NULL,
+  WoodLimit VARCHAR(255) NULL
+);
+
+CREATE TABLE Units (
+  Abbreviation VARCHAR(255) NULL,
+  ToUnit VARCHAR(255) NULL,
+  Units VARCHAR(255) NULL
+);
+
+CREATE TABLE VersionHazShipper (
+  MajorVer INT NULL,
+  MinorVer INT NULL,
+  Revision INT NULL
+);
+
+CREATE TABLE Zip (
+  City VARCHAR(255) NULL,
+  Country VARCHAR(255) NULL,
+  State VARCHAR(255) NULL,
+  ZipCode VARCHAR(255) NULL,
+  ZipNum INT NULL
+);
+
+CREATE TABLE CheckLists (
+  RowID INT NOT NULL AUTO_INCREMENT PRIMARY KEY
+);
+
+CREATE TABLE SeqNumbers (
+  UserNbr INT NULL,
+  HazmatID INT NULL,
+  TechNamesID INT NULL,
+  CFRRegsID INT NULL,
+  CFRRegsDetailID INT NULL,
+  IMORegsID INT NULL,
+  IMORegsDetailID INT NULL,
+  ADRRegsID INT NULL,
+  ADRRegsDetailID INT NULL,
+  CustomerID INT NULL
+);
+
+-- Which modes each material may travel by (clsValidShip counts rows by RegType, ModeID and HazmatID).
+ALTER TABLE HazmatMode ADD COLUMN RegType INT NULL, ADD COLUMN ModeID INT NULL, ADD COLUMN HazmatID INT NULL;

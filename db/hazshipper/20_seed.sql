@@ -1,0 +1,73 @@
+-- Seed rows for the company data (DSN HazShipper): the fewest that the start, the login, the main menu and a
+-- shipment need. Fields that the code keeps through its own xx_crypt (SecUsers Field1/4/5/6/7/8, SecNodes Field1-5,
+-- SecAccess, SecGroupUsers) hold values computed by calling Utility.xx_crypt; the comment beside each says what it
+-- holds. No registration or licence key: Registration is blank, so the code's own demo runs.
+
+-- The company (CompanyID 1, as ctlPassword creates it) and one department.
+INSERT INTO Company (CompanyID, Name, Address, City, State, Zip, Country, Flags, Registration)
+  VALUES ('1', 'Your Company Name', 'Your Company Address', 'Mechanicsburg', 'PA', '17055', 'USA', '', '');
+INSERT INTO Departments (CompanyID, Department, Name, Inactive) VALUES ('1', 'SHIPPING', 'Shipping', 0);
+
+-- Users: ADMIN (password ADMIN) and SHIPPER (password SHIPPER, group 1, certified for 49-CFR).
+-- Field1 = xx_crypt(user number), Field4 = xx_crypt(user id), Field6 = xx_crypt(password), Field5/7/8 = xx_crypt("Y"|"N").
+INSERT INTO SecUsers (UserNbr, CompanyID, Field1, Field2, Field3, Field4, Field5, Field6, Field7, Field8, GroupNbr) VALUES
+  (1, '1', '26', 'Administrator', 'Administrator', '4245545055', '66', '4245545055', '66', '66', 0),
+  (2, '1', '27', 'Shipping', 'Clerk', '60495057574659', '55', '60495057574659', '55', '55', 1);
+UPDATE SecUsers SET FirstName = Field2, LastName = Field3, Department = 'SHIPPING', DateCertified = '2025-01-02', Expiration = '2027-01-02' WHERE UserNbr = 2;
+INSERT INTO SeqNumbers (UserNbr) VALUES (2);
+
+-- Group 1 (Shipping) with SHIPPER in it: SecGroupUsers Field1 = xx_crypt("1"), Field2 = xx_crypt("2").
+INSERT INTO SecGroups (Field1, Field2) VALUES ('1', 'Shipping');
+INSERT INTO SecGroupUsers (Field1, Field2) VALUES ('26', '27');
+
+-- The main menu (Field5 = xx_crypt("MENU")): Field1 = xx_crypt(node id), Field2 = xx_crypt(parent id),
+-- Field3 = xx_crypt(title, as mdiMain.StartEvent handles it), Field4 = xx_crypt(tip); Field6 node order,
+-- Field7 table link (0: none), Field8 group line, Field9 unused, Field10 sort order.
+INSERT INTO SecNodes (Field1, Field2, Field3, Field4, Field5, Field6, Field7, Field8, Field9, Field10) VALUES
+  ('26', '25', '1547828578', '', '54465562', 1, 0, 0, 0, 1), -- &File
+  ('2625', '26', '1553888082870974920974094582797978917887930962927891', '53888009828709749209748788938178910994927891', '54465562', 10, 0, 0, 0, 1), -- &Login as a Different User
+  ('2626', '26', '4615978293', '5378749578094974992260818289897891', '54465562', 11, 0, 0, 0, 2), -- E&xit
+  ('27', '25', '15608182898678879392', '', '54465562', 2, 0, 0, 0, 2), -- &Shipments
+  ('2725', '27', '468793789109608182898678879392091729342244475918', '5474847809740987789609293422444759099281828986788793', '54465562', 20, 0, 0, 0, 1), -- Enter Shipments (49-CFR)
+  ('2726', '27', '638278960942858509608182898678879392091729342244475918', '478287770974877709888978870929342244475909928182898678879392', '54465562', 21, 0, 0, 0, 2), -- View All Shipments (49-CFR)
+  ('2727', '27', '547482879374828709617886898574937892091729342244475918', '6081828986788793099378868985749378920979889109293422444759', '54465562', 22, 0, 0, 0, 3), -- Maintain Templates (49-CFR)
+  ('2728', '27', '4687770988790945749809628977749378', '44858892780993817809928182898982878009777498', '54465562', 23, 0, 0, 0, 4), -- End of Day Update
+  ('28', '25', '155474828793788774877678', '', '54465562', 3, 0, 0, 0, 3), -- &Maintenance
+  ('2825', '28', '449492938886789192', '449492938886789192099888940992818289099388', '54465562', 30, 0, 0, 0, 1), -- Customers
+  ('2826', '28', '1544888689748798', '668894910976888689748798', '54465562', 31, 0, 0, 0, 2), -- &Company
+  ('2827', '28', '154578897491938678879392', '66889491097778897491938678879392', '54465562', 32, 0, 0, 0, 3), -- &Departments
+  ('2828', '28', '607893948909508787789109577476847480828780', '508787789109897476847480828780', '54465562', 33, 0, 0, 0, 4), -- Setup Inner Packaging
+  ('2829', '28', '607893948909569493789109577476847480828780', '569493789109897476847480828780', '54465562', 34, 0, 0, 0, 5), -- Setup Outer Packaging
+  ('2830', '28', '617876818782767485095574867892', '617876818782767485098774867892', '54465562', 35, 0, 0, 0, 6), -- Technical Names
+  ('2831', '28', '4474919182789192', '4474919182789192', '54465562', 36, 0, 0, 0, 7), -- Carriers
+  ('29', '25', '15597879789178877678', '', '54465562', 4, 0, 0, 0, 4), -- &Reference
+  ('2925', '29', '49749974917788949209547493789182748592091729342244475918', '618178092934224447590981749974917788949209867493789182748592099374758578', '54465562', 40, 0, 0, 0, 1), -- Hazardous Materials (49-CFR)
+  ('2926', '29', '537475788592', '49749974917709857475788592', '54465562', 41, 0, 0, 0, 2), -- Labels
+  ('2927', '29', '63827896095978809485749382888792091729342244475918', '293422444759099178809485749382888792', '54465562', 42, 0, 0, 0, 3), -- View Regulations (49-CFR)
+  ('30', '25', '5978158988919392', '', '54465562', 5, 0, 0, 0, 5), -- Re&ports
+  ('3025', '30', '57918287930944949293888678910953829293', '', '54465562', 50, 0, 0, 0, 1), -- Print Customer List
+  ('3026', '30', '57918287930946868985889878780953829293', '', '54465562', 51, 0, 0, 0, 2), -- Print Employee List
+  ('31', '25', '1549788589', '', '54465562', 6, 0, 0, 0, 6), -- &Help
+  ('3125', '31', '154978858909618889827692', '', '54465562', 60, 0, 0, 0, 1); -- &Help Topics
+
+-- Group 1 may use every menu node, not view-only: SecAccess Field1 = node's Field1, Field2 = xx_crypt("1"),
+-- Field3 = xx_crypt("N").
+INSERT INTO SecAccess (Field1, Field2, Field3) SELECT Field1, '26', '55' FROM SecNodes;
+
+-- The start's one-time steps (ProjectMain.RunCustomCode) are already done on a new database.
+INSERT INTO RunOnceSQL (UniqueID, RunDate) VALUES (10000, NOW()), (10001, NOW());
+
+-- Screen settings the reference screens read.
+INSERT INTO RefProperties (Flags, RedForRequired) VALUES ('', 'Y');
+
+-- Outer packaging, a customer and a carrier so that a shipment can be made.
+INSERT INTO OuterPackaging (CompanyID, OuterPackID, OuterPack, Description, RegType, CFRCode, UNSpecBox, weight)
+  VALUES ('1', 1, '4G', 'Fibreboard box', 1, '4G', 1, 0.5), ('1', 2, '1A1', 'Steel drum, non-removable head', 1, '1A1', 1, 10);
+INSERT INTO InnerPackaging (CompanyID, InnerPackID, InnerPack, InnerPackaging, RegType, ListOrder)
+  VALUES ('1', '1', 'Glass', 'Glass bottle', 1, 1), ('1', '2', 'Plastic', 'Plastic bottle', 1, 2);
+INSERT INTO Customers (CompanyID, CustomerID, FirstName, LastName, Address, City, State, PostalCode, Country)
+  VALUES ('1', '1', 'Receiving', 'Dock', '1 Main Street', 'Harrisburg', 'PA', '17101', 'USA');
+INSERT INTO Carriers (CompanyID, Carrier) VALUES ('1', 'Ground');
+INSERT INTO Modes (RegType, ModeId, ModeNum, Notes, NOLTDQTY, NOEXCEPTEDQTY, NOHAZARDOUSWASTE, NORADIOACTIVE)
+  VALUES (1, 5, 5, 'Ground', 0, 0, 0, 0), (1, 7, 7, 'Air', 0, 0, 0, 0);
+

@@ -1,0 +1,113 @@
+Imports System.Globalization
+Imports System.Reflection
+Imports System.Threading
+Imports System.Windows.Forms
+Imports CyleNix
+
+Public Class CyleNixTests
+
+    ' Types a key into the inner box the way Windows Forms does, through its KeyPress event.
+    Private Shared Function Press(ByVal v_ctlInner As Control, ByVal v_chrKey As Char) As KeyPressEventArgs
+        Dim e As New KeyPressEventArgs(v_chrKey)
+        GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(v_ctlInner, New Object() {e})
+        Return e
+    End Function
+
+    <Fact>
+    Public Sub TextBox_CaseMaskAndFill()
+        Dim txtProper As New ctlTextBox
+        txtProper.CaseStyle = ctlTextBox.CaseStyleType.ProperCase
+        txtProper.Text = "the old mcdonald of york"
+        Assert.Equal("The Old McDonald of York", txtProper.Text)
+
+        Dim txtMask As New ctlTextBox
+        txtMask.Mask = "##/##"
+        txtMask.UseFillChar = True
+        For Each chrKey As Char In "12x3"
+            Press(txtMask.Controls(0), chrKey)
+        Next
+        Assert.Equal("12/3 ", txtMask.TextRaw)
+
+        Dim txtFill As New ctlTextBox
+        txtFill.MaxLength = 5
+        txtFill.UseFillChar = True
+        Assert.True(Press(txtFill.Controls(0), "a"c).Handled)
+        Assert.Equal("a____", txtFill.TextRaw)
+        Assert.Equal("a", txtFill.Text)
+    End Sub
+
+    <Fact>
+    Public Sub DoubleBox_DecimalsSpinAndBounds()
+        Dim dblMoney As New ctlDoubleBox
+        dblMoney.MoneyFormat = True
+        dblMoney.Value = 3.1
+        Assert.Equal("3.10", dblMoney.Text)
+
+        Dim dblBox As New ctlDoubleBox
+        dblBox.Value = 3.14
+        Dim txtInner As TextBox = dblBox.Controls.OfType(Of TextBox)().First()
+        txtInner.SelectionStart = 4
+        Assert.True(Press(txtInner, "5"c).Handled)
+        txtInner.SelectionStart = 0
+        Assert.False(Press(txtInner, "5"c).Handled)
+
+        dblBox.Spin = clsControls.SpinType.Right_Spin
+        dblBox.MinValue = 1
+        dblBox.MaxValue = 10
+        dblBox.Value = 25
+        Assert.Equal(10.0, dblBox.Value)
+        dblBox.Value = -3
+        Assert.Equal(1.0, dblBox.Value)
+    End Sub
+
+    <Fact>
+    Public Sub DateBox_ParsesAndFormatsTime()
+        Dim objCulture As CultureInfo = Thread.CurrentThread.CurrentCulture
+        Thread.CurrentThread.CurrentCulture = New CultureInfo("en-US")
+        Try
+            Dim dteBox As New ctlDateBox
+            Dim dteValue As New Date(2023, 12, 25, 14, 30, 0)
+            dteBox.ShowCentury = True
+            dteBox.ShowTime = True
+            dteBox.HourFormat = ctlDateBox.HourFormatType.Format24Hour
+            dteBox.Value = dteValue
+            Assert.Equal("12/25/2023  14:30", dteBox.Text)
+            Assert.Equal(dteValue, dteBox.Value)
+
+            dteBox.HourFormat = ctlDateBox.HourFormatType.Format12Hour
+            dteBox.Value = dteValue
+            Assert.Equal("12/25/2023  02:30 P", dteBox.Text)
+            Assert.Equal(dteValue, dteBox.Value)
+
+            dteBox.Text = "not a date"
+            Assert.Equal(dteValue, dteBox.Value)
+        Finally
+            Thread.CurrentThread.CurrentCulture = objCulture
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ComboBox_BoundValueAndItemData()
+        Dim cboBox As New ctlComboBox
+        cboBox.ColDelim = "|"
+        cboBox.ValueCol = 1
+        cboBox.AddItem("Ground|14")
+        cboBox.ItemData(cboBox.NewIndex) = 30
+        cboBox.AddItem("Air|5")
+        cboBox.ItemData(cboBox.NewIndex) = 50
+
+        cboBox.Value = 5
+        Assert.Equal(1, cboBox.ListIndex)
+        Assert.Equal("Air", cboBox.Text)
+        Assert.Equal(50, cboBox.ItemData(cboBox.ListIndex))
+        Assert.Equal("5", cboBox.Value)
+
+        cboBox.Value(True) = "Ground"
+        Assert.Equal("14", cboBox.Value)
+        Assert.Equal(30, cboBox.ItemData(cboBox.ListIndex))
+
+        cboBox.Value = 99
+        Assert.Equal(-1, cboBox.ListIndex)
+        Assert.Equal("", cboBox.Value)
+    End Sub
+End Class
