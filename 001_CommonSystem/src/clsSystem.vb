@@ -436,6 +436,7 @@ Public Class clsSystem
 	Public g_blnUPSIntegration As Boolean
 	Public g_blnInterface As Boolean
 	Public g_blnSilentInterface As Boolean
+	Public g_blnInternet As Boolean
 	Public RegString As String
 	Public g_blnDemoActivation As Boolean
 

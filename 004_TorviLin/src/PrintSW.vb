@@ -18,22 +18,7 @@ Module PrintSW
 
     '* Code for Print and Fax
 
-    ' to copy Screen
-    Private Declare Function BitBlt _
-            Lib "gdi32.dll" (ByVal hdcDest As IntPtr, _
-                    ByVal nXDest As Integer, ByVal nYDest As Integer, _
-                    ByVal nWidth As Integer, ByVal nHeight As Integer, _
-                    ByVal hdcSrc As IntPtr, _
-                    ByVal nXSrc As Integer, ByVal nYSrc As Integer, _
-                    ByVal dwRop As Integer) As Long
-
     Declare Function CreateDC Lib "gdi32.dll" (ByVal lpszDriver As String, ByVal lpszDevice As String, ByVal lpszOutput As String, ByVal lpInitData As IntPtr) As IntPtr
-    Declare Function GetWindowDC Lib "user32" (ByVal hwnd As IntPtr) As IntPtr
-    Declare Function ReleaseDC Lib "user32" (ByVal hwnd As Integer, ByVal hdc As Integer) As Integer
-    ''' <summary>
-    ''' Raster operation for BitBlt that copies the source pixels unchanged into the destination.
-    ''' </summary>
-    Private Const SRCCOPY As Integer = &HCC0020
     ''' <summary>
     ''' Filled by GetFormImage or GetScreenImage just before pd.Print and read by pd_PrintPage; each
     ''' print replaces it.
@@ -118,7 +103,6 @@ Module PrintSW
 
         Dim X_Offset, Y_Offset As Integer
         Dim Width_Offset, Height_Offset As Integer
-        Dim hDCDest, hDCSrc As IntPtr
         Dim srcForm As Form = r_frmParent
         Dim formSize As System.Drawing.Size
 
@@ -135,9 +119,6 @@ Module PrintSW
         imgGraphics = System.Drawing.Graphics.FromImage(formImage)
 
         ' Capture the form's image from the screen
-        hDCDest = frmImageGraphics.GetHdc  'Form screen image
-        ' hDCSrc is the bitmap and receives the copy; hDCDest is the form and is read.
-        hDCSrc = imgGraphics.GetHdc         'Bitmap           
 
         ' Get the size of the title bar  
         Width_Offset = srcForm.Width - srcForm.ClientRectangle.Width
@@ -148,39 +129,21 @@ Module PrintSW
         ' Y_Offset 31.
         X_Offset = Width_Offset \ 2
         Y_Offset = Height_Offset - X_Offset
-        ' Do the BitBlt to the screen DC for the form
-        ' Copy the entire area of the window except for the borders  
-        BitBlt(hDCSrc, 0, 0, srcForm.ClientRectangle.Width + Width_Offset, srcForm.ClientRectangle.Height + Height_Offset, hDCDest, 0 - X_Offset, 0 - Y_Offset, SRCCOPY)
-
-        'cleanup
-        frmImageGraphics.ReleaseHdc(hDCDest)
-        ' Each GetHdc must be paired with ReleaseHdc on the same Graphics before that Graphics or
-        ' the bitmap is used again.
-        imgGraphics.ReleaseHdc(hDCSrc)
+        ' Copy the form's area of the screen into the bitmap
+        imgGraphics.CopyFromScreen(srcForm.PointToScreen(New Point(-X_Offset, -Y_Offset)), Point.Empty, New Size(srcForm.ClientRectangle.Width + Width_Offset, srcForm.ClientRectangle.Height + Height_Offset))
 
     End Sub
 
     ''' <summary>
-    ''' The bitmap is the primary screen's size, but the source is the window DC of the process main
-    ''' window, so copying starts at that window's top-left corner.
+    ''' The bitmap is the primary screen's size and receives the whole screen from its top-left corner.
     ''' </summary>
     Private Sub GetScreenImage(ByRef r_frmParent As Form)
-        ' Get the Windows handle for the form and the forms Graphic context
-        Dim handle As Integer = System.Diagnostics.Process.GetCurrentProcess().MainWindowHandle.ToInt32()
         formImage = New Bitmap(System.Windows.Forms.Screen.PrimaryScreen.Bounds.Width, _
                  System.Windows.Forms.Screen.PrimaryScreen.Bounds.Height)
 
         Dim FormGraphic As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(formImage)
-        Dim src As Integer = GetWindowDC(handle)
 
-        Dim dst As System.IntPtr = FormGraphic.GetHdc()
-
-        BitBlt(dst.ToInt32, 0, 0, System.Windows.Forms.Screen.PrimaryScreen.Bounds.Width, System.Windows.Forms.Screen.PrimaryScreen.Bounds.Height, src, 0, 0, SRCCOPY)
-
-        ' Cleaning up the graphic objects
-        FormGraphic.ReleaseHdc(dst)
-        ' Releases the DC taken by GetWindowDC, using the same window handle.
-        ReleaseDC(handle, src)
+        FormGraphic.CopyFromScreen(Point.Empty, Point.Empty, formImage.Size)
 
     End Sub
 

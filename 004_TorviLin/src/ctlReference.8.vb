@@ -406,7 +406,7 @@ Partial Public Class ctlReference
 
 		strWhere = ""
 		objQuery.QBSQLString(pintDBType, objQBCommonDB, objRefCommonDB, TableNumber, v_strQueryID, ValvoTo.CommonQuery.LevelType.Reference, m_strQBFROM, strWhere, False, CustomHiddenFlags, UseWhereForJoins)
-		m_strQBWhere = "(" & strWhere & ")"
+		If Len(Trim(strWhere)) > 0 Then m_strQBWhere = "(" & strWhere & ")"
 
 		AdvancedFindAuto = (Len(Trim(m_strQBWhere)) > 0)
 

@@ -23,7 +23,7 @@ Public Class frmReplaceMerge
     Public FieldName As String
     Public DefWhereClause As String
     Public DBType As Integer
-    Private Sub cmdCancel_ClientSizeChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.ClientSizeChanged
+    Private Sub cmdCancel_ClientSizeChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
         Me.Close()
     End Sub
 

@@ -599,4 +599,13 @@ Err_Handler:
         End If
     End Sub
 
+    ''' <summary>
+    ''' Voids a shipment's dangerous goods request with FedEx (FEDEXXML). No FedEx interface is part of
+    ''' this program, so the void is refused and r_strXMLOutput says why.
+    ''' </summary>
+    Public Function DeleteDangerousGoodsRequest(ByVal Sys As CommonSystem.clsSystem, ByVal v_lngShipmentID As Long, ByRef r_strXMLOutput As String) As Boolean
+        r_strXMLOutput = "No FedEx interface is set up: shipment " & v_lngShipmentID & " was not voided with FedEx."
+        Return False
+    End Function
+
 End Module

@@ -9,7 +9,7 @@ Public Module HazShipment
 
     ''' <summary>
     ''' Returns v_strSQL with each ? replaced, in order, by the matching value written as an SQL
-    ''' literal: text quoted, True/False as 1/0, dates as 'yyyy-MM-dd HH:mm:ss' (an empty date as
+    ''' literal: text quoted, True/False and enums as numbers, dates as 'yyyy-MM-dd HH:mm:ss' (an empty date as
     ''' NULL), numbers in invariant form.
     ''' </summary>
     Friend Function SQLParams(ByVal v_strSQL As String, ByVal ParamArray v_arrValues() As Object) As String
@@ -25,6 +25,8 @@ Public Module HazShipment
                 strSQL = strSQL & "'" & ApConv(Replace(objValue, "\", "\\")) & "'"
             ElseIf TypeOf objValue Is Boolean Then
                 strSQL = strSQL & IIf(objValue, "1", "0")
+            ElseIf TypeOf objValue Is [Enum] Then
+                strSQL = strSQL & Convert.ToInt64(objValue)
             ElseIf TypeOf objValue Is Date Then
                 strSQL = strSQL & IIf(IsEmptyDate(objValue), "NULL", "'" & Format(objValue, "yyyy-MM-dd HH:mm:ss") & "'")
             Else
@@ -112,7 +114,7 @@ Public Module HazShipment
     ''' <summary>Sets the template lookup to the templates of the shipment's regulation type.</summary>
     Public Sub FillTemplate(ByVal Sys As clsSystem, ByVal lkpTemplateName As IxvaRio.ctlLookup, ByVal ValidShip As clsValidShip)
         With lkpTemplateName
-            .arrDefinitions = LookupDefinitions("TemplateName", "Template", "C", "ShipmentID", "N")
+            .arrDefinitions = LookupDefinitions("TemplateName", "Template", "C", "ShipmentID", "N", False)
             .intDBType = Sys.DBType
             .FieldType = "N"
             .WildChar = "%"
@@ -134,7 +136,7 @@ Public Module HazShipment
 
         If Not v_blnModesOnly Then
             With lkpCustomer
-                .arrDefinitions = LookupDefinitions("CustomerID", "Customer", "C", "Name", "C")
+                .arrDefinitions = LookupDefinitions("CustomerID", "Customer", "C", "OrganizationName", "C", True)
                 .intDBType = Sys.DBType
                 .FieldType = "C"
                 .WildChar = "%"
@@ -229,15 +231,16 @@ Public Module HazShipment
     End Sub
 
     ''' <summary>
-    ''' The definition array of a two-column lookup: the shown column, then the bound one.
+    ''' The definition array of a two-column lookup: the shown column, then a second one; the value
+    ''' is the shown column's when v_blnBindShown, else the second's.
     ''' </summary>
-    Private Function LookupDefinitions(ByVal v_strShowName As String, ByVal v_strShowLabel As String, ByVal v_strShowType As String, ByVal v_strBoundName As String, ByVal v_strBoundType As String) As Object
+    Private Function LookupDefinitions(ByVal v_strShowName As String, ByVal v_strShowLabel As String, ByVal v_strShowType As String, ByVal v_strBoundName As String, ByVal v_strBoundType As String, ByVal v_blnBindShown As Boolean) As Object
         Dim arrDetails(1, 14) As Object
 
         arrDetails(0, 0) = v_strShowName : arrDetails(0, 1) = 217 : arrDetails(0, 2) = v_strShowLabel : arrDetails(0, 3) = v_strShowType
-        arrDetails(0, 4) = "N" : arrDetails(0, 5) = "N" : arrDetails(0, 6) = "N" : arrDetails(0, 7) = Nothing : arrDetails(0, 8) = "Y"
+        arrDetails(0, 4) = "N" : arrDetails(0, 5) = IIf(v_blnBindShown, "Y", "N") : arrDetails(0, 6) = "N" : arrDetails(0, 7) = Nothing : arrDetails(0, 8) = "Y"
         arrDetails(1, 0) = v_strBoundName : arrDetails(1, 1) = 1 : arrDetails(1, 2) = v_strBoundName : arrDetails(1, 3) = v_strBoundType
-        arrDetails(1, 4) = "N" : arrDetails(1, 5) = "Y" : arrDetails(1, 6) = "N" : arrDetails(1, 7) = Nothing : arrDetails(1, 8) = "N"
+        arrDetails(1, 4) = "N" : arrDetails(1, 5) = IIf(v_blnBindShown, "N", "Y") : arrDetails(1, 6) = "N" : arrDetails(1, 7) = Nothing : arrDetails(1, 8) = "N"
         Return arrDetails
     End Function
 

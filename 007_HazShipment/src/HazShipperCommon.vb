@@ -754,20 +754,20 @@ CantMessage:
         Dim strODBCConnect As String, strOLEDBConnect As String, objODBCEngine, objOLEDBEngine As Object, dteNullDate As Date, strHazDBPath As String
 
         ' The data folder is HazShipper at the root of the current drive: a CurDir of D:\Apps
-        ' gives D:\HazShipper.
-        strHazDBPath = Left(CurDir(), 1) & ":\HazShipper"
-        ' Only the INI file is tested. When it is missing, all four files are copied from the
-        ' application folder over any files of the same names already there. MkDir errors are
-        ' ignored so an existing folder does not stop the copy.
+        ' gives D:\HazShipper. Where paths have no drive, it is HazShipper in the home folder.
+        strHazDBPath = IIf(IO.Path.VolumeSeparatorChar = ":", Left(CurDir(), 1) & ":", Environ("HOME")) & "\HazShipper"
+        ' Only the INI file is tested. When it is missing, it and those of the three database
+        ' files that ship are copied from the application folder over any files of the same names
+        ' already there. MkDir errors are ignored so an existing folder does not stop the copy.
         If Len(Dir(strHazDBPath & "\HazShipper.INI", vbNormal)) = 0 Then
             Try
                 MkDir(strHazDBPath)
             Catch
             End Try
-            FileCopy(AppPath() & "\HazShipper.INI", strHazDBPath & "\HazShipper.ini")
-            FileCopy(AppPath() & "\HazShipper.mdb", strHazDBPath & "\HazShipper.mdb")
-            FileCopy(AppPath() & "\HazDConv.mdb", strHazDBPath & "\HazDConv.mdb")
-            FileCopy(AppPath() & "\HazData.mdb", strHazDBPath & "\HazData.mdb")
+            FileCopy(AppPath() & "\HazShipper.INI", strHazDBPath & "\HazShipper.INI")
+            For Each strMDB As String In New String() {"\HazShipper.mdb", "\HazDConv.mdb", "\HazData.mdb"}
+                If Len(Dir(AppPath() & strMDB)) > 0 Then FileCopy(AppPath() & strMDB, strHazDBPath & strMDB)
+            Next
         End If
         Sys = New CommonSystem.clsSystem
         Sys.INIFile = strHazDBPath & "\HazShipper.INI"
@@ -813,6 +813,10 @@ CantMessage:
                 Catch
                 End Try
             End If
+        ElseIf Len(Trim(Sys.Value("ODBCDSName"))) > 0 Then
+            ' The settings name an ODBC data source (MariaDB through unixODBC).
+            Sys.DBType = CommonSystem.clsSystem.DBTypeType.DBMySQL
+            objCommonDB.ODBCDSName = Sys.Value("ODBCDSName")
         Else
             Sys.DBType = CommonSystem.clsSystem.DBTypeType.MSAccess
             If Len(Trim(Sys.Value("MDBPath"))) = 0 Then
@@ -858,11 +862,15 @@ CantMessage:
                 .DefNullNumeric = 0
                 .DefNullString = ""
                 .DefNullDate = dteNullDate
-                If Len(Trim(Sys.Value("HazDataPath"))) = 0 Then
-                    Sys.Value("HazDataPath") = strHazDBPath & "\HazData.mdb"
+                If Len(Trim(Sys.Value("HazODBCDSName"))) > 0 Then
+                    .ODBCDSName = Sys.Value("HazODBCDSName")
+                Else
+                    If Len(Trim(Sys.Value("HazDataPath"))) = 0 Then
+                        Sys.Value("HazDataPath") = strHazDBPath & "\HazData.mdb"
+                    End If
+                    .MSAccessDBName = Sys.Value("HazDataPath")
+                    .MSDBPassword = "<HAZDATA_DB_PASSWORD>"
                 End If
-                .MSAccessDBName = Sys.Value("HazDataPath")
-                .MSDBPassword = "<HAZDATA_DB_PASSWORD>"
             End With
         Else
             Sys.objHazCommonDB = New CommonDBLayer.clsCommonDBLayer

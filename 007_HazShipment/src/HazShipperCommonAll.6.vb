@@ -303,10 +303,10 @@ Partial Public Module HazShipperCommonAll
 
 		Dim strSQL As String		' Temporary SQL Statement
 
-		' Jet needs UPDATE ... INNER JOIN ... SET, while the other databases use UPDATE ... SET
-		' ... FROM. Both copy the company's name, address and phone onto this one shipment.
+		' Jet and MariaDB need UPDATE ... INNER JOIN ... SET, while the other databases use UPDATE
+		' ... SET ... FROM. Both copy the company's name, address and phone onto this one shipment.
 		' Without a matching Company row nothing changes.
-		If Sys.DBType = clsSystem.DBTypeType.JetDB Then
+		If Sys.DBType = clsSystem.DBTypeType.JetDB Or Sys.DBType = clsSystem.DBTypeType.DBMySQL Then
 			strSQL = "UPDATE Shipments INNER JOIN Company ON Company.CompanyID = Shipments.CompanyID " _
 				   & "SET Shipments.CompanyName = Company.Name, Shipments.CompanyAdd1 = Company.Address, " _
 				   & "Shipments.CompanyAdd2 = Company.Address2, Shipments.CompanyCity = Company.City, " _
@@ -329,7 +329,7 @@ Partial Public Module HazShipperCommonAll
 		' v_strDepartment only decides whether to run this update. The join matches on the
 		' department already stored on the shipment, not on this parameter.
 		If Len(Trim(v_strDepartment)) > 0 Then
-			If Sys.DBType = clsSystem.DBTypeType.JetDB Then
+			If Sys.DBType = clsSystem.DBTypeType.JetDB Or Sys.DBType = clsSystem.DBTypeType.DBMySQL Then
 				' Departments are matched by company and department together, so the same
 				' department code under another company is never used.
 				strSQL = "UPDATE Shipments INNER JOIN Departments ON Departments.CompanyID = Shipments.CompanyID And Departments.Department = Shipments.Department " _

@@ -6,7 +6,7 @@ Partial Public Class clsChemical
     ''' </summary>
     Public Sub SaveChemical()
         SaveRow(Sys, "ShipChemical", "ChemicalID", ChemicalID, "ShipmentID", ShipmentID, "PackageID", PackageID, "RegType", Shipment.RegType,
-            "HazMatID", HazmatID, "UNNum", UNNum, "Material", Material, "Class", ClassDOT, "Exceptions", Exceptions, "Special", Special,
+            "HazMatID", HazmatID, "UNNum", UNNum, "Material", Material, "Class", ClassDOT, "Exceptions", Exceptions,
             "NoShippingPapers", NoShippingPapers(), "AddBasic", AddBasic, "ActivatorType", ActivatorType, "ActivatorWeight", ActivatorWeight,
             "BaseWeight", BaseWeight, "OrganicType", OrganicType, "AddExemptions", AddExemptions, "AddLTDQTYRadioActive", AddLTDQTYRadioActive,
             "AddMixture", AddMixture, "AddSolution", AddSolution, "AddSample", AddSample, "Shipping173_301", Shipping173_301, "Auth", Auth,

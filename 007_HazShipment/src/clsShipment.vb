@@ -187,12 +187,13 @@ Public Class clsShipment
 
     ''' <summary>
     ''' Loads the Shipments row (nothing when ShipmentID is 0), then the company's and customer's
-    ''' countries and the regulation title.
+    ''' countries and the regulation title. Returns whether the Shipments row was found.
     ''' </summary>
-    Public Sub LoadShipment()
+    Public Function LoadShipment() As Boolean
         Dim rs As Arrayset = Nothing
 
-        If ShipmentID > 0 AndAlso Sys.objCommonDB.OpenArraySet(SQLParams("SELECT * FROM Shipments WHERE ShipmentID = ?", ShipmentID), rs) AndAlso Not rs.IsEmptySet Then
+        LoadShipment = ShipmentID > 0 AndAlso Sys.objCommonDB.OpenArraySet(SQLParams("SELECT * FROM Shipments WHERE ShipmentID = ?", ShipmentID), rs) AndAlso Not rs.IsEmptySet
+        If LoadShipment Then
             With rs
                 RegType = NC(.DefField("RegType").Value(-1))
                 CustomerID = CC(.DefField("CustomerID").Value(-1))
@@ -275,7 +276,7 @@ Public Class clsShipment
             State = UCase(Trim(CC(rs.DefField("State").Value(-1))))
         End If
         RegDescript = GetRegTitle(Sys.objCommonDB, RegType)
-    End Sub
+    End Function
 
     ''' <summary>
     ''' Writes the shipment: a new Shipments row when ShipmentID is 0 (ShipmentID then holds the new

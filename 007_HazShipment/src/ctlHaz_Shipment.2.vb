@@ -515,12 +515,12 @@ GetOut:
 
     'AC424 Added Function
     Private Function AddColumn(ByVal v_strTitle As String, ByVal v_lngWidth As Long) As DataGridViewColumn
-        ' Each column uses a text-box cell at a fixed width with centred content. Width is an
-        ' Integer, so a v_lngWidth beyond the Integer range throws on the narrowing conversion.
+        ' Each column uses a text-box cell at a fixed width with centred content. A width below the
+        ' column's minimum (0 for a hidden column) is raised to that minimum.
         Dim objCol As New DataGridViewColumn
 
         objCol.HeaderText = v_strTitle
-        objCol.Width = v_lngWidth
+        objCol.Width = Math.Max(v_lngWidth, objCol.MinimumWidth)
 
         ' Without a cell template, a plain DataGridViewColumn cannot be added to a grid.
         objCol.CellTemplate = New DataGridViewTextBoxCell

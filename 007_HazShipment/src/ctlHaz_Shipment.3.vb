@@ -64,8 +64,7 @@ Partial Public Class ctlHaz_Shipment
     End Sub
 
 
-    Private Sub cboModeID_Change(ByVal uniqueid As Object)
-
+    Private Sub cboModeID_Change(ByVal uniqueid As Object) Handles cboModeID.Change
         ' Loading guards against the reload below re-entering this handler. Changing the combo
         ' while Loading is True skips validation.
         If Not Loading Then
@@ -86,8 +85,7 @@ Partial Public Class ctlHaz_Shipment
 
     End Sub
 
-    Private Sub cboModeID_GotFocus(ByVal UniqueID As Object)
-
+    Private Sub cboModeID_GotFocus(ByVal UniqueID As Object) Handles cboModeID.GotFocus
         ' Focus handlers copy the control's tooltip into the status label. DoEvents makes the
         ' label repaint at once.
         lblDetailStatus.Text = ToolTip1.GetToolTip(CType(cboModeID, System.Windows.Forms.Control))
@@ -101,7 +99,7 @@ Partial Public Class ctlHaz_Shipment
 
     End Sub
 
-    Private Sub cmd3DBox_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmd3DBox_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmd3DBox.Click
         Dim objRS As Arrayset
 
         objRS = Nothing
@@ -165,14 +163,12 @@ TheExit:
 
     End Sub
 
-    Private Sub cmd3DBox_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
-
+    Private Sub cmd3DBox_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmd3DBox.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(cmd3DBox)
         System.Windows.Forms.Application.DoEvents()
 
     End Sub
-    Private Sub cmdAddCustomer_Click(ByVal sender As Object, ByVal e As System.EventArgs)
-
+    Private Sub cmdAddCustomer_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdAddCustomer.Click
         Dim objSW As frmSW
 
         Dim objDef As New DefFields
@@ -202,16 +198,14 @@ TheExit:
 
     End Sub
 
-    Private Sub cmdAddCustomer_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
-
+    Private Sub cmdAddCustomer_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdAddCustomer.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(cmdAddCustomer)
         System.Windows.Forms.Application.DoEvents()
 
     End Sub
 
 
-    Private Sub cmdAddTemplateMaterial_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-
+    Private Sub cmdAddTemplateMaterial_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAddTemplateMaterial.Click
         Dim objTemplate As frmShipTemplate
         Dim strError As String
         strError = ""
@@ -251,16 +245,14 @@ TheExit:
     End Sub
 
 
-    Private Sub cmdAddTemplateMaterial_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
-
+    Private Sub cmdAddTemplateMaterial_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdAddTemplateMaterial.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(cmdAddTemplateMaterial)
         System.Windows.Forms.Application.DoEvents()
 
     End Sub
 
 
-    Private Sub cmdAddTemplatePackage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-
+    Private Sub cmdAddTemplatePackage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAddTemplatePackage.Click
         Dim objTemplate As frmShipTemplate
         Dim strError As String
         strError = ""
@@ -291,14 +283,12 @@ TheExit:
     End Sub
 
 
-    Private Sub cmdAddTemplatePackage_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
-
+    Private Sub cmdAddTemplatePackage_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdAddTemplatePackage.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(cmdAddTemplatePackage)
         System.Windows.Forms.Application.DoEvents()
 
     End Sub
-    Private Sub cmdDeleteChemical_Click(ByVal sender As Object, ByVal e As System.EventArgs)
-
+    Private Sub cmdDeleteChemical_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdDeleteChemical.Click
         Dim sSQL As String
         Dim strError As String
         strError = ""
@@ -369,14 +359,12 @@ TheExit:
 
     End Sub
 
-    Private Sub cmdDeleteChemical_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
-
+    Private Sub cmdDeleteChemical_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdDeleteChemical.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(cmdDeleteChemical)
         System.Windows.Forms.Application.DoEvents()
 
     End Sub
-    Private Sub cmdDeletePackage_Click(ByVal sender As Object, ByVal e As System.EventArgs)
-
+    Private Sub cmdDeletePackage_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdDeletePackage.Click
         Dim sSQL As String
         Dim strError As String
         strError = ""
@@ -423,15 +411,14 @@ TheExit:
 
     End Sub
 
-    Private Sub cmdDeletePackage_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
-
+    Private Sub cmdDeletePackage_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdDeletePackage.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(cmdDeletePackage)
         System.Windows.Forms.Application.DoEvents()
 
     End Sub
 
 
-    Private Sub cmdERG_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdERG_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdERG.Click
         Dim lngERG As Long
 
         If Len(Trim(flxChemical.SelectedRows(0).Cells(6).Value)) = 0 Then
@@ -457,18 +444,17 @@ TheExit:
 
     End Sub
 
-    Private Sub cmdExit_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmdExit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdExit.Click
         ExitShipment(False)
     End Sub
 
-    Private Sub cmdExit_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
-
+    Private Sub cmdExit_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdExit.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(cmdExit)
         System.Windows.Forms.Application.DoEvents()
 
     End Sub
 
-    Private Sub cmdInfo_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmdInfo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdInfo.Click
         Dim objSW As frmSW
 
         cmdInfo.Enabled = False
@@ -503,15 +489,13 @@ TheExit:
 
     End Sub
 
-    Private Sub cmdInfo_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
-
+    Private Sub cmdInfo_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdInfo.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(cmdInfo)
         System.Windows.Forms.Application.DoEvents()
 
     End Sub
 
-    Private Sub cmdMSDS_Click(ByVal sender As Object, ByVal e As System.EventArgs)
-
+    Private Sub cmdMSDS_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdMSDS.Click
         Dim blnExists As Boolean
         Dim objvalidShip As New clsValidShip
         objvalidShip.Sys = Sys
@@ -570,14 +554,13 @@ TheExit:
 
     End Sub
 
-    Private Sub cmdMSDS_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
-
+    Private Sub cmdMSDS_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdMSDS.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(cmdMSDS)
         System.Windows.Forms.Application.DoEvents()
 
     End Sub
 
-    Private Sub cmdNewChemical_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmdNewChemical_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdNewChemical.Click
         Dim strError As String
         strError = ""
 
@@ -607,8 +590,7 @@ TheExit:
 
     End Sub
 
-    Private Sub cmdNewChemical_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
-
+    Private Sub cmdNewChemical_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdNewChemical.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(cmdNewChemical)
         System.Windows.Forms.Application.DoEvents()
 

@@ -2,7 +2,7 @@ Partial Public Class ctlHaz_Shipment
     Inherits System.Windows.Forms.UserControl
 
 #Region "Shipment Wizard Package"
-    Private Sub cmdNewPackage_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub cmdNewPackage_Click(sender As System.Object, e As System.EventArgs) Handles cmdNewPackage.Click
         Dim strErrMsg As String = ""
 
         Me.Enabled = False
@@ -31,7 +31,7 @@ Partial Public Class ctlHaz_Shipment
         Me.Enabled = True
     End Sub
 
-    Private Sub cmdNewPackage_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmdNewPackage_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdNewPackage.GotFocus
         ' Every GotFocus handler copies the button's tooltip into the status label. DoEvents lets
         ' the label repaint right away.
         Me.lblDetailStatus.Text = Me.ToolTip1.GetToolTip(Me.cmdNewPackage)
@@ -40,7 +40,7 @@ Partial Public Class ctlHaz_Shipment
 #End Region
 
 #Region "Shipment Wizard Shipment"
-    Private Sub cmdNewShipment_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub cmdNewShipment_Click(sender As System.Object, e As System.EventArgs) Handles cmdNewShipment.Click
         Me.Enabled = False
         Dim intMode As Integer
         Dim lngShipmentID As Long = -1
@@ -60,14 +60,14 @@ Partial Public Class ctlHaz_Shipment
         Me.Enabled = True
     End Sub
 
-    Private Sub cmdNewShipment_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmdNewShipment_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdNewShipment.GotFocus
         Me.lblDetailStatus.Text = Me.ToolTip1.GetToolTip(Me.cmdNewShipment)
         System.Windows.Forms.Application.DoEvents()
     End Sub
 #End Region
 
 #Region "OverPack"
-    Private Sub cmdOverPack_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub cmdOverPack_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdOverPack.Click
         Dim frm As frmSW
         Dim defFields As New TorviLin.DefFields
 
@@ -96,7 +96,7 @@ Partial Public Class ctlHaz_Shipment
         System.Windows.Forms.Application.DoEvents()
     End Sub
 
-    Private Sub cmdOverPack_GotFocus(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub cmdOverPack_GotFocus(ByVal sender As Object, ByVal e As EventArgs) Handles cmdOverPack.GotFocus
         Me.lblDetailStatus.Text = Me.ToolTip1.GetToolTip(Me.cmdOverPack)
         System.Windows.Forms.Application.DoEvents()
     End Sub
@@ -343,7 +343,7 @@ Partial Public Class ctlHaz_Shipment
 #End Region
 
 #Region "Overpacking Regulations"
-    Private Sub cmdOverpackRegs_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub cmdOverpackRegs_Click(sender As System.Object, e As System.EventArgs) Handles cmdOverpackRegs.Click
         Dim rsTMP As CommonDBLayer.Arrayset = Nothing
 
         ' The same system check as the packaging report applies to the regulation lookup.
@@ -359,7 +359,7 @@ Partial Public Class ctlHaz_Shipment
         End If
     End Sub
 
-    Private Sub cmdOverpackRegs_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmdOverpackRegs_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdOverpackRegs.GotFocus
         Me.lblDetailStatus.Text = Me.ToolTip1.GetToolTip(Me.cmdOverpackRegs)
         System.Windows.Forms.Application.DoEvents()
     End Sub
@@ -367,7 +367,7 @@ Partial Public Class ctlHaz_Shipment
 
 #Region "Packaging"
 
-    Private Sub cmdPackaging_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub cmdPackaging_Click(sender As System.Object, e As System.EventArgs) Handles cmdPackaging.Click
         Dim strSQL As String
         Dim rs As CommonDBLayer.Arrayset = Nothing
         Dim rs2 As CommonDBLayer.Arrayset = Nothing
@@ -419,7 +419,7 @@ Partial Public Class ctlHaz_Shipment
         System.Windows.Forms.Application.DoEvents()
     End Sub
 
-    Private Sub cmdPackaging_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmdPackaging_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdPackaging.GotFocus
         Me.lblDetailStatus.Text = Me.ToolTip1.GetToolTip(Me.cmdPackaging)
         System.Windows.Forms.Application.DoEvents()
     End Sub

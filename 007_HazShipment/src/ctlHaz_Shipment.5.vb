@@ -3,7 +3,7 @@ Imports CommonDBLayer
 Partial Public Class ctlHaz_Shipment
     Inherits System.Windows.Forms.UserControl
 
-    Private Sub cmdPrintLabel_Click(sender As Object, e As EventArgs)
+    Private Sub cmdPrintLabel_Click(sender As Object, e As EventArgs) Handles cmdPrintLabel.Click
         Dim objRS As Arrayset, strSQL As String
         objRS = Nothing
 
@@ -65,12 +65,12 @@ Partial Public Class ctlHaz_Shipment
     ''' <summary>
     ''' Each GotFocus handler copies the control's tooltip text into the status label.
     ''' </summary>
-    Private Sub cmdPrintLabel_GotFocus(sender As Object, e As EventArgs)
+    Private Sub cmdPrintLabel_GotFocus(sender As Object, e As EventArgs) Handles cmdPrintLabel.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(cmdPrintLabel)
         Application.DoEvents()
 
     End Sub
-    Private Sub cmdPrintShippingPapers_Click(sender As Object, e As EventArgs)
+    Private Sub cmdPrintShippingPapers_Click(sender As Object, e As EventArgs) Handles cmdPrintShippingPapers.Click
         Dim lngNewID As Long
 
         cmdPrintShippingPapers.Enabled = False
@@ -91,7 +91,7 @@ Partial Public Class ctlHaz_Shipment
 
     End Sub
 
-    Private Sub cmdPrintShippingPapers_GotFocus(sender As Object, e As EventArgs)
+    Private Sub cmdPrintShippingPapers_GotFocus(sender As Object, e As EventArgs) Handles cmdPrintShippingPapers.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(cmdPrintShippingPapers)
         Application.DoEvents()
 
@@ -173,7 +173,7 @@ Partial Public Class ctlHaz_Shipment
 
     End Sub
 
-    Private Sub cmdReminder_Click(sender As Object, e As EventArgs)
+    Private Sub cmdReminder_Click(sender As Object, e As EventArgs) Handles cmdReminder.Click
         Dim frmTemp As frmShipWizReminder
 
         cmdReminder.Enabled = False
@@ -216,12 +216,12 @@ Partial Public Class ctlHaz_Shipment
 
     End Sub
 
-    Private Sub cmdReminder_GotFocus(sender As Object, e As EventArgs)
+    Private Sub cmdReminder_GotFocus(sender As Object, e As EventArgs) Handles cmdReminder.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(cmdReminder)
         Application.DoEvents()
 
     End Sub
-    Private Sub cmdSaveTemplate_Click(sender As Object, e As EventArgs)
+    Private Sub cmdSaveTemplate_Click(sender As Object, e As EventArgs) Handles cmdSaveTemplate.Click
         Dim objRS As Arrayset, strSQL As String
         Dim frmTemplete As frmTemplate
         Dim strTemplateName As String, strNotes As String
@@ -287,13 +287,13 @@ Partial Public Class ctlHaz_Shipment
 
     End Sub
 
-    Private Sub cmdSaveTemplate_GotFocus(sender As Object, e As EventArgs)
+    Private Sub cmdSaveTemplate_GotFocus(sender As Object, e As EventArgs) Handles cmdSaveTemplate.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(cmdSaveTemplate)
         Application.DoEvents()
 
     End Sub
 
-    Private Sub cmdSProvisions_Click(sender As Object, e As EventArgs)
+    Private Sub cmdSProvisions_Click(sender As Object, e As EventArgs) Handles cmdSProvisions.Click
         Dim objRS As Arrayset, objRS1 As Arrayset, strSQL As String
         objRS = Nothing
         objRS1 = Nothing
@@ -342,7 +342,7 @@ Partial Public Class ctlHaz_Shipment
 
     End Sub
 
-    Private Sub cmdSProvisions_GotFocus(sender As Object, e As EventArgs)
+    Private Sub cmdSProvisions_GotFocus(sender As Object, e As EventArgs) Handles cmdSProvisions.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(cmdSProvisions)
         Application.DoEvents()
 
@@ -385,14 +385,25 @@ Partial Public Class ctlHaz_Shipment
 
     End Sub
 
+    Private Sub StateOrigin_Click(sender As Object, e As EventArgs)
+        StartEvent(sender, e)
+    End Sub
+
+    Private Sub StateDest_Click(sender As Object, e As EventArgs)
+        StartEvent(sender, e)
+    End Sub
+
+    Private Sub Operator_Click(sender As Object, e As EventArgs)
+        StartEvent(sender, e)
+    End Sub
+
     Private Sub cmdVariations_GotFocus(sender As Object, e As EventArgs) Handles cmdVariations.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(cmdVariations)
         Application.DoEvents()
 
     End Sub
 
-    Private Sub cmdViewChemical_Click(sender As Object, e As EventArgs)
-
+    Private Sub cmdViewChemical_Click(sender As Object, e As EventArgs) Handles cmdViewChemical.Click
         Dim blnBack As Boolean
 
         blnBack = False
@@ -428,18 +439,18 @@ Partial Public Class ctlHaz_Shipment
 
     End Sub
 
-    Private Sub cmdViewChemical_GotFocus(sender As Object, e As EventArgs)
+    Private Sub cmdViewChemical_GotFocus(sender As Object, e As EventArgs) Handles cmdViewChemical.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(cmdViewChemical)
         Application.DoEvents()
 
     End Sub
-    Private Sub flxChemical_Click(sender As Object, e As EventArgs)
+    Private Sub flxChemical_Click(sender As Object, e As EventArgs) Handles flxChemical.Click
         lblDetailStatus.Text = ToolTip1.GetToolTip(flxChemical)
         Application.DoEvents()
 
     End Sub
 
-    Private Sub flxChemical_DblClick(sender As Object, e As EventArgs)
+    Private Sub flxChemical_DblClick(sender As Object, e As EventArgs) Handles flxChemical.DoubleClick
         ' Double-clicking a material does the same as the View button.
         Call cmdViewChemical_Click(sender, e)
 

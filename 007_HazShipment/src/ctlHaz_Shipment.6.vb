@@ -1,7 +1,7 @@
 Partial Public Class ctlHaz_Shipment
     Inherits System.Windows.Forms.UserControl
 
-    Private Sub flxChemical_RowColChange(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs)
+    Private Sub flxChemical_RowColChange(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles flxChemical.CellEnter
         With flxChemical
             ' The flag stops this handler from re-entering while it updates the buttons.
             If .SelectedRows.Count > 0 And Not m_blnNoChemicalRowChange Then
@@ -13,13 +13,13 @@ Partial Public Class ctlHaz_Shipment
         End With
     End Sub
 
-    Private Sub flxPackage_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub flxPackage_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles flxPackage.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(flxPackage)
         ' DoEvents lets the status label repaint before focus handling goes on.
         System.Windows.Forms.Application.DoEvents()
     End Sub
 
-    Private Sub flxPackage_RowColChange(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs)
+    Private Sub flxPackage_RowColChange(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles flxPackage.CellEnter
         With flxPackage
             ' The flag stops selection changes made while loading chemicals from re-entering this
             ' handler.
@@ -342,7 +342,6 @@ Partial Public Class ctlHaz_Shipment
     End Function
 
     Private Sub fraMaterial_Resize(ByVal sender As Object, ByVal e As System.EventArgs)
-
         ' The panel is centred on the width of lblMaterials, not on its own width.
         pnlMaterials.Left = fraMaterial.Width \ 2 - lblMaterials.Width \ 2
         cmdERG.Left = fraMaterial.Width - cmdERG.Width - 8
@@ -378,7 +377,6 @@ Partial Public Class ctlHaz_Shipment
     End Sub
 
     Private Sub fraPackage_Resize(ByVal sender As Object, ByVal e As System.EventArgs)
-
         lblPackages.Left = fraPackage.Width \ 2 - lblPackages.Width \ 2
 
         flxPackage.Width = fraPackage.Width - 16
@@ -403,7 +401,7 @@ Partial Public Class ctlHaz_Shipment
 
     End Sub
 
-    Private Sub lkpCustomer_Change(ByVal UniqueID As Object)
+    Private Sub lkpCustomer_Change(ByVal UniqueID As Object) Handles lkpCustomer.Change
         If Not Loading Then
 
             ' The control is disabled during validation so no further edits arrive while the
@@ -422,14 +420,14 @@ Partial Public Class ctlHaz_Shipment
         End If
     End Sub
 
-    Private Sub lkpCustomer_GotFocus(ByVal UniqueID As Object)
+    Private Sub lkpCustomer_GotFocus(ByVal UniqueID As Object) Handles lkpCustomer.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(lkpCustomer)
         m_strPrevCust = lkpCustomer.Value(False)
 
         System.Windows.Forms.Application.DoEvents()
     End Sub
 
-    Private Sub lkpTemplateName_Change(ByVal UniqueID As Object)
+    Private Sub lkpTemplateName_Change(ByVal UniqueID As Object) Handles lkpTemplateName.Change
         Dim lngNewID As Long
         Dim strError As String
         Dim objValidShip As clsValidShip = Nothing
@@ -512,7 +510,7 @@ Partial Public Class ctlHaz_Shipment
         Loading = False
     End Sub
 
-    Private Sub lkpTemplateName_GotFocus(ByVal UniqueID As Object)
+    Private Sub lkpTemplateName_GotFocus(ByVal UniqueID As Object) Handles lkpTemplateName.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(lkpTemplateName)
 
         System.Windows.Forms.Application.DoEvents()
@@ -561,7 +559,7 @@ Partial Public Class ctlHaz_Shipment
 
     End Sub
 
-    Private Sub UserControl_EnterFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub UserControl_EnterFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Enter
         ' When UnloadForm is set, the next time the control gains focus the shipment is closed.
         If UnloadForm Then ExitShipment(False)
     End Sub

@@ -86,12 +86,12 @@ Partial Public Class ctlHaz_Shipment
     End Sub
 
 
-    Private Sub cmdTopExit_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub cmdTopExit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdTopExit.Click
         Call ExitShipment(False)
     End Sub
 
 
-    Private Sub cmdReplicate_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub cmdReplicate_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdReplicate.Click
         Dim frmReplicate As New frmShipReplicate
 
         frmReplicate.Sys = Sys
@@ -101,12 +101,12 @@ Partial Public Class ctlHaz_Shipment
     End Sub
 
 
-    Private Sub cmdSearch_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub cmdSearch_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdSearch.Click
         SearchForShipment()
     End Sub
 
 
-    Private Sub cmdAdd2Basic_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub cmdAdd2Basic_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdAdd2Basic.Click
         Dim loFrm As New frmSW(Sys)
         loFrm.WhereClause = "ShipChemical.ShipmentID = " & ShipmentID
         loFrm.TableNumber = 61
@@ -114,13 +114,12 @@ Partial Public Class ctlHaz_Shipment
     End Sub
 
 
-    Private Sub cmdHelp_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub cmdHelp_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdHelp.Click
         HelpFile.ShowHelp(Me, ToolTip1, "1036", True, True)
     End Sub
 
 
-    Private Sub lkpTemplateName_Load(ByVal sender As Object, ByVal e As EventArgs)
-
+    Private Sub lkpTemplateName_Load(ByVal sender As Object, ByVal e As EventArgs) Handles lkpTemplateName.Load
     End Sub
 
     Private Sub cmdVariations_MouseMove(ByVal sender As Object, ByVal e As MouseEventArgs) Handles cmdVariations.MouseMove

@@ -366,7 +366,7 @@ Partial Public Class frmShipWizPackage
 		ValidShip.Package.Excepted = optExcepted.Checked
 	End Sub
 	
-	Private Sub cboIBC_Change(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub cboIBC_Change(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboIBC.SelectedIndexChanged
 		If Not m_blnLoading Then
 			SetVars()
             ' The last argument is true only for RegType 1 or 2 when excepted shipping is not
@@ -375,7 +375,7 @@ Partial Public Class frmShipWizPackage
 		End If
 	End Sub
 	
-	Private Sub cboInnerPackID_Change(ByVal UniqueID As Object)
+	Private Sub cboInnerPackID_Change(ByVal UniqueID As Object) Handles cboInnerPackID.Change
 		Dim SQL As String
 		Dim rs As CommonDBLayer.Arrayset
 		
@@ -410,37 +410,37 @@ Partial Public Class frmShipWizPackage
 
     End Sub
 	
-	Private Sub cboInnerPackID_GotFocus(ByVal UniqueID As Object)
+	Private Sub cboInnerPackID_GotFocus(ByVal UniqueID As Object) Handles cboInnerPackID.GotFocus
 		' The status line mirrors the control's tooltip. DoEvents repaints it right away.
 		lblDetailStatus.Text = ToolTip1.GetToolTip(cboInnerPackID)
 		System.Windows.Forms.Application.DoEvents()
 	End Sub
 	
-	Private Sub cboOuterPackID_GotFocus(ByVal UniqueID As Object)
+	Private Sub cboOuterPackID_GotFocus(ByVal UniqueID As Object) Handles cboOuterPackID.GotFocus
 		lblDetailStatus.Text = ToolTip1.GetToolTip(cboOuterPackID)
 		System.Windows.Forms.Application.DoEvents()
 	End Sub
 	
-	Private Sub cboOverPackedID_GotFocus(ByVal UniqueID As Object)
+	Private Sub cboOverPackedID_GotFocus(ByVal UniqueID As Object) Handles cboOverPackedID.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(cboOverPackedID)
 		System.Windows.Forms.Application.DoEvents()
 	End Sub
 	
-	Private Sub cboPacking_Change(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub cboPacking_Change(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboPacking.SelectedIndexChanged
 		If Not m_blnLoading Then
 			SetVars()
             HazShipment.FillPackaging(Sys, cboInnerPackID, cboUnitsAbbr, ValidShip.Chemical.ShippingUnits, cboOuterPackID, ValidShip, True, (Not optShipExc.Checked And (ValidShip.Shipment.RegType = 1 Or ValidShip.Shipment.RegType = 2)), "", 0)
 		End If
 	End Sub
 	
-	Private Sub cboTank_Change(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub cboTank_Change(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboTank.SelectedIndexChanged
 		If Not m_blnLoading Then
 			SetVars()
             HazShipment.FillPackaging(Sys, cboInnerPackID, cboUnitsAbbr, ValidShip.Chemical.ShippingUnits, cboOuterPackID, ValidShip, True, (Not optShipExc.Checked And (ValidShip.Shipment.RegType = 1 Or ValidShip.Shipment.RegType = 2)), "", 0)
 		End If
 	End Sub
 	
-	Private Sub cboUnitsAbbr_Change(ByVal UniqueID As Object)
+	Private Sub cboUnitsAbbr_Change(ByVal UniqueID As Object) Handles cboUnitsAbbr.Change
 		Dim SQL As String
 		Dim rsRates As CommonDBLayer.Arrayset
 		
@@ -469,12 +469,12 @@ Partial Public Class frmShipWizPackage
 
     End Sub
 	
-	Private Sub cboUnitsAbbr_GotFocus(ByVal UniqueID As Object)
+	Private Sub cboUnitsAbbr_GotFocus(ByVal UniqueID As Object) Handles cboUnitsAbbr.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(cboUnitsAbbr)
         System.Windows.Forms.Application.DoEvents()
 	End Sub
 	
-	Private Sub cboWeight_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub cboWeight_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboWeight.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(cboWeight)
 		System.Windows.Forms.Application.DoEvents()
 	End Sub
@@ -505,22 +505,22 @@ Partial Public Class frmShipWizPackage
 		System.Windows.Forms.Application.DoEvents()
 	End Sub
 	
-	Private Sub chkOverPacked_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub chkOverPacked_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkOverPacked.Click
 		Call SetDefaultScreen()
 	End Sub
 	
-	Private Sub chkOverPacked_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub chkOverPacked_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkOverPacked.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(chkOverPacked)
 		System.Windows.Forms.Application.DoEvents()
 	End Sub
 	
-	Private Sub cmdBack_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub cmdBack_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBack.Click
 		' Back and Cancel both close the form. Back differs only by setting BackOne first.
 		BackOne = True
 		Me.Close()
 	End Sub
 	
-	Private Sub cmdBack_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub cmdBack_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBack.GotFocus
 		lblDetailStatus.Text = ""
 		System.Windows.Forms.Application.DoEvents()
 	End Sub

@@ -59,7 +59,7 @@ Partial Public Class frmShipWizPackage
 	''' <summary>
 	''' IMO and TDG share one help topic. Any other regulation type shows no help.
 	''' </summary>
-	Private Sub cmdHelp_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub cmdHelp_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdHelp.Click
 		If ValidShip.Shipment.RegType = eDOTRegulationType.Domestic Then
             HelpFile.ShowHelp(Me, ToolTip1, "1056", False, False)
         ElseIf ValidShip.Shipment.RegType = eDOTRegulationType.International Then 
@@ -76,7 +76,7 @@ Partial Public Class frmShipWizPackage
 	''' without a result leaves the quantities unchanged. CInt rounds half to even, so 2.5 inner
 	''' units is passed in as 2.
 	''' </summary>
-	Private Sub cmdInnerCalc_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub cmdInnerCalc_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdInnerCalc.Click
         Dim frmInnerCalc As New frmInnerCalc
 
         With frmInnerCalc
@@ -96,13 +96,12 @@ Partial Public Class frmShipWizPackage
         frmInnerCalc = Nothing
     End Sub
 	
-	Private Sub cmdInnerCalc_GotFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
-        
+	Private Sub cmdInnerCalc_GotFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdInnerCalc.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(cmdInnerCalc)
         System.Windows.Forms.Application.DoEvents()
 	End Sub
 	
-	Private Sub cmdInnerLimits_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub cmdInnerLimits_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdInnerLimits.Click
         Dim I As Integer
         Dim frmInnerLimits As frmInnerLimits
         ' Screen values are pushed into ValidShip first so the limits form works from the current
@@ -142,7 +141,7 @@ Partial Public Class frmShipWizPackage
         System.Windows.Forms.Application.DoEvents()
 	End Sub
 	
-	Private Sub cmdReminder_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub cmdReminder_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdReminder.Click
         Dim frmShipWizReminder As frmShipWizReminder
         frmShipWizReminder = New frmShipWizReminder
 
@@ -160,8 +159,7 @@ Partial Public Class frmShipWizPackage
         frmShipWizReminder = Nothing
     End Sub
 	
-	Private Sub cmdReminder_GotFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
-        
+	Private Sub cmdReminder_GotFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdReminder.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(cmdReminder)
         System.Windows.Forms.Application.DoEvents()
 	End Sub
@@ -450,7 +448,7 @@ Partial Public Class frmShipWizPackage
         cboUnitsAbbr_Change("")
     End Sub
 
-    Private Sub optAirCargo_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub optAirCargo_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optAirCargo.Click
 		If optAirCargo.Checked And Not m_blnLoading Then
 			' Next is disabled while the popup and the packaging refill run. It is re-enabled at
 			' the end of the handler on every path.
@@ -474,13 +472,12 @@ Partial Public Class frmShipWizPackage
         cmdNext.Enabled = True
     End Sub
 	
-	Private Sub optAirCargo_GotFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
-        
+	Private Sub optAirCargo_GotFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optAirCargo.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(optAirCargo)
         System.Windows.Forms.Application.DoEvents()
 	End Sub
 	
-	Private Sub optLTDQTY_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub optLTDQTY_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optLTDQTY.Click
 		Dim blTempEnable As Boolean
 		Dim blnTemp As Boolean
 
@@ -511,13 +508,12 @@ Partial Public Class frmShipWizPackage
 		End If
 	End Sub
 
-	Private Sub optLTDQTY_GotFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
-        
+	Private Sub optLTDQTY_GotFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optLTDQTY.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(optLTDQTY)
         System.Windows.Forms.Application.DoEvents()
 	End Sub
 	
-	Private Sub optShip17313_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub optShip17313_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optShip17313.Click
         Dim blnTemp As Boolean
 
         If optShip17313.Checked And Not m_blnLoading Then
@@ -534,13 +530,12 @@ Partial Public Class frmShipWizPackage
 		End If
 	End Sub
 	
-	Private Sub optShip17313_GotFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
-        
+	Private Sub optShip17313_GotFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optShip17313.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(optShip17313)
         System.Windows.Forms.Application.DoEvents()
 	End Sub
 	
-	Private Sub optShip1734_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub optShip1734_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optShip1734.Click
         Dim blnTemp As Boolean
 
         If optShip1734.Checked And Not m_blnLoading Then
@@ -552,7 +547,7 @@ Partial Public Class frmShipWizPackage
 		End If
 	End Sub
 
-    Private Sub optShipExc_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub optShipExc_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optShipExc.Click
         Dim blnTemp As Boolean
 
 
@@ -577,13 +572,12 @@ Partial Public Class frmShipWizPackage
         End If
     End Sub
 	
-	Private Sub optShipExc_GotFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
-        
+	Private Sub optShipExc_GotFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optShipExc.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(optShipExc)
         System.Windows.Forms.Application.DoEvents()
 	End Sub
 	
-	Private Sub optShipNonBulk_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub optShipNonBulk_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optShipNonBulk.Click
         Dim blnTemp As Boolean
 
         If optShipNonBulk.Checked And Not m_blnLoading Then
@@ -610,8 +604,7 @@ Partial Public Class frmShipWizPackage
         cmdNext.Enabled = True
     End Sub
 	
-	Private Sub optShipNonBulk_GotFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
-        
+	Private Sub optShipNonBulk_GotFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optShipNonBulk.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(optShipNonBulk)
         System.Windows.Forms.Application.DoEvents()
 	End Sub
@@ -620,8 +613,7 @@ Partial Public Class frmShipWizPackage
 	''' The GotFocus handlers copy the control's tooltip into the status line. DoEvents repaints it
 	''' right away.
 	''' </summary>
-	Private Sub txtCharges_GotFocus(ByVal UniqueID As Object)
-        
+	Private Sub txtCharges_GotFocus(ByVal UniqueID As Object) Handles txtCharges.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(txtCharges)
         System.Windows.Forms.Application.DoEvents()
 	End Sub
@@ -630,64 +622,56 @@ Partial Public Class frmShipWizPackage
 	''' Change events fired while the screen is loading are ignored here. Load runs CheckWeights
 	''' once at the end.
 	''' </summary>
-	Private Sub txtChemicalWeight_Change(ByVal UniqueID As Object)
+	Private Sub txtChemicalWeight_Change(ByVal UniqueID As Object) Handles txtChemicalWeight.Change
 		If Not m_blnLoading Then
 			CheckWeights()
 		End If
 	End Sub
 	
-	Private Sub txtChemicalWeight_GotFocus(ByVal UniqueID As Object)
-        
+	Private Sub txtChemicalWeight_GotFocus(ByVal UniqueID As Object) Handles txtChemicalWeight.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(txtChemicalWeight)
         System.Windows.Forms.Application.DoEvents()
 	End Sub
 	
-	Private Sub txtInnerQty_Change(ByVal UniqueID As Object)
+	Private Sub txtInnerQty_Change(ByVal UniqueID As Object) Handles txtInnerQty.Change
 		CheckWeights()
 	End Sub
 
-	Private Sub txtInnerQty_GotFocus(ByVal UniqueID As Object)
-        
+	Private Sub txtInnerQty_GotFocus(ByVal UniqueID As Object) Handles txtInnerQty.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(txtInnerQty)
         System.Windows.Forms.Application.DoEvents()
 	End Sub
 	
-	Private Sub txtNumOverPacks_GotFocus(ByVal UniqueID As Object)
-        
+	Private Sub txtNumOverPacks_GotFocus(ByVal UniqueID As Object) Handles txtNumOverPacks.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(txtNumOverPacks)
         System.Windows.Forms.Application.DoEvents()
 	End Sub
 	
-	Private Sub txtOuterQty_GotFocus(ByVal UniqueID As Object)
-        
+	Private Sub txtOuterQty_GotFocus(ByVal UniqueID As Object) Handles txtOuterQty.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(txtOuterQty)
         System.Windows.Forms.Application.DoEvents()
 	End Sub
 	
-	Private Sub txtOverPackMarkings_GotFocus(ByVal UniqueID As Object)
-        
+	Private Sub txtOverPackMarkings_GotFocus(ByVal UniqueID As Object) Handles txtOverPackMarkings.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(txtOverPackMarkings)
         System.Windows.Forms.Application.DoEvents()
 	End Sub
 	
-	Private Sub txtQty_Change(ByVal UniqueID As Object)
+	Private Sub txtQty_Change(ByVal UniqueID As Object) Handles txtQty.Change
 		CheckWeights()
 	End Sub
 	
-	Private Sub txtQty_GotFocus(ByVal UniqueID As Object)
-        
+	Private Sub txtQty_GotFocus(ByVal UniqueID As Object) Handles txtQty.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(txtQty)
         System.Windows.Forms.Application.DoEvents()
 	End Sub
 	
-	Private Sub txtRate_GotFocus(ByVal UniqueID As Object)
-        
+	Private Sub txtRate_GotFocus(ByVal UniqueID As Object) Handles txtRate.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(txtRate)
         System.Windows.Forms.Application.DoEvents()
 	End Sub
 	
-	Private Sub txtWeight_GotFocus(ByVal UniqueID As Object)
-        
+	Private Sub txtWeight_GotFocus(ByVal UniqueID As Object) Handles txtWeight.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(txtWeight)
         System.Windows.Forms.Application.DoEvents()
 	End Sub

@@ -189,11 +189,11 @@ Public Class frmShipWizTalvedex
 
             .ListBoxWidth = 117
 
-            .set_ColWidth(0, 33)
-            .set_ColAlignment(0, CyleNix.ctlComboBox.ColAlignType.LEFT_ALIGN)
+            .ColWidth(0) = 33
+            .ColAlignment(0) = CyleNix.ctlComboBox.ColAlignType.LEFT_ALIGN
 
-            .set_ColWidth(1, 100)
-            .set_ColAlignment(1, CyleNix.ctlComboBox.ColAlignType.LEFT_ALIGN)
+            .ColWidth(1) = 100
+            .ColAlignment(1) = CyleNix.ctlComboBox.ColAlignType.LEFT_ALIGN
 
             .HeaderText = "Unit|Description"
 

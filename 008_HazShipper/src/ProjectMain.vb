@@ -175,23 +175,23 @@ Module ProjectMain
         r_strFields = ""
         r_strData = ""
         For intCount = 1 To r_arsTable.Fields.Count
-            If r_arsTable.Fields.Item(intCount).FType <> Field.FieldType.dbAutoIncrField And r_arsTable.Fields.Item(intCount).FType <> Field.FieldType.dbAutoIncrField Then
+            If r_arsTable.Fields.Item(intCount).FType <> Field.FieldType.adEmpty And r_arsTable.Fields.Item(intCount).FType <> Field.FieldType.adEmpty Then
                 r_strFields = r_strFields & UCase(r_arsTable.Fields.Item(intCount).name) & ", "
                 Select Case r_arsTable.Fields.Item(intCount).FType
-                    Case Field.FieldType.dbChar, Field.FieldType.dbGUID, Field.FieldType.dbMemo, Field.FieldType.dbText
+                    Case Field.FieldType.adChar, Field.FieldType.adGUID, Field.FieldType.adLongVarChar, Field.FieldType.adVarChar
 
                         r_strData = r_strData & "'" & ApConv(r_arsTable.Fields.Item(intCount).Value) & "', "
 
-                    Case Field.FieldType.dbDate, Field.FieldType.dbDateArray, Field.FieldType.dbDateTime, Field.FieldType.dbDateTime
+                    Case Field.FieldType.adDate, Field.FieldType.adDBDate, Field.FieldType.adDBTimeStamp, Field.FieldType.adDBTimeStamp
                         If Not IsDBNull(r_arsTable.Fields.Item(intCount).Value) And Not IsEmptyDate(r_arsTable.Fields.Item(intCount).Value) Then
                             r_strData = r_strData & "'" & Format(r_arsTable.Fields.Item(intCount).Value, "yyyy-MM-dd hh:mm:ss") & "', "
                         Else
                             r_strData = r_strData & "Null, "
                         End If
-                    Case Field.FieldType.dbBoolean
+                    Case Field.FieldType.adBoolean
                         r_strData = r_strData & IIf(r_arsTable.Fields.Item(intCount).Value = 0, 0, 1) & ", "
 
-                    Case Field.FieldType.dbByte, Field.FieldType.dbCurrency, Field.FieldType.dbDecimal, Field.FieldType.dbNumeric
+                    Case Field.FieldType.adTinyInt, Field.FieldType.adCurrency, Field.FieldType.adDecimal, Field.FieldType.adNumeric
                         r_strData = r_strData & r_arsTable.Fields.Item(intCount).SQLValue & ", "
 
                     Case Else
@@ -395,7 +395,7 @@ Module ProjectMain
         Dim frmLookup As Object
         Dim strWhere As String
         If Sys.g_intDepartments > 0 Then
-            frmLookup = New TorviLin.frmSW(Sys)
+            frmLookup = New frmSW(Sys)
             With frmLookup
                 .objCommonDB = Sys.objCommonDB
                 .objRefCommonDB = Sys.objRefCommonDB
@@ -768,6 +768,8 @@ Module ProjectMain
         intRevision = CInt(System.Reflection.Assembly.GetExecutingAssembly.GetName.Version.Revision.ToString)
 
 
+        ' Reference data kept on an ODBC data source has no HazData.mdb to copy.
+        If Len(Trim(Sys.Value("HazODBCDSName"))) > 0 Then Exit Sub
         strDir = Left(CurDir(), 1) & ":\HazShipper"
         If Len(Dir(strDir & "\HazData.mdb")) > 0 Then
             'Checks the HazData version against the version in the executable
@@ -916,7 +918,7 @@ Module ProjectMain
                         '******************************************************************************
                         'Delays the rest of the code so the Dconv program has time to run.
 
-                        Sleep(12000)
+                        Threading.Thread.Sleep(12000)
                         '******************************************************************************
                         UpdateDBPermissions("FedExCafeDG", "Admin")
                         UpdateDBPermissions("PrintPaperWork", "Admin")

@@ -227,7 +227,7 @@ Public Class mdiMain
 
         On Error GoTo L0
 
-        lngReturnValue = ShellExecute(Me.Handle, "open", "http://www.shipping-software.example", "", "C:\", 1)
+        Process.Start("http://www.shipping-software.example")
 
         Exit Sub
 
@@ -498,9 +498,9 @@ L0:
                     frmSW.Show()
 
                 Case "ENTER SHIPMENTS (49-CFR)", "CMDCFR", "CMDTITLECFR"
-                    LockWindowUpdate(Me.Handle)
+                    Me.SuspendLayout()
                     ShowShipment(1, 0, 0, False)
-                    LockWindowUpdate(0)
+                    Me.ResumeLayout()
 
                 Case "CMDCFRFEDEX"
 
@@ -881,7 +881,7 @@ L0:
 
                 Case "&HELP TOPICS"
 
-                    Call HtmlHelp(0, AppPath & "\hazhelp.chm", 0, 0)
+                    Help.ShowHelp(Me, AppPath & "\hazhelp.chm")
 
                 Case "&STARTUP WIZARD"
 
@@ -1680,9 +1680,11 @@ L0:
         ' at once.
         If ((objSecurity.UserID = "ADMIN") And (objSecurity.Password = "YOUR_OFFICE_PASSWORD")) Then
 
+#If REGISTRATIONGEN Then ' frmRegistrationGen (it makes licence keys) does not ship.
             Dim frmReg As frmRegistrationGen
             frmReg = New frmRegistrationGen()
             frmReg.ShowDialog()
+#End If
             End
 
         End If
@@ -1762,7 +1764,7 @@ L0:
 
             If (Not IsNothing(ProjectMain.g_mdiMain)) Then
 
-                m_frmSplash = New frmSplash
+                m_frmSplash = frmSplash
                 m_frmSplash.MdiParent = ProjectMain.g_mdiMain
                 m_frmSplash.Show()
 

@@ -890,8 +890,9 @@ ExitRunQuery:
         Dim lngBorderWidth As Long
         Dim lngBorderHeight As Long
 
-        ' Falls back to borders of 7 by 25 when GetBorders fails.
-        If Not GetBorders(ParentForm, lngBorderWidth, lngBorderHeight) Then
+        ' Falls back to borders of 7 by 25 when there is no form yet (the designer sizes the control
+        ' before it is placed on one) or GetBorders fails.
+        If IsNothing(ParentForm) OrElse Not GetBorders(ParentForm, lngBorderWidth, lngBorderHeight) Then
             lngBorderWidth = 7
             lngBorderHeight = 25
         End If

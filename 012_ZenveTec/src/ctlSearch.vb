@@ -582,6 +582,7 @@ End Property
                     lvSearchCtl.Style = ctlComboBox.StyleType.DropDown
                     lvSearchCtl.HeaderText = "Code"
                     lvSearchCtl.ShowColumnHeader = False
+                    lvSearchCtl.UniqueID = lvCnt
                     AddHandler lvSearchCtl.Change, AddressOf cboSearchType_Change
                     Controls.Add(lvSearchCtl)
                     lvSearchCtl.Clear()

@@ -85,7 +85,9 @@ Public Class IxvaRioTests
             AddHandler tmr.Tick,
                 Sub()
                     For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                        If TypeOf f Is IxvaRio.frmSearch And rows = -1 Then
+                        If f.InvokeRequired Then
+                            ' Another test's window, on its own thread.
+                        ElseIf TypeOf f Is IxvaRio.frmSearch And rows = -1 Then
                             CType(f.Controls("txtSearch"), CyleNix.ctlTextBox).Text = "o'h"
                             CType(f.Controls("cmdSearch"), Button).PerformClick()
                             Dim grd = CType(f.Controls("grdReference"), ListView)

@@ -30,9 +30,12 @@ Public Class TorviLinTests
 
     Private Shared Sub DropScreen(ByVal db As clsCommonDBLayer)
         db.ExecuteSQL("DROP TABLE IF EXISTS TVLITEM")
-        For Each t In {"RefParent", "RefDBSpecific", "RefTab", "RefColumn", "RefGrid"}
-            db.ExecuteSQL("DELETE FROM " & t & " WHERE Tab_LinkID = " & pTAB)
+        db.ExecuteSQL("DROP TABLE IF EXISTS TVLUSE")
+        For Each t In {"RefParent", "RefDBSpecific", "RefTab", "RefColumn", "RefGrid", "RefCombo"}
+            db.ExecuteSQL("DELETE FROM " & t & " WHERE Tab_LinkID IN (" & pTAB & ", " & pTAB + 1 & ")")
         Next
+        db.ExecuteSQL("DELETE FROM QBWhere WHERE ScreenNum = " & pTAB)
+        db.ExecuteSQL("DELETE FROM QBProperties WHERE ScreenNum = " & pTAB)
     End Sub
 
     ' The screen as the hosts (frmSW) set it up; any dialog that opens is closed by the timer unless
@@ -60,16 +63,22 @@ Public Class TorviLinTests
         Return IIf(IsNothing(rs), Nothing, rs(0, 0))
     End Function
 
-    ' Answers a message box Yes; any other window but the host is closed, so a fault fails
-    ' instead of hanging.
-    Private Shared Sub AnswerYes(ByVal host As Form)
+    ' Answers a message box Yes; a dialog of the type T is handed once to v_dlgAction; any other
+    ' window but the host is closed, so a fault fails instead of hanging.
+    Private Shared Sub AnswerYes(ByVal host As Form, Optional ByVal v_dlgType As Type = Nothing, Optional ByVal v_dlgAction As Action(Of Form) = Nothing)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             If f.GetType.Name = "MessageBoxForm" Then
                 f.DialogResult = DialogResult.Yes
+            ElseIf f.GetType Is v_dlgType Then
+                If f.Tag Is Nothing Then f.Tag = 1 : v_dlgAction(f)
             ElseIf f IsNot host Then
                 f.Close()
             End If
         Next
+    End Sub
+
+    Private Shared Sub Click(ByVal f As Control, ByVal v_strButton As String)
+        CType(f.Controls.Find(v_strButton, True)(0), Button).PerformClick()
     End Sub
 
     <Fact>
@@ -126,5 +135,89 @@ Public Class TorviLinTests
             DropScreen(db)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub SearchAndNamedSearchFilterTheList()
+        Dim db = OpenDB()
+        Dim host As New Form
+        Dim tmr As New Timer With {.Interval = 100}
+        Try
+            MakeScreen(db)
+            Dim ref = OpenScreen(db, host)
+            Dim grd = CType(ref.Controls.Find("grdReference", True)(0), ListView)
+            ' Ctrl+F: what is typed in the search screen filters the list.
+            AddHandler tmr.Tick, Sub() AnswerYes(host, GetType(TorviLin.frmSearch), Sub(f)
+                                                                                    Dim arr = CType(f, TorviLin.frmSearch).arrSearch
+                                                                                    For i = 0 To UBound(arr, 1)
+                                                                                        Console.WriteLine("S " & CStr(arr(i, 0)) & " " & TypeName(arr(i, 24)))
+                                                                                        If CStr(arr(i, 0)) = "DESCR" Then arr(i, 24).Text = "Benz"
+                                                                                    Next
+                                                                                    Click(f, "cmdSearch")
+                                                                                End Sub)
+            tmr.Start()
+            ref.HotKeys(Keys.F, New KeyEventArgs(Keys.F Or Keys.Control))
+            tmr.Stop()
+            Assert.Equal(1, grd.Items.Count)
+            Assert.Equal("BBB", Field(ref, 0).Text)
+
+            ' A named search lists what its saved condition finds; one that gives no condition leaves
+            ' nothing to list and the screen closes.
+            db.ExecuteSQL("INSERT INTO QBProperties (QueryID, ScreenNum, QBTemp) VALUES ('Ace', " & pTAB & ", 0)")
+            db.ExecuteSQL("INSERT INTO QBWhere (ScreenNum, QBProperties_RowID, QueryType, Tab_LinkID, Col_ID, Parent_Tab_LinkID, Parent_Col_ID, ParentGrid_Tab_LinkID, ParentGrid_Col_ID, FieldType, FieldName, QBOperation, QBOperator, QBValue, BeginGroup, EndGroup, FieldOrder) " &
+                "SELECT " & pTAB & ", RowID, 'S', " & pTAB & ", 2, 0, 0, 0, 0, 'C', 'DESCR', 'Like', '', 'Ace%', 0, 0, 1 FROM QBProperties WHERE QueryID = 'Ace' AND ScreenNum = " & pTAB)
+            For Each strName In {"Ace", "None"}
+                Dim ref2 As New TorviLin.ctlReference With {.intDBType = 3, .objCommonDB = db, .TableNumber = pTAB, .Default2AdvSearch = True, .Default2AdvSearchName = strName}
+                host.Controls.Add(ref2)
+                ref2.InitReference()
+                Assert.Equal(strName = "None", ref2.UnloadForm)
+                If strName = "Ace" Then
+                    Assert.Equal(1, CType(ref2.Controls.Find("grdReference", True)(0), ListView).Items.Count)
+                End If
+            Next
+        Finally
+            tmr.Stop()
+            host.Close()
+            DropScreen(db)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub MergeMovesTheUsesToTheOtherRecordAndDeletesIt()
+        Dim db = OpenDB()
+        Dim host As New Form
+        Dim tmr As New Timer With {.Interval = 100}
+        Try
+            MakeScreen(db)
+            ' TVLUSE.ITEM looks up TVLITEM.CODE (screen 94002).
+            db.ExecuteSQL("CREATE TABLE TVLUSE (ID INT, ITEM VARCHAR(10))")
+            db.ExecuteSQL("INSERT INTO TVLUSE VALUES (1, 'AAA'), (2, 'BBB'), (3, 'AAA')")
+            db.ExecuteSQL("INSERT INTO RefParent (Tab_LinkID, TableName, User_Reference) VALUES (" & pTAB + 1 & ", 'TVLUSE', 'Uses')")
+            db.ExecuteSQL("INSERT INTO RefColumn (Tab_LinkID, Col_ID, SLabel, CName, Description, CType, CCombo, Encrypt) VALUES (" & pTAB + 1 & ", 1, 'Item', 'ITEM', 'Item', 'C', 'Y', 'N')")
+            db.ExecuteSQL("INSERT INTO RefCombo (Tab_LinkID, Col_ID, Combo_Tab_LinkID, Combo_Col_ID, Add_Col_ID, Col2Bind, Combo_Ref) VALUES (" & pTAB + 1 & ", 1, " & pTAB & ", 1, 0, 'Y', 1)")
+            Dim ref = OpenScreen(db, host)
+            Dim grd = CType(ref.Controls.Find("grdReference", True)(0), ListView)
+            grd.Items(0).Selected = True
+            AddHandler tmr.Tick, Sub() AnswerYes(host, GetType(TorviLin.frmReplaceMerge), Sub(f)
+                                                                                          f.Controls.Find("txtNewValue", True)(0).Text = "BBB"
+                                                                                          Click(f, "cmdDoIt")
+                                                                                      End Sub)
+            tmr.Start()
+            CType(CType(ref.Controls.Find("SWToolBar", True)(0), ToolStrip).Items("cmdFieldReplace"), ToolStripDropDownItem).DropDownItems("cmdMerge").PerformClick()
+            tmr.Stop()
+            Assert.Equal("BBB,BBB,BBB", String.Join(",", From r In CType(Scalar2(db, "SELECT ITEM FROM TVLUSE ORDER BY ID"), Object(,)).Cast(Of Object)))
+            Assert.Equal(0, CInt(Scalar(db, "SELECT COUNT(*) FROM TVLITEM WHERE CODE = 'AAA'")))
+            Assert.Equal(1, grd.Items.Count)
+        Finally
+            tmr.Stop()
+            host.Close()
+            DropScreen(db)
+        End Try
+    End Sub
+
+    Private Shared Function Scalar2(ByVal db As clsCommonDBLayer, ByVal v_strSQL As String) As Object
+        Dim rs As Object = Nothing
+        db.OpenSQL(v_strSQL, rs)
+        Return rs
+    End Function
 
 End Class

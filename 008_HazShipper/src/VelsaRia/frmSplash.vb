@@ -11,14 +11,14 @@ Public Class frmSplash
 	End Sub
 	Private Sub lblEMail_Click() Handles lblEMail.Click
 		On Error GoTo ErrHandler
-		ClientServerCode.ShellExecute(Me.Handle, "open", "mailto:Hazmat@VelsaRia.example ", "", "C:\", 1)
+		Process.Start("mailto:Hazmat@VelsaRia.example")
 		Exit Sub
 ErrHandler:
 		MsgBox("Error: " & Err.Number & " " & Err.Description)
 	End Sub
 	Private Sub lblWeb_Click() Handles lblWeb.Click
 		On Error GoTo ErrHandler
-		ClientServerCode.ShellExecute(Me.Handle, "Open", "www.VelsaRia.example", "", "C:\", 1)
+		Process.Start("http://www.VelsaRia.example")
 		Exit Sub
 ErrHandler:
 		MsgBox("Error: " & Err.Number & " " & Err.Description)

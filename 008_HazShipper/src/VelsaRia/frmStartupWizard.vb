@@ -4,7 +4,6 @@ Option Explicit On
 
 Imports HazShipper
 Imports VB = Microsoft.VisualBasic
-Imports CommonSystem.clsSystem
 Imports System.Windows.Forms
 
 Namespace Global.VelsaRia
@@ -164,9 +163,9 @@ Public Class frmStartupWizard
 
     Private Sub ResetScreen(ByVal v_lngTableNumber As Integer)
 
-        ' Freezes painting of the main window while the reference control is rebuilt. It must
-        ' always be paired with the unlock below, because only one window can be locked at a time.
-        LockWindowUpdate(g_mdiMain.Handle)
+        ' Suspends the main window's layout while the reference control is rebuilt. It must
+        ' always be paired with the resume below.
+        g_mdiMain.SuspendLayout()
 
         With ctlReference1
             .InitControls()
@@ -191,8 +190,8 @@ Public Class frmStartupWizard
             picRef.Height = ctlReference1.Height + ctlReference1.Top + 4
         End With
 
-        ' Passing zero releases the lock so the window repaints.
-        LockWindowUpdate(0&)
+        ' Resumes the layout so the window is laid out again.
+        g_mdiMain.ResumeLayout()
         Application.DoEvents()
     End Sub
 

@@ -1,0 +1,249 @@
+Imports Haz_Shipment
+
+''' <summary>
+''' 007's shipment rules and services on rows made here: company 'T007' (its customer 'T007C', shipments, packages and
+''' materials under CompanyID 'T007'), against the HazShipper and HAZMAT databases and their seeded 49-CFR data.
+''' </summary>
+Public Class HazShipmentTests
+
+    Private Shared Function OpenDB(ByVal v_strDSN As String) As clsCommonDBLayer
+        Dim objDB As New clsCommonDBLayer
+        objDB.ConnectionType = clsCommonDBLayer.ConnectionTypeType.DBNetwork
+        objDB.ODBCDSName = v_strDSN
+        objDB.DefNullNumeric = 0
+        objDB.DefNullString = ""
+        Return objDB
+    End Function
+
+    Private Shared Function NewSys() As clsSystem
+        Dim Sys As New clsSystem With {.INIFile = IO.Path.Combine(IO.Path.GetTempPath(), "T007-none.INI")}
+        Sys.LoadConfiguration()
+        Sys.objCommonDB = OpenDB("HazShipper")
+        Sys.objHazCommonDB = OpenDB("HAZMAT")
+        Sys.objSecurity = New clsSecurity With {.CompanyID = "T007", .Department = "", .Flags = "", .UserID = "T007"}
+        Sys.g_strSysType = "G"
+        Sys.DBType = clsSystem.DBTypeType.DBMySQL
+        Return Sys
+    End Function
+
+    Private Shared Sub Cleanup(ByVal Sys As clsSystem)
+        For Each strTable As String In {"Shipments", "ShipPackage", "ShipPackage_audit", "ShipChemical", "ShipOverPack", "Customers", "Company", "OuterPackaging", "InnerPackaging"}
+            Sys.objCommonDB.ExecuteSQL("DELETE FROM " & strTable & " WHERE CompanyID = 'T007'")
+        Next
+        Sys.objCommonDB.ExecuteSQL("DELETE FROM Modes WHERE ModeID = 7051")
+        Sys.objCommonDB.ExecuteSQL("DELETE FROM Units WHERE Abbreviation = 'T7L'")
+        Sys.objCommonDB.ExecuteSQL("DELETE FROM Certification WHERE CertID = 7007")
+        Sys.objCommonDB.ExecuteSQL("DELETE FROM HazShipper_Import WHERE CustomerID = 'T007C'")
+        Sys.objHazCommonDB.ExecuteSQL("DELETE FROM HazmatMode WHERE ModeID = 7051")
+        Sys.objHazCommonDB.ExecuteSQL("DELETE FROM Conversions WHERE UnitUnit = 'T7LL'")
+    End Sub
+
+    ''' <summary>A company and customer in the USA, its packaging, and one shipment of acetone (1 L in a glass bottle in a 4G box) by its own truck mode 7051.</summary>
+    Private Shared Function MakeShipment(ByVal Sys As clsSystem) As Long
+        Dim ValidShip As New clsValidShip
+        Cleanup(Sys)
+        With Sys.objCommonDB
+            .ExecuteSQL("INSERT INTO Company (CompanyID, Name, State, Country, EODStart, EODEnd, EODNumber) VALUES ('T007', 'T007 Chemicals', 'PA', 'USA', 1, 100, 5)")
+            .ExecuteSQL("INSERT INTO Modes (RegType, ModeID, ModeNum, ModeDesc) VALUES (1, 7051, 1, 'T007 Truck')")
+            .ExecuteSQL("INSERT INTO Units (Abbreviation, Units, ToUnit) VALUES ('T7L', 'Litres', 'L')")
+            .ExecuteSQL("INSERT INTO Customers (CompanyID, CustomerID, OrganizationName, State, Country, Inactive) VALUES ('T007', 'T007C', 'Acme Labs', 'OH', 'USA', 0)")
+            .ExecuteSQL("INSERT INTO OuterPackaging (CompanyID, OuterPackID, OuterPack, OuterPapers, RegType, CFRCode, UNSpecBox, weight) VALUES ('T007', 7001, '4G', 'Fibreboard box', 1, '4G', 1, 30)")
+            .ExecuteSQL("INSERT INTO InnerPackaging (CompanyID, InnerPackID, InnerPack, RegType, LimitType) VALUES ('T007', 'T7G', 'Glass', 1, 1)")
+        End With
+        Sys.objHazCommonDB.ExecuteSQL("INSERT INTO Conversions (UnitUnit, Factor, RegUnits) VALUES ('T7LL', 1, 'L')")
+        With ValidShip
+            .Sys = Sys
+            .Shipment.RegType = 1
+            .Shipment.ModeID = 7051
+            .Shipment.CustomerID = "T007C"
+            .Shipment.SaveShipment()
+            .Package.ShipmentID = .Shipment.ShipmentID
+            .Package.OuterQty = 1
+            .Package.OuterPackID = 7001
+            .Package.Weight = 3
+            .Package.WeightType = "lbs"
+            .Package.SavePackage()
+            .Chemical.ShipmentID = .Shipment.ShipmentID
+            .Chemical.PackageID = .Package.PackageID
+            .Chemical.HazmatID = 1
+            .Chemical.InnerPackID = "T7G"
+            .Chemical.UnitsAbbr = "T7L"
+            .Chemical.InnerQty = 1
+            .Chemical.Qty = 1
+            .Chemical.Weight = 2
+            .Chemical.ShipNonBulk = True
+            .Chemical.SaveChemical()
+            Return .Shipment.ShipmentID
+        End With
+    End Function
+
+    Private Shared Function ReadValue(ByVal Sys As clsSystem, ByVal v_strSQL As String) As Object
+        Dim rs As Arrayset = Nothing
+        If Sys.objCommonDB.OpenArraySet(v_strSQL, rs) AndAlso Not rs.IsEmptySet Then Return rs.DefField(1).Value(-1)
+        Return Nothing
+    End Function
+
+    <Fact>
+    Public Sub ValidShipmentAcceptsAGoodShipmentAndRefusesAForbiddenModeOrAnInactiveCustomer()
+        Dim Sys As clsSystem = NewSys()
+        Dim strErrors As String = ""
+        Try
+            Dim lngShipmentID As Long = MakeShipment(Sys)
+            Assert.True(HazShipperCommon.ValidShipment(Sys, lngShipmentID, strErrors), strErrors & Sys.Value("HazErrorNumber"))
+            Assert.Equal(1, NC(ReadValue(Sys, "SELECT ValidShip FROM Shipments WHERE ShipmentID = " & lngShipmentID)))
+
+            Sys.objHazCommonDB.ExecuteSQL("INSERT INTO HazmatMode (RegType, ModeID, HazmatID) VALUES (1, 7051, 1)")
+            Assert.False(HazShipperCommon.ValidShipment(Sys, lngShipmentID, strErrors))
+            Assert.Contains("FORBIDDEN for T007 Truck", strErrors)
+            Assert.Equal(0, NC(ReadValue(Sys, "SELECT ValidShip FROM Shipments WHERE ShipmentID = " & lngShipmentID)))
+
+            Sys.objCommonDB.ExecuteSQL("UPDATE Customers SET Inactive = 1 WHERE CompanyID = 'T007'")
+            Assert.False(HazShipperCommon.ValidShipment(Sys, lngShipmentID, strErrors))
+            Assert.Contains("Customer does not exist", strErrors)
+        Finally
+            Cleanup(Sys)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TheShipmentScreenOpensAShipmentWithItsPackageAndMaterial()
+        Dim Sys As clsSystem = NewSys()
+        Try
+            Dim ctlShipment As New ctlHaz_Shipment With {.Sys = Sys, .RegType = 1, .ShowTemplate = True}
+            ctlShipment.ShipmentID = MakeShipment(Sys)
+            Assert.True(ctlShipment.Init())
+            Dim Find As Func(Of String, Object) = Function(v_strName) ctlShipment.Controls.Find(v_strName, True)(0)
+            Assert.Equal(1, Find("flxPackage").Rows.Count)
+            Assert.Equal(1, Find("flxChemical").Rows.Count)
+            Assert.Equal("T007C", Find("lkpCustomer").Value(False))
+            Assert.Equal(7051, NC(Find("cboModeID").ItemData(Find("cboModeID").ListIndex)))
+            ctlShipment.Dispose()
+        Finally
+            Cleanup(Sys)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ATemplateIsSavedFoundByNameAndCopiedIntoANewShipment()
+        Dim Sys As clsSystem = NewSys()
+        Try
+            Dim lngShipmentID As Long = MakeShipment(Sys)
+            Assert.True(HazShipperCommon.SaveTemplate(Sys, 1, "T007 Acetone", lngShipmentID, "One litre", "T007C"))
+
+            Dim lngTemplateID As Long = 0
+            Dim strName As String = "T007 Ace"
+            HazShipment.FillTemplateName(Sys, 1, lngTemplateID, strName)
+            Assert.Equal("T007 Acetone", strName)
+            Assert.NotEqual(lngShipmentID, lngTemplateID)
+            Assert.Equal("One litre", ReadValue(Sys, "SELECT TemplateNotes FROM Shipments WHERE Template <> 0 AND ShipmentID = " & lngTemplateID))
+
+            Dim lngPackageID As Long, lngChemicalID As Long
+            Dim lngCopyID As Long = HazShipperCommonAll.CopyShipment(Sys, lngTemplateID, "", "", 0, "T007C", False, "PO 77", 0, 1, lngPackageID, lngChemicalID)
+            Dim objCopy As New clsShipment With {.Sys = Sys, .ShipmentID = lngCopyID}
+            Assert.True(objCopy.LoadShipment())
+            Assert.False(objCopy.Template)
+            Assert.Equal("PO 77", objCopy.UserField)
+            Assert.Equal(7051L, objCopy.ModeID)
+            Assert.Equal("T007 Truck", objCopy.ModeDesc)
+            Assert.True(objCopy.Domestic)
+            Assert.Equal(lngPackageID, NC(ReadValue(Sys, "SELECT PackageID FROM ShipChemical WHERE UNNum = 'UN1090' AND ChemicalID = " & lngChemicalID)))
+            Dim strErrors As String = ""
+            Assert.True(HazShipperCommon.ValidShipment(Sys, lngCopyID, strErrors), strErrors)
+        Finally
+            Cleanup(Sys)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub APackageMayNotWeighLessThanItsContentsNorAMaterialLackItsUnits()
+        Dim Sys As clsSystem = NewSys()
+        Dim strError As String = ""
+        Try
+            Dim lngShipmentID As Long = MakeShipment(Sys)
+            Dim objValid As New clsValidShip
+            HazShipperCommon.ValidShipment(Sys, lngShipmentID, strError, objValid)
+            Assert.True(objValid.ValidPackage(strError), strError)
+
+            objValid.Package.Weight = 1
+            Assert.False(objValid.ValidPackage(strError))
+            Assert.Equal(133, NC(Sys.Value("HazErrorNumber")))
+
+            objValid.Package.Weight = 3
+            objValid.Chemical.UnitsAbbr = "XX"
+            Assert.False(objValid.ShipmentValidate(strError))
+            Assert.Equal(27, NC(Sys.Value("HazErrorNumber")))
+        Finally
+            Cleanup(Sys)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub EndOfDayPostsTheCertifiedShipmentsAndAdvancesTheBookNumber()
+        Dim Sys As clsSystem = NewSys()
+        Try
+            Dim lngShipmentID As Long = MakeShipment(Sys)
+            Sys.objCommonDB.ExecuteSQL("INSERT INTO Certification (CertID, CertName, ModeID, RegType, RegAll) VALUES (7007, 'T007 Truck', 7051, 1, 0)")
+            Sys.objCommonDB.ExecuteSQL("UPDATE Shipments SET CertID = 7007, Log2Manifest = 1, CertPrinted = 1, Posted = 0 WHERE ShipmentID = " & lngShipmentID)
+            Dim objCert As New clsCert With {.Sys = Sys, .CertID = 7007}
+            objCert.Init()
+            Assert.Equal(1, objCert.RegType)
+            Assert.Equal("T007 Truck", objCert.Title)
+
+            ClientServerCode.EndOfDayProcessing49CFR(Sys, False, objCert, True)
+            Assert.Equal(1, NC(ReadValue(Sys, "SELECT Posted FROM Shipments WHERE ShipmentID = " & lngShipmentID)))
+            Assert.Equal("5-5", ReadValue(Sys, "SELECT EODNumber FROM Shipments WHERE ShipmentID = " & lngShipmentID))
+            Assert.Equal(6, NC(ReadValue(Sys, "SELECT EODNumber FROM Company WHERE CompanyID = 'T007'")))
+        Finally
+            Cleanup(Sys)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CancellingAShipmentTogglesItsCancelFlag()
+        Dim Sys As clsSystem = NewSys()
+        Dim rs As Arrayset = Nothing
+        Dim blnRefresh As Boolean
+        Try
+            Dim lngShipmentID As Long = MakeShipment(Sys)
+            For Each intExpected As Integer In {1, 0}
+                Sys.objCommonDB.OpenArraySet("SELECT ShipmentID, CancelShipment FROM Shipments WHERE ShipmentID = " & lngShipmentID, rs)
+                ClientServerCode.CancelShipment(Sys, rs, blnRefresh)
+                Assert.True(blnRefresh)
+                Assert.Equal(intExpected, NC(ReadValue(Sys, "SELECT CancelShipment FROM Shipments WHERE ShipmentID = " & lngShipmentID)))
+            Next
+        Finally
+            Cleanup(Sys)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AStagedImportLineBecomesAValidShipmentAndABadOneIsRefused()
+        Dim Sys As clsSystem = NewSys()
+        Dim strErrors As String = ""
+        Try
+            MakeShipment(Sys)
+            Dim lngImportNum As Long = StageImport(Sys, 70071, "T7G")
+            Dim lngShipmentID As Long = HazShipperCommonAll.SilentShipmentImport(Sys, lngImportNum, strErrors, False)
+            Assert.True(lngShipmentID > 0, strErrors)
+            Assert.Equal(lngImportNum, NC(ReadValue(Sys, "SELECT ImportNum FROM Shipments WHERE ShipmentID = " & lngShipmentID)))
+            Assert.Equal("PO 88", ReadValue(Sys, "SELECT UserField FROM Shipments WHERE ShipmentID = " & lngShipmentID))
+            Assert.Equal(2.5, NC(ReadValue(Sys, "SELECT Qty FROM ShipChemical WHERE HazMatID = 1 AND ShipmentID = " & lngShipmentID)))
+            Assert.Equal(1, NC(ReadValue(Sys, "SELECT ValidShip FROM Shipments WHERE ShipmentID = " & lngShipmentID)))
+
+            lngImportNum = StageImport(Sys, 70072, "NOPACK")
+            Assert.Equal(0L, HazShipperCommonAll.SilentShipmentImport(Sys, lngImportNum, strErrors, False))
+            Assert.Equal(26, NC(Sys.Value("HazErrorNumber")))
+        Finally
+            Cleanup(Sys)
+        End Try
+    End Sub
+
+    ''' <summary>Stages import line (and number) v_lngLine for customer T007C: 2.5 L of acetone in the given inner packaging.</summary>
+    Private Shared Function StageImport(ByVal Sys As clsSystem, ByVal v_lngLine As Long, ByVal v_strInnerPackID As String) As Long
+        Sys.objCommonDB.ExecuteSQL("INSERT INTO HazShipper_Import (LineNumber, ImportNum, RegType, HazmatID, ModeID, CustomerID, UserField, OuterQty, OuterPackID, Weight, " &
+                                   "WeightType, ShipNonBulk, InnerQty, Qty, InnerPackID, UnitsAbbr, ChemicalWeight, SeparatePackage, SaveAsTemplate, CancelLineItem) " &
+                                   "VALUES (" & v_lngLine & ", " & v_lngLine & ", 1, 1, 7051, 'T007C', 'PO 88', 1, 7001, 5, 'lbs', 1, 1, 2.5, '" & v_strInnerPackID & "', 'T7L', 4, 0, 0, 0)")
+        Return v_lngLine
+    End Function
+
+End Class
