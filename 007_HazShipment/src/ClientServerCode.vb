@@ -316,15 +316,13 @@ Public Module ClientServerCode
     End Sub
 
     Public Sub DisplayMSDS(ByVal v_strFileName As String)
-        Dim ReturnCode As Long
 
         If Len(Trim(v_strFileName)) > 0 And Len(Dir(v_strFileName)) > 0 Then
-            ' The handler is armed only around ShellExecute. The file existence check above runs
-            ' without it.
+            ' The handler is armed only around the start of the viewer. The file existence check
+            ' above runs without it.
             On Error GoTo Err_Handler
-            ' "open" uses the file type's associated program, maximized. The return code is not
-            ' checked.
-            ReturnCode = ShellExecute(0, "open", v_strFileName, "", "", SW_MAXIMIZE)
+            ' "open" uses the file type's associated program, maximized.
+            Process.Start(New ProcessStartInfo(v_strFileName) With {.Verb = "open", .UseShellExecute = True, .WindowStyle = ProcessWindowStyle.Maximized})
         Else
             MsgBox("MSDS Does not Exist!", MsgBoxStyle.Exclamation, "Haz-Shipper")
         End If

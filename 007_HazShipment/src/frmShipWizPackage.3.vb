@@ -148,7 +148,7 @@ Partial Public Class frmShipWizPackage
         With frmShipWizReminder
             .UNNum = ValidShip.Chemical.UNNum
             .Material = ValidShip.Chemical.Material
-            .Class = ValidShip.Chemical.ClassDOT
+            .ClassDOT = ValidShip.Chemical.ClassDOT
             .PKGroup = ValidShip.Chemical.PKGroup
             .ModeDesc = ValidShip.Shipment.ModeDesc
             .CustomerID = ValidShip.Shipment.CustomerID

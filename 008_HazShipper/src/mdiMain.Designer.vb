@@ -361,7 +361,6 @@ Partial Class mdiMain
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(192.0!, 192.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
-        Me.AutoSize = True
         Me.ClientSize = New System.Drawing.Size(1575, 1092)
         Me.Controls.Add(Me.ShortCutStrip)
         Me.Controls.Add(Me.SOLLETROMenuStrip)

@@ -252,7 +252,7 @@ Public Class clsHazShipperInterface
 
 				' Staging runs only when both ShipmentID and ImportNum are 0. It fills
 				' Me.ImportNum from the new row.
-				If Me.ShipmentID = 0 And Me.ImportNum = 0 Then SaveImport2Table()
+				If Me.ShipmentID = 0 And Me.ImportNum = 0 Then .ImportNum = SaveImport2Table()
 
 				.Init()
 				.ShowDialog()
@@ -450,17 +450,17 @@ Public Class clsHazShipperInterface
 						  "LithiumPrototype, LithiumDamaged, LithiumContentCell, LithiumContentBattery, LithiumWaste, AUTH, " &
 						  "NetWeight, NetWeightType, ActivatorWeight, " &
 						  "BaseWeight, ActivatorType, OrganicType, TotalHazmat, Concentration, LOADNUM, SAVEASTEMPLATE, TemplateNotes, CancelLineItem, Ship17313) VALUES (" &
-						  CStr(Me.RegType) & ", " & CStr(xHazmatID) & ", '" & Haz_Shipment.Utility.ApConv(Left(xTemplatename, 30)) & "', " & CStr(xModeID) & ", " & CStr(xOuterQty) & ", " & CStr(xOuterPackID) & ", " & CStr(xWeight) & "," &
-						  " '" & Haz_Shipment.Utility.ApConv(xWeightType) & "', " & IIf(xShipExc = "Y", 1, 0) & ", " & IIf(xShipNonBulk = "Y", 1, 0) & ", " & IIf(xShipBulk = "Y", 1, 0) & ", " & CStr(xInnerQty) & ", " & CStr(xQty) & ", '" & Haz_Shipment.Utility.ApConv(CStr(xInnerPackID)) & "', '" & Haz_Shipment.Utility.ApConv(Left(xUnitsAbbr, 2)) & "', " &
-						  "'" & Haz_Shipment.Utility.ApConv(xTechnicalName) & "', " & CStr(xChemicalWeight) & ", '" & Haz_Shipment.Utility.ApConv(Left(xExplosiveID, 100)) & "', '" & Haz_Shipment.Utility.ApConv(Left(xUserField, 50)) & "', " &
-						  "'" & Haz_Shipment.Utility.ApConv(Left(xCustomerID, 20)) & "', " &
-						  "'" & Haz_Shipment.Utility.ApConv(Department) & "', '" & Haz_Shipment.Utility.ApConv(xAirwayBill) & "', " &
-						  "'" & Haz_Shipment.Utility.ApConv(Left(xAirPortArr, 50)) & "', '" & Haz_Shipment.Utility.ApConv(Left(xReferenceNum, 100)) & "', " & IIf(xSeparatePackage = "Y", 1, 0) & ", " & CStr(xOverPackedID) & ", '" & Haz_Shipment.Utility.ApConv(Left(xPrinterName, 100)) & "', " & CStr(xFlashPoint) & ", " &
-						  "'" & Haz_Shipment.Utility.ApConv(Left(xPKGroup, 10)) & "', " & IIf(xAddSolution = "Y", 1, 0) & ", " & IIf(xAddMixture = "Y", 1, 0) & ", " & IIf(xShipMarine = "Y", 1, 0) & ", " & IIf(xExcepted = "Y", 1, 0) & ", '" &
-						  Haz_Shipment.Utility.ApConv(Left(xHandling, 250)) & "', " & "'" & Haz_Shipment.Utility.ApConv(Left(xIMOInstruction, 20)) & "', " & CStr(xLithiumType) & ", " & CStr(xLithiumPosition) & ", " & CStr(xLithiumCells) & ", " & CStr(xLithiumBatteries) & ", " &
-						  IIf(xLithiumProtoType = "Y", 1, 0) & ", " & IIf(xLithiumDamaged = "Y", "1", "0") & ", " & CStr(xLithiumContentCell) & ", " & CStr(xLithiumContentBattery) & ", " & IIf(xLithiumWaste = "Y", 1, 0) & ", '" & Haz_Shipment.Utility.ApConv(Left(xAuth, 100)) & "', " & CStr(xNetWeight) & ", '" & Haz_Shipment.Utility.ApConv(Left(xNetWeightType, 5)) & "', " & CStr(xActivatorWeight) & ", " & CStr(xBaseWeight) & ", '" &
-						  Haz_Shipment.Utility.ApConv(Left(xActivatorType, 1)) & "', " & CStr(xOrganicType) & ", " & CStr(xTotalHazmat) & ", '" & Haz_Shipment.Utility.ApConv(Left(xConcentration, 50)) & "', '" & Haz_Shipment.Utility.ApConv(Left(xLoadNum, 50)) & "', " & IIf(xSaveAsTemplate = "Y", 1, 0) &
-						  ", '" & Haz_Shipment.Utility.ApConv(xTemplateNotes) & "', " & IIf(xCancelLineItem = "Y", 1, 0) & ", " & IIf(xShip17313 = "Y", 1, 0) & ")"
+						  CStr(Me.RegType) & ", " & CStr(xHazmatID) & ", '" & CommonDBLayer.Utility.ApConv(Left(xTemplatename, 30)) & "', " & CStr(xModeID) & ", " & CStr(xOuterQty) & ", " & CStr(xOuterPackID) & ", " & CStr(xWeight) & "," &
+						  " '" & CommonDBLayer.Utility.ApConv(xWeightType) & "', " & IIf(xShipExc = "Y", 1, 0) & ", " & IIf(xShipNonBulk = "Y", 1, 0) & ", " & IIf(xShipBulk = "Y", 1, 0) & ", " & CStr(xInnerQty) & ", " & CStr(xQty) & ", '" & CommonDBLayer.Utility.ApConv(CStr(xInnerPackID)) & "', '" & CommonDBLayer.Utility.ApConv(Left(xUnitsAbbr, 2)) & "', " &
+						  "'" & CommonDBLayer.Utility.ApConv(xTechnicalName) & "', " & CStr(xChemicalWeight) & ", '" & CommonDBLayer.Utility.ApConv(Left(xExplosiveID, 100)) & "', '" & CommonDBLayer.Utility.ApConv(Left(xUserField, 50)) & "', " &
+						  "'" & CommonDBLayer.Utility.ApConv(Left(xCustomerID, 20)) & "', " &
+						  "'" & CommonDBLayer.Utility.ApConv(Department) & "', '" & CommonDBLayer.Utility.ApConv(xAirwayBill) & "', " &
+						  "'" & CommonDBLayer.Utility.ApConv(Left(xAirPortArr, 50)) & "', '" & CommonDBLayer.Utility.ApConv(Left(xReferenceNum, 100)) & "', " & IIf(xSeparatePackage = "Y", 1, 0) & ", " & CStr(xOverPackedID) & ", '" & CommonDBLayer.Utility.ApConv(Left(xPrinterName, 100)) & "', " & CStr(xFlashPoint) & ", " &
+						  "'" & CommonDBLayer.Utility.ApConv(Left(xPKGroup, 10)) & "', " & IIf(xAddSolution = "Y", 1, 0) & ", " & IIf(xAddMixture = "Y", 1, 0) & ", " & IIf(xShipMarine = "Y", 1, 0) & ", " & IIf(xExcepted = "Y", 1, 0) & ", '" &
+						  CommonDBLayer.Utility.ApConv(Left(xHandling, 250)) & "', " & "'" & CommonDBLayer.Utility.ApConv(Left(xIMOInstruction, 20)) & "', " & CStr(xLithiumType) & ", " & CStr(xLithiumPosition) & ", " & CStr(xLithiumCells) & ", " & CStr(xLithiumBatteries) & ", " &
+						  IIf(xLithiumProtoType = "Y", 1, 0) & ", " & IIf(xLithiumDamaged = "Y", "1", "0") & ", " & CStr(xLithiumContentCell) & ", " & CStr(xLithiumContentBattery) & ", " & IIf(xLithiumWaste = "Y", 1, 0) & ", '" & CommonDBLayer.Utility.ApConv(Left(xAuth, 100)) & "', " & CStr(xNetWeight) & ", '" & CommonDBLayer.Utility.ApConv(Left(xNetWeightType, 5)) & "', " & CStr(xActivatorWeight) & ", " & CStr(xBaseWeight) & ", '" &
+						  CommonDBLayer.Utility.ApConv(Left(xActivatorType, 1)) & "', " & CStr(xOrganicType) & ", " & CStr(xTotalHazmat) & ", '" & CommonDBLayer.Utility.ApConv(Left(xConcentration, 50)) & "', '" & CommonDBLayer.Utility.ApConv(Left(xLoadNum, 50)) & "', " & IIf(xSaveAsTemplate = "Y", 1, 0) &
+						  ", '" & CommonDBLayer.Utility.ApConv(xTemplateNotes) & "', " & IIf(xCancelLineItem = "Y", 1, 0) & ", " & IIf(xShip17313 = "Y", 1, 0) & ")"
 
 
 				' On SQL Server the insert and the identity query go out as one batch. SET NOCOUNT

@@ -1,0 +1,3 @@
+-- clsValidShip reads a HazmatMode row as forbidding the material for that mode, so acetone (HazmatID 1) by ground
+-- (mode 5) needs none: the seeded shipment by ground can be made.
+DELETE FROM HazmatMode WHERE RegType = 1 AND ModeID = 5 AND HazmatID = 1;
