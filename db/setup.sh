@@ -8,7 +8,7 @@ here=$(cd "$(dirname "$0")" && pwd)
 cat > /etc/mysql/mariadb.conf.d/99-hazshipper.cnf <<'CNF'
 [mysqld]
 lower_case_table_names = 1
-sql_mode = ''
+sql_mode = 'NO_BACKSLASH_ESCAPES'
 bind-address = 127.0.0.1
 CNF
 
@@ -19,6 +19,7 @@ if ! mariadb-admin ping >/dev/null 2>&1; then
 fi
 
 mariadb <<'SQL'
+SET GLOBAL sql_mode = 'NO_BACKSLASH_ESCAPES';
 DROP DATABASE IF EXISTS hazshipper;
 DROP DATABASE IF EXISTS hazmat;
 CREATE DATABASE hazshipper CHARACTER SET utf8mb4;

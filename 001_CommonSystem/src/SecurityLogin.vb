@@ -18,8 +18,8 @@ Public Module SecurityLogin
         r_blnPasswordFailure = False
         v_strUserID = UCase(Trim(v_strUserID))
 
-        strSQL = "SELECT * FROM SecUsers WHERE Field4 = '" & ApConv(xx_crypt(v_strUserID)) & "' AND CompanyID = '" & ApConv(v_strCompanyID) & "'"
-        If Not objCommonDB.OpenArraySet(strSQL, arsUser) Then
+        strSQL = "SELECT * FROM SecUsers WHERE Field4 = ? AND CompanyID = ?"
+        If Not objCommonDB.OpenArraySet(strSQL, arsUser, xx_crypt(v_strUserID), CC(v_strCompanyID)) Then
             r_strMsg = "Unable to Retrieve User Information!"
             r_blnLoginFailure = True
             Return False

@@ -163,6 +163,21 @@ Public Class clsCommonDB
     End Function
 
     ''' <summary>
+    ''' Gives the command one positional parameter per value, for the ? markers in order. SqlClient
+    ''' takes named markers only, so there each ? becomes @p1, @p2 ...
+    ''' </summary>
+    Private Sub AddParams(ByVal r_objCommand As IDbCommand, ByVal v_arrParams() As Object)
+        Dim l_objParam As IDbDataParameter
+        For l_intParam As Integer = 0 To UBound(v_arrParams)
+            l_objParam = r_objCommand.CreateParameter
+            l_objParam.ParameterName = "@p" & (l_intParam + 1)
+            l_objParam.Value = If(v_arrParams(l_intParam), DBNull.Value)
+            r_objCommand.Parameters.Add(l_objParam)
+            If TypeOf r_objCommand Is SqlCommand Then r_objCommand.CommandText = Replace(r_objCommand.CommandText, "?", l_objParam.ParameterName, 1, 1)
+        Next
+    End Sub
+
+    ''' <summary>
     ''' ContinuousConnection is forced on so the connection holding the transaction is not closed
     ''' between statements. CommitTrans and RollBack restore the saved value. Statements pick up the
     ''' transaction through the command's Transaction property.
@@ -279,7 +294,7 @@ Public Class clsCommonDB
 
     End Sub
 
-    Function ExecuteSQL(ByVal v_strSQL As String) As Boolean
+    Function ExecuteSQL(ByVal v_strSQL As String, ByVal ParamArray v_arrParams() As Object) As Boolean
         Dim l_cmdAdo As SqlCommand = Nothing
         Dim l_cmdDao As OleDbCommand = Nothing
         Dim start_date As Date
@@ -301,6 +316,8 @@ Public Class clsCommonDB
         Do While True
             If OpenConnection() Then
                 If M_intDBType = DB_WEB Then
+                    ' The web service takes SQL text only.
+                    If UBound(v_arrParams) >= 0 Then Err.Number = 5 : GoTo Retry_SQL
                     l_objService = New Service
                     l_objService.ExecuteWebSQL(v_strSQL, M_strMSAccessDBName, M_strMSAccessSystemDB, MSAccessUserID, MSAccessPassword, MSDBPassword, OLEDBConnect, OLEDBUserID, OLEDBPassword)
                 Else
@@ -312,11 +329,13 @@ Public Class clsCommonDB
                             ' gives up.
                             l_cmdAdo.CommandTimeout = 600
                             l_cmdAdo.Transaction = M_adoTrans
+                            AddParams(l_cmdAdo, v_arrParams)
                         Else
                             l_cmdOdbc = M_odbcConn.CreateCommand
                             l_cmdOdbc.CommandText = v_strSQL
                             l_cmdOdbc.CommandTimeout = 600
                             l_cmdOdbc.Transaction = M_odbcTrans
+                            AddParams(l_cmdOdbc, v_arrParams)
                         End If
                     Else
                         ' No CommandTimeout is set on this OLE DB command, so it keeps the
@@ -324,6 +343,7 @@ Public Class clsCommonDB
                         l_cmdDao = M_daoConn.CreateCommand
                         l_cmdDao.CommandText = v_strSQL
                         l_cmdDao.Transaction = M_daoTrans
+                        AddParams(l_cmdDao, v_arrParams)
                     End If
                     On Error Resume Next
                     If M_intDBType = DB_ADO Then
@@ -494,7 +514,7 @@ Retry_SQL:
 
     End Function
 
-    Function OpenSQL(ByVal v_strSQL As String, ByRef R_arrRows As Object, Optional ByRef R_arrColDefs As Object = Nothing, Optional v_blnFromDBLayer As Boolean = False) As Boolean
+    Function OpenSQL(ByVal v_strSQL As String, ByRef R_arrRows As Object, Optional ByRef R_arrColDefs As Object = Nothing, Optional v_blnFromDBLayer As Boolean = False, Optional ByVal v_arrParams() As Object = Nothing) As Boolean
 
         Dim l_lngErr As Long
         Dim l_ObjDataSet As DataSet
@@ -523,6 +543,7 @@ Retry_SQL:
         Dim l_adoDA As New SqlDataAdapter
         Dim l_OdbcDA As New OdbcDataAdapter
 
+        If v_arrParams Is Nothing Then v_arrParams = {}
         start_date = Now()
         l_intRetry = 0
         Do While True
@@ -539,6 +560,7 @@ Retry_SQL:
                             l_cmdAdo.CommandText = v_strSQL
                             l_cmdAdo.CommandTimeout = 600
                             l_cmdAdo.Transaction = M_adoTrans
+                            AddParams(l_cmdAdo, v_arrParams)
                             l_adoDA = New SqlClient.SqlDataAdapter
                             l_adoDA.SelectCommand = l_cmdAdo
                             l_ObjDataSet = New DataSet
@@ -551,6 +573,7 @@ Retry_SQL:
                             l_cmdOdbc.CommandText = v_strSQL
                             l_cmdOdbc.CommandTimeout = 600
                             l_cmdOdbc.Transaction = M_odbcTrans
+                            AddParams(l_cmdOdbc, v_arrParams)
                             l_OdbcDA = New Odbc.OdbcDataAdapter
                             l_OdbcDA.SelectCommand = l_cmdOdbc
                             l_ObjDataSet = New DataSet
@@ -562,6 +585,7 @@ Retry_SQL:
 
                     Case DB_WEB
 
+                        If UBound(v_arrParams) >= 0 Then Err.Number = 5 : GoTo Retry_SQL
                         l_objService = New Service
                         l_ObjDataSet = Nothing
 
@@ -576,6 +600,7 @@ Retry_SQL:
                         l_cmdDao.CommandText = v_strSQL
                         l_cmdDao.CommandTimeout = 600
                         l_cmdDao.Transaction = M_daoTrans
+                        AddParams(l_cmdDao, v_arrParams)
 
                         l_daoDA = New OleDbDataAdapter
                         l_daoDA.SelectCommand = l_cmdDao
@@ -752,7 +777,7 @@ Retry_SQL:
     ''' Returns the whole result as a DataSet table named v_strDataSetName, with no retry. On
     ''' failure it returns False with r_objDataSet set to Nothing.
     ''' </summary>
-    Function OpenSQLDataSet(v_strSQL As String, ByRef r_objDataSet As DataSet, v_strDataSetName As String) As Boolean
+    Function OpenSQLDataSet(v_strSQL As String, ByRef r_objDataSet As DataSet, v_strDataSetName As String, ByVal ParamArray v_arrParams() As Object) As Boolean
 
         'Selects a recordset from SQL and the returns the record set object if successful.
 
@@ -786,6 +811,7 @@ Retry_SQL:
                         l_cmdAdo = M_adoConn.CreateCommand
                         l_cmdAdo.CommandText = v_strSQL
                         l_cmdAdo.CommandTimeout = 600
+                        AddParams(l_cmdAdo, v_arrParams)
                         l_AdoDA = New SqlClient.SqlDataAdapter
                         l_AdoDA.SelectCommand = l_cmdAdo
                         r_objDataSet = New DataSet
@@ -794,6 +820,7 @@ Retry_SQL:
                         l_cmdOdbc = M_odbcConn.CreateCommand
                         l_cmdOdbc.CommandText = v_strSQL
                         l_cmdOdbc.CommandTimeout = 600
+                        AddParams(l_cmdOdbc, v_arrParams)
                         l_OdbcDA = New OdbcDataAdapter
                         l_OdbcDA.SelectCommand = l_cmdOdbc
                         r_objDataSet = New DataSet
@@ -802,6 +829,7 @@ Retry_SQL:
 
                 Case DB_WEB
 
+                    If UBound(v_arrParams) >= 0 Then Err.Raise(5)
                     l_objService = New Service
 
                     If Not l_objService.OpenWebSQLDataSet(v_strSQL, r_objDataSet, v_strDataSetName, M_strMSAccessDBName, M_strMSAccessSystemDB, MSAccessUserID, MSAccessPassword, MSDBPassword, OLEDBConnect, OLEDBUserID, OLEDBPassword) Then
@@ -812,9 +840,9 @@ Retry_SQL:
                     ' Execute the SQL.
                     l_cmdDao = M_daoConn.CreateCommand
                     l_cmdDao.CommandText = v_strSQL
+                    AddParams(l_cmdDao, v_arrParams)
 
-
-                    l_daoDA = New OleDbDataAdapter(v_strSQL, M_daoConn)
+                    l_daoDA = New OleDbDataAdapter(l_cmdDao)
                     r_objDataSet = New DataSet
                     l_daoDA.Fill(r_objDataSet, v_strDataSetName)
 

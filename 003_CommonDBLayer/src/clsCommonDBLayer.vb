@@ -182,7 +182,8 @@ Public Class clsCommonDBLayer
 	Public Function OpenSQL(ByVal strSQL As String, _
 	  ByRef arrRows As Object, _
 	  Optional ByRef arrColDefs As Object = Nothing, _
-	  Optional ByVal v_blnFromDBLayer As Boolean = False) As Boolean
+	  Optional ByVal v_blnFromDBLayer As Boolean = False, _
+	  Optional ByVal v_arrParams() As Object = Nothing) As Boolean
 		Dim blnReturnValue As Boolean
 		Dim arrTemp As Object
 		Dim lngICnt As Long
@@ -191,7 +192,7 @@ Public Class clsCommonDBLayer
 		Dim lngWCnt As Long
 
 		' Called without a ConnectionType check, so ConnectionType must already be DBNetwork.
-		blnReturnValue = objCommonDB.OpenSQL(strSQL, arrRows, arrColDefs, v_blnFromDBLayer)
+		blnReturnValue = objCommonDB.OpenSQL(strSQL, arrRows, arrColDefs, v_blnFromDBLayer, v_arrParams)
 
 		' The instance returns rows as (column, row). Unless v_blnFromDBLayer is set, they are
 		' turned into (row, column) for callers. For example, 3 columns by 2 rows arrives with
@@ -234,7 +235,8 @@ Public Class clsCommonDBLayer
 	''' If the query fails, the caller still gets a new, unfilled Arrayset rather than Nothing.
 	''' </summary>
 	Public Function OpenArraySet(ByVal v_strSQL As String, _
-	  ByRef r_arsArraySet As Arrayset) As Boolean
+	  ByRef r_arsArraySet As Arrayset, _
+	  ByVal ParamArray v_arrParams() As Object) As Boolean
 
 		Dim arrRows As Object = Nothing
 		Dim arrColDefs As Object = Nothing
@@ -249,7 +251,7 @@ Public Class clsCommonDBLayer
 		On Error GoTo 0
 
 		' True keeps the rows in (column, row) order, which is the form handed to SetFields here.
-		If OpenSQL(v_strSQL, arrRows, arrColDefs, True) = True Then
+		If OpenSQL(v_strSQL, arrRows, arrColDefs, True, v_arrParams) = True Then
 			blnAns = True
 			' Null defaults are copied as they stand now, so later changes to this layer's
 			' defaults do not reach an Arrayset that is already open.
@@ -270,24 +272,25 @@ Public Class clsCommonDBLayer
 
 	Public Function OpenDataSet(ByVal v_strSQL As String, _
 	  ByRef r_objDataSet As System.Data.DataSet, _
-	  ByVal v_strDataSetName As String) As Boolean
+	  ByVal v_strDataSetName As String, _
+	  ByVal ParamArray v_arrParams() As Object) As Boolean
 
 		Dim blnAns As Boolean = False
 
 		' Cleared first. After the call, r_objDataSet holds whatever OpenSQLDataSet left in it.
 		r_objDataSet = Nothing
-		If objCommonDB.OpenSQLDataSet(v_strSQL, r_objDataSet, v_strDataSetName) = True Then
+		If objCommonDB.OpenSQLDataSet(v_strSQL, r_objDataSet, v_strDataSetName, v_arrParams) = True Then
 			blnAns = True
 		End If
 
 		Return blnAns
 	End Function
 
-	Public Function ExecuteSQL(ByVal strSQL As String) As Boolean
+	Public Function ExecuteSQL(ByVal strSQL As String, ByVal ParamArray v_arrParams() As Object) As Boolean
 		'Assume valid call until proven otherwise
 		Dim blnReturnValue As Boolean = True
 
-		blnReturnValue = objCommonDB.ExecuteSQL(strSQL)
+		blnReturnValue = objCommonDB.ExecuteSQL(strSQL, v_arrParams)
 
 		Return blnReturnValue
 	End Function

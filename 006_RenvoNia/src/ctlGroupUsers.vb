@@ -1,6 +1,7 @@
 ''' <summary>
 ''' The users of one security group: the left list holds the company's users outside group GroupNbr, the
-''' right list its members (SecGroupUsers: Field1 the group number, Field2 xx_crypt of the user's UserNbr).
+''' right list its members (SecGroupUsers: Field1 xx_crypt of the group number, Field2 xx_crypt of the user's
+''' UserNbr, as clsSecurity.ValidUser joins them).
 ''' Save rewrites the group's rows; Exit raises CommandExit. The lists fill when GroupNbr is set, so
 ''' objCommonDB and objSecurity are set first.
 ''' </summary>
@@ -43,7 +44,7 @@ Public Class ctlGroupUsers
 
         ctlMultiSelect1.ClearAll()
         strSQL = "SELECT SecUsers.Field1, SecUsers.Field4, SecGroupUsers.Field1 FROM SecUsers LEFT JOIN SecGroupUsers " & _
-                 "ON SecGroupUsers.Field2 = SecUsers.Field1 AND SecGroupUsers.Field1 = '" & m_lngGroupNbr & "' " & _
+                 "ON SecGroupUsers.Field2 = SecUsers.Field1 AND SecGroupUsers.Field1 = '" & xx_crypt(m_lngGroupNbr) & "' " & _
                  "WHERE SecUsers.CompanyID = '" & ApConv(objSecurity.CompanyID) & "'"
         If objCommonDB.OpenSQL(strSQL, vntData, Nothing, False) Then
             If Not IsNothing(vntData) Then
@@ -64,9 +65,9 @@ Public Class ctlGroupUsers
     Public Function SaveGroupUsers() As Boolean
         Dim i As Integer
 
-        If Not objCommonDB.ExecuteSQL("DELETE FROM SecGroupUsers WHERE Field1 = '" & m_lngGroupNbr & "'") Then Return False
+        If Not objCommonDB.ExecuteSQL("DELETE FROM SecGroupUsers WHERE Field1 = '" & xx_crypt(m_lngGroupNbr) & "'") Then Return False
         For i = 1 To ctlMultiSelect1.RightListCount
-            If Not objCommonDB.ExecuteSQL("INSERT INTO SecGroupUsers (Field1, Field2) VALUES ('" & m_lngGroupNbr & "', '" & _
+            If Not objCommonDB.ExecuteSQL("INSERT INTO SecGroupUsers (Field1, Field2) VALUES ('" & xx_crypt(m_lngGroupNbr) & "', '" & _
                                           ApConv(xx_crypt(ctlMultiSelect1.RightItemData(i))) & "')") Then
                 MsgBox("Unable to Add User!!", MsgBoxStyle.Critical, "Error Message")
                 Return False

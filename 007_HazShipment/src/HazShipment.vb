@@ -40,7 +40,7 @@ Public Module HazShipment
     ''' <summary>
     ''' Writes one row: when r_lngKey is 0 a new row of v_strTable is inserted for the company first
     ''' and r_lngKey becomes its identity; then the row's columns are set from the name/value
-    ''' pairs in v_arrPairs.
+    ''' pairs in v_arrPairs, handed over as parameters (an empty date as NULL).
     ''' </summary>
     Friend Sub SaveRow(ByVal Sys As clsSystem, ByVal v_strTable As String, ByVal v_strKey As String, ByRef r_lngKey As Long, ByVal ParamArray v_arrPairs() As Object)
         Dim rs As Arrayset = Nothing
@@ -48,15 +48,15 @@ Public Module HazShipment
         Dim arrValues(UBound(v_arrPairs) \ 2 + 1) As Object
 
         If r_lngKey = 0 Then
-            Sys.objCommonDB.ExecuteSQL(SQLParams("INSERT INTO " & v_strTable & " (CompanyID) VALUES (?)", Sys.objSecurity.CompanyID))
+            Sys.objCommonDB.ExecuteSQL("INSERT INTO " & v_strTable & " (CompanyID) VALUES (?)", Sys.objSecurity.CompanyID)
             If Sys.objCommonDB.OpenArraySet("SELECT @@IDENTITY As RowID", rs) AndAlso Not rs.IsEmptySet Then r_lngKey = NC(rs.DefField("RowID").Value(-1))
         End If
         For i As Integer = 0 To UBound(v_arrPairs) Step 2
             strSet = strSet & IIf(i = 0, "", ", ") & v_arrPairs(i) & " = ?"
-            arrValues(i \ 2) = v_arrPairs(i + 1)
+            arrValues(i \ 2) = IIf(TypeOf v_arrPairs(i + 1) Is Date AndAlso IsEmptyDate(v_arrPairs(i + 1)), Nothing, v_arrPairs(i + 1))
         Next
         arrValues(UBound(arrValues)) = r_lngKey
-        Sys.objCommonDB.ExecuteSQL(SQLParams("UPDATE " & v_strTable & " SET " & strSet & " WHERE " & v_strKey & " = ?", arrValues))
+        Sys.objCommonDB.ExecuteSQL("UPDATE " & v_strTable & " SET " & strSet & " WHERE " & v_strKey & " = ?", arrValues)
     End Sub
 
     ''' <summary>Opens the shipment screen for a regulation type (new shipment) or a shipment.</summary>
@@ -147,10 +147,10 @@ Public Module HazShipment
             End With
         End If
 
-        strSQL = SQLParams("SELECT ModeID, ModeDesc FROM Modes WHERE Modes.RegType = ?", ValidShip.Shipment.RegType)
+        strSQL = "SELECT ModeID, ModeDesc FROM Modes WHERE Modes.RegType = ?"
         If Len(ScreenWizardCode.GetModes(Sys)) > 0 Then strSQL = strSQL & " AND " & ScreenWizardCode.GetModes(Sys)
         cboModeID.Clear()
-        If Sys.objCommonDB.OpenArraySet(strSQL & " ORDER BY ModeDesc", rs) AndAlso Not rs.IsEmptySet Then
+        If Sys.objCommonDB.OpenArraySet(strSQL & " ORDER BY ModeDesc", rs, ValidShip.Shipment.RegType) AndAlso Not rs.IsEmptySet Then
             rs.MoveFirst()
             Do Until rs.EOF
                 cboModeID.AddItem(CC(rs.DefField("ModeDesc").Value(-1)))
@@ -169,8 +169,8 @@ Public Module HazShipment
         Dim rs As Arrayset = Nothing
 
         r_lngTemplateID = 0
-        If Sys.objCommonDB.OpenArraySet(SQLParams("SELECT ShipmentID, TemplateName FROM Shipments WHERE Template <> 0 AND RegType = ? AND CompanyID = ? AND TemplateName LIKE ? ORDER BY TemplateName",
-                                                  v_intRegType, Sys.objSecurity.CompanyID, Trim(r_strTemplateName) & "%"), rs) AndAlso Not rs.IsEmptySet Then
+        If Sys.objCommonDB.OpenArraySet("SELECT ShipmentID, TemplateName FROM Shipments WHERE Template <> 0 AND RegType = ? AND CompanyID = ? AND TemplateName LIKE ? ORDER BY TemplateName",
+                                        rs, v_intRegType, Sys.objSecurity.CompanyID, Trim(r_strTemplateName) & "%") AndAlso Not rs.IsEmptySet Then
             r_lngTemplateID = NC(rs.DefField("ShipmentID").Value(-1))
             r_strTemplateName = CC(rs.DefField("TemplateName").Value(-1))
         Else
@@ -187,7 +187,7 @@ Public Module HazShipment
     Public Sub FillPackaging(ByVal Sys As clsSystem, ByVal cboInnerPackID As CyleNix.ctlComboBox, ByVal cboUnitsAbbr As CyleNix.ctlComboBox, ByVal v_strShippingUnits As String,
                              ByVal cboOuterPackID As CyleNix.ctlComboBox, ByVal ValidShip As clsValidShip, ByVal v_blnRefill As Boolean, ByVal v_blnSpecOnly As Boolean,
                              ByVal v_strSpecPackaging As String, ByVal v_lngDefaultOuterPackID As Long)
-        Dim strWhere As String = SQLParams(" WHERE CompanyID = ? AND RegType = ?", Sys.objSecurity.CompanyID, ValidShip.Shipment.RegType)
+        Dim strWhere As String = " WHERE CompanyID = ? AND RegType = ?"
         Dim objInner As Object = ValidShip.Chemical.InnerPackaging_RowID
         Dim objUnits As Object = ValidShip.Chemical.UnitsAbbr
         Dim objOuter As Object = IIf(v_lngDefaultOuterPackID > 0, v_lngDefaultOuterPackID, ValidShip.Package.OuterPackID)
@@ -198,28 +198,28 @@ Public Module HazShipment
             If cboOuterPackID.ListIndex >= 0 And v_lngDefaultOuterPackID = 0 Then objOuter = cboOuterPackID.ItemData(cboOuterPackID.ListIndex)
         End If
 
-        FillList(Sys, cboInnerPackID, "SELECT InnerPack, RowID FROM InnerPackaging" & strWhere & " ORDER BY InnerPack", objInner, False)
-        FillList(Sys, cboUnitsAbbr, SQLParams("SELECT Abbreviation, ToUnit FROM Units WHERE ToUnit = ? ORDER BY Abbreviation", v_strShippingUnits), objUnits, True)
+        FillList(Sys, cboInnerPackID, "SELECT InnerPack, RowID FROM InnerPackaging" & strWhere & " ORDER BY InnerPack", objInner, False, Sys.objSecurity.CompanyID, ValidShip.Shipment.RegType)
+        FillList(Sys, cboUnitsAbbr, "SELECT Abbreviation, ToUnit FROM Units WHERE ToUnit = ? ORDER BY Abbreviation", objUnits, True, v_strShippingUnits)
         If v_blnSpecOnly Then strWhere = strWhere & " AND UNSpecBox <> 0"
         If Len(Trim(v_strSpecPackaging)) > 0 Then strWhere = strWhere & " AND OuterpackType IN (" & v_strSpecPackaging & ")"
-        FillList(Sys, cboOuterPackID, "SELECT OuterPack, OuterPackID FROM OuterPackaging" & strWhere & " ORDER BY OuterPack", objOuter, False)
+        FillList(Sys, cboOuterPackID, "SELECT OuterPack, OuterPackID FROM OuterPackaging" & strWhere & " ORDER BY OuterPack", objOuter, False, Sys.objSecurity.CompanyID, ValidShip.Shipment.RegType)
     End Sub
 
     ''' <summary>Fills the overpack list with the company's outer packages and selects the package's overpack.</summary>
     Public Sub FillOverPack(ByVal Sys As clsSystem, ByVal cboOverPackedID As CyleNix.ctlComboBox, ByVal ValidShip As clsValidShip)
-        FillList(Sys, cboOverPackedID, SQLParams("SELECT OuterPack, OuterPackID FROM OuterPackaging WHERE CompanyID = ? AND RegType = ? ORDER BY OuterPack", Sys.objSecurity.CompanyID, ValidShip.Shipment.RegType),
-                 ValidShip.Package.OverPackedID, False)
+        FillList(Sys, cboOverPackedID, "SELECT OuterPack, OuterPackID FROM OuterPackaging WHERE CompanyID = ? AND RegType = ? ORDER BY OuterPack",
+                 ValidShip.Package.OverPackedID, False, Sys.objSecurity.CompanyID, ValidShip.Shipment.RegType)
     End Sub
 
     ''' <summary>
     ''' Fills a list from a query's first column (text) and second (ItemData), and selects the row
     ''' whose ItemData (or, when v_blnByText, text) equals v_objSelect.
     ''' </summary>
-    Private Sub FillList(ByVal Sys As clsSystem, ByVal cboList As CyleNix.ctlComboBox, ByVal v_strSQL As String, ByVal v_objSelect As Object, ByVal v_blnByText As Boolean)
+    Private Sub FillList(ByVal Sys As clsSystem, ByVal cboList As CyleNix.ctlComboBox, ByVal v_strSQL As String, ByVal v_objSelect As Object, ByVal v_blnByText As Boolean, ByVal ParamArray v_arrParams() As Object)
         Dim rs As Arrayset = Nothing
 
         cboList.Clear()
-        If Sys.objCommonDB.OpenArraySet(v_strSQL, rs) AndAlso Not rs.IsEmptySet Then
+        If Sys.objCommonDB.OpenArraySet(v_strSQL, rs, v_arrParams) AndAlso Not rs.IsEmptySet Then
             rs.MoveFirst()
             Do Until rs.EOF
                 cboList.AddItem(CC(rs.DefField(1).Value(-1)))
@@ -333,7 +333,7 @@ Public Module HazShipment
         objShipment.Sys = Sys
         objShipment.ShipmentID = v_lngShipmentID
         objShipment.LoadShipment()
-        Sys.objCommonDB.OpenArraySet(SQLParams("SELECT UPSLaserForm, UseFedExForm, UseFedExLarge FROM Company WHERE CompanyID = ?", Sys.objSecurity.CompanyID), rs)
+        Sys.objCommonDB.OpenArraySet("SELECT UPSLaserForm, UseFedExForm, UseFedExLarge FROM Company WHERE CompanyID = ?", rs, Sys.objSecurity.CompanyID)
         If rs Is Nothing OrElse rs.IsEmptySet Then Return False
 
         frmPaper = New frmPapers
@@ -376,9 +376,9 @@ Public Module HazShipment
         Dim rs As Arrayset = Nothing
         Dim strCode As String
 
-        If Not Sys.objCommonDB.OpenArraySet(SQLParams("SELECT ShipExc, ShipNonBulk, ShipBulk, Exceptions, NonBulk, AirCargo FROM ShipChemical WHERE ChemicalID = ?", v_lngChemicalID), rs) OrElse rs.IsEmptySet Then Exit Sub
+        If Not Sys.objCommonDB.OpenArraySet("SELECT ShipExc, ShipNonBulk, ShipBulk, Exceptions, NonBulk, AirCargo FROM ShipChemical WHERE ChemicalID = ?", rs, v_lngChemicalID) OrElse rs.IsEmptySet Then Exit Sub
         strCode = CC(rs.DefField(IIf(NC(rs.DefField("ShipExc").Value(-1)) <> 0, "Exceptions", IIf(NC(rs.DefField("ShipBulk").Value(-1)) <> 0, "AirCargo", "NonBulk"))).Value(-1))
-        If Not Sys.objHazCommonDB.OpenArraySet(SQLParams("SELECT * FROM IATARegs WHERE CodeID = ?", strCode), rs) OrElse rs.IsEmptySet Then
+        If Not Sys.objHazCommonDB.OpenArraySet("SELECT * FROM IATARegs WHERE CodeID = ?", rs, strCode) OrElse rs.IsEmptySet Then
             MsgBox("No variations for " & strCode & "!", MsgBoxStyle.Exclamation, "Haz-Shipper")
         ElseIf v_strName = "CMDOPERATOR" Then
             ClientServerCode.ShowOperVars(Sys, rs)

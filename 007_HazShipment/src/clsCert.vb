@@ -31,7 +31,7 @@ Public Class clsCert
         Dim rs As Arrayset = Nothing
         Dim strWhere As String
 
-        If Sys.objCommonDB.OpenArraySet(SQLParams("SELECT * FROM Certification WHERE CertID = ?", CertID), rs) AndAlso Not rs.IsEmptySet Then
+        If Sys.objCommonDB.OpenArraySet("SELECT * FROM Certification WHERE CertID = ?", rs, CertID) AndAlso Not rs.IsEmptySet Then
             RegType = NC(rs.DefField("RegType").Value(-1))
             RegAll = NC(rs.DefField("RegAll").Value(-1)) <> 0
             ModeID = NC(rs.DefField("ModeID").Value(-1))

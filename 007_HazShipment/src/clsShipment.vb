@@ -110,7 +110,7 @@ Public Class clsShipment
             ModeNum = 0
             ModeDesc = ""
             If Sys Is Nothing Or value = 0 Then Exit Property
-            If Sys.objCommonDB.OpenArraySet(SQLParams("SELECT ModeNum, ModeDesc FROM Modes WHERE RegType = ? AND ModeID = ?", RegType, value), rs) Then
+            If Sys.objCommonDB.OpenArraySet("SELECT ModeNum, ModeDesc FROM Modes WHERE RegType = ? AND ModeID = ?", rs, RegType, value) Then
                 If Not rs.IsEmptySet Then
                     ModeNum = NC(rs.DefField("ModeNum").Value(-1))
                     ModeDesc = CC(rs.DefField("ModeDesc").Value(-1))
@@ -180,7 +180,7 @@ Public Class clsShipment
     Private Function CountChemicals(ByVal v_strWhere As String) As Long
         Dim rs As Arrayset = Nothing
         CountChemicals = 0
-        If Sys.objCommonDB.OpenArraySet(SQLParams("SELECT Count(*) As CountOfChemicals FROM ShipChemical WHERE ShipmentID = ? AND " & v_strWhere, ShipmentID), rs) Then
+        If Sys.objCommonDB.OpenArraySet("SELECT Count(*) As CountOfChemicals FROM ShipChemical WHERE ShipmentID = ? AND " & v_strWhere, rs, ShipmentID) Then
             If Not rs.IsEmptySet Then CountChemicals = NC(rs.DefField("CountOfChemicals").Value(-1))
         End If
     End Function
@@ -192,7 +192,7 @@ Public Class clsShipment
     Public Function LoadShipment() As Boolean
         Dim rs As Arrayset = Nothing
 
-        LoadShipment = ShipmentID > 0 AndAlso Sys.objCommonDB.OpenArraySet(SQLParams("SELECT * FROM Shipments WHERE ShipmentID = ?", ShipmentID), rs) AndAlso Not rs.IsEmptySet
+        LoadShipment = ShipmentID > 0 AndAlso Sys.objCommonDB.OpenArraySet("SELECT * FROM Shipments WHERE ShipmentID = ?", rs, ShipmentID) AndAlso Not rs.IsEmptySet
         If LoadShipment Then
             With rs
                 RegType = NC(.DefField("RegType").Value(-1))
@@ -256,22 +256,22 @@ Public Class clsShipment
 
         'The sending address is the user's department's when the user has one, else the company's.
         If Len(Sys.objSecurity.Department) > 0 Then
-            Sys.objCommonDB.OpenArraySet(SQLParams("SELECT Country, State FROM Departments WHERE CompanyID = ? AND Department = ?", Sys.objSecurity.CompanyID, Sys.objSecurity.Department), rs)
+            Sys.objCommonDB.OpenArraySet("SELECT Country, State FROM Departments WHERE CompanyID = ? AND Department = ?", rs, Sys.objSecurity.CompanyID, Sys.objSecurity.Department)
         Else
             rs = Nothing
         End If
-        If rs Is Nothing OrElse rs.IsEmptySet Then Sys.objCommonDB.OpenArraySet(SQLParams("SELECT Country, State FROM Company WHERE CompanyID = ?", Sys.objSecurity.CompanyID), rs)
+        If rs Is Nothing OrElse rs.IsEmptySet Then Sys.objCommonDB.OpenArraySet("SELECT Country, State FROM Company WHERE CompanyID = ?", rs, Sys.objSecurity.CompanyID)
         If Not rs Is Nothing AndAlso Not rs.IsEmptySet Then
             CompanyCountry = UCase(Trim(CC(rs.DefField("Country").Value(-1))))
             CompanyState = UCase(Trim(CC(rs.DefField("State").Value(-1))))
         End If
-        If Sys.objCommonDB.OpenArraySet(SQLParams("SELECT LTDQTY, UseIDLabelLTDQTY FROM Company WHERE CompanyID = ?", Sys.objSecurity.CompanyID), rs) AndAlso Not rs.IsEmptySet Then
+        If Sys.objCommonDB.OpenArraySet("SELECT LTDQTY, UseIDLabelLTDQTY FROM Company WHERE CompanyID = ?", rs, Sys.objSecurity.CompanyID) AndAlso Not rs.IsEmptySet Then
             CompanyLTDQTY = NC(rs.DefField("LTDQTY").Value(-1)) <> 0
             UseIDLabelLTDQTY = NC(rs.DefField("UseIDLabelLTDQTY").Value(-1)) <> 0
         End If
         CustomerCountry = ""
         State = ""
-        If Sys.objCommonDB.OpenArraySet(SQLParams("SELECT Country, State FROM Customers WHERE CompanyID = ? AND CustomerID = ?", Sys.objSecurity.CompanyID, CustomerID), rs) AndAlso Not rs.IsEmptySet Then
+        If Sys.objCommonDB.OpenArraySet("SELECT Country, State FROM Customers WHERE CompanyID = ? AND CustomerID = ?", rs, Sys.objSecurity.CompanyID, CustomerID) AndAlso Not rs.IsEmptySet Then
             CustomerCountry = UCase(Trim(CC(rs.DefField("Country").Value(-1))))
             State = UCase(Trim(CC(rs.DefField("State").Value(-1))))
         End If

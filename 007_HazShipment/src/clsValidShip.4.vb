@@ -407,9 +407,9 @@ Partial Public Class clsValidShip
         Dim rs As CommonDBLayer.Arrayset = Nothing
 
         r_lngTemplateID = 0
-        If Sys.objCommonDB.OpenArraySet(SQLParams("SELECT Shipments.ShipmentID FROM HazShipper_Import INNER JOIN Shipments ON Shipments.TemplateName = HazShipper_Import.TemplateName " &
-                                                  "AND Shipments.RegType = HazShipper_Import.RegType WHERE HazShipper_Import.LineNumber = ? AND Shipments.Template <> 0 " &
-                                                  "AND Shipments.CompanyID = ? AND HazShipper_Import.TemplateName <> ''", v_lngLineNumber, Sys.objSecurity.CompanyID), rs) AndAlso Not rs.IsEmptySet Then
+        If Sys.objCommonDB.OpenArraySet("SELECT Shipments.ShipmentID FROM HazShipper_Import INNER JOIN Shipments ON Shipments.TemplateName = HazShipper_Import.TemplateName " &
+                                        "AND Shipments.RegType = HazShipper_Import.RegType WHERE HazShipper_Import.LineNumber = ? AND Shipments.Template <> 0 " &
+                                        "AND Shipments.CompanyID = ? AND HazShipper_Import.TemplateName <> ''", rs, v_lngLineNumber, Sys.objSecurity.CompanyID) AndAlso Not rs.IsEmptySet Then
             r_lngTemplateID = rs.DefField("ShipmentID").Value(-1)
         End If
         Return r_lngTemplateID > 0
@@ -422,7 +422,7 @@ Partial Public Class clsValidShip
     Public Sub SetImportNum(ByVal v_lngLineNumber As Long, ByVal v_blnExternal As Boolean)
         Dim rs As CommonDBLayer.Arrayset = Nothing
 
-        If Not Sys.objCommonDB.OpenArraySet(SQLParams("SELECT * FROM HazShipper_Import WHERE LineNumber = ?", v_lngLineNumber), rs) OrElse rs.IsEmptySet Then Exit Sub
+        If Not Sys.objCommonDB.OpenArraySet("SELECT * FROM HazShipper_Import WHERE LineNumber = ?", rs, v_lngLineNumber) OrElse rs.IsEmptySet Then Exit Sub
         With Shipment
             .Importing = True
             .ImportNum = v_lngLineNumber

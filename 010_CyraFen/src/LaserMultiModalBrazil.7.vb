@@ -177,8 +177,8 @@ Partial Public Class LaserMultiModalBrazil
 			"PrintPaperWork2.MULTI202, PrintPaperWork2.MULTI203, PrintPaperWork2.MULTI211, PrintPaperWork2.MULTI212, " &
 			"PrintPaperWork2.IMOShowInnerQty, PrintPaperWork2.IMOShowGrossWeight, PrintPaperWork2.InnerPack " &
 			"FROM PrintPaperWork INNER JOIN PrintPaperWork2 ON PrintPaperWork2.ChemicalID = PrintPaperWork.ChemicalID " &
-			"WHERE PrintPaperWork.ShipmentID = " & ShipmentID & " ORDER BY PrintPaperWork.ShipmentID, PrintPaperWork.OverPackID DESC, PrintPaperWork.PackageID, PrintPaperWork.ChemicalID"
-		If Sys.objCommonDB.OpenDataSet(SQL, objData, "ReportData") Then
+			"WHERE PrintPaperWork.ShipmentID = ? ORDER BY PrintPaperWork.ShipmentID, PrintPaperWork.OverPackID DESC, PrintPaperWork.PackageID, PrintPaperWork.ChemicalID"
+		If Sys.objCommonDB.OpenDataSet(SQL, objData, "ReportData", ShipmentID) Then
 			Me.DataSource = objData
 			Me.DataMember = "ReportData"
 		End If

@@ -4,7 +4,8 @@ Partial Public Class ThreeDBox
     ''' <summary>
     ''' No piece held the designer's InitializeComponent, which New calls. This one creates each declared section and
     ''' control, in the order the report formats them: "section=group field|control=data field ...". A control
-    ''' sits in the first section whose handlers use it; a text box is bound to the column its name carries.
+    ''' sits in the first section whose handlers use it (the label slots in grpFooterShipmentID_B, where SetLabels
+    ''' finds them by name); a text box is bound to the column its name carries.
     ''' </summary>
     Private Sub InitializeComponent()
         Dim strLayout() As String = {
@@ -48,25 +49,18 @@ Partial Public Class ThreeDBox
             "grpHeaderChemicalID_E=ChemicalID|txtClass1=Class txtEXPECTED3=Expected txtClassLabel txtSubsidiaryLabel1=SubsidiaryLabel",
             "grpHeaderChemicalID_F=ChemicalID|UNNum1=UNNum Picture1 txtRegType8=RegType picEmpty txtShipExc4=ShipExc",
             "Detail|Line15 Line16 txtEXPECTED1=Expected txtShipmentCount=ShipmentCount lineFooterShipmentID2" &
-                " lineFooterShipmentID3 imgLabel1 txtLabel1=Label1 imgLabel2 imgLabel3 imgLabel4 imgLabel5" &
-                " imgLabel6 imgLabel7 imgLabel8 imgLabel9 txtLabel2=Label2 txtLabel3=Label3 txtLabel4=Label4" &
-                " txtLabel5=Label5 txtLabel6=Label6 txtLabel7=Label7 txtLabel8=Label8 txtLabel9=Label9" &
-                " txtRADIOLABELTYPE1=RADIOLABELTYPE txtRADIOLABELTYPE2=RADIOLABELTYPE" &
-                " txtRADIOLABELTYPE3=RADIOLABELTYPE txtRADIOLABELTYPE4=RADIOLABELTYPE" &
-                " txtRADIOLABELTYPE5=RADIOLABELTYPE txtLabelClass1 txtLabelClass2 txtLabelClass3 txtLabelClass4" &
-                " txtLabelClass5 txtLabelClass6 txtLabelClass7 txtLabelClass8 txtLabelClass9 Line38 Line39" &
+                " lineFooterShipmentID3 Line38 Line39" &
                 " txtUseAirEligibility=UseAirEligibility txtInhaleHazard1=InhaleHazard Line28 Line29 Line30" &
                 " CompanyName1=CompanyName TextBox2 Line24 Line25 Line41 Line42 txtTotalPackage" &
                 " txtLithiumSize=LithiumSize txtTotalPackage2 txtLithiumSize2=LithiumSize" &
                 " txtLithiumPosition=LithiumPosition txtLithiumPosition2=LithiumPosition" &
                 " txtNoShippingPapers2=NoShippingPapers txtLithiumType=LithiumType txtLithiumType2=LithiumType" &
-                " Picture2 txtPGIII1 txtPGIII2 txtPGIII3 Text37 Text41 Text46 Text47 Text48 Text49 Picture3 Text51" &
+                " Picture2 Text37 Text41 Text46 Text47 Text48 Text49 Picture3 Text51" &
                 " txtUSEIDLABELLTDQTY=USEIDLABELLTDQTY txtBulkShip3=BulkShip txtLithiumType3=LithiumType Picture12" &
                 " txtCompanyInfo Line6Section13Section11 Line2Section13Section11 Line5" &
                 " txtExtendedDesc=ExtendedDesc txtModeNum=ModeNum txtUPSPackLimit=UPSPackLimit Label26" &
                 " txtRadioActive173=RadioActive173 Line35 Line36 EXPECTED2=Expected ShipmentCount2=ShipmentCount" &
-                " Line32 Line33 Line27 txtModeNum3=ModeNum txtLTDQTYY1 txtLTDQTYY2 txtLTDQTYY3 txtLTDQTYY4" &
-                " txtLTDQTYY6 txtLTDQTYY7 txtLTDQTYY8 txtLTDQTYY9 txtLTDQTYY5",
+                " Line32 Line33 Line27 txtModeNum3=ModeNum",
             "grpFooterChemicalID_F|",
             "grpFooterChemicalID_E|",
             "grpFooterChemicalID_D|",
@@ -77,7 +71,15 @@ Partial Public Class ThreeDBox
                 " txtHazardZone1=HazardZone txtUNNum5=UNNum txtModeID=ModeID txtCustomerCountry=Country" &
                 " txtCompanyCountry=CompanyCountry Label1 Label2 txtPackGroup=PackGroup txtKeepUpright" &
                 " txtKeepUprightText txtBulkShip202_3=BulkShip txtNonBulk202_3=NonBulk txtModeNum4=ModeNum" &
-                " txtChemicalID5=ChemicalID txtReverseLogistics Label3",
+                " txtChemicalID5=ChemicalID txtReverseLogistics Label3" &
+                " imgLabel1 txtLabel1=Label1 imgLabel2 imgLabel3 imgLabel4 imgLabel5 imgLabel6 imgLabel7 imgLabel8" &
+                " imgLabel9 txtLabel2=Label2 txtLabel3=Label3 txtLabel4=Label4 txtLabel5=Label5 txtLabel6=Label6" &
+                " txtLabel7=Label7 txtLabel8=Label8 txtLabel9=Label9 txtRADIOLABELTYPE1=RADIOLABELTYPE" &
+                " txtRADIOLABELTYPE2=RADIOLABELTYPE txtRADIOLABELTYPE3=RADIOLABELTYPE" &
+                " txtRADIOLABELTYPE4=RADIOLABELTYPE txtRADIOLABELTYPE5=RADIOLABELTYPE txtLabelClass1 txtLabelClass2" &
+                " txtLabelClass3 txtLabelClass4 txtLabelClass5 txtLabelClass6 txtLabelClass7 txtLabelClass8" &
+                " txtLabelClass9 txtPGIII1 txtPGIII2 txtPGIII3 txtLTDQTYY1 txtLTDQTYY2 txtLTDQTYY3 txtLTDQTYY4" &
+                " txtLTDQTYY6 txtLTDQTYY7 txtLTDQTYY8 txtLTDQTYY9 txtLTDQTYY5",
             "grpFooterShipmentID_A|txtNoShippingPapers3=NoShippingPapers lblOverPacked2 boxOverPack2 imgEnvHaz" &
                 " txtOverPackID=OverPackID imgLithiumBattery txtCargoShipment=CargoShipment boxEmerBox lblEmerText" &
                 " txtModeNum2=ModeNum txtHazmatID3=HazmatID lblOverPack txtExceptionsLabel txt17325" &

@@ -344,7 +344,7 @@ Module WebPrinting
             m_objReport.PageSettings.PaperKind = PaperKind.Letter
 
         Case "FEDEXCFR", "FEDEXIATA"
-            m_objReport = New Object
+            m_objReport = New GrapeCity.ActiveReports.SectionReport
 
             ' This returns one row per distinct package and overpack pair of the shipment.
             ' ShipmentID is a Long, so only digits reach the SQL.

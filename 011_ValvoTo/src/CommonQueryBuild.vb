@@ -70,7 +70,7 @@ Partial Public Module CommonQuery
     ''' </summary>
     Private Function QBTableCol(ByVal objRefCommonDB As clsCommonDBLayer, ByVal v_lngTab_LinkID As Long, ByVal v_lngCol_ID As Long, ByVal v_intDBType As Integer, ByVal v_blnCrystal As Boolean) As String
         Dim arsCol As Arrayset = Nothing
-        objRefCommonDB.OpenArraySet("SELECT RefParent.TableName, RefColumn.CName FROM RefParent LEFT JOIN RefColumn ON RefColumn.Tab_LinkID = RefParent.Tab_LinkID AND RefColumn.Col_ID = " & v_lngCol_ID & " WHERE RefParent.Tab_LinkID = " & v_lngTab_LinkID, arsCol)
+        objRefCommonDB.OpenArraySet("SELECT RefParent.TableName, RefColumn.CName FROM RefParent LEFT JOIN RefColumn ON RefColumn.Tab_LinkID = RefParent.Tab_LinkID AND RefColumn.Col_ID = ? WHERE RefParent.Tab_LinkID = ?", arsCol, v_lngCol_ID, v_lngTab_LinkID)
         If arsCol.IsEmptySet Then Return ""
         If v_lngCol_ID = 0 Then Return Wf(CC(arsCol("TableName").Value), v_intDBType, v_blnCrystal)
         Return Wf(UCase(CC(arsCol("TableName").Value)), v_intDBType, v_blnCrystal) & "." & Wf(UCase(CC(arsCol("CName").Value)), v_intDBType, v_blnCrystal)
@@ -158,7 +158,7 @@ Partial Public Module CommonQuery
     ''' the set gets one new row: no heading, Letter ("L") paper, Portrait ("P").
     ''' </summary>
     Public Sub LoadProperties(ByVal objQBCommonDB As clsCommonDBLayer, ByRef r_arsQBProperties As Arrayset, ByVal v_lngQBProp_RowID As Long, ByVal v_lngTableNumber As Long)
-        objQBCommonDB.OpenArraySet("SELECT * FROM QBProperties WHERE ScreenNum = " & v_lngTableNumber & " AND RowID = " & v_lngQBProp_RowID, r_arsQBProperties)
+        objQBCommonDB.OpenArraySet("SELECT * FROM QBProperties WHERE ScreenNum = ? AND RowID = ?", r_arsQBProperties, v_lngTableNumber, v_lngQBProp_RowID)
         If r_arsQBProperties.IsEmptySet And r_arsQBProperties.Fields.Count > 0 Then
             r_arsQBProperties.AddNew()
             r_arsQBProperties("RowID").Value = 0
@@ -176,29 +176,28 @@ Partial Public Module CommonQuery
     Public Sub SaveSelect(ByVal objQBCommonDB As clsCommonDBLayer, ByVal v_intDBType As Integer, ByVal r_arsQBProperties As Arrayset, ByVal objQBFields As Collection, ByVal colSelect As Collection, ByVal cKey As String, ByRef r_lngQBProp_RowID As Long, ByVal v_lngTableNumber As Long, ByVal v_strFlags As String, ByVal v_blnSearchOnly As Boolean)
         Dim arsRow As Arrayset = Nothing
         Dim strType As String = IIf(v_blnSearchOnly, "S", "N")
-        Dim strKey As String = "'" & ApConv(cKey) & "'"
         Dim objSelect As clsSelect
         Dim objField As clsQBField
 
         If r_lngQBProp_RowID = 0 Then
-            objQBCommonDB.OpenArraySet("SELECT Max(RowID) AS RowID FROM QBProperties WHERE ScreenNum = " & v_lngTableNumber & " AND QueryID = " & strKey & " AND QueryType = '" & strType & "'", arsRow)
+            objQBCommonDB.OpenArraySet("SELECT Max(RowID) AS RowID FROM QBProperties WHERE ScreenNum = ? AND QueryID = ? AND QueryType = ?", arsRow, v_lngTableNumber, CC(cKey), strType)
             r_lngQBProp_RowID = NC(arsRow("RowID").Value)
         End If
         If r_lngQBProp_RowID = 0 Then
-            objQBCommonDB.ExecuteSQL("INSERT INTO QBProperties (QueryID, ScreenNum, QBTemp, QueryType) VALUES (" & strKey & ", " & v_lngTableNumber & ", 0, '" & strType & "')")
-            objQBCommonDB.OpenArraySet("SELECT Max(RowID) AS RowID FROM QBProperties WHERE ScreenNum = " & v_lngTableNumber & " AND QueryID = " & strKey, arsRow)
+            objQBCommonDB.ExecuteSQL("INSERT INTO QBProperties (QueryID, ScreenNum, QBTemp, QueryType) VALUES (?, ?, 0, ?)", CC(cKey), v_lngTableNumber, strType)
+            objQBCommonDB.OpenArraySet("SELECT Max(RowID) AS RowID FROM QBProperties WHERE ScreenNum = ? AND QueryID = ?", arsRow, v_lngTableNumber, CC(cKey))
             r_lngQBProp_RowID = NC(arsRow("RowID").Value)
         End If
-        objQBCommonDB.ExecuteSQL("UPDATE QBProperties SET QueryID = " & strKey & ", Heading = '" & ApConv(CC(r_arsQBProperties("Heading").Value)) & "', PageSize = '" & ApConv(CC(r_arsQBProperties("PageSize").Value)) & "', PageOrient = '" & ApConv(CC(r_arsQBProperties("PageOrient").Value)) & "' WHERE RowID = " & r_lngQBProp_RowID)
+        objQBCommonDB.ExecuteSQL("UPDATE QBProperties SET QueryID = ?, Heading = ?, PageSize = ?, PageOrient = ? WHERE RowID = ?", CC(cKey), CC(r_arsQBProperties("Heading").Value), CC(r_arsQBProperties("PageSize").Value), CC(r_arsQBProperties("PageOrient").Value), r_lngQBProp_RowID)
 
-        objQBCommonDB.ExecuteSQL("DELETE FROM QBSelect WHERE QBProperties_RowID = " & r_lngQBProp_RowID)
+        objQBCommonDB.ExecuteSQL("DELETE FROM QBSelect WHERE QBProperties_RowID = ?", r_lngQBProp_RowID)
         For Each objSelect In colSelect
             objField = objQBFields(objSelect.FieldID)
-            objQBCommonDB.ExecuteSQL("INSERT INTO QBSelect (ScreenNum, QBProperties_RowID, QueryType, Tab_LinkID, Col_ID, FieldType, FieldFormat, Title, FieldName, QBSize, QBSort, QBAggregate, NumChars, FmtIntDigits, FmtDecDigits, LeadingZeros, FieldOrder, Parent_Tab_LinkID, Parent_Col_ID, ParentGrid_Tab_LinkID, ParentGrid_Col_ID) VALUES (" _
-                & v_lngTableNumber & ", " & r_lngQBProp_RowID & ", '" & strType & "', " & objField.Tab_LinkID & ", " & objField.Col_ID & ", '" & ApConv(CC(objSelect.m_strFieldType)) & "', '" & ApConv(CC(objSelect.FieldFormat)) & "', '" _
-                & ApConv(objSelect.Title) & "', '" & ApConv(objSelect.FieldName) & "', " & objSelect.Size & ", '" & ApConv(objSelect.Sort) & "', '" & ApConv(CC(objSelect.Aggregate)) & "', " & objSelect.NumChars & ", " _
-                & objSelect.FmtIntDigits & ", " & objSelect.FmtDecDigits & ", " & IIf(objSelect.LeadingZeros, 1, 0) & ", " & objSelect.FieldOrder & ", " _
-                & objField.Parent_Tab_LinkID & ", " & objField.Parent_Col_ID & ", " & objField.ParentGrid_Tab_LinkID & ", " & objField.ParentGrid_Col_ID & ")")
+            objQBCommonDB.ExecuteSQL("INSERT INTO QBSelect (ScreenNum, QBProperties_RowID, QueryType, Tab_LinkID, Col_ID, FieldType, FieldFormat, Title, FieldName, QBSize, QBSort, QBAggregate, NumChars, FmtIntDigits, FmtDecDigits, LeadingZeros, FieldOrder, Parent_Tab_LinkID, Parent_Col_ID, ParentGrid_Tab_LinkID, ParentGrid_Col_ID) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
+                v_lngTableNumber, r_lngQBProp_RowID, strType, objField.Tab_LinkID, objField.Col_ID, CC(objSelect.m_strFieldType), CC(objSelect.FieldFormat),
+                CC(objSelect.Title), CC(objSelect.FieldName), objSelect.Size, CC(objSelect.Sort), CC(objSelect.Aggregate), objSelect.NumChars,
+                objSelect.FmtIntDigits, objSelect.FmtDecDigits, IIf(objSelect.LeadingZeros, 1, 0), objSelect.FieldOrder,
+                objField.Parent_Tab_LinkID, objField.Parent_Col_ID, objField.ParentGrid_Tab_LinkID, objField.ParentGrid_Col_ID)
         Next
     End Sub
 
@@ -211,17 +210,17 @@ Partial Public Module CommonQuery
         Dim strValue As String
         Dim i As Integer
 
-        objQBCommonDB.ExecuteSQL("DELETE FROM QBWhere WHERE QBProperties_RowID = " & r_lngQBProp_RowID)
+        objQBCommonDB.ExecuteSQL("DELETE FROM QBWhere WHERE QBProperties_RowID = ?", r_lngQBProp_RowID)
         For i = 1 To colWhere.Count
             objWhere = colWhere(i)
             objField = objQBFields(objWhere.FieldID)
             strValue = CC(objWhere.Value)
             If objWhere.FieldType = "D" And Not objWhere.CurrDatePlus And IsDate(objWhere.Value) Then strValue = Format(CDate(objWhere.Value), "yyyy-MM-dd")
-            objQBCommonDB.ExecuteSQL("INSERT INTO QBWhere (ScreenNum, QBProperties_RowID, QueryType, Tab_LinkID, Col_ID, Parent_Tab_LinkID, Parent_Col_ID, ParentGrid_Tab_LinkID, ParentGrid_Col_ID, FieldType, FieldName, QBOperation, QBOperator, QBValue, BeginGroup, EndGroup, CheckType, CurrDatePlus, DateType, FieldOrder) VALUES (" _
-                & v_lngTableNumber & ", " & r_lngQBProp_RowID & ", '" & IIf(v_blnSearchOnly, "S", "N") & "', " & objField.Tab_LinkID & ", " & objField.Col_ID & ", " & objField.Parent_Tab_LinkID & ", " & objField.Parent_Col_ID & ", " _
-                & objField.ParentGrid_Tab_LinkID & ", " & objField.ParentGrid_Col_ID & ", '" & ApConv(objWhere.m_strFieldType) & "', '" & ApConv(objWhere.FieldName) & "', '" & ApConv(objWhere.Operation) & "', '" _
-                & ApConv(objWhere.Operator_) & "', '" & ApConv(strValue) & "', " & IIf(objWhere.BeginGroup, 1, 0) & ", " & IIf(objWhere.EndGroup, 1, 0) & ", '" & ApConv(objWhere.CheckType) & "', " _
-                & IIf(objWhere.CurrDatePlus, 1, 0) & ", '" & ApConv(CC(objWhere.DateType)) & "', " & i & ")")
+            objQBCommonDB.ExecuteSQL("INSERT INTO QBWhere (ScreenNum, QBProperties_RowID, QueryType, Tab_LinkID, Col_ID, Parent_Tab_LinkID, Parent_Col_ID, ParentGrid_Tab_LinkID, ParentGrid_Col_ID, FieldType, FieldName, QBOperation, QBOperator, QBValue, BeginGroup, EndGroup, CheckType, CurrDatePlus, DateType, FieldOrder) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
+                v_lngTableNumber, r_lngQBProp_RowID, IIf(v_blnSearchOnly, "S", "N"), objField.Tab_LinkID, objField.Col_ID, objField.Parent_Tab_LinkID, objField.Parent_Col_ID,
+                objField.ParentGrid_Tab_LinkID, objField.ParentGrid_Col_ID, CC(objWhere.m_strFieldType), CC(objWhere.FieldName), CC(objWhere.Operation),
+                CC(objWhere.Operator_), strValue, IIf(objWhere.BeginGroup, 1, 0), IIf(objWhere.EndGroup, 1, 0), CC(objWhere.CheckType),
+                IIf(objWhere.CurrDatePlus, 1, 0), CC(objWhere.DateType), i)
         Next i
     End Sub
 
@@ -236,7 +235,7 @@ Partial Public Module CommonQuery
         Dim i As Integer
 
         If Not objQBCommonDB.OpenSQL("SELECT Tab_LinkID, Col_ID, Parent_Tab_LinkID, Parent_Col_ID, ParentGrid_Tab_LinkID, ParentGrid_Col_ID, FieldType, FieldName, QBOperation, QBOperator, QBValue, BeginGroup, EndGroup, CheckType, CurrDatePlus, DateType " _
-            & "FROM QBWhere WHERE ScreenNum = " & v_lngTableNumber & " AND QBProperties_RowID = " & v_lngQBProp_RowID & " AND QueryType " & IIf(v_blnSearchOnly, "=", "<>") & " 'S' ORDER BY FieldOrder", arsWhere, Nothing, False) Then Exit Sub
+            & "FROM QBWhere WHERE ScreenNum = ? AND QBProperties_RowID = ? AND QueryType " & IIf(v_blnSearchOnly, "=", "<>") & " 'S' ORDER BY FieldOrder", arsWhere, Nothing, False, New Object() {v_lngTableNumber, v_lngQBProp_RowID}) Then Exit Sub
 
         While r_colWhere.Count > 0
             r_colWhere.Remove(1)
@@ -268,9 +267,9 @@ Partial Public Module CommonQuery
     ''' Deletes the saved query v_lngQBProp_RowID of the screen with its display and filter rows.
     ''' </summary>
     Public Sub RemoveQuery(ByVal objQBCommonDB As clsCommonDBLayer, ByVal v_lngTableNumber As Long, ByVal v_lngQBProp_RowID As Long)
-        objQBCommonDB.ExecuteSQL("DELETE FROM QBSelect WHERE QBProperties_RowID = " & v_lngQBProp_RowID)
-        objQBCommonDB.ExecuteSQL("DELETE FROM QBWhere WHERE QBProperties_RowID = " & v_lngQBProp_RowID)
-        objQBCommonDB.ExecuteSQL("DELETE FROM QBProperties WHERE ScreenNum = " & v_lngTableNumber & " AND RowID = " & v_lngQBProp_RowID)
+        objQBCommonDB.ExecuteSQL("DELETE FROM QBSelect WHERE QBProperties_RowID = ?", v_lngQBProp_RowID)
+        objQBCommonDB.ExecuteSQL("DELETE FROM QBWhere WHERE QBProperties_RowID = ?", v_lngQBProp_RowID)
+        objQBCommonDB.ExecuteSQL("DELETE FROM QBProperties WHERE ScreenNum = ? AND RowID = ?", v_lngTableNumber, v_lngQBProp_RowID)
     End Sub
 
 End Module

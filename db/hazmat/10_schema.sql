@@ -86,38 +86,38 @@ CREATE TABLE Explosive (
 
 CREATE TABLE Hazmat (
   AirG INT NULL,
-  AirGlass VARCHAR(100) NULL,
-  AirMetal VARCHAR(100) NULL,
+  AirGlass DOUBLE NULL,
+  AirMetal DOUBLE NULL,
   BulkShip VARCHAR(100) NULL,
   CargoG INT NULL,
-  CargoLimits VARCHAR(100) NULL,
+  CargoLimits DOUBLE NULL,
   Class VARCHAR(100) NULL,
   ClassDOT VARCHAR(100) NULL,
   DefaultInner VARCHAR(100) NULL,
-  DefaultMode VARCHAR(100) NULL,
-  DefaultOuter VARCHAR(100) NULL,
-  ERAPLimit VARCHAR(100) NULL,
+  DefaultMode INT NULL,
+  DefaultOuter INT NULL,
+  ERAPLimit DOUBLE NULL,
   ERGNum INT NULL,
   Exceptions VARCHAR(100) NULL,
   ExpirationDate DATETIME NULL,
   Explosive INT NULL,
   ExplosiveID INT NULL,
-  FedExException VARCHAR(100) NULL,
+  FedExException INT NULL,
   Flags VARCHAR(100) NULL,
   Forbidden INT NULL,
   ForbiddenPassShip INT NULL,
   HazDataPath VARCHAR(100) NULL,
   HazmatID INT NULL,
-  InhaleHazard VARCHAR(100) NULL,
-  InnerMax VARCHAR(100) NULL,
+  InhaleHazard INT NULL,
+  InnerMax DOUBLE NULL,
   InnerPackaging_RowID INT NULL,
-  InnerVolume VARCHAR(100) NULL,
+  InnerVolume DOUBLE NULL,
   Label1 INT NULL,
   Label2 INT NULL,
   Label3 INT NULL,
   Label4 INT NULL,
   Labels VARCHAR(100) NULL,
-  LTDLimit VARCHAR(100) NULL,
+  LTDLimit DOUBLE NULL,
   LTDQTYRestrict DOUBLE NULL,
   Marine INT NULL,
   Material VARCHAR(100) NULL,
@@ -125,16 +125,16 @@ CREATE TABLE Hazmat (
   MaxGrossWeight DOUBLE NULL,
   MaxGrossWeightLTDQTY DOUBLE NULL,
   ModeID INT NULL,
-  NoCanada VARCHAR(100) NULL,
+  NoCanada INT NULL,
   NoFedx INT NULL,
   NonBulk VARCHAR(100) NULL,
-  NOS VARCHAR(100) NULL,
+  NOS INT NULL,
   NoUPSExc INT NULL,
   NoUPSExcAir INT NULL,
   NoUPSInternational INT NULL,
   ORM VARCHAR(100) NULL,
   OuterPackID INT NULL,
-  PassLimits VARCHAR(100) NULL,
+  PassLimits DOUBLE NULL,
   PKGroup VARCHAR(100) NULL,
   ProperName VARCHAR(100) NULL,
   RegType INT NULL,
@@ -146,22 +146,22 @@ CREATE TABLE Hazmat (
   SpecialUsed VARCHAR(100) NULL,
   Subsidiary VARCHAR(100) NULL,
   Subsidiary2 VARCHAR(100) NULL,
-  TruckLimit VARCHAR(100) NULL,
+  TruckLimit DOUBLE NULL,
   UNNum VARCHAR(100) NULL,
-  UPSAirLimit VARCHAR(100) NULL,
-  UPSAirLimit2 VARCHAR(100) NULL,
-  UPSAirTotal VARCHAR(100) NULL,
-  UPSCargoLimits VARCHAR(100) NULL,
+  UPSAirLimit DOUBLE NULL,
+  UPSAirLimit2 DOUBLE NULL,
+  UPSAirTotal DOUBLE NULL,
+  UPSCargoLimits DOUBLE NULL,
   UPSDotAir INT NULL,
   UPSDotGround INT NULL,
-  UPSInnerMax VARCHAR(100) NULL,
-  UPSLTDLimit VARCHAR(100) NULL,
+  UPSInnerMax DOUBLE NULL,
+  UPSLTDLimit DOUBLE NULL,
   UPSNoAir INT NULL,
   UPSNoAirLTDQTY DOUBLE NULL,
-  UPSNone VARCHAR(100) NULL,
-  UPSOnly VARCHAR(100) NULL,
-  UPSPackLimit VARCHAR(100) NULL,
-  UPSTruckTotal VARCHAR(100) NULL,
+  UPSNone INT NULL,
+  UPSOnly INT NULL,
+  UPSPackLimit DOUBLE NULL,
+  UPSTruckTotal DOUBLE NULL,
   UPSType5 INT NULL,
   UseGrossWeight DOUBLE NULL,
   UseGrossWeightCargo DOUBLE NULL,
@@ -169,8 +169,8 @@ CREATE TABLE Hazmat (
   UseGrossWeightUPSCargo DOUBLE NULL,
   UseGrossWeightUPSLTDQTY DOUBLE NULL,
   UseGrossWeightUPSPass DOUBLE NULL,
-  Volume VARCHAR(100) NULL,
-  VolumeAir VARCHAR(100) NULL,
+  Volume DOUBLE NULL,
+  VolumeAir DOUBLE NULL,
   Wet INT NULL
 );
 
@@ -272,7 +272,8 @@ CREATE TABLE Modes (
   NORADIOACTIVE INT NULL,
   NORADIOACTIVEALLOWEXCEPTED INT NULL,
   Notes TEXT NULL,
-  RegType INT NULL
+  RegType INT NULL,
+  ModeDesc VARCHAR(100) NULL
 );
 
 CREATE TABLE NewExplosive (
@@ -328,7 +329,9 @@ CREATE TABLE RadioActive (
 CREATE TABLE Regulations (
   Description TEXT NULL,
   RegulationID VARCHAR(255) NULL,
-  ShipPop VARCHAR(255) NULL
+  ShipPop VARCHAR(255) NULL,
+  RegType INT NULL,
+  DescriptionHTML TEXT NULL
 );
 
 CREATE TABLE RQTable (
@@ -367,12 +370,6 @@ CREATE TABLE TDGRegsDetail (
   RubberLimit VARCHAR(255) NULL,
   TextileLimit VARCHAR(255) NULL,
   WoodLimit VARCHAR(255) NULL
-);
-
-CREATE TABLE Units (
-  Abbreviation VARCHAR(255) NULL,
-  ToUnit VARCHAR(255) NULL,
-  Units VARCHAR(255) NULL
 );
 
 CREATE TABLE VersionHazShipper (

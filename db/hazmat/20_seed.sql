@@ -1,8 +1,8 @@
 -- Seed rows for the regulatory reference data (DSN HAZMAT): a handful of 49-CFR (RegType 1) hazardous materials
 -- with their labels, packaging and modes, so that a shipment can be made and printed.
 
-INSERT INTO Modes (RegType, ModeId, ModeNum, Notes, NOLTDQTY, NOEXCEPTEDQTY, NOHAZARDOUSWASTE, NORADIOACTIVE)
-  VALUES (1, 5, 5, 'Ground', 0, 0, 0, 0), (1, 7, 7, 'Air', 0, 0, 0, 0);
+INSERT INTO Modes (RegType, ModeId, ModeNum, ModeDesc, Notes, NOLTDQTY, NOEXCEPTEDQTY, NOHAZARDOUSWASTE, NORADIOACTIVE)
+  VALUES (1, 5, 5, 'Ground', 'Ground', 0, 0, 0, 0), (1, 7, 7, 'Air', 'Air', 0, 0, 0, 0);
 
 INSERT INTO Labels_Classes (RegType, LabelID, ClassID, Class, Description)
   VALUES (1, 3, 3, '3', 'Flammable Liquid'), (1, 8, 8, '8', 'Corrosive');
@@ -13,8 +13,9 @@ INSERT INTO Hazmat (RegType, HazmatID, UNNum, ProperName, Material, MaterialFull
          (1, 2, 'UN1993', 'Flammable liquids, n.o.s.', 'Flammable liquids, n.o.s.', 'Flammable liquids, n.o.s.', '3', '3', 'III', '3', 3, '', '', 5, 1, 'L', 128, 0, ''),
          (1, 3, 'UN1830', 'Sulfuric acid', 'Sulfuric acid', 'Sulfuric acid', '8', '8', 'II', '8', 8, '', '', 5, 2, 'L', 137, 0, '');
 
-INSERT INTO HazmatMode (RegType, ModeID, HazmatID) VALUES (1, 5, 1), (1, 7, 1), (1, 5, 2), (1, 5, 3);
-
-INSERT INTO Units (Abbreviation, Units, ToUnit) VALUES ('L', 'Liters', 'L'), ('KG', 'Kilograms', 'KG');
+-- HazmatMode rows forbid a material for a mode (clsValidShip): none of these is forbidden by ground or air.
 
 INSERT INTO SeqNumbers (HazmatID) VALUES (3);
+
+INSERT INTO Regulations (RegType, RegulationID, Description, ShipPop)
+  VALUES (1, '173.150', 'Exceptions for Class 3 (flammable and combustible liquids).', '');

@@ -16,8 +16,9 @@ INSERT INTO SecUsers (UserNbr, CompanyID, Field1, Field2, Field3, Field4, Field5
 UPDATE SecUsers SET FirstName = Field2, LastName = Field3, Department = 'SHIPPING', DateCertified = '2025-01-02', Expiration = '2027-01-02' WHERE UserNbr = 2;
 INSERT INTO SeqNumbers (UserNbr) VALUES (2);
 
--- Group 1 (Shipping) with SHIPPER in it: SecGroupUsers Field1 = xx_crypt("1"), Field2 = xx_crypt("2").
-INSERT INTO SecGroups (Field1, Field2) VALUES ('1', 'Shipping');
+-- Group 1 (Shipping, SecGroups Field2 = xx_crypt(name)) with SHIPPER in it: SecGroupUsers Field1 = xx_crypt("1"),
+-- Field2 = xx_crypt("2").
+INSERT INTO SecGroups (Field1, Field2) VALUES ('1', '6081828989828780');
 INSERT INTO SecGroupUsers (Field1, Field2) VALUES ('26', '27');
 
 -- The main menu (Field5 = xx_crypt("MENU")): Field1 = xx_crypt(node id), Field2 = xx_crypt(parent id),
@@ -40,6 +41,9 @@ INSERT INTO SecNodes (Field1, Field2, Field3, Field4, Field5, Field6, Field7, Fi
   ('2829', '28', '607893948909569493789109577476847480828780', '569493789109897476847480828780', '54465562', 34, 0, 0, 0, 5), -- Setup Outer Packaging
   ('2830', '28', '617876818782767485095574867892', '617876818782767485098774867892', '54465562', 35, 0, 0, 0, 6), -- Technical Names
   ('2831', '28', '4474919182789192', '4474919182789192', '54465562', 36, 0, 0, 0, 7), -- Carriers
+  ('2832', '28', '15468689858898787892', '468689858898787892', '54465562', 37, 0, 0, 0, 8), -- &Employees
+  ('2833', '28', '15597889889193094578797494859392', '597889889193097778797494859392', '54465562', 38, 0, 0, 0, 9), -- &Report Defaults
+  ('2834', '28', '44158894879391827892', '448894879391827892', '54465562', 39, 0, 0, 0, 10), -- C&ountries
   ('29', '25', '15597879789178877678', '', '54465562', 4, 0, 0, 0, 4), -- &Reference
   ('2925', '29', '49749974917788949209547493789182748592091729342244475918', '618178092934224447590981749974917788949209867493789182748592099374758578', '54465562', 40, 0, 0, 0, 1), -- Hazardous Materials (49-CFR)
   ('2926', '29', '537475788592', '49749974917709857475788592', '54465562', 41, 0, 0, 0, 2), -- Labels
@@ -68,6 +72,45 @@ INSERT INTO InnerPackaging (CompanyID, InnerPackID, InnerPack, InnerPackaging, R
 INSERT INTO Customers (CompanyID, CustomerID, FirstName, LastName, Address, City, State, PostalCode, Country)
   VALUES ('1', '1', 'Receiving', 'Dock', '1 Main Street', 'Harrisburg', 'PA', '17101', 'USA');
 INSERT INTO Carriers (CompanyID, Carrier) VALUES ('1', 'Ground');
-INSERT INTO Modes (RegType, ModeId, ModeNum, Notes, NOLTDQTY, NOEXCEPTEDQTY, NOHAZARDOUSWASTE, NORADIOACTIVE)
-  VALUES (1, 5, 5, 'Ground', 0, 0, 0, 0), (1, 7, 7, 'Air', 0, 0, 0, 0);
+INSERT INTO Modes (RegType, ModeId, ModeNum, ModeDesc, Notes, NOLTDQTY, NOEXCEPTEDQTY, NOHAZARDOUSWASTE, NORADIOACTIVE)
+  VALUES (1, 5, 5, 'Ground', 'Ground', 0, 0, 0, 0), (1, 7, 7, 'Air', 'Air', 0, 0, 0, 0);
+-- The units a material line is given in (the shipment screens and clsChemical read them here).
+INSERT INTO Units (Abbreviation, Units, ToUnit) VALUES ('L', 'Liters', 'L'), ('KG', 'Kilograms', 'KG');
 
+-- The texts of the error codes the material rules report.
+INSERT INTO HazShipper_Import_Errors_Table (ErrorCode, ErrorDescription) VALUES
+  (301, 'Kits of type B or C may not be shipped as Limited Quantity by air!'),
+  (302, 'Kits of type B or C may not be shipped as Excepted Quantity!'),
+  (303, 'You are over the Maximum authorized Division 5.2 net quantity of 30ml for each inner packaging'),
+  (304, 'You are over the Maximum authorized Division 5.2 net quantity of 100g for each inner packaging'),
+  (305, 'You are over the Maximum authorized Division 5.2 net quantity of 125ml for each inner packaging'),
+  (306, 'You are over the Maximum authorized Division 5.2 net quantity of 25ml for each inner packaging'),
+  (307, 'You are over the Maximum authorized Division 5.2 net quantity of 250g for each inner packaging'),
+  (308, 'You are over the Maximum authorized Division 5.2 net quantity of 100g for each inner packaging'),
+  (309, 'You are over the Maximum authorized Division 5.2 liquid quantity of 30ml per package on board!'),
+  (310, 'You are over the Maximum authorized Division 5.2 solid quantity of 100g per package on board!'),
+  (311, 'You are over the Maximum authorized Division 5.2 quantity of 250 per package on board!'),
+  (312, 'You are over the Maximum authorized quantity of the base material or activator (ADR)!'),
+  (313, 'You are over the Maximum authorized quantity of the base material or activator (IMDG)!'),
+  (314, 'You are over the Maximum authorized quantity of the base material or activator for this inner packaging!'),
+  (315, 'A technical name is required for this N.O.S. material!'),
+  (316, 'An RQ material may not be shipped by FedEx Ground!'),
+  (317, 'Please select the organic peroxide or self-reactive entry for this material!'),
+  (318, 'Please select the packing instructions (inner and outer packaging) for this material!'),
+  (319, 'The 173.170/173.171 materials on this load are over the 45.4 limit!'),
+  (320, 'Too many detonators for the explosives of packing method US1 in this package or load!'),
+  (321, 'Please enter the number of lithium cells or batteries!'),
+  (322, 'Please enter the lithium content of the cells or batteries!'),
+  (323, 'Damaged or defective lithium batteries are forbidden by air!');
+
+-- A row for each list the reference screens show: a country, a technical name, a report default, a template and a
+-- posted shipment.
+INSERT INTO Countries (CompanyID, Country) VALUES ('1', 'USA');
+INSERT INTO TechnicalNames (CompanyID, TechNamesID, TechnicalName, UNNum, RQ) VALUES ('1', 1, 'Acetone', 'UN1993', '');
+UPDATE SeqNumbers SET TechNamesID = 1;
+INSERT INTO Reports (CompanyID, Department, ReportName, PrinterName, TopMargin, LeftMargin, RightMargin, BottomMargin, Copies)
+  VALUES ('1', 'SHIPPING', 'Shipping Papers', '', '0', '0', '0', '0', '1');
+INSERT INTO Shipments (CompanyID, Template, TemplateName, RegType, ModeID, CustomerID, CustName, Department, ShipDate, Posted,
+                       CertPrinted, CertID, HoldShipment, CancelShipment, Log2Manifest)
+  VALUES ('1', 1, 'Acetone by ground', 1, 5, '1', 'Receiving Dock', 'SHIPPING', NULL, 0, 0, 0, 0, 0, 0),
+         ('1', 0, '', 1, 5, '1', 'Receiving Dock', 'SHIPPING', '2025-01-02', 1, 1, 0, 0, 0, 0);

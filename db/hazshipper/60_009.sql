@@ -4,5 +4,5 @@
 ALTER TABLE HazShipper_Import MODIFY ImportNum INT NULL, DROP PRIMARY KEY, MODIFY LineNumber INT NOT NULL AUTO_INCREMENT PRIMARY KEY;
 -- clsChemical.InnerPackaging_RowID reads InnerPackaging.LimitType into the number InnerColumn, so a blank reads as 0.
 ALTER TABLE InnerPackaging MODIFY LimitType INT NULL;
--- The seeded company's UPS shipping-paper book numbers, which a shipment by UPS air (mode 7) needs.
-UPDATE Company SET EODStart = 1, EODEnd = 9999, EODNumber = 1 WHERE CompanyID = '1' AND COALESCE(EODEnd, 0) = 0;
+-- The unit a material line is given in (clsChemical.UnitsAbbr looks it up here): litres, for the materials shipped in L.
+INSERT INTO Units (Abbreviation, Units, ToUnit) SELECT 'L', 'Liters', 'L' FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM Units WHERE Abbreviation = 'L' AND ToUnit = 'L');

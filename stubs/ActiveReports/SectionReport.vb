@@ -60,6 +60,7 @@ Public Class SectionReport
     Private m_dicSums As New Dictionary(Of TextBox, Double)
     Private m_dicGroupPage As New Dictionary(Of String, Integer)
     Private m_lstTotalPages As New List(Of Document.Page.Entry)
+    Private m_lstOwnPages As New List(Of Document.Page)
 
     Public ReadOnly Property CurrentPage As Document.Page
         Get
@@ -73,7 +74,9 @@ Public Class SectionReport
     End Sub
 
     Public Sub Run(Optional ByVal syncDocument As Boolean = True)
-        Document.Pages.Clear()
+        ' Pages that other code added to this document stay; those of an earlier run go.
+        Document.Pages.RemoveAll(Function(p) m_lstOwnPages.Contains(p))
+        m_lstOwnPages.Clear()
         m_dicSums.Clear() : m_dicGroupPage.Clear() : m_lstTotalPages.Clear()
         RaiseEvent ReportStart(Me, EventArgs.Empty)
         Dim tblData As DataTable = Nothing
@@ -107,15 +110,16 @@ Public Class SectionReport
                           Return Not e.EOF
                       End Function
 
-        NewPage()
-        FormatSection(Sections.OfType(Of ReportHeader)().FirstOrDefault())
+        ' The first row is fetched before the headers are formatted, so that their bound controls show it.
         Dim blnMore As Boolean = fnFetch()
+        If Sections.Count > 0 Then NewPage()
+        FormatSection(Sections.OfType(Of ReportHeader)().FirstOrDefault())
         Dim lstLast As List(Of Object) = Nothing
         Do While blnMore
             Dim lstKeys = lstHeaders.Select(Function(h) FieldValue(h.DataField)).ToList()
             Dim intFirst = If(lstLast Is Nothing, 0, Enumerable.Range(0, lstKeys.Count).Concat({lstKeys.Count}).First(Function(i) i = lstKeys.Count OrElse Not Equals(lstKeys(i), lstLast(i))))
             For i = intFirst To lstHeaders.Count - 1
-                m_dicGroupPage(lstHeaders(i).Name) = Document.Pages.Count
+                m_dicGroupPage(lstHeaders(i).Name) = m_lstOwnPages.Count
                 For Each txt In m_dicSums.Keys.ToList()
                     If txt.SummaryType = SummaryType.SubTotal AndAlso txt.SummaryGroup = lstHeaders(i).Name Then m_dicSums(txt) = 0
                 Next
@@ -146,7 +150,7 @@ Public Class SectionReport
         FormatSection(Sections.OfType(Of ReportFooter)().FirstOrDefault())
         FormatSection(Sections.OfType(Of PageFooter)().FirstOrDefault())
         For Each entry In m_lstTotalPages
-            entry.Text = CStr(Document.Pages.Count)
+            entry.Text = CStr(m_lstOwnPages.Count)
         Next
         RaiseEvent ReportEnd(Me, EventArgs.Empty)
     End Sub
@@ -160,7 +164,8 @@ Public Class SectionReport
     End Function
 
     Private Sub NewPage()
-        Document.Pages.Add(New Document.Page)
+        m_lstOwnPages.Add(New Document.Page)
+        Document.Pages.Add(m_lstOwnPages.Last())
         FormatSection(Sections.OfType(Of PageHeader)().FirstOrDefault())
     End Sub
 
@@ -175,10 +180,12 @@ Public Class SectionReport
                     m_dicSums.TryGetValue(txt, dblSum)
                     txt.Value = dblSum
                 Case SummaryType.PageCount
-                    If txt.SummaryRunning = SummaryRunning.All Then
-                        txt.Value = Document.Pages.Count
-                    ElseIf txt.SummaryRunning = SummaryRunning.Group Then
-                        txt.Value = Document.Pages.Count - If(m_dicGroupPage.ContainsKey(txt.SummaryGroup), m_dicGroupPage(txt.SummaryGroup), 1) + 1
+                    ' The page number, or the total as far as it is known (the pages so far: later pages
+                    ' come only from NewPage breaks that the rows still to come may set).
+                    If txt.SummaryRunning = SummaryRunning.Group Then
+                        txt.Value = m_lstOwnPages.Count - If(m_dicGroupPage.ContainsKey(txt.SummaryGroup), m_dicGroupPage(txt.SummaryGroup), 1) + 1
+                    Else
+                        txt.Value = m_lstOwnPages.Count
                     End If
                 Case Else
                     If Fields.Contains(txt.DataField) Then txt.Value = Fields(txt.DataField).Value

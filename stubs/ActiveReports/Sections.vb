@@ -45,7 +45,7 @@ Namespace SectionReportModel
         Public Visible As Boolean = True
         Public BackColor As Color
         Public NewPage As NewPage
-        Public ReadOnly Controls As New List(Of ARControl)
+        Public ReadOnly Controls As New ControlCollection
         Public Event Format(ByVal sender As Object, ByVal e As EventArgs)
         Public Event BeforePrint(ByVal sender As Object, ByVal e As EventArgs)
 
@@ -53,6 +53,14 @@ Namespace SectionReportModel
             RaiseEvent Format(Me, EventArgs.Empty)
             RaiseEvent BeforePrint(Me, EventArgs.Empty)
         End Sub
+    End Class
+    Public Class ControlCollection
+        Inherits List(Of ARControl)
+        Default Public Overloads ReadOnly Property Item(ByVal name As String) As ARControl
+            Get
+                Return Find(Function(c) String.Equals(c.Name, name, StringComparison.OrdinalIgnoreCase))
+            End Get
+        End Property
     End Class
     Public Class Detail
         Inherits Section

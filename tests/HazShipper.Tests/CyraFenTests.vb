@@ -88,4 +88,25 @@ Public Class CyraFenTests
             DeleteShipment(Sys.objCommonDB)
         End Try
     End Sub
+    <Fact>
+    Public Sub ZZScratch()
+        Dim Sys As clsSystem = NewSys()
+        MakeShipment(Sys.objCommonDB)
+        Sys.objCommonDB.ExecuteSQL("UPDATE ShipChemical SET Material = 'Acetone', Units = 'L', RadioLabelType = '', HazmatDeclared = 0, PkgRevID = 0, Exceptions = '', HazardZone = '', RQ = '', PSNAddOn = 'solution', TechnicalName2 = '(ketone)', UPSPackLimit = 30, ShowUN = 0, UseAirEligibility = 0, TotalVolume = 1, ShipNonBulk = 1, Weight = 5 WHERE ChemicalID = 810001")
+        Sys.objCommonDB.ExecuteSQL("UPDATE ShipChemical SET Weight = 8, Units = 'L', RadioLabelType = '', HazmatDeclared = 0, PkgRevID = 0, Exceptions = '', HazardZone = '', RQ = '', ShowUN = 0, UseAirEligibility = 0 WHERE ChemicalID = 810002")
+        Sys.objCommonDB.ExecuteSQL("UPDATE ShipPackage SET Label1 = 0, Label2 = 0, Label3 = 0, Label4 = 0, Label5 = 0, Label6 = 0, Label7 = 0, Label8 = 0, Label9 = 0, NumOverPacks = 1, WeightType = 'lbs' WHERE PackageID = 810001")
+        Sys.objCommonDB.ExecuteSQL("UPDATE Shipments SET Tendered = 1, COD = 1, TotalCharge = 12.5 WHERE ShipmentID = 810001")
+        Try
+            Dim r As New ThreeDBox With {.Sys = Sys, .ShipmentID = 810001, .PackageID = 810001, .ReportType = ThreeDBox.ReportTypeType.Box}
+            r.Run()
+            IO.File.WriteAllText("/tmp/t010_3d.txt", r.Document.ToString())
+            IO.File.WriteAllText("/tmp/t010_gb.txt", RunReport(Sys, "LaserGroundBill"))
+            Sys("FOOTERONLASTPAGE") = "Y"
+            IO.File.WriteAllText("/tmp/t010_gbY.txt", RunReport(Sys, "LaserGroundBill"))
+            IO.File.WriteAllText("/tmp/t010_cfr.txt", RunReport(Sys, "FedExCFR"))
+            IO.File.WriteAllText("/tmp/t010_iata.txt", RunReport(Sys, "FedExIATA"))
+        Finally
+            DeleteShipment(Sys.objCommonDB)
+        End Try
+    End Sub
 End Class

@@ -46,6 +46,11 @@ Public Class DatabaseTests
             Assert.Equal("Second's", ars("CustName").Value)
             Assert.Equal(#5/6/2025#, ars("ShipDate").Value)
             Assert.Equal(3.25, ars("PalletWeight").Value)
+
+            ' Values handed over as parameters go in and come back as they are, quote and backslash too.
+            Assert.True(objDB.ExecuteSQL("INSERT INTO Shipments (CompanyID, RegType, CustName) VALUES (?, ?, ?)", "T009", 1, "O'Brien\'s \ Sons"))
+            Assert.True(objDB.OpenArraySet("SELECT CustName FROM Shipments WHERE CompanyID = ? AND CustName = ?", ars, "T009", "O'Brien\'s \ Sons"))
+            Assert.Equal("O'Brien\'s \ Sons", ars("CustName").Value)
         Finally
             objDB.ExecuteSQL("DELETE FROM Shipments WHERE CompanyID = 'T009'")
         End Try
@@ -68,7 +73,7 @@ Public Class DatabaseTests
             Assert.True(objDB.OpenSQL("SELECT LastName, CustomerID FROM Customers WHERE CompanyID = 'T009'", arrRows))
             Assert.Equal(0, UBound(arrRows, 1))
             Assert.Equal("Kept", arrRows(0, 0))
-            Assert.True(objDB.OpenDataSet("SELECT LastName FROM Customers WHERE CompanyID = 'T009'", ds, "Customers"))
+            Assert.True(objDB.OpenDataSet("SELECT LastName FROM Customers WHERE CompanyID = ?", ds, "Customers", "T009"))
             Assert.Equal(1, ds.Tables("Customers").Rows.Count)
         Finally
             objDB.ExecuteSQL("DELETE FROM Customers WHERE CompanyID = 'T009'")

@@ -63,14 +63,15 @@ Public Class TorviLinTests
         Return IIf(IsNothing(rs), Nothing, rs(0, 0))
     End Function
 
-    ' Answers a message box Yes; a dialog of the type T is handed once to v_dlgAction; any other
-    ' window but the host is closed, so a fault fails instead of hanging.
+    ' Answers a message box Yes; a dialog of the type v_dlgType is handed once to v_dlgAction, after
+    ' the tick; any other window but the host is closed, so a fault fails instead of hanging.
     Private Shared Sub AnswerYes(ByVal host As Form, Optional ByVal v_dlgType As Type = Nothing, Optional ByVal v_dlgAction As Action(Of Form) = Nothing)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             If f.GetType.Name = "MessageBoxForm" Then
                 f.DialogResult = DialogResult.Yes
             ElseIf f.GetType Is v_dlgType Then
-                If f.Tag Is Nothing Then f.Tag = 1 : v_dlgAction(f)
+                f.Tag = CInt(If(f.Tag, 0)) + 1
+                If f.Tag = 1 Then f.BeginInvoke(v_dlgAction, f) Else If f.Tag > 30 Then f.Close()
             ElseIf f IsNot host Then
                 f.Close()
             End If
@@ -147,11 +148,8 @@ Public Class TorviLinTests
             Dim grd = CType(ref.Controls.Find("grdReference", True)(0), ListView)
             ' Ctrl+F: what is typed in the search screen filters the list.
             AddHandler tmr.Tick, Sub() AnswerYes(host, GetType(TorviLin.frmSearch), Sub(f)
-                                                                                    Dim arr = CType(f, TorviLin.frmSearch).arrSearch
-                                                                                    For i = 0 To UBound(arr, 1)
-                                                                                        Console.WriteLine("S " & CStr(arr(i, 0)) & " " & TypeName(arr(i, 24)))
-                                                                                        If CStr(arr(i, 0)) = "DESCR" Then arr(i, 24).Text = "Benz"
-                                                                                    Next
+                                                                                    ' Row 1 of the search is DESCR.
+                                                                                    CType(f, TorviLin.frmSearch).arrSearch(1, 24).Text = "Benz"
                                                                                     Click(f, "cmdSearch")
                                                                                 End Sub)
             tmr.Start()
@@ -182,7 +180,7 @@ Public Class TorviLinTests
     End Sub
 
     <Fact>
-    Public Sub MergeMovesTheUsesToTheOtherRecordAndDeletesIt()
+    Public Sub MergeAndReplaceCarryTheValueToTheTablesThatUseIt()
         Dim db = OpenDB()
         Dim host As New Form
         Dim tmr As New Timer With {.Interval = 100}
@@ -196,28 +194,30 @@ Public Class TorviLinTests
             db.ExecuteSQL("INSERT INTO RefCombo (Tab_LinkID, Col_ID, Combo_Tab_LinkID, Combo_Col_ID, Add_Col_ID, Col2Bind, Combo_Ref) VALUES (" & pTAB + 1 & ", 1, " & pTAB & ", 1, 0, 'Y', 1)")
             Dim ref = OpenScreen(db, host)
             Dim grd = CType(ref.Controls.Find("grdReference", True)(0), ListView)
-            grd.Items(0).Selected = True
+            Dim mnu = CType(CType(ref.Controls.Find("SWToolBar", True)(0), ToolStrip).Items("cmdFieldReplace"), ToolStripDropDownItem)
+            Dim strNew As String = "BBB"
             AddHandler tmr.Tick, Sub() AnswerYes(host, GetType(TorviLin.frmReplaceMerge), Sub(f)
-                                                                                          f.Controls.Find("txtNewValue", True)(0).Text = "BBB"
+                                                                                          CType(f.Controls.Find("txtNewValue", True)(0), CyleNix.ctlTextBox).Text = strNew
                                                                                           Click(f, "cmdDoIt")
                                                                                       End Sub)
             tmr.Start()
-            CType(CType(ref.Controls.Find("SWToolBar", True)(0), ToolStrip).Items("cmdFieldReplace"), ToolStripDropDownItem).DropDownItems("cmdMerge").PerformClick()
-            tmr.Stop()
-            Assert.Equal("BBB,BBB,BBB", String.Join(",", From r In CType(Scalar2(db, "SELECT ITEM FROM TVLUSE ORDER BY ID"), Object(,)).Cast(Of Object)))
+            ' Merging AAA into BBB moves its uses to BBB and deletes AAA.
+            grd.Items(0).Selected = True
+            mnu.DropDownItems("cmdMerge").PerformClick()
+            Assert.Equal("BBB,BBB,BBB", Scalar(db, "SELECT GROUP_CONCAT(ITEM ORDER BY ID) FROM TVLUSE"))
             Assert.Equal(0, CInt(Scalar(db, "SELECT COUNT(*) FROM TVLITEM WHERE CODE = 'AAA'")))
             Assert.Equal(1, grd.Items.Count)
+            ' Replacing BBB by ZZZ renames it and its uses.
+            strNew = "ZZZ"
+            grd.Items(0).Selected = True
+            mnu.DropDownItems("cmdReplace").PerformClick()
+            Assert.Equal("ZZZ,ZZZ,ZZZ", Scalar(db, "SELECT GROUP_CONCAT(ITEM ORDER BY ID) FROM TVLUSE"))
+            Assert.Equal("ZZZ", Scalar(db, "SELECT GROUP_CONCAT(CODE) FROM TVLITEM"))
         Finally
             tmr.Stop()
             host.Close()
             DropScreen(db)
         End Try
     End Sub
-
-    Private Shared Function Scalar2(ByVal db As clsCommonDBLayer, ByVal v_strSQL As String) As Object
-        Dim rs As Object = Nothing
-        db.OpenSQL(v_strSQL, rs)
-        Return rs
-    End Function
 
 End Class

@@ -1,0 +1,48 @@
+''' <summary>
+''' The seeded reference screens (db/hazshipper/30_screens.sql), each opened as the main menu opens it: 007's frmSW
+''' with its TableNumber, the Ref* rows read from the company database and the data from HazShipper or HAZMAT.
+''' </summary>
+Public Class SeedScreensTests
+
+    Private Shared Function OpenDB(ByVal v_strDSN As String) As clsCommonDBLayer
+        Dim objDB As New clsCommonDBLayer With {.ConnectionType = clsCommonDBLayer.ConnectionTypeType.DBNetwork, .ODBCDSName = v_strDSN}
+        objDB.DefNullNumeric = 0
+        objDB.DefNullString = ""
+        Return objDB
+    End Function
+
+    <Fact>
+    Public Sub EverySeededScreenOpensAndListsItsRows()
+        Dim Sys As New clsSystem With {.INIFile = IO.Path.Combine(IO.Path.GetTempPath(), "TSeed-none.INI")}
+        Dim vArr As Object = Nothing, strMessages As String = ""
+        Sys.LoadConfiguration()
+        Sys.objCommonDB = OpenDB("HazShipper")
+        Sys.objHazCommonDB = OpenDB("HAZMAT")
+        Sys.objRefCommonDB = Sys.objCommonDB
+        Sys.objSecurity = New clsSecurity With {.CompanyID = "1", .Department = "", .Flags = "", .UserID = "SHIPPER"}
+        Sys.DBType = clsSystem.DBTypeType.DBMySQL
+        ' A screen with nothing to list says so in a message box: it is noted and closed.
+        Dim objIdle As EventHandler = Sub()
+                                          For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                              If f.GetType.Name = "MessageBoxForm" Then strMessages &= f.Text & ";" : f.Close()
+                                          Next
+                                      End Sub
+        Assert.True(Sys.objCommonDB.OpenSQL("SELECT Tab_LinkID FROM RefParent WHERE Tab_LinkID < 200 ORDER BY Tab_LinkID", vArr, Nothing, False))
+        AddHandler Application.Idle, objIdle
+        Try
+            For i As Integer = 0 To UBound(vArr, 1)
+                Dim frm As New Haz_Shipment.frmSW(Sys) With {.objCommonDB = Sys.objCommonDB, .objRefCommonDB = Sys.objRefCommonDB, .TableNumber = vArr(i, 0)}
+                frm.Show()
+                Dim grd = CType(frm.Controls.Find("grdReference", True)(0), ListView)
+                Dim strList As String = frm.TableNumber & " " & frm.Text & ": " & grd.Items.Count
+                Assert.False(CType(frm.Controls.Find("CtlReference1", True)(0), TorviLin.ctlReference).UnloadForm, strList)
+                Assert.True(grd.Items.Count > 0, strList)
+                frm.Close()
+            Next
+            Assert.Equal("", strMessages)
+        Finally
+            RemoveHandler Application.Idle, objIdle
+        End Try
+    End Sub
+
+End Class
