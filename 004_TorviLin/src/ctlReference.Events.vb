@@ -171,7 +171,7 @@ Partial Public Class ctlReference
         Dim rsCol As Object = Nothing
         Dim i As Integer
         GetAddColField = ""
-        If Not objRefDB.OpenSQL("SELECT CName FROM RefColumn WHERE Tab_LinkID = " & v_lngTab_LinkID & " AND Col_ID = " & v_lngAdd_Col_ID, rsCol, Nothing, False) Then Exit Function
+        If Not objRefDB.OpenSQL("SELECT CName FROM RefColumn WHERE Tab_LinkID = ? AND Col_ID = ?", rsCol, Nothing, False, New Object() {v_lngTab_LinkID, v_lngAdd_Col_ID}) Then Exit Function
         If IsNothing(rsCol) Then Exit Function
         For i = 0 To UBound(arrFieldProp, 1)
             If NC(arrFieldProp(i, 10)) = v_lngCombo_Col_ID And Not IsNothing(arrFieldProp(i, 44)) Then

@@ -34,13 +34,17 @@ Public Class CyraFenTests
 
     Private Shared Sub MakeShipment(ByVal objDB As clsCommonDBLayer)
         DeleteShipment(objDB)
-        objDB.ExecuteSQL("INSERT INTO Shipments (ShipmentID, CompanyID, RegType, ModeID, CustomerID, CustName, CompanyName, EmergencyNum, EmployeeName, ShipDate) " &
-                         "VALUES (810001, 'T010', 1, 6, 810001, 'Acme Labs', 'T010 Chemicals', '800-555-0101', 'Pat Shipper', '2025-03-04')")
+        objDB.ExecuteSQL("INSERT INTO Shipments (ShipmentID, CompanyID, RegType, ModeID, CustomerID, CustName, CompanyName, EmergencyNum, EmployeeName, ShipDate, Tendered, TotalCharge) " &
+                         "VALUES (810001, 'T010', 1, 6, 810001, 'Acme Labs', 'T010 Chemicals', '800-555-0101', 'Pat Shipper', '2025-03-04', 1, 12.5)")
         objDB.ExecuteSQL("INSERT INTO Customers (CustomerID, CompanyID, OrganizationName, Address, Address2, City, State, PostalCode, Country) VALUES (810001, 'T010', 'Acme Labs', '1 Main St', '', 'Springfield', 'IL', '62701', 'USA')")
-        objDB.ExecuteSQL("INSERT INTO ShipPackage (PackageID, ShipmentID, Boxtype, OverPackID, Expected, Ship1732, Ship17313, OverPacked) VALUES (810001, 810001, 'Fiberboard box', 0, 0, 0, 0, 0)")
+        objDB.ExecuteSQL("INSERT INTO ShipPackage (PackageID, ShipmentID, Boxtype, OverPackID, Expected, Ship1732, Ship17313, OverPacked, NumOverPacks, WeightType, Label1, Label2, Label3, Label4, Label5, Label6, Label7, Label8, Label9) " &
+                         "VALUES (810001, 810001, 'Fiberboard box', 0, 0, 0, 0, 0, 1, 'lbs', 0, 0, 0, 0, 0, 0, 0, 0, 0)")
         objDB.ExecuteSQL("INSERT INTO ShipChemical (ChemicalID, PackageID, ShipmentID, CompanyID, UNNum, DOTName, ShippingName, Class, ClassDOT, PackGroup, QtyAndUnits, Qty, RegType, ModeNum, PackageQTY, ShipmentCount, LTDQTY, ShowSpecBox, USEIDLABELLTDQTY, UseBoxNetQty, UseGrossWeight, ShipMarine, HazardousWaste, ShipExc, ShipNonBulk, AirCargo, NoShippingPapers, ExtendedDesc, AddBasic, Labels) " &
                          "VALUES (810001, 810001, 810001, 'T010', 'UN1090', 'Acetone', 'Acetone', '3', '3', 'II', '1 L', 1, 1, 6, 1, 1, '', 0, 0, 0, 0, 0, 0, 0, 0, 0, 0, '', '', '3'), " &
                          "(810002, 810001, 810001, 'T010', 'UN1263', 'Paint', 'Paint', '3', '3', 'III', '4 L', 4, 1, 6, 1, 1, '', 0, 0, 0, 0, 0, 0, 0, 0, 0, 0, '', '', '3')")
+        ' What the 3D box reads: material, name add-ons and the UPS package limit; and each line's weight.
+        objDB.ExecuteSQL("UPDATE ShipChemical SET Units = 'L', Exceptions = '', HazardZone = '', RQ = '', RadioLabelType = '', HazmatDeclared = 0, PkgRevID = 0, ShowUN = 0, UseAirEligibility = 0, " &
+                         "Material = ShippingName, PSNAddOn = IF(ChemicalID = 810001, 'solution', ''), TechnicalName2 = IF(ChemicalID = 810001, '(ketone)', ''), UPSPackLimit = 30, TotalVolume = 1, ShipNonBulk = 1, Weight = ChemicalID - 810001 + 5 WHERE ShipmentID = 810001")
     End Sub
 
     Private Shared Sub DeleteShipment(ByVal objDB As clsCommonDBLayer)
@@ -82,29 +86,51 @@ Public Class CyraFenTests
             Assert.Contains("Acetone" & vbCrLf & "1 Fiberboard box" & vbCrLf & "UN1090" & vbCrLf & "II", strText)
             Assert.Contains("Paint" & vbCrLf & "1 Fiberboard box" & vbCrLf & "UN1263" & vbCrLf & "III", strText)
             Assert.Contains("Springfield, IL  62701 USA", strText)
-            Assert.Contains("Page 1 of", strText)
+            Assert.Contains("Page 1 of 1", strText)
             Assert.DoesNotContain("UN1090", RunReport(Sys, "FedExEndOfDay", "PrintPaperWork.ShipmentID = -1"))
         Finally
             DeleteShipment(Sys.objCommonDB)
         End Try
     End Sub
+
     <Fact>
-    Public Sub ZZScratch()
+    Public Sub ThreeDBoxAloneAndInTheFedExPapers()
         Dim Sys As clsSystem = NewSys()
         MakeShipment(Sys.objCommonDB)
-        Sys.objCommonDB.ExecuteSQL("UPDATE ShipChemical SET Material = 'Acetone', Units = 'L', RadioLabelType = '', HazmatDeclared = 0, PkgRevID = 0, Exceptions = '', HazardZone = '', RQ = '', PSNAddOn = 'solution', TechnicalName2 = '(ketone)', UPSPackLimit = 30, ShowUN = 0, UseAirEligibility = 0, TotalVolume = 1, ShipNonBulk = 1, Weight = 5 WHERE ChemicalID = 810001")
-        Sys.objCommonDB.ExecuteSQL("UPDATE ShipChemical SET Weight = 8, Units = 'L', RadioLabelType = '', HazmatDeclared = 0, PkgRevID = 0, Exceptions = '', HazardZone = '', RQ = '', ShowUN = 0, UseAirEligibility = 0 WHERE ChemicalID = 810002")
-        Sys.objCommonDB.ExecuteSQL("UPDATE ShipPackage SET Label1 = 0, Label2 = 0, Label3 = 0, Label4 = 0, Label5 = 0, Label6 = 0, Label7 = 0, Label8 = 0, Label9 = 0, NumOverPacks = 1, WeightType = 'lbs' WHERE PackageID = 810001")
-        Sys.objCommonDB.ExecuteSQL("UPDATE Shipments SET Tendered = 1, COD = 1, TotalCharge = 12.5 WHERE ShipmentID = 810001")
         Try
-            Dim r As New ThreeDBox With {.Sys = Sys, .ShipmentID = 810001, .PackageID = 810001, .ReportType = ThreeDBox.ReportTypeType.Box}
-            r.Run()
-            IO.File.WriteAllText("/tmp/t010_3d.txt", r.Document.ToString())
-            IO.File.WriteAllText("/tmp/t010_gb.txt", RunReport(Sys, "LaserGroundBill"))
-            Sys("FOOTERONLASTPAGE") = "Y"
-            IO.File.WriteAllText("/tmp/t010_gbY.txt", RunReport(Sys, "LaserGroundBill"))
-            IO.File.WriteAllText("/tmp/t010_cfr.txt", RunReport(Sys, "FedExCFR"))
-            IO.File.WriteAllText("/tmp/t010_iata.txt", RunReport(Sys, "FedExIATA"))
+            ' The name is the material, its add-on and second technical name; the UPS limit replaces the 70 lbs text.
+            Dim strText As String = RunReport(Sys, "3DBox", "", 0, 810001)
+            Assert.Contains("Acetone solution (ketone)", strText)
+            Assert.Contains("Total Net Quantity not to Exceed 30 kg", strText)
+            ' FedExCFR: the box, the ground image and the end-of-day page; FedExIATA: the box and the air bill.
+            strText = RunReport(Sys, "FedExCFR")
+            Assert.Equal(3, Split(strText, vbFormFeed).Length)
+            Assert.Contains("Total Net Quantity not to Exceed 30 kg", strText)
+            Assert.Contains("Paint" & vbCrLf & "1 Fiberboard box" & vbCrLf & "UN1263", strText)
+            strText = RunReport(Sys, "FedExIATA")
+            Assert.Equal(2, Split(strText, vbFormFeed).Length)
+            Assert.Contains("UN1263" & vbCrLf & "Paint", strText)
+            Sys.objCommonDB.ExecuteSQL("UPDATE ShipChemical SET UPSPackLimit = 0 WHERE ShipmentID = 810001")
+            Assert.Contains("Total Gross Weight not to Exceed 70LBS", RunReport(Sys, "3DBox", "", 0, 810001))
+        Finally
+            DeleteShipment(Sys.objCommonDB)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub GroundBillListsEachLineAndTotalsTheWeightAndCharges()
+        Dim Sys As clsSystem = NewSys()
+        MakeShipment(Sys.objCommonDB)
+        Try
+            For Each strFooter In {"", "Y"}
+                Sys("FOOTERONLASTPAGE") = strFooter
+                Dim strText As String = RunReport(Sys, "LaserGroundBill")
+                Assert.Contains("1" & vbCrLf & "1" & vbCrLf & "Of", strText)
+                Assert.Contains("Fiberboard box" & vbCrLf & "X" & vbCrLf & "1" & vbCrLf & "5 lbs" & vbCrLf & "Acetone", strText)
+                Assert.Contains("Fiberboard box" & vbCrLf & "X" & vbCrLf & "4" & vbCrLf & "6 lbs" & vbCrLf & "Paint", strText)
+                Assert.Contains("Total Weight" & vbCrLf & "6 lbs", strText)
+                Assert.Contains("12.50", strText)
+            Next
         Finally
             DeleteShipment(Sys.objCommonDB)
         End Try
