@@ -44,9 +44,8 @@ Public Class ctlGroupUsers
 
         ctlMultiSelect1.ClearAll()
         strSQL = "SELECT SecUsers.Field1, SecUsers.Field4, SecGroupUsers.Field1 FROM SecUsers LEFT JOIN SecGroupUsers " & _
-                 "ON SecGroupUsers.Field2 = SecUsers.Field1 AND SecGroupUsers.Field1 = '" & xx_crypt(m_lngGroupNbr) & "' " & _
-                 "WHERE SecUsers.CompanyID = '" & ApConv(objSecurity.CompanyID) & "'"
-        If objCommonDB.OpenSQL(strSQL, vntData, Nothing, False) Then
+                 "ON SecGroupUsers.Field2 = SecUsers.Field1 AND SecGroupUsers.Field1 = ? WHERE SecUsers.CompanyID = ?"
+        If objCommonDB.OpenSQL(strSQL, vntData, Nothing, False, {xx_crypt(m_lngGroupNbr), CC(objSecurity.CompanyID)}) Then
             If Not IsNothing(vntData) Then
                 For i = 0 To UBound(vntData, 1)
                     If IsDBNull(vntData(i, 2)) Or IsNothing(vntData(i, 2)) Then
@@ -65,10 +64,10 @@ Public Class ctlGroupUsers
     Public Function SaveGroupUsers() As Boolean
         Dim i As Integer
 
-        If Not objCommonDB.ExecuteSQL("DELETE FROM SecGroupUsers WHERE Field1 = '" & xx_crypt(m_lngGroupNbr) & "'") Then Return False
+        If Not objCommonDB.ExecuteSQL("DELETE FROM SecGroupUsers WHERE Field1 = ?", xx_crypt(m_lngGroupNbr)) Then Return False
         For i = 1 To ctlMultiSelect1.RightListCount
-            If Not objCommonDB.ExecuteSQL("INSERT INTO SecGroupUsers (Field1, Field2) VALUES ('" & xx_crypt(m_lngGroupNbr) & "', '" & _
-                                          ApConv(xx_crypt(ctlMultiSelect1.RightItemData(i))) & "')") Then
+            If Not objCommonDB.ExecuteSQL("INSERT INTO SecGroupUsers (Field1, Field2) VALUES (?, ?)", xx_crypt(m_lngGroupNbr), _
+                                          xx_crypt(ctlMultiSelect1.RightItemData(i))) Then
                 MsgBox("Unable to Add User!!", MsgBoxStyle.Critical, "Error Message")
                 Return False
             End If
