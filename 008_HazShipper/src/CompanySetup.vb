@@ -7,7 +7,7 @@ Module CompanySetup
     Public Sub ReplaceCompanyID(ByRef Sys As clsSystem, ByVal v_strNewCompanyID As String)
         For Each strTable As String In New String() {"Company", "Departments", "SecUsers", "Customers", "Carriers", "Countries", "InnerPackaging",
                                                      "OuterPackaging", "TechnicalNames", "Reports", "Shipments", "ShipPackage", "ShipChemical", "ShipOverPack"}
-            Sys.objCommonDB.ExecuteSQL("UPDATE " & strTable & " SET CompanyID = '" & ApConv(v_strNewCompanyID) & "' WHERE CompanyID = '" & ApConv(Sys.objSecurity.CompanyID) & "'")
+            Sys.objCommonDB.ExecuteSQL("UPDATE " & strTable & " SET CompanyID = ? WHERE CompanyID = ?", v_strNewCompanyID, Sys.objSecurity.CompanyID)
         Next
         Sys.objSecurity.CompanyID = v_strNewCompanyID
     End Sub

@@ -21,12 +21,11 @@ Public Class frmClassification
 
     Private Sub cmdFind_Click(sender As Object, e As EventArgs) Handles cmdFind.Click
         Dim ds As DataSet = Nothing
-        Dim strFind As String = ApConv(Trim(txtFind.Text))
+        Dim strFind As String = "%" & Trim(txtFind.Text) & "%"
         Dim strRegTypes As String = "0" & IIf(Sys.g_bln49CFR, ",1", "") & IIf(Sys.g_blnIATA, ",2", "") & IIf(Sys.g_blnIMO, ",3", "") & IIf(Sys.g_blnTDG, ",4", "")
 
         If Sys.objHazCommonDB.OpenDataSet("SELECT RegType, UNNum, MaterialFullName, Class, Subsidiary, Subsidiary2, PKGroup, Labels FROM Hazmat " &
-                                         "WHERE RegType IN (" & strRegTypes & ") AND (UNNum LIKE '%" & strFind & "%' OR MaterialFullName LIKE '%" & strFind & "%') " &
-                                         "ORDER BY UNNum, RegType", ds, "Hazmat") Then
+                                         "WHERE RegType IN (" & strRegTypes & ") AND (UNNum LIKE ? OR MaterialFullName LIKE ?) ORDER BY UNNum, RegType", ds, "Hazmat", strFind, strFind) Then
             grdHazmat.DataSource = ds.Tables("Hazmat")
         End If
     End Sub

@@ -22,14 +22,13 @@ Public Class frmPurge
     End Sub
 
     Private Sub cmdPurge_Click(sender As Object, e As EventArgs) Handles cmdPurge.Click
-        Dim strWhere As String = "SELECT ShipmentID FROM Shipments WHERE Template = 0 AND CompanyID = '" & ApConv(objSecurity.CompanyID) & "' AND ShipDate < " & SQLDate(Sys.DBType, dtpDate.Value.Date, Nothing)
         Dim ars As Arrayset = Nothing
 
         If MsgBox("Delete all shipments shipped before " & Format(dtpDate.Value, "d") & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, "Purge Shipments") <> MsgBoxResult.Yes Then Exit Sub
-        If Not Sys.objCommonDB.OpenArraySet(strWhere, ars) Then Exit Sub
+        If Not Sys.objCommonDB.OpenArraySet("SELECT ShipmentID FROM Shipments WHERE Template = 0 AND CompanyID = ? AND ShipDate < ?", ars, objSecurity.CompanyID, dtpDate.Value.Date) Then Exit Sub
         Do While Not ars.IsEmptySet AndAlso Not ars.EOF
             For Each strTable As String In New String() {"ShipPackage", "ShipChemical", "SpecialProvisions", "ShipOverPack", "Shipments"}
-                Sys.objCommonDB.ExecuteSQL("DELETE FROM " & strTable & " WHERE ShipmentID = " & CLng(ars.DefField("ShipmentID").Value(-1)))
+                Sys.objCommonDB.ExecuteSQL("DELETE FROM " & strTable & " WHERE ShipmentID = ?", CLng(ars.DefField("ShipmentID").Value(-1)))
             Next
             ars.MoveNext()
         Loop

@@ -37,7 +37,7 @@ Public Class frmRegistration
         Dim ars As Arrayset = Nothing
         Dim strStored As String = "", intDays As Integer, strName As String = "", blnWrite As Boolean
 
-        If ProjectMain.Sys.objCommonDB.OpenArraySet("SELECT Registration FROM Company WHERE CompanyID = '" & ApConv(ProjectMain.objSecurity.CompanyID) & "'", ars) Then
+        If ProjectMain.Sys.objCommonDB.OpenArraySet("SELECT Registration FROM Company WHERE CompanyID = ?", ars, ProjectMain.objSecurity.CompanyID) Then
             If Not ars.IsEmptySet Then strStored = CC(ars.DefField("Registration").Value(-1))
         End If
         Return Len(Trim(strStored)) > 0 AndAlso ValidRegistration(ProjectMain.Sys, strStored, intDays, strName, blnWrite, r_strErrors, ProjectMain.objSecurity.CompanyID)
@@ -65,7 +65,7 @@ Public Class frmRegistration
             MsgBox(IIf(Len(strErrors) > 0, strErrors, "Invalid Registration #!"), MsgBoxStyle.Exclamation, "Haz-Shipper")
             Exit Sub
         End If
-        ProjectMain.Sys.objCommonDB.ExecuteSQL("UPDATE Company SET Registration = '" & ApConv(strRegistration) & "' WHERE CompanyID = '" & ApConv(ProjectMain.objSecurity.CompanyID) & "'")
+        ProjectMain.Sys.objCommonDB.ExecuteSQL("UPDATE Company SET Registration = ? WHERE CompanyID = ?", strRegistration, ProjectMain.objSecurity.CompanyID)
         Changed = True
         NumDaysLeft = intDays
         MsgBox("Haz-Shipper is registered: " & intDays & " day(s) left.", MsgBoxStyle.Information, "Haz-Shipper")
