@@ -1,3 +1,5 @@
+Option Compare Text
+
 Imports CommonSystem
 Imports CommonDBLayer
 Imports TorviLin
@@ -247,6 +249,15 @@ Public Module ScreenWizardCode
                 l_strModes = Left(l_strModes, Len(l_strModes) - 4)
                 l_strModes = "(" & l_strModes & ")"
             End If
+        Else
+            If Sys.g_strRegs = "F" AndAlso Sys.g_strSysType = "S" Then
+                'they only have FedEx Standalone
+                l_strModes = "(Modes.ModeNum = 8 OR Modes.ModeID = 12)"
+
+            ElseIf Sys.g_strRegs = "U" AndAlso Sys.g_strSysType = "S" Then
+                'they only have UPS regs and standalone
+                l_strModes = "(Modes.ModeNum = 6 OR Modes.ModeNum = 7 OR Modes.ModeID = 304 OR Modes.ModeID = 305)"
+            End If
         End If
         Return l_strModes
     End Function
@@ -301,7 +312,7 @@ Public Module ScreenWizardCode
         Dim l_intUBound As Integer, l_intCtr As Integer
 
         Select Case lngTableNumber
-            Case 22, 28, 35, 36, 77, 79, 121, 120
+            Case 22, 28, 35, 36, 77, 79, 121, 120, 134
                 If Not IsNothing(arrSearch) Then
                     l_intUBound = UBound(arrSearch, 1)
                     For l_intCtr = 0 To l_intUBound
@@ -401,7 +412,7 @@ Public Module ScreenWizardCode
                 r_objSW.DefField("InnerPackID").Lookup = l_varLookup
                 r_objSW.DefField("InnerPackID").Changed = True
 
-            Case 22, 28, 35, 36, 77, 79, 120, 121
+            Case 22, 28, 35, 36, 77, 79, 120, 121, 134
                 r_objSW.DefField("Department").DefWhereClause = "Departments.CompanyID = '" & Utility.ApConv(Sys.objSecurity.CompanyID) & "' AND Departments.InActive = 0"
                 r_objSW.DefField("Department").Changed = True
                 r_objSW.DefField("ModeID").DefWhereClause = GetModes(Sys)
@@ -738,7 +749,13 @@ Public Module ScreenWizardCode
         End Select
     End Sub
 
-    Public Sub SWLoad(ByVal Sys As clsSystem, ByVal v_lngTableNumber As Long, ByVal r_objNewDefaults As DefFields, ByVal r_WhereClause As String, ByVal r_Title As String)
+    Public Sub SWLoad(ByVal Sys As clsSystem, ByVal v_lngTableNumber As Long, ByVal r_objNewDefaults As DefFields, ByRef r_WhereClause As String, ByVal r_Title As String)
+        Select Case v_lngTableNumber
+            Case 134
+                ' Limits the grid to shipments whose ShipDate is at most 2 days before today and
+                ' that have at least one package row.
+                r_WhereClause = r_WhereClause & " AND DateDiff(" & IIf(Sys.DBType = CommonSystem.clsSystem.DBTypeType.SQLServer, "day", "'d'") & ", Shipments.ShipDate, " & SQLDate(Sys.DBType, Now, Nothing) & ") <= 2 And (Select Count(*) FROM ShipPackage WHERE ShipPackage.ShipmentID = Shipments.ShipmentID) > 0"
+        End Select
     End Sub
 
     Private Sub UpdateAllSamePI(ByRef Sys As clsSystem, ByVal r_objSW As clsSW)
@@ -791,7 +808,24 @@ Public Module ScreenWizardCode
     End Function
 
     Public Sub SWButtonClick(ByVal Sys As clsSystem, ByVal lngTableNumber As Long, ByVal strColumnName As String, ByVal r_objSW As clsSW, ByRef r_strWhereClause As String, ByRef r_varTag As Object, Optional ByVal r_objRefModal As System.Windows.Forms.Form = Nothing, Optional ByRef r_blnRefresh As Boolean = False)
+        Dim l_strBrowseFile As String
+
         Select Case lngTableNumber
+            Case 7
+                If strColumnName = "CMDREPLACECOMPANYID" Then
+                    ' The new ID is upper-cased and cut to 50 characters. A blank ID, or one equal
+                    ' to the current company ID, is refused.
+                    l_strBrowseFile = Left(UCase(InputBox("Enter the New Company ID?", "Haz-Shipper Maintenance", "", -1, -1)), 50)
+                    If Len(Trim(l_strBrowseFile)) > 0 And l_strBrowseFile <> Sys.objSecurity.CompanyID Then
+                        ReplaceCompanyID(Sys, l_strBrowseFile)
+
+                        MsgBox("Update Complete!", , "Haz-Shipper Maintenance")
+
+                    Else
+                        MsgBox("Invalid Company ID!!", , "Haz-Shipper Maintenance")
+                    End If
+                End If
+
             Case 13
                 Select Case strColumnName
                     Case "CMDFORBIDDEN"
@@ -1019,6 +1053,9 @@ Public Module ScreenWizardCode
                 r_objSW.DefField("AllDepartments").Changed = True
 
             Case 7
+                'Only allow to replace a company if in the Master DB (Haz-Shipper Master)
+                r_objSW.DefField("CMDREPLACECOMPANYID").Visible = IsMasterPass(Sys, False)
+                r_objSW.DefField("CMDREPLACECOMPANYID").Changed = True
                 If Len(Trim(Sys.objSecurity.ZipCode)) > 0 Then
                     r_objSW.DefField("Zip").Enabled = False
                     r_objSW.DefField("Zip").Label = "Zip/From Registration"
@@ -1063,7 +1100,7 @@ Public Module ScreenWizardCode
         Dim l_intUBound As Integer, l_intCtr As Integer
 
         Select Case v_lngTableNumber
-            Case 28, 35, 77, 120
+            Case 28, 35, 77, 120, 134
                 l_intUBound = UBound(r_arrGridColumns, 1)
                 For l_intCtr = 0 To l_intUBound
                     If Sys.g_intDepartments <= 1 Then

@@ -26,6 +26,7 @@ Partial Class frmSW
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmSW))
         Me.CtlReference1 = New TorviLin.ctlReference()
         Me.Timer1 = New System.Windows.Forms.Timer(Me.components)
+        Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
         Me.SuspendLayout()
         '
         'CtlReference1
@@ -64,4 +65,5 @@ Partial Class frmSW
     End Sub
     Friend WithEvents CtlReference1 As TorviLin.ctlReference
     Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
 End Class

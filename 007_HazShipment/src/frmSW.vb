@@ -125,7 +125,7 @@ Public Class frmSW
             Select Case TableNumber
                 ' These tables live in the Haz database, but queries still go to the main
                 ' database. The type set here replaces the one assigned above.
-                Case 11, 14, 15, 16, 17, 18, 19, 20, 23, 27, 34, 37, 38, 39, 43, 44, 46, 70, 73, 74, 80, 81, 82, 83, 84, 86, 87, 88, 107, 113, 114
+                Case 11, 14, 15, 16, 17, 18, 19, 20, 23, 27, 34, 37, 38, 39, 43, 44, 46, 70, 73, 74, 80, 81, 82, 83, 84, 86, 87, 88, 101, 107, 113, 114, 118, 119, 125, 126, 132
                     .objSWCommonDB = Sys.objHazCommonDB
                     .objQBCommonDB = Sys.objCommonDB
                     .intDBType = IIf(Len(Trim(CStr(Sys.Value("HazDataPath")))) > 0, 0, 2) 'for non-Haz Shipper files : SQL=2; DBISAM=0
@@ -236,6 +236,18 @@ Public Class frmSW
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         Call Me.Close()
+    End Sub
+
+    Private Sub CtlReference1_ChangeMainGrid(ByVal v_lngTableNumber As Long, ByRef r_arrGridColumns As Object) Handles CtlReference1.ChangeMainGrid
+        SWChangeMainGrid(Sys, v_lngTableNumber, r_arrGridColumns)
+    End Sub
+
+    Private Sub CtlReference1_DefaultSearch(ByVal lngTableNumber As Long, ByRef arrSearch As Object) Handles CtlReference1.DefaultSearch
+        SWDefaultSearch(Sys, lngTableNumber, arrSearch)
+    End Sub
+
+    Private Sub CtlReference1_ShowHelp(ByVal v_strHelpFile As String, ByVal v_lngHelpContextID As Long) Handles CtlReference1.ShowHelp
+        ShowHelp(Me, ToolTip1, CStr(v_lngHelpContextID), False, False)
     End Sub
 
 End Class

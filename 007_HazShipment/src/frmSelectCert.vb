@@ -26,6 +26,7 @@ Public Class frmSelectCert
 	End Sub
 	
 	Private Sub Form_Load(ByVal session As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+		Me.lstCert.DisplayMember = "Text"
 		With arsCert
 			.MoveFirst()
 			Do While Not .EOF

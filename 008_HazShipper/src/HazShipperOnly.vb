@@ -10,38 +10,6 @@ Friend Module HazShipperOnly
 
     Private Declare Function LockWindowUpdate Lib "USER32" (ByVal hwndLock As IntPtr) As Boolean
 
-    Public Sub GetMSDSFileName(ByRef r_objRefModal As Form, ByRef r_arrFields As Object)
-        Dim l_strFilePath As String
-
-        With g_mdiMain.OpenFileDialog1
-            .InitialDirectory = "C:\"
-            .FilterIndex = 1
-            .FileName = r_arrFields("MSDSFileName").Value
-
-            'ignore dialog errors
-            On Error Resume Next
-            .ShowDialog()
-            'restore dialog errors
-            On Error GoTo 0
-
-            'trap for user cancelling dialog
-            If InStr(1, .FileName, "\") = 0 Then Exit Sub
-
-            l_strFilePath = .FileName
-        End With
-
-
-        ' Dir returns an empty string when the file is missing, so the field is updated and
-        ' flagged Changed only for a file that exists.
-        If Len(Dir(l_strFilePath)) = 0 Then
-            MsgBox("File Does Not Exist!!", MsgBoxStyle.Exclamation, "Haz-Shipper")
-            Exit Sub
-        Else
-            r_arrFields("MSDSFileName").Value = l_strFilePath
-            r_arrFields("MSDSFileName").Changed = True
-        End If
-    End Sub
-
     Public Function CreateFont(ByVal v_strName As String, ByVal v_intSize As Double, ByVal v_blnBold As Boolean, ByVal v_blnItalic As Boolean, Optional ByVal v_blnUnderline As Boolean = False) As Font
         Dim l_objFont As Font
         Dim l_FontFamily As FontFamily
@@ -70,9 +38,6 @@ Friend Module HazShipperOnly
 
         CreateFont = l_objFont
     End Function
-
-    Public Sub ShowOverpack(ByVal Sys As clsSystem, ByRef arrFields As Object)
-    End Sub
 
     Public Sub SecurityUsers(ByVal Sys As clsSystem, ByVal v_blnUserOnly As Boolean)
         Dim swForm As New frmSW(Sys)
@@ -179,22 +144,6 @@ Friend Module HazShipperOnly
         ' End stops the process at once, so no form closing events run after this.
         Sys = Nothing
         End
-    End Sub
-
-    Public Sub ShowShipment(ByVal v_intRegType As Integer, ByVal v_lngShipmentID As Long, Optional ByVal v_intDefaultModeID As Integer = 0, Optional ByVal v_blnVALVIDORShipment As Boolean = False)
-        Dim frmShipments As New frmShipments
-
-        With frmShipments
-            .Sys = Sys
-            .RegType = v_intRegType
-            .ShowTemplate = True
-            .DefaultModeID = v_intDefaultModeID
-            .ShipmentID = v_lngShipmentID
-            .VALVIDORShipment = v_blnVALVIDORShipment
-            .MdiParent = g_mdiMain
-            ' The form is shown only when Init returns True.
-            If .Init() Then .Show()
-        End With
     End Sub
 
     Public Sub PrintCustomerList(objSecurity As clsSecurity)

@@ -499,7 +499,7 @@ L0:
 
                 Case "ENTER SHIPMENTS (49-CFR)", "CMDCFR", "CMDTITLECFR"
                     Me.SuspendLayout()
-                    ShowShipment(1, 0, 0, False)
+                    ShowShipment(Sys, 1, 0, 0, False)
                     Me.ResumeLayout()
 
                 Case "CMDCFRFEDEX"
@@ -510,7 +510,7 @@ L0:
                     If (Sys.g_strRegs = "U") And (Sys.g_strSysType = "S") Then
                         MsgBox("Not Availabile on your System!", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Haz-Shipper")
                     Else
-                        ShowShipment(1, 0, 10, False)
+                        ShowShipment(Sys, 1, 0, 10, False)
                     End If
 
                 Case "CMDCFRUPS"
@@ -518,7 +518,7 @@ L0:
                     If (Sys.g_strRegs = "F") And (Sys.g_strSysType = "S") Then
                         MsgBox("Not Availabile on your System!", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Haz-Shipper")
                     Else
-                        ShowShipment(1, 0, 6, False)
+                        ShowShipment(Sys, 1, 0, 6, False)
                     End If
 
                 Case "CMDCFRAIRBORNE"
@@ -526,7 +526,7 @@ L0:
                     If Sys.g_strSysType = "S" Then
                         MsgBox("Not Availabile on your System!", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Haz-Shipper")
                     Else
-                        ShowShipment(1, 0, 11, False)
+                        ShowShipment(Sys, 1, 0, 11, False)
                     End If
 
                 Case "CMDCFRTRUCK"
@@ -534,24 +534,24 @@ L0:
                     If ((Sys.g_strRegs = "F") Or (Sys.g_strRegs = "U")) And (Sys.g_strSysType = "S") Then
                         MsgBox("Not Availabile on your System!", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Haz-Shipper")
                     Else
-                        ShowShipment(1, 0, 5, False)
+                        ShowShipment(Sys, 1, 0, 5, False)
                     End If
 
                 Case "CMDCFRCOMAT"
 
                     ' VALVIDOR entry uses the same regulation and mode as UPS 49-CFR entry, with the
                     ' last argument set to True.
-                    ShowShipment(1, 0, 6, True)
+                    ShowShipment(Sys, 1, 0, 6, True)
 
                 Case "ENTER SHIPMENTS (INT AIR)", "CMDIATA", "CMDTITLEIATA"
-                    ShowShipment(2, 0, 0, False)
+                    ShowShipment(Sys, 2, 0, 0, False)
 
                 Case "CMDIATAUPS"
 
                     If (Sys.g_strRegs = "F") And (Sys.g_strSysType = "S") Then
                         MsgBox("Not Availabile on your System!", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Haz-Shipper")
                     Else
-                        ShowShipment(2, 0, 7, False)
+                        ShowShipment(Sys, 2, 0, 7, False)
                     End If
 
                 Case "CMDIATAFEDEX"
@@ -559,7 +559,7 @@ L0:
                     If (Sys.g_strRegs = "U") And (Sys.g_strSysType = "S") Then
                         MsgBox("Not Availabile on your System!", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Haz-Shipper")
                     Else
-                        ShowShipment(2, 0, 12, False)
+                        ShowShipment(Sys, 2, 0, 12, False)
                     End If
 
                 Case "CMDIATAAIRBORNE"
@@ -567,14 +567,14 @@ L0:
                     If Sys.g_strSysType = "S" Then
                         MsgBox("Not Availabile on your System!", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Haz-Shipper")
                     Else
-                        ShowShipment(2, 0, 207, False)
+                        ShowShipment(Sys, 2, 0, 207, False)
                     End If
 
                 Case "ENTER SHIPMENTS (IMO)", "CMDIMO", "CMDTITLEIMO"
-                    ShowShipment(3, 0, 0, False)
+                    ShowShipment(Sys, 3, 0, 0, False)
 
                 Case "ENTER SHIPMENTS (TDG)", "CMDTDG", "CMDTITLETDG"
-                    ShowShipment(4, 0, 500, False)
+                    ShowShipment(Sys, 4, 0, 500, False)
 
                 Case "END OF DAY UPDATE"
 

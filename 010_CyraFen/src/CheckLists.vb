@@ -197,7 +197,7 @@ Public Class CheckLists
                         Dim imgNewWidth As Double = 0
                         Dim imgNewHeight As Double = 0
                         Dim ratio As Double
-                        Dim g As Bitmap = CType(Bitmap.FromFile(Sys.SWServerPath & "Company\" & Sys.objSecurity.CompanyID & "\fsig\" & GetEmployeeID(Sys, m_arsCheckListsSaved.DefField("EmployeeID").Value()) & ".jpg"), Bitmap)
+                        Dim g As Bitmap = CType(Bitmap.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(Sys.SWServerPath & "Company\" & Sys.objSecurity.CompanyID & "\fsig\" & GetEmployeeID(Sys, m_arsCheckListsSaved.DefField("EmployeeID").Value()) & ".jpg"))), Bitmap)
                         imgNewWidth = g.Width / g.HorizontalResolution
                         imgNewHeight = g.Height / g.VerticalResolution
                         ' The signature is scaled to fit inside the picture box while keeping its

@@ -265,7 +265,7 @@ Partial Public Class LaserGroundBill
                 l_dblCurrentWidth = 0
                 l_dblCurrentHeight = 0
 
-                l_imgOriginal = CType(Image.FromFile(Sys.SWServerPath + "Company\" + Sys.objSecurity.CompanyID + "\fsig\" + GetEmployeeID(Sys, txtEmployeeID.Text) + ".jpg"), System.Drawing.Bitmap)
+                l_imgOriginal = CType(Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(Sys.SWServerPath + "Company\" + Sys.objSecurity.CompanyID + "\fsig\" + GetEmployeeID(Sys, txtEmployeeID.Text) + ".jpg"))), System.Drawing.Bitmap)
 
                 'get current dimensions
                 l_dblCurrentWidth = l_imgOriginal.Width / l_imgOriginal.HorizontalResolution

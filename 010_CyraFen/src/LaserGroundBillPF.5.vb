@@ -258,7 +258,7 @@ Partial Public Class LaserGroundBillPF
                 OrigXResolution = 0
                 OrigYResolution = 0
 
-                l_objBitmap = Bitmap.FromFile(Sys.SWServerPath + "Company\" + Sys.objSecurity.CompanyID + "\fsig\" + GetEmployeeID(Sys, txtEmployeeID.Text) + ".jpg")
+                l_objBitmap = Bitmap.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(Sys.SWServerPath + "Company\" + Sys.objSecurity.CompanyID + "\fsig\" + GetEmployeeID(Sys, txtEmployeeID.Text) + ".jpg")))
 
                 ' Pixels divided by dpi gives the physical size in inches, in the same units as
                 ' the picture box.

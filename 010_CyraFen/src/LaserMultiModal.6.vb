@@ -161,7 +161,7 @@ Partial Public Class LaserMultiModal
         RectangleHeight = imgFacsig.Height
         ImageWidth = 0
         ImageHeight = 0
-        objBitmap = CType(System.Drawing.Image.FromFile(Sys.SWServerPath & "Company\" & Sys.objSecurity.CompanyID & "\fsig\" & GetEmployeeID(Sys, txtEmployeeID.Text) & ".jpg"), System.Drawing.Bitmap)
+        objBitmap = CType(System.Drawing.Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(Sys.SWServerPath & "Company\" & Sys.objSecurity.CompanyID & "\fsig\" & GetEmployeeID(Sys, txtEmployeeID.Text) & ".jpg"))), System.Drawing.Bitmap)
         ' Image size in inches is the pixel count divided by the image's own resolution.
         ImageWidth = objBitmap.Width / objBitmap.HorizontalResolution	 'Inches
         ImageHeight = objBitmap.Height / objBitmap.VerticalResolution	 'Inches

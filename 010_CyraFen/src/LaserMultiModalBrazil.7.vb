@@ -134,7 +134,7 @@ Partial Public Class LaserMultiModalBrazil
 				destHeight = imgFacsig.Height
 				width = 0
 				height = 0
-				srcImg = Bitmap.FromFile(Sys.SWServerPath & "Company\" & Sys.objSecurity.CompanyID & "\fsig\" & GetEmployeeID(Sys, txtEmployeeID.Text) & ".jpg")
+				srcImg = Bitmap.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(Sys.SWServerPath & "Company\" & Sys.objSecurity.CompanyID & "\fsig\" & GetEmployeeID(Sys, txtEmployeeID.Text) & ".jpg")))
 				' Pixels divided by DPI gives the image's printed size in inches, the same
 				' unit as the box size.
 				width = srcImg.Width / srcImg.HorizontalResolution

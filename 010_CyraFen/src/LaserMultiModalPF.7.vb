@@ -135,7 +135,7 @@ Partial Public Class LaserMultiModalPF
                 dblImageWidthNow = 0
                 dblImageHeightNow = 0
 
-                bmSig = CType(System.Drawing.Image.FromFile(Sys.SWServerPath & "Company\" & Sys.objSecurity.CompanyID & "\fsig\" & GetEmployeeID(Sys, txtEmployeeID.Text) & ".jpg"), System.Drawing.Bitmap)
+                bmSig = CType(System.Drawing.Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(Sys.SWServerPath & "Company\" & Sys.objSecurity.CompanyID & "\fsig\" & GetEmployeeID(Sys, txtEmployeeID.Text) & ".jpg"))), System.Drawing.Bitmap)
                 ' Pixels divided by DPI gives the image size in inches.
                 dblImageWidthNow = bmSig.Width / bmSig.HorizontalResolution
                 dblImageHeightNow = bmSig.Height / bmSig.VerticalResolution

@@ -123,16 +123,16 @@ Partial Public Class ThreeDBox
         If ((txtUNNum2.Text = "UN3245") And (txtRegType2.Value = 2)) Then
             imgUN32451.Visible = True
 
-            ' Image.FromFile throws if the bitmap is not found under ServerPathReports, and this
+            ' The read throws if the bitmap is not found under ServerPathReports, and this
             ' handler does not catch it.
-            imgUN32451.Image = Image.FromFile(Sys.Value("ServerPathReports") & "images\UN3245.bmp")
+            imgUN32451.Image = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(Sys.Value("ServerPathReports") & "images\UN3245.bmp")))
         End If
 
         imgBlankDiamond1.Visible = False
         txtUNNum4.Visible = False
         If txtUNNum2.Text = "UN3373" Then
             imgBlankDiamond1.Visible = True
-            imgBlankDiamond1.Image = Image.FromFile(Sys.Value("ServerPathReports") & "images\BlankDiamond.bmp")
+            imgBlankDiamond1.Image = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(Sys.Value("ServerPathReports") & "images\BlankDiamond.bmp")))
             txtUNNum4.Visible = True
             txtUNNum3.Visible = False
             txtLTDQTY1.Visible = False

@@ -93,13 +93,13 @@ Partial Public Class ThreeDBox
         If (txtUNNum2.Text = "UN3245" And txtRegType2.Value = 2) Then
             imgUN3245.Visible = True
             ' The image is read from the server reports path each time this condition holds.
-            imgUN3245.Image = Image.FromFile(Sys.Value("ServerPathReports") & "images\UN3245.bmp")
+            imgUN3245.Image = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(Sys.Value("ServerPathReports") & "images\UN3245.bmp")))
         End If
 
         imgBlankDiamond.Visible = False : txtUNNum2.Visible = False
         If txtUNNum2.Text = "UN3373" Then
             imgBlankDiamond.Visible = True
-            imgBlankDiamond.Image = Image.FromFile(Sys.Value("ServerPathReports") & "images\BlankDiamond.bmp")
+            imgBlankDiamond.Image = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(Sys.Value("ServerPathReports") & "images\BlankDiamond.bmp")))
             txtUNNum2.Visible = True
             txtUNNum1.Visible = False : LTDQTY1.Visible = False
         End If

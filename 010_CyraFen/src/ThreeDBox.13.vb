@@ -71,18 +71,18 @@ Partial Public Class ThreeDBox
         Select Case v_intLabel
             Case 1
                 ' Every picture loads from Sys.Value("ServerPathReports") followed by "images\",
-                ' so that setting must end with a path separator. Bitmap.FromFile throws if the
+                ' so that setting must end with a path separator. The read throws if the
                 ' file is missing.
-                imgLabel.Image = System.Drawing.Bitmap.FromFile(Sys.Value("ServerPathReports") & "images\Class3.bmp")
+                imgLabel.Image = System.Drawing.Bitmap.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(Sys.Value("ServerPathReports") & "images\Class3.bmp")))
                 imgLabel.Visible = True
             Case 2
-                imgLabel.Image = System.Drawing.Bitmap.FromFile(Sys.Value("ServerPathReports") & "images\Class4FlammableSolid.bmp")
+                imgLabel.Image = System.Drawing.Bitmap.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(Sys.Value("ServerPathReports") & "images\Class4FlammableSolid.bmp")))
                 imgLabel.Visible = True
             Case 3
-                imgLabel.Image = System.Drawing.Bitmap.FromFile(Sys.Value("ServerPathReports") & "images\Class51.bmp")
+                imgLabel.Image = System.Drawing.Bitmap.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(Sys.Value("ServerPathReports") & "images\Class51.bmp")))
                 imgLabel.Visible = True
             Case 4
-                imgLabel.Image = System.Drawing.Bitmap.FromFile(Sys.Value("ServerPathReports") & "images\Class8.bmp")
+                imgLabel.Image = System.Drawing.Bitmap.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(Sys.Value("ServerPathReports") & "images\Class8.bmp")))
                 imgLabel.Visible = True
 
             Case 5 ' Inhalation Label - No Exceptions
@@ -91,19 +91,19 @@ Partial Public Class ThreeDBox
                 ' Class 6 picture is used, and the separate inhalation hazard label may be shown.
                 If RegType1.Value = 1 Then
                     If Len(Trim(CC(txtHazardZone2.Value))) = 0 Or UCase(CC(txtHazardZone2.Value)) = "NO ZONE" Then
-                        imgLabel.Image = System.Drawing.Bitmap.FromFile(Sys.Value("ServerPathReports") & "images\Class6.bmp")
+                        imgLabel.Image = System.Drawing.Bitmap.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(Sys.Value("ServerPathReports") & "images\Class6.bmp")))
                     Else
-                        imgLabel.Image = System.Drawing.Bitmap.FromFile(Sys.Value("ServerPathReports") & "images\Class6Inhale.bmp")
+                        imgLabel.Image = System.Drawing.Bitmap.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(Sys.Value("ServerPathReports") & "images\Class6Inhale.bmp")))
                     End If
                 Else
                     If CC(txtCustomerCountry.Text) = "USA" And txtCompanyCountry.Text = "USA" Then
                         If Len(Trim(CC(txtHazardZone2.Value))) = 0 Or UCase(CC(txtHazardZone2.Value)) = "NO ZONE" Then
-                            imgLabel.Image = System.Drawing.Bitmap.FromFile(Sys.Value("ServerPathReports") & "images\Class6.bmp")
+                            imgLabel.Image = System.Drawing.Bitmap.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(Sys.Value("ServerPathReports") & "images\Class6.bmp")))
                         Else
-                            imgLabel.Image = System.Drawing.Bitmap.FromFile(Sys.Value("ServerPathReports") & "images\Class6Inhale.bmp")
+                            imgLabel.Image = System.Drawing.Bitmap.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(Sys.Value("ServerPathReports") & "images\Class6Inhale.bmp")))
                         End If
                     Else
-                        imgLabel.Image = System.Drawing.Bitmap.FromFile(Sys.Value("ServerPathReports") & "images\Class6.bmp")
+                        imgLabel.Image = System.Drawing.Bitmap.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(Sys.Value("ServerPathReports") & "images\Class6.bmp")))
                         If NC(txtInhaleHazard2.Value) <> 0 Or UCase(CC(txtHazardZone2.Value)) = "NO ZONE" Or UCase(CC(txtHazardZone1.Value)) = "" Then
                             lblInhalationHazard.Visible = True
                         End If
@@ -117,53 +117,53 @@ Partial Public Class ThreeDBox
                 End If
                 imgLabel.Visible = True
             Case 6
-                imgLabel.Image = System.Drawing.Bitmap.FromFile(Sys.Value("ServerPathReports") & "images\Class22.bmp")
+                imgLabel.Image = System.Drawing.Bitmap.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(Sys.Value("ServerPathReports") & "images\Class22.bmp")))
                 imgLabel.Visible = True
             Case 7
-                imgLabel.Image = System.Drawing.Bitmap.FromFile(Sys.Value("ServerPathReports") & "images\Class21.bmp")
+                imgLabel.Image = System.Drawing.Bitmap.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(Sys.Value("ServerPathReports") & "images\Class21.bmp")))
                 imgLabel.Visible = True
             Case 8
                 If RegType1.Value = 1 Then
-                    imgLabel.Image = System.Drawing.Bitmap.FromFile(Sys.Value("ServerPathReports") & "images\Class2InhalationHazard.bmp")
+                    imgLabel.Image = System.Drawing.Bitmap.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(Sys.Value("ServerPathReports") & "images\Class2InhalationHazard.bmp")))
                 Else
-                    imgLabel.Image = System.Drawing.Bitmap.FromFile(Sys.Value("ServerPathReports") & "images\Class2ToxicGas.bmp")
+                    imgLabel.Image = System.Drawing.Bitmap.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(Sys.Value("ServerPathReports") & "images\Class2ToxicGas.bmp")))
                 End If
                 imgLabel.Visible = True
             Case 9
-                imgLabel.Image = System.Drawing.Bitmap.FromFile(Sys.Value("ServerPathReports") & "images\Class4SpontaneouslyCombustible.bmp")
+                imgLabel.Image = System.Drawing.Bitmap.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(Sys.Value("ServerPathReports") & "images\Class4SpontaneouslyCombustible.bmp")))
                 imgLabel.Visible = True
             Case 10
-                imgLabel.Image = System.Drawing.Bitmap.FromFile(Sys.Value("ServerPathReports") & "images\Class4DangerousWhenWet.bmp")
+                imgLabel.Image = System.Drawing.Bitmap.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(Sys.Value("ServerPathReports") & "images\Class4DangerousWhenWet.bmp")))
                 imgLabel.Visible = True
             Case 11
-                imgLabel.Image = System.Drawing.Bitmap.FromFile(Sys.Value("ServerPathReports") & "images\Class52.bmp")
+                imgLabel.Image = System.Drawing.Bitmap.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(Sys.Value("ServerPathReports") & "images\Class52.bmp")))
                 imgLabel.Visible = True
             Case 12
                 ' RegType1 values other than 1, 2 or 3 leave this slot hidden.
                 Select Case RegType1.Value
                     Case 1
-                        imgLabel.Image = System.Drawing.Bitmap.FromFile(Sys.Value("ServerPathReports") & "images\Class6KeepAway.bmp")
+                        imgLabel.Image = System.Drawing.Bitmap.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(Sys.Value("ServerPathReports") & "images\Class6KeepAway.bmp")))
                         imgLabel.Visible = True
                     Case 2
-                        imgLabel.Image = System.Drawing.Bitmap.FromFile(Sys.Value("ServerPathReports") & "images\Class6.bmp")
+                        imgLabel.Image = System.Drawing.Bitmap.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(Sys.Value("ServerPathReports") & "images\Class6.bmp")))
                         imgLabel.Visible = True
                         If v_intLabelNum <= 3 And (NC(txtModeID.Value) = 305 Or NC(txtModeNum4.Value) = 7) And txtPackGroup.Text = "III" Then
                             grpFooterShipmentID_B.Controls("txtPGIII" & v_intLabelNum).Visible = True
                         End If
                     Case 3
-                        imgLabel.Image = System.Drawing.Bitmap.FromFile(Sys.Value("ServerPathReports") & "images\Class6Inhale.bmp")
+                        imgLabel.Image = System.Drawing.Bitmap.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(Sys.Value("ServerPathReports") & "images\Class6Inhale.bmp")))
                         imgLabel.Visible = True
                 End Select
 
             Case 13
-                imgLabel.Image = System.Drawing.Bitmap.FromFile(Sys.Value("ServerPathReports") & "images\Class6Infectious.bmp")
+                imgLabel.Image = System.Drawing.Bitmap.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(Sys.Value("ServerPathReports") & "images\Class6Infectious.bmp")))
                 imgLabel.Visible = True
             Case 14
                 'Code added on 5/21/2015 DCR-C1602502
                 If Len(Trim(GetLithBattUNNums(PackageID, OverPackID))) > 0 Then
-                    imgLabel.Image = System.Drawing.Bitmap.FromFile(Sys.Value("ServerPathReports") & "images\Class9Lithium.bmp")
+                    imgLabel.Image = System.Drawing.Bitmap.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(Sys.Value("ServerPathReports") & "images\Class9Lithium.bmp")))
                 Else
-                    imgLabel.Image = System.Drawing.Bitmap.FromFile(Sys.Value("ServerPathReports") & "images\Class9.bmp")
+                    imgLabel.Image = System.Drawing.Bitmap.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(Sys.Value("ServerPathReports") & "images\Class9.bmp")))
                 End If
                 imgLabel.Visible = True
             Case 15
@@ -171,18 +171,18 @@ Partial Public Class ThreeDBox
                 ' letter, so "1.4S" shows "S". Classes 1.1 to 1.3 make txtLabelClass visible
                 ' without setting its text here.
                 If Left(v_strLabelClass, 3) = "1.4" Then
-                    imgLabel.Image = System.Drawing.Bitmap.FromFile(Sys.Value("ServerPathReports") & "images\Class14.bmp")
+                    imgLabel.Image = System.Drawing.Bitmap.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(Sys.Value("ServerPathReports") & "images\Class14.bmp")))
                     imgLabel.Visible = True
                     txtLabelClass.Text = Right(v_strLabelClass, 1)
                     txtLabelClass.Visible = True
                 ElseIf v_strLabelClass = "1.6N" Then
-                    imgLabel.Image = System.Drawing.Bitmap.FromFile(Sys.Value("ServerPathReports") & "images\Class16.bmp")
+                    imgLabel.Image = System.Drawing.Bitmap.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(Sys.Value("ServerPathReports") & "images\Class16.bmp")))
                     imgLabel.Visible = True
                 ElseIf v_strLabelClass = "1.5D" Then
-                    imgLabel.Image = System.Drawing.Bitmap.FromFile(Sys.Value("ServerPathReports") & "images\Class15.bmp")
+                    imgLabel.Image = System.Drawing.Bitmap.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(Sys.Value("ServerPathReports") & "images\Class15.bmp")))
                     imgLabel.Visible = True
                 Else
-                    imgLabel.Image = System.Drawing.Bitmap.FromFile(Sys.Value("ServerPathReports") & "images\Class111213.bmp")
+                    imgLabel.Image = System.Drawing.Bitmap.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(Sys.Value("ServerPathReports") & "images\Class111213.bmp")))
                     imgLabel.Visible = True
                     If Left(v_strLabelClass, 3) = "1.1" Or Left(v_strLabelClass, 3) = "1.2" Or Left(v_strLabelClass, 3) = "1.3" Then
                         txtLabelClass.Visible = True
@@ -192,13 +192,13 @@ Partial Public Class ThreeDBox
                 ' Only "I", "II" and "III" show a picture. Any other radioactive category leaves
                 ' the slot hidden.
                 If v_strRadioNum = "III" Then
-                    imgLabel.Image = System.Drawing.Bitmap.FromFile(Sys.Value("ServerPathReports") & "images\Class7III.bmp")
+                    imgLabel.Image = System.Drawing.Bitmap.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(Sys.Value("ServerPathReports") & "images\Class7III.bmp")))
                     imgLabel.Visible = True
                 ElseIf v_strRadioNum = "II" Then
-                    imgLabel.Image = System.Drawing.Bitmap.FromFile(Sys.Value("ServerPathReports") & "images\Class7II.bmp")
+                    imgLabel.Image = System.Drawing.Bitmap.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(Sys.Value("ServerPathReports") & "images\Class7II.bmp")))
                     imgLabel.Visible = True
                 ElseIf v_strRadioNum = "I" Then
-                    imgLabel.Image = System.Drawing.Bitmap.FromFile(Sys.Value("ServerPathReports") & "images\Class7I.bmp")
+                    imgLabel.Image = System.Drawing.Bitmap.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(Sys.Value("ServerPathReports") & "images\Class7I.bmp")))
                     imgLabel.Visible = True
                 End If
             Case 17 'PG3 Inhalation Hazard Label
@@ -206,9 +206,9 @@ Partial Public Class ThreeDBox
                 ' value, where Case 5 uses a blank zone.
                 If RegType1.Value = 1 Then
                     If (NC(txtInhaleHazard2.Value) = 0) Or (UCase(CC(txtHazardZone2.Value)) = "NO ZONE") Then
-                        imgLabel.Image = System.Drawing.Bitmap.FromFile(Sys.Value("ServerPathReports") & "images\Class6PGIII.bmp")
+                        imgLabel.Image = System.Drawing.Bitmap.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(Sys.Value("ServerPathReports") & "images\Class6PGIII.bmp")))
                     Else
-                        imgLabel.Image = System.Drawing.Bitmap.FromFile(Sys.Value("ServerPathReports") & "images\Class6Inhale.bmp")
+                        imgLabel.Image = System.Drawing.Bitmap.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(Sys.Value("ServerPathReports") & "images\Class6Inhale.bmp")))
                     End If
                     imgLabel.Visible = True
                 End If
@@ -216,14 +216,14 @@ Partial Public Class ThreeDBox
             Case 18 'Packaging Group III Label in addition to other labels
                 ' Case 18 shows nothing unless RegType1 = 2.
                 If RegType1.Value = 2 Then
-                    imgLabel.Image = System.Drawing.Bitmap.FromFile(Sys.Value("ServerPathReports") & "images\Class6PGIII.bmp")
+                    imgLabel.Image = System.Drawing.Bitmap.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(Sys.Value("ServerPathReports") & "images\Class6PGIII.bmp")))
                     imgLabel.Visible = True
                     If v_intLabelNum <= 3 And (NC(txtModeID.Value) = 305 Or NC(txtModeNum4.Value) = 7) And txtPackGroup.Text = "III" Then
                         grpFooterShipmentID_B.Controls("txtPGIII" & v_intLabelNum).Visible = True
                     End If
                 End If
             Case 19
-                imgLabel.Image = System.Drawing.Bitmap.FromFile(Sys.Value("ServerPathReports") & "images\Class7Fissile.bmp")
+                imgLabel.Image = System.Drawing.Bitmap.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(Sys.Value("ServerPathReports") & "images\Class7Fissile.bmp")))
                 imgLabel.Visible = True
             Case 99
                 'Reverse Logistics
@@ -238,7 +238,7 @@ Partial Public Class ThreeDBox
                 If NC(arsData.DefField("ReverseLogistics").Value(0)) Then
                     txtReverseLogistics.Visible = True
                 Else
-                    imgLabel.Image = Bitmap.FromFile(Sys.Value("ServerPathReports") & "images\LTDQTY.bmp")
+                    imgLabel.Image = Bitmap.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(Sys.Value("ServerPathReports") & "images\LTDQTY.bmp")))
                     imgLabel.Visible = True
                     ' The Y mark shows for mode numbers 2, 3 or 7, or when the UN number is
                     ' "ID8000".

@@ -439,8 +439,8 @@ Module WebPrinting
 
         If Sys.g_blnDemo = True Then
             ' The file name is appended directly, so ServerPathReports must end with a backslash.
-            ' Image.FromFile throws if the file is missing.
-            m_objReport.Watermark = System.Drawing.Image.FromFile(Sys.Value("ServerPathReports") & "images\Demo.jpg")
+            ' The read throws if the file is missing.
+            m_objReport.Watermark = System.Drawing.Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(Sys.Value("ServerPathReports") & "images\Demo.jpg")))
         End If
 
         ' This runs after the Select so that stored margins, printer and tray override the

@@ -190,7 +190,7 @@ CREATE TABLE HazmatActivity (
   RowID INT NOT NULL AUTO_INCREMENT PRIMARY KEY
 );
 
--- Which modes each material may travel by (clsValidShip counts rows by RegType, ModeID and HazmatID).
+-- The modes each material is forbidden by (clsValidShip counts rows by RegType, ModeID and HazmatID: a row forbids).
 CREATE TABLE HazmatMode (
   RegType INT NULL,
   ModeID INT NULL,

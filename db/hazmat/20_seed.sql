@@ -15,6 +15,9 @@ INSERT INTO Hazmat (RegType, HazmatID, UNNum, ProperName, Material, MaterialFull
 
 -- HazmatMode rows forbid a material for a mode (clsValidShip): none of these is forbidden by ground or air.
 
+-- Litres given in litres (clsChemical.UnitsAbbr reads the regulated unit of Units' abbreviation and unit here).
+INSERT INTO Conversions (UnitUnit, Factor, RegUnits) VALUES ('LL', 1, 'L');
+
 INSERT INTO SeqNumbers (HazmatID) VALUES (3);
 
 INSERT INTO Regulations (RegType, RegulationID, Description, ShipPop)

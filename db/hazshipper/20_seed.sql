@@ -3,10 +3,13 @@
 -- SecAccess, SecGroupUsers) hold values computed by calling Utility.xx_crypt; the comment beside each says what it
 -- holds. No registration or licence key: Registration is blank, so the code's own demo runs.
 
--- The company (CompanyID 1, as ctlPassword creates it) and one department.
-INSERT INTO Company (CompanyID, Name, Address, City, State, Zip, Country, Flags, Registration)
-  VALUES ('1', 'Your Company Name', 'Your Company Address', 'Mechanicsburg', 'PA', '17055', 'USA', '', '');
-INSERT INTO Departments (CompanyID, Department, Name, Inactive) VALUES ('1', 'SHIPPING', 'Shipping', 0);
+-- The company (CompanyID 1, as ctlPassword creates it) and one department, both in the USA like the seeded
+-- customer, so a 49-CFR shipment from the department is domestic (clsShipment reads the department's Country/State).
+-- FedExShipperName names the emergency response registrant, which mdiMain.CheckERR asks for after each login.
+INSERT INTO Company (CompanyID, Name, Address, City, State, Zip, Country, Flags, Registration, FedExShipperName)
+  VALUES ('1', 'Your Company Name', 'Your Company Address', 'Mechanicsburg', 'PA', '17055', 'USA', '', '', 'Your Company Name');
+INSERT INTO Departments (CompanyID, Department, Name, Inactive, Address, City, State, Zip, Country)
+  VALUES ('1', 'SHIPPING', 'Shipping', 0, 'Your Company Address', 'Mechanicsburg', 'PA', '17055', 'USA');
 
 -- Users: ADMIN (password ADMIN) and SHIPPER (password SHIPPER, group 1, certified for 49-CFR).
 -- Field1 = xx_crypt(user number), Field4 = xx_crypt(user id), Field6 = xx_crypt(password), Field5/7/8 = xx_crypt("Y"|"N").

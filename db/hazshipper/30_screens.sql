@@ -4,7 +4,10 @@
 -- marks an editable field (with Enabled 'Y' it shows the edit buttons), CCombo 'Y' a lookup (its RefCombo rows name
 -- the list screen's columns, the bound one first), Encrypt 'Y' a value kept through xx_crypt, CheckType 'Y' a check
 -- box stored as a number. The fields the screen's handlers (007 ScreenWizardCode) name are on each screen.
--- Screen 140 (Modes) is the list behind the mode lookups; the menu does not open it.
+-- Screen 140 (Modes) is the list behind the mode lookups; the menu does not open it. Screens 53-56 are the pages of
+-- the startup wizard (VelsaRia.frmStartupWizard, FormOnly on the company's Company row): location, defaults (the
+-- fields ScreenWizardCode.SetLookups names for 54, as on 7), UPS book numbers (EODStart fills EODEnd and EODNumber
+-- through CompanyValidate), FedEx (UseFedExForm and UseFedExLarge exclude each other there).
 
 INSERT INTO RefParent (Tab_LinkID, TableName, User_Reference, DefWhereClause, Default2Search) VALUES
   (3, 'SecGroups', 'Groups', NULL, 'N'),
@@ -23,7 +26,11 @@ INSERT INTO RefParent (Tab_LinkID, TableName, User_Reference, DefWhereClause, De
   (32, 'Countries', 'Countries', NULL, 'N'),
   (60, 'Departments', 'Departments', NULL, 'N'),
   (72, 'Reports', 'Report Defaults', NULL, 'N'),
-  (140, 'Modes', 'Modes', NULL, 'N');
+  (140, 'Modes', 'Modes', NULL, 'N'),
+  (53, 'Company', 'Company Location', NULL, 'N'),
+  (54, 'Company', 'Company Defaults', NULL, 'N'),
+  (55, 'Company', 'UPS Shipping Information', NULL, 'N'),
+  (56, 'Company', 'FedEx Shipping Information', NULL, 'N');
 
 INSERT INTO RefDBSpecific (Tab_LinkID, DBType, SysRowIDType, SysRowID) VALUES
   (3, -1, 'N', 'RowID'),
@@ -42,7 +49,11 @@ INSERT INTO RefDBSpecific (Tab_LinkID, DBType, SysRowIDType, SysRowID) VALUES
   (32, -1, 'N', 'RowID'),
   (60, -1, 'N', 'RowID'),
   (72, -1, 'N', 'RowID'),
-  (140, -1, 'N', 'ModeId');
+  (140, -1, 'N', 'ModeId'),
+  (53, -1, 'C', 'CompanyID'),
+  (54, -1, 'C', 'CompanyID'),
+  (55, -1, 'C', 'CompanyID'),
+  (56, -1, 'C', 'CompanyID');
 
 INSERT INTO RefTab (Tab_LinkID, TabID, TabNumber, TabDescription) VALUES
   (3, 1, 1, 'General'),
@@ -61,7 +72,11 @@ INSERT INTO RefTab (Tab_LinkID, TabID, TabNumber, TabDescription) VALUES
   (32, 1, 1, 'General'),
   (60, 1, 1, 'General'),
   (72, 1, 1, 'General'),
-  (140, 1, 1, 'General');
+  (140, 1, 1, 'General'),
+  (53, 1, 1, 'General'),
+  (54, 1, 1, 'General'),
+  (55, 1, 1, 'General'),
+  (56, 1, 1, 'General');
 
 INSERT INTO RefColumn (Tab_LinkID, Col_ID, SLabel, CName, Description, CType, CReq, CCombo, Encrypt, Visible, Enabled, CProp, CheckType, TabIndex, LabelText) VALUES
   (3, 1, 'Group Number', 'FIELD1', 'Group Number', 'C', 'Y', 'N', 'N', 'Y', 'Y', 'E', 'N', 1, NULL),
@@ -170,7 +185,33 @@ INSERT INTO RefColumn (Tab_LinkID, Col_ID, SLabel, CName, Description, CType, CR
   (72, 9, 'Company', 'COMPANYID', 'Company', 'C', 'N', 'N', 'N', 'N', 'Y', 'E', 'N', 9, NULL),
   (140, 1, 'Mode', 'MODEID', 'Mode', 'N', 'Y', 'N', 'N', 'Y', 'Y', 'E', 'N', 1, NULL),
   (140, 2, 'Description', 'MODEDESC', 'Description', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 2, NULL),
-  (140, 3, 'Regulation', 'REGTYPE', 'Regulation', 'N', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 3, NULL);
+  (140, 3, 'Regulation', 'REGTYPE', 'Regulation', 'N', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 3, NULL),
+  (53, 1, 'Name', 'NAME', 'Name', 'C', 'Y', 'N', 'N', 'Y', 'Y', 'E', 'N', 1, NULL),
+  (53, 2, 'Address', 'ADDRESS', 'Address', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 2, NULL),
+  (53, 3, 'Address 2', 'ADDRESS2', 'Address 2', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 3, NULL),
+  (53, 4, 'City', 'CITY', 'City', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 4, NULL),
+  (53, 5, 'State', 'STATE', 'State', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 5, NULL),
+  (53, 6, 'Zip', 'ZIP', 'Zip', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 6, NULL),
+  (53, 7, 'Country', 'COUNTRY', 'Country', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 7, NULL),
+  (53, 8, 'Phone', 'PHONE', 'Phone', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 8, NULL),
+  (53, 9, 'Company', 'COMPANYID', 'Company', 'C', 'N', 'N', 'N', 'N', 'Y', 'E', 'N', 9, NULL),
+  (54, 1, 'Country', 'COUNTRY', 'Country', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 1, NULL),
+  (54, 2, 'Default Customer', 'CUSTOMERID', 'Default Customer', 'C', 'N', 'Y', 'N', 'Y', 'Y', 'E', 'N', 2, NULL),
+  (54, 3, 'Default Mode (49-CFR)', 'DEFAULTMODE', 'Default Mode (49-CFR)', 'C', 'N', 'Y', 'N', 'Y', 'Y', 'E', 'N', 3, NULL),
+  (54, 4, 'Default Mode (IATA)', 'DEFAULTMODEIATA', 'Default Mode (IATA)', 'C', 'N', 'Y', 'N', 'Y', 'Y', 'E', 'N', 4, NULL),
+  (54, 5, 'Default Mode (IMO)', 'DEFAULTMODEIMO', 'Default Mode (IMO)', 'C', 'N', 'Y', 'N', 'Y', 'Y', 'E', 'N', 5, NULL),
+  (54, 6, 'Default Mode (TDG)', 'DEFAULTMODETDG', 'Default Mode (TDG)', 'C', 'N', 'Y', 'N', 'Y', 'Y', 'E', 'N', 6, NULL),
+  (54, 7, 'Company', 'COMPANYID', 'Company', 'C', 'N', 'N', 'N', 'N', 'Y', 'E', 'N', 7, NULL),
+  (55, 1, 'UPS Book Start', 'EODSTART', 'UPS Book Start', 'N', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 1, NULL),
+  (55, 2, 'UPS Book End', 'EODEND', 'UPS Book End', 'N', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 2, NULL),
+  (55, 3, 'Next UPS Number', 'EODNUMBER', 'Next UPS Number', 'N', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 3, NULL),
+  (55, 4, 'UPS Laser Form', 'UPSLASERFORM', 'UPS Laser Form', 'B', 'N', 'N', 'N', 'Y', 'Y', 'E', 'Y', 4, NULL),
+  (55, 5, 'Company', 'COMPANYID', 'Company', 'C', 'N', 'N', 'N', 'N', 'Y', 'E', 'N', 5, NULL),
+  (56, 1, 'FedEx Shipper Name', 'FEDEXSHIPPERNAME', 'FedEx Shipper Name', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 1, NULL),
+  (56, 2, 'Next FedEx Number', 'FEDEXEODNUMBER', 'Next FedEx Number', 'N', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 2, NULL),
+  (56, 3, 'Use FedEx Form', 'USEFEDEXFORM', 'Use FedEx Form', 'B', 'N', 'N', 'N', 'Y', 'Y', 'E', 'Y', 3, NULL),
+  (56, 4, 'Use FedEx Large Form', 'USEFEDEXLARGE', 'Use FedEx Large Form', 'B', 'N', 'N', 'N', 'Y', 'Y', 'E', 'Y', 4, NULL),
+  (56, 5, 'Company', 'COMPANYID', 'Company', 'C', 'N', 'N', 'N', 'N', 'Y', 'E', 'N', 5, NULL);
 
 INSERT INTO RefGrid (Tab_LinkID, Col_ID, SLabel, Sort, CSize, Link, Grid_Ref, Display, SortSearch, Link_Tab_LinkID) VALUES
   (3, 1, 'Group Number', 'A', 1500, 'N', 1, 'Y', 'Y', 0),
@@ -212,7 +253,11 @@ INSERT INTO RefGrid (Tab_LinkID, Col_ID, SLabel, Sort, CSize, Link, Grid_Ref, Di
   (72, 2, 'Printer', '', 1500, 'N', 2, 'Y', 'Y', 0),
   (140, 1, 'Mode', 'A', 1500, 'N', 1, 'Y', 'Y', 0),
   (140, 2, 'Description', '', 1500, 'N', 2, 'Y', 'Y', 0),
-  (140, 3, 'Regulation', '', 1500, 'N', 3, 'Y', 'Y', 0);
+  (140, 3, 'Regulation', '', 1500, 'N', 3, 'Y', 'Y', 0),
+  (53, 1, 'Name', 'A', 1500, 'N', 1, 'Y', 'Y', 0),
+  (54, 1, 'Country', 'A', 1500, 'N', 1, 'Y', 'Y', 0),
+  (55, 1, 'UPS Book Start', 'A', 1500, 'N', 1, 'Y', 'Y', 0),
+  (56, 1, 'FedEx Shipper Name', 'A', 1500, 'N', 1, 'Y', 'Y', 0);
 
 INSERT INTO RefCombo (Tab_LinkID, Col_ID, Combo_Tab_LinkID, Combo_Col_ID, Add_Col_ID, Col2Bind, Col2Sort, Combo_Ref, CSize) VALUES
   (7, 7, 5, 1, 0, 'Y', 'Y', 1, 1000),
@@ -238,4 +283,18 @@ INSERT INTO RefCombo (Tab_LinkID, Col_ID, Combo_Tab_LinkID, Combo_Col_ID, Add_Co
   (8, 4, 8, 3, 0, 'N', 'N', 3, 1500),
   (72, 3, 60, 1, 0, 'Y', 'Y', 1, 1000),
   (72, 3, 60, 2, 0, 'N', 'N', 2, 1500),
-  (72, 3, 60, 5, 0, 'N', 'N', 3, 1500);
+  (72, 3, 60, 5, 0, 'N', 'N', 3, 1500),
+  (54, 2, 5, 1, 0, 'Y', 'Y', 1, 1000),
+  (54, 2, 5, 3, 0, 'N', 'N', 2, 1500),
+  (54, 3, 140, 1, 0, 'Y', 'Y', 1, 1000),
+  (54, 3, 140, 2, 0, 'N', 'N', 2, 1500),
+  (54, 3, 140, 3, 0, 'N', 'N', 3, 1500),
+  (54, 4, 140, 1, 0, 'Y', 'Y', 1, 1000),
+  (54, 4, 140, 2, 0, 'N', 'N', 2, 1500),
+  (54, 4, 140, 3, 0, 'N', 'N', 3, 1500),
+  (54, 5, 140, 1, 0, 'Y', 'Y', 1, 1000),
+  (54, 5, 140, 2, 0, 'N', 'N', 2, 1500),
+  (54, 5, 140, 3, 0, 'N', 'N', 3, 1500),
+  (54, 6, 140, 1, 0, 'Y', 'Y', 1, 1000),
+  (54, 6, 140, 2, 0, 'N', 'N', 2, 1500),
+  (54, 6, 140, 3, 0, 'N', 'N', 3, 1500);

@@ -98,6 +98,9 @@ Public Class CyraFenTests
         Dim Sys As clsSystem = NewSys()
         MakeShipment(Sys.objCommonDB)
         Try
+            ' A class 3 label and the demo watermark are read from ServerPathReports' images\ folder.
+            Sys.objCommonDB.ExecuteSQL("UPDATE ShipPackage SET Label1 = 1, Class1 = '3' WHERE PackageID = 810001")
+            Sys.g_blnDemo = True
             ' The name is the material, its add-on and second technical name; the UPS limit replaces the 70 lbs text.
             Dim strText As String = RunReport(Sys, "3DBox", "", 0, 810001)
             Assert.Contains("Acetone solution (ketone)", strText)
