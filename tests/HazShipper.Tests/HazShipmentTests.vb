@@ -238,6 +238,23 @@ Public Class HazShipmentTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub AStandaloneUPSSystemListsOnlyTheUPSModes()
+        Dim Sys As clsSystem = NewSys()
+        Dim cboModes As New CyleNix.ctlComboBox
+        Dim ValidShip As New clsValidShip With {.Sys = Sys}
+        Dim Modes As Func(Of Long()) = Function()
+                                           HazShipment.FillShipmentCombos(Sys, cboModes, Nothing, ValidShip, 0, True)
+                                           Return Enumerable.Range(0, cboModes.ListCount).Select(Function(i) CLng(cboModes.ItemData(i))).ToArray()
+                                       End Function
+        ValidShip.Shipment.RegType = 1
+        Sys.g_strRegs = "U"
+        Assert.Contains(5L, Modes())
+        Sys.g_strSysType = "S"
+        Assert.DoesNotContain(5L, Modes())
+        Assert.Contains(7L, Modes())
+    End Sub
+
     ''' <summary>Stages import line (and number) v_lngLine for customer T007C: 2.5 L of acetone in the given inner packaging.</summary>
     Private Shared Function StageImport(ByVal Sys As clsSystem, ByVal v_lngLine As Long, ByVal v_strInnerPackID As String) As Long
         Sys.objCommonDB.ExecuteSQL("INSERT INTO HazShipper_Import (LineNumber, ImportNum, RegType, HazmatID, ModeID, CustomerID, UserField, OuterQty, OuterPackID, Weight, " &
