@@ -6,8 +6,9 @@
 -- The company (CompanyID 1, as ctlPassword creates it) and one department, both in the USA like the seeded
 -- customer, so a 49-CFR shipment from the department is domestic (clsShipment reads the department's Country/State).
 -- FedExShipperName names the emergency response registrant, which mdiMain.CheckERR asks for after each login.
-INSERT INTO Company (CompanyID, Name, Address, City, State, Zip, Country, Flags, Registration, FedExShipperName)
-  VALUES ('1', 'Your Company Name', 'Your Company Address', 'Mechanicsburg', 'PA', '17055', 'USA', '', '', 'Your Company Name');
+-- DefaultMode (the 49-CFR mode a new shipment starts with, frmShipWizMain) is Ground, as the seeded template.
+INSERT INTO Company (CompanyID, Name, Address, City, State, Zip, Country, Flags, Registration, FedExShipperName, DefaultMode)
+  VALUES ('1', 'Your Company Name', 'Your Company Address', 'Mechanicsburg', 'PA', '17055', 'USA', '', '', 'Your Company Name', 5);
 INSERT INTO Departments (CompanyID, Department, Name, Inactive, Address, City, State, Zip, Country)
   VALUES ('1', 'SHIPPING', 'Shipping', 0, 'Your Company Address', 'Mechanicsburg', 'PA', '17055', 'USA');
 
@@ -19,9 +20,11 @@ INSERT INTO SecUsers (UserNbr, CompanyID, Field1, Field2, Field3, Field4, Field5
 UPDATE SecUsers SET FirstName = Field2, LastName = Field3, Department = 'SHIPPING', DateCertified = '2025-01-02', Expiration = '2027-01-02' WHERE UserNbr = 2;
 INSERT INTO SeqNumbers (UserNbr) VALUES (2);
 
--- Group 1 (Shipping, SecGroups Field2 = xx_crypt(name)) with SHIPPER in it: SecGroupUsers Field1 = xx_crypt("1"),
--- Field2 = xx_crypt("2").
-INSERT INTO SecGroups (Field1, Field2) VALUES ('1', '6081828989828780');
+-- Group 1 (Shipping) with SHIPPER in it. SecGroups Field1 = xx_crypt("1"), Field2 = xx_crypt(name): the menu and
+-- ValidUser join SecAccess.Field2 to SecGroupUsers.Field1 (xx_crypt of the group number, as ctlGroupUsers writes it),
+-- and frmSecurityGroups joins SecAccess.Field2 to SecGroups.Field1 and writes its number back there, so the one form
+-- that fits both is the crypted number. SecGroupUsers Field1 = xx_crypt("1"), Field2 = xx_crypt("2").
+INSERT INTO SecGroups (Field1, Field2) VALUES ('26', '6081828989828780');
 INSERT INTO SecGroupUsers (Field1, Field2) VALUES ('26', '27');
 
 -- The main menu (Field5 = xx_crypt("MENU")): Field1 = xx_crypt(node id), Field2 = xx_crypt(parent id),

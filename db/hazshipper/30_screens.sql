@@ -3,7 +3,8 @@
 -- data is in HAZMAT (11, 14, 15). One tab each; fields stack down the tab in TabIndex order. RefColumn.Visible 'Y'
 -- marks an editable field (with Enabled 'Y' it shows the edit buttons), CCombo 'Y' a lookup (its RefCombo rows name
 -- the list screen's columns, the bound one first), Encrypt 'Y' a value kept through xx_crypt, CheckType 'Y' a check
--- box stored as a number. The fields the screen's handlers (007 ScreenWizardCode) name are on each screen.
+-- box stored as a number. The fields the screen's handlers (007 ScreenWizardCode) name are on each screen (the Company screen's Replace
+-- Company ID button among them: SWReCalc shows it for the master password only).
 -- Screen 140 (Modes) is the list behind the mode lookups; the menu does not open it. Screens 53-56 are the pages of
 -- the startup wizard (VelsaRia.frmStartupWizard, FormOnly on the company's Company row): location, defaults (the
 -- fields ScreenWizardCode.SetLookups names for 54, as on 7), UPS book numbers (EODStart fills EODEnd and EODNumber
@@ -79,7 +80,7 @@ INSERT INTO RefTab (Tab_LinkID, TabID, TabNumber, TabDescription) VALUES
   (56, 1, 1, 'General');
 
 INSERT INTO RefColumn (Tab_LinkID, Col_ID, SLabel, CName, Description, CType, CReq, CCombo, Encrypt, Visible, Enabled, CProp, CheckType, TabIndex, LabelText) VALUES
-  (3, 1, 'Group Number', 'FIELD1', 'Group Number', 'C', 'Y', 'N', 'N', 'Y', 'Y', 'E', 'N', 1, NULL),
+  (3, 1, 'Group Number', 'FIELD1', 'Group Number', 'C', 'Y', 'N', 'Y', 'Y', 'Y', 'E', 'N', 1, NULL),
   (3, 2, 'Group Name', 'FIELD2', 'Group Name', 'C', 'N', 'N', 'Y', 'Y', 'Y', 'E', 'N', 2, NULL),
   (4, 1, 'User ID', 'FIELD4', 'User ID', 'C', 'Y', 'N', 'Y', 'Y', 'Y', 'E', 'N', 1, NULL),
   (4, 2, 'First Name', 'FIELD2', 'First Name', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 2, NULL),
@@ -118,6 +119,7 @@ INSERT INTO RefColumn (Tab_LinkID, Col_ID, SLabel, CName, Description, CType, CR
   (7, 12, 'Uninstalled', 'UNINSTALLED', 'Uninstalled', 'B', 'N', 'N', 'N', 'Y', 'Y', 'E', 'Y', 12, NULL),
   (7, 13, 'Use OP950', 'USEOP950', 'Use OP950', 'B', 'N', 'N', 'N', 'Y', 'Y', 'E', 'Y', 13, NULL),
   (7, 14, 'Company', 'COMPANYID', 'Company', 'C', 'N', 'N', 'N', 'N', 'Y', 'E', 'N', 14, NULL),
+  (7, 15, 'Replace Company ID', 'CMDREPLACECOMPANYID', 'Replace Company ID', 'U', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 15, 'Replace Company ID'),
   (8, 1, 'Inner Pack', 'INNERPACK', 'Inner Pack', 'C', 'Y', 'N', 'N', 'Y', 'Y', 'E', 'N', 1, NULL),
   (8, 2, 'Description', 'INNERPACKAGING', 'Description', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 2, NULL),
   (8, 3, 'Regulation', 'REGTYPE', 'Regulation', 'N', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 3, NULL),
@@ -188,13 +190,11 @@ INSERT INTO RefColumn (Tab_LinkID, Col_ID, SLabel, CName, Description, CType, CR
   (140, 3, 'Regulation', 'REGTYPE', 'Regulation', 'N', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 3, NULL),
   (53, 1, 'Name', 'NAME', 'Name', 'C', 'Y', 'N', 'N', 'Y', 'Y', 'E', 'N', 1, NULL),
   (53, 2, 'Address', 'ADDRESS', 'Address', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 2, NULL),
-  (53, 3, 'Address 2', 'ADDRESS2', 'Address 2', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 3, NULL),
-  (53, 4, 'City', 'CITY', 'City', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 4, NULL),
-  (53, 5, 'State', 'STATE', 'State', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 5, NULL),
-  (53, 6, 'Zip', 'ZIP', 'Zip', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 6, NULL),
-  (53, 7, 'Country', 'COUNTRY', 'Country', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 7, NULL),
-  (53, 8, 'Phone', 'PHONE', 'Phone', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 8, NULL),
-  (53, 9, 'Company', 'COMPANYID', 'Company', 'C', 'N', 'N', 'N', 'N', 'Y', 'E', 'N', 9, NULL),
+  (53, 3, 'City', 'CITY', 'City', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 3, NULL),
+  (53, 4, 'State', 'STATE', 'State', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 4, NULL),
+  (53, 5, 'Zip', 'ZIP', 'Zip', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 5, NULL),
+  (53, 6, 'Country', 'COUNTRY', 'Country', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 6, NULL),
+  (53, 7, 'Company', 'COMPANYID', 'Company', 'C', 'N', 'N', 'N', 'N', 'Y', 'E', 'N', 7, NULL),
   (54, 1, 'Country', 'COUNTRY', 'Country', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 1, NULL),
   (54, 2, 'Default Customer', 'CUSTOMERID', 'Default Customer', 'C', 'N', 'Y', 'N', 'Y', 'Y', 'E', 'N', 2, NULL),
   (54, 3, 'Default Mode (49-CFR)', 'DEFAULTMODE', 'Default Mode (49-CFR)', 'C', 'N', 'Y', 'N', 'Y', 'Y', 'E', 'N', 3, NULL),
@@ -212,6 +212,21 @@ INSERT INTO RefColumn (Tab_LinkID, Col_ID, SLabel, CName, Description, CType, CR
   (56, 3, 'Use FedEx Form', 'USEFEDEXFORM', 'Use FedEx Form', 'B', 'N', 'N', 'N', 'Y', 'Y', 'E', 'Y', 3, NULL),
   (56, 4, 'Use FedEx Large Form', 'USEFEDEXLARGE', 'Use FedEx Large Form', 'B', 'N', 'N', 'N', 'Y', 'Y', 'E', 'Y', 4, NULL),
   (56, 5, 'Company', 'COMPANYID', 'Company', 'C', 'N', 'N', 'N', 'N', 'Y', 'E', 'N', 5, NULL);
+
+-- A check box or a button has no caption to stack under, so it is placed (CTop in twips) in the rows after the
+-- fields with captions.
+UPDATE RefColumn SET CTop = 2625, CSize = 3000 WHERE Tab_LinkID = 4 AND Col_ID = 6;
+UPDATE RefColumn SET CTop = 5025, CSize = 3000 WHERE Tab_LinkID = 5 AND Col_ID = 11;
+UPDATE RefColumn SET CTop = 5505, CSize = 3000 WHERE Tab_LinkID = 7 AND Col_ID = 12;
+UPDATE RefColumn SET CTop = 5985, CSize = 3000 WHERE Tab_LinkID = 7 AND Col_ID = 13;
+UPDATE RefColumn SET CTop = 6465, CSize = 3000 WHERE Tab_LinkID = 7 AND Col_ID = 15;
+UPDATE RefColumn SET CTop = 3105, CSize = 3000 WHERE Tab_LinkID = 9 AND Col_ID = 6;
+UPDATE RefColumn SET CTop = 2625, CSize = 3000 WHERE Tab_LinkID = 22 AND Col_ID = 6;
+UPDATE RefColumn SET CTop = 3105, CSize = 3000 WHERE Tab_LinkID = 22 AND Col_ID = 7;
+UPDATE RefColumn SET CTop = 1665, CSize = 3000 WHERE Tab_LinkID = 55 AND Col_ID = 4;
+UPDATE RefColumn SET CTop = 1185, CSize = 3000 WHERE Tab_LinkID = 56 AND Col_ID = 3;
+UPDATE RefColumn SET CTop = 1665, CSize = 3000 WHERE Tab_LinkID = 56 AND Col_ID = 4;
+UPDATE RefColumn SET CTop = 1665, CSize = 3000 WHERE Tab_LinkID = 60 AND Col_ID = 4;
 
 INSERT INTO RefGrid (Tab_LinkID, Col_ID, SLabel, Sort, CSize, Link, Grid_Ref, Display, SortSearch, Link_Tab_LinkID) VALUES
   (3, 1, 'Group Number', 'A', 1500, 'N', 1, 'Y', 'Y', 0),

@@ -1,6 +1,8 @@
 ''' <summary>
 ''' The seeded reference screens (db/hazshipper/30_screens.sql), each opened as the main menu opens it: 007's frmSW
-''' with its TableNumber, the Ref* rows read from the company database and the data from HazShipper or HAZMAT.
+''' with its TableNumber, the Ref* rows read from the company database and the data from HazShipper or HAZMAT. The
+''' startup wizard's pages (53-56) open as the wizard opens them, on the company's own Company row, and save through
+''' the screen's handlers (ScreenWizardCode SWReCalc and SWValidInput name their fields).
 ''' </summary>
 Public Class SeedScreensTests
 
@@ -31,12 +33,16 @@ Public Class SeedScreensTests
         AddHandler Application.Idle, objIdle
         Try
             For i As Integer = 0 To UBound(vArr, 1)
-                Dim frm As New Haz_Shipment.frmSW(Sys) With {.objCommonDB = Sys.objCommonDB, .objRefCommonDB = Sys.objRefCommonDB, .TableNumber = vArr(i, 0)}
+                Dim blnWizard As Boolean = (vArr(i, 0) >= 53 And vArr(i, 0) <= 56)
+                Dim frm As New Haz_Shipment.frmSW(Sys) With {.objCommonDB = Sys.objCommonDB, .objRefCommonDB = Sys.objRefCommonDB, .TableNumber = vArr(i, 0),
+                                                            .FormOnly = blnWizard, .WhereClause = If(blnWizard, "Company.CompanyID = '1'", Nothing)}
                 frm.Show()
                 Dim grd = CType(frm.Controls.Find("grdReference", True)(0), ListView)
+                Dim ctl = CType(frm.Controls.Find("CtlReference1", True)(0), TorviLin.ctlReference)
                 Dim strList As String = frm.TableNumber & " " & frm.Text & ": " & grd.Items.Count
-                Assert.False(CType(frm.Controls.Find("CtlReference1", True)(0), TorviLin.ctlReference).UnloadForm, strList)
+                Assert.False(ctl.UnloadForm, strList)
                 Assert.True(grd.Items.Count > 0, strList)
+                If blnWizard Then Assert.True(ctl.SaveReference(), strList)
                 frm.Close()
             Next
             Assert.Equal("", strMessages)
