@@ -33,6 +33,9 @@ CREATE TABLE CheckListsSavedDetail (
 
 CREATE TABLE Company (
   Address VARCHAR(255) NULL,
+  EmergencyNum VARCHAR(255) NULL,
+  UPSEmergencyNum VARCHAR(255) NULL,
+  LoadStation VARCHAR(255) NULL,
   City VARCHAR(255) NULL,
   CompanyID VARCHAR(255) NULL,
   Country VARCHAR(255) NULL,

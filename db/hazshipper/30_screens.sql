@@ -120,6 +120,9 @@ INSERT INTO RefColumn (Tab_LinkID, Col_ID, SLabel, CName, Description, CType, CR
   (7, 13, 'Use OP950', 'USEOP950', 'Use OP950', 'B', 'N', 'N', 'N', 'Y', 'Y', 'E', 'Y', 13, NULL),
   (7, 14, 'Company', 'COMPANYID', 'Company', 'C', 'N', 'N', 'N', 'N', 'Y', 'E', 'N', 14, NULL),
   (7, 15, 'Replace Company ID', 'CMDREPLACECOMPANYID', 'Replace Company ID', 'U', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 15, 'Replace Company ID'),
+  (7, 16, 'Emergency #', 'EMERGENCYNUM', 'Emergency #', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 16, NULL),
+  (7, 17, 'UPS Emergency #', 'UPSEMERGENCYNUM', 'UPS Emergency #', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 17, NULL),
+  (7, 18, 'Load Station', 'LOADSTATION', 'Load Station', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 18, NULL),
   (8, 1, 'Inner Pack', 'INNERPACK', 'Inner Pack', 'C', 'Y', 'N', 'N', 'Y', 'Y', 'E', 'N', 1, NULL),
   (8, 2, 'Description', 'INNERPACKAGING', 'Description', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 2, NULL),
   (8, 3, 'Regulation', 'REGTYPE', 'Regulation', 'N', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 3, NULL),
@@ -217,9 +220,9 @@ INSERT INTO RefColumn (Tab_LinkID, Col_ID, SLabel, CName, Description, CType, CR
 -- fields with captions.
 UPDATE RefColumn SET CTop = 2625, CSize = 3000 WHERE Tab_LinkID = 4 AND Col_ID = 6;
 UPDATE RefColumn SET CTop = 5025, CSize = 3000 WHERE Tab_LinkID = 5 AND Col_ID = 11;
-UPDATE RefColumn SET CTop = 5505, CSize = 3000 WHERE Tab_LinkID = 7 AND Col_ID = 12;
-UPDATE RefColumn SET CTop = 5985, CSize = 3000 WHERE Tab_LinkID = 7 AND Col_ID = 13;
-UPDATE RefColumn SET CTop = 6465, CSize = 3000 WHERE Tab_LinkID = 7 AND Col_ID = 15;
+UPDATE RefColumn SET CTop = 6945, CSize = 3000 WHERE Tab_LinkID = 7 AND Col_ID = 12;
+UPDATE RefColumn SET CTop = 7425, CSize = 3000 WHERE Tab_LinkID = 7 AND Col_ID = 13;
+UPDATE RefColumn SET CTop = 7905, CSize = 3000 WHERE Tab_LinkID = 7 AND Col_ID = 15;
 UPDATE RefColumn SET CTop = 3105, CSize = 3000 WHERE Tab_LinkID = 9 AND Col_ID = 6;
 UPDATE RefColumn SET CTop = 2625, CSize = 3000 WHERE Tab_LinkID = 22 AND Col_ID = 6;
 UPDATE RefColumn SET CTop = 3105, CSize = 3000 WHERE Tab_LinkID = 22 AND Col_ID = 7;
