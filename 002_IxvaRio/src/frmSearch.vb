@@ -658,7 +658,7 @@ RecFound:
         Dim ly_BottomBorder As Long
 
         ' Fallback border sizes used when GetBorders fails.
-        If Not Utility.GetBorders(Me, ly_FormBorder, ly_BottomBorder) Then
+        If Not GetBorders(Me, ly_FormBorder, ly_BottomBorder) Then
             ly_FormBorder = 7
             ly_BottomBorder = 25
         End If

@@ -376,7 +376,7 @@ Partial Public Class frmTree
         Dim lngXExtra As Long, lngYExtra As Long
         ' Call resize function for the device form
 
-        If Not Utility.GetBorders(Me, lngXExtra, lngYExtra) Then
+        If Not CommonDBLayer.Utility.GetBorders(Me, lngXExtra, lngYExtra) Then
             ' Fallback border sizes used when GetBorders fails.
             lngXExtra = 7
             lngYExtra = 25

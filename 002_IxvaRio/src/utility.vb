@@ -11,23 +11,6 @@ Module Utility
 	Public Const pSQLSERVER As Integer = 2
 	Public Const pMYSQL As Integer = 3
 
-	Public Function GetBorders(ByRef r_objForm As Form, ByRef v_lngHorizontal As Long, ByRef v_lngVertical As Long) As Boolean
-
-		Dim lngBorder As Integer
-		Dim lngTitle As Integer
-
-		' Calculate the borders of the current version of the form.
-		' This is to compensate environments with different theme.
-		lngBorder = CInt((r_objForm.Width - r_objForm.ClientSize.Width) / 2)
-		lngTitle = r_objForm.Height - r_objForm.ClientSize.Height
-		v_lngHorizontal = lngBorder
-		v_lngVertical = lngTitle
-
-		GetBorders = True
-
-	End Function
-
-
 	Public Function Max(ByVal varValue1 As Object, ByVal varValue2 As Object) As Object
 
 		Max = varValue1

@@ -1004,21 +1004,49 @@ Public Module Utility
         Pixel2Twips = (varNumeric * g_intDPIFactor)
     End Function
 
-    Public Function GetBorders(ByRef r_objForm As Form, ByRef v_lngHorizontal As Long, ByRef v_lngVertical As Long) As Boolean
-        ' Calculate the borders of the current version of the form.
-        v_lngHorizontal = CInt((r_objForm.Width - r_objForm.ClientSize.Width) / 2)
-        v_lngVertical = r_objForm.Height - r_objForm.ClientSize.Height
-        GetBorders = True
-    End Function
+	Public Function GetBorders(ByRef r_objForm As Form, ByRef v_lngHorizontal As Long, ByRef v_lngVertical As Long) As Boolean
+
+		Dim lngBorder As Integer
+		Dim lngTitle As Integer
+
+		' Calculate the borders of the current version of the form.
+		' This is to compensate environments with different theme.
+		lngBorder = CInt((r_objForm.Width - r_objForm.ClientSize.Width) / 2)
+		lngTitle = r_objForm.Height - r_objForm.ClientSize.Height
+		v_lngHorizontal = lngBorder
+		v_lngVertical = lngTitle
+
+		GetBorders = True
+
+	End Function
 
     Public Function CreateFont(ByVal v_strName As String, ByVal v_intSize As Double, ByVal v_blnBold As Boolean, ByVal v_blnItalic As Boolean, Optional ByVal v_blnUnderline As Boolean = False) As Font
-        Dim l_fs As FontStyle = FontStyle.Regular
-        If v_blnBold Then l_fs = l_fs Or FontStyle.Bold
-        If v_blnItalic Then l_fs = l_fs Or FontStyle.Italic
-        If v_blnUnderline Then l_fs = l_fs Or FontStyle.Underline
+        Dim l_objFont As Font
+        Dim l_FontFamily As FontFamily
+        Dim l_fs As FontStyle
+
+        If v_blnBold And v_blnItalic Then
+            l_fs = FontStyle.Bold Or FontStyle.Italic
+        ElseIf v_blnBold Then
+            l_fs = FontStyle.Bold
+        ElseIf v_blnItalic Then
+            l_fs = FontStyle.Italic
+        Else
+            l_fs = FontStyle.Regular
+        End If
+
+        If v_blnUnderline Then
+            l_fs = l_fs Or FontStyle.Underline
+        End If
+
         ' GDI+ takes only TrueType and OpenType families, so the legacy "MS Sans Serif" name is
-        ' mapped to "Microsoft Sans Serif".
-        CreateFont = New Font(IIf(UCase(v_strName) = "MS SANS SERIF", "Microsoft Sans Serif", v_strName).ToString, CSng(v_intSize), l_fs, GraphicsUnit.Point)
+        ' mapped to "Microsoft Sans Serif". Any other name must be installed or FontFamily throws.
+        l_FontFamily = New FontFamily(IIf(UCase(v_strName) = "MS SANS SERIF", "Microsoft Sans Serif", v_strName).ToString)
+        ' The size is in points and may be fractional, for example 8.25.
+        l_objFont = New Font(l_FontFamily, v_intSize, l_fs, GraphicsUnit.Point)
+
+
+        CreateFont = l_objFont
     End Function
 
     ' WF for a table name: square brackets for Access.

@@ -2,9 +2,13 @@ Partial Public Class clsChemical
 
     ''' <summary>
     ''' Writes this material as its ShipChemical row (a new row when ChemicalID is 0; ChemicalID then
-    ''' holds the new identity): the fields LoadChemical reads, with its regulation columns.
+    ''' holds the new identity): the fields LoadChemical reads, with its regulation, placard and print columns;
+    ''' then the package's labels.
     ''' </summary>
     Public Sub SaveChemical()
+        Dim blnPlackard1, blnPlackard2, blnPlackard3, blnPlackard4, blnShowSpecBox, blnShowUN As Boolean
+        ShowSpecBox(blnShowSpecBox, blnShowUN)
+        SetPlackards(blnPlackard1, blnPlackard2, blnPlackard3, blnPlackard4, Shipment.CompanyLTDQTY)
         SaveRow(Sys, "ShipChemical", "ChemicalID", ChemicalID, "ShipmentID", ShipmentID, "PackageID", PackageID, "RegType", Shipment.RegType,
             "HazMatID", HazmatID, "UNNum", UNNum, "Material", Material, "Class", ClassDOT, "Exceptions", Exceptions,
             "NoShippingPapers", NoShippingPapers(), "AddBasic", AddBasic, "ActivatorType", ActivatorType, "ActivatorWeight", ActivatorWeight,
@@ -30,7 +34,11 @@ Partial Public Class clsChemical
             "UPSPaperLabel4", UPSPaperLabel4, "ValidChemical", ValidChemical, "Weight", Weight, "NetWeight", NetWeight, "NetWeightType", NetWeightType,
             "Volume", Volume, "LithiumType", LithiumType, "LithiumPosition", LithiumPosition, "LithiumCells", LithiumCells,
             "LithiumBatteries", LithiumBatteries, "LithiumPrototype", LithiumPrototype, "LithiumDamaged", LithiumDamaged,
-            "LithiumContentCell", LithiumContentCell, "LithiumContentBattery", LithiumContentBattery, "LithiumWaste", LithiumWaste)
+            "LithiumContentCell", LithiumContentCell, "LithiumContentBattery", LithiumContentBattery, "LithiumWaste", LithiumWaste,
+            "ClassDOT", ClassDOT, "SubRisk", SubRisk, "RadioLabelType", RadioLabelType, "RadioTypeDesc", RadioTypeDesc, "UseGrossWeight", UseGrossWeight,
+            "UPSPackLimit", UPSPackLimit, "Plackard1", blnPlackard1, "Plackard2", blnPlackard2, "Plackard3", blnPlackard3, "Plackard4", blnPlackard4,
+            "ShowSpecBox", blnShowSpecBox, "ShowUN", blnShowUN)
+        SetPackageLabels()
     End Sub
 
 End Class

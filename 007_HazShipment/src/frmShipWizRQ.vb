@@ -80,7 +80,7 @@ Public Class frmShipWizRQ
         arrDetails(0, 4) = "N"
         arrDetails(0, 5) = "Y"
         arrDetails(0, 6) = "N"
-        arrDetails(0, 7) = ""
+        arrDetails(0, 7) = Nothing
         arrDetails(0, 8) = "N"
 
         With txtMarinePollutant

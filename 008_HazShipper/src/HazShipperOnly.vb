@@ -10,35 +10,6 @@ Friend Module HazShipperOnly
 
     Private Declare Function LockWindowUpdate Lib "USER32" (ByVal hwndLock As IntPtr) As Boolean
 
-    Public Function CreateFont(ByVal v_strName As String, ByVal v_intSize As Double, ByVal v_blnBold As Boolean, ByVal v_blnItalic As Boolean, Optional ByVal v_blnUnderline As Boolean = False) As Font
-        Dim l_objFont As Font
-        Dim l_FontFamily As FontFamily
-        Dim l_fs As FontStyle
-
-        If v_blnBold And v_blnItalic Then
-            l_fs = FontStyle.Bold Or FontStyle.Italic
-        ElseIf v_blnBold Then
-            l_fs = FontStyle.Bold
-        ElseIf v_blnItalic Then
-            l_fs = FontStyle.Italic
-        Else
-            l_fs = FontStyle.Regular
-        End If
-
-        If v_blnUnderline Then
-            l_fs = l_fs Or FontStyle.Underline
-        End If
-
-        ' GDI+ takes only TrueType and OpenType families, so the legacy "MS Sans Serif" name is
-        ' mapped to "Microsoft Sans Serif". Any other name must be installed or FontFamily throws.
-        l_FontFamily = New FontFamily(IIf(UCase(v_strName) = "MS SANS SERIF", "Microsoft Sans Serif", v_strName).ToString)
-        ' The size is in points and may be fractional, for example 8.25.
-        l_objFont = New Font(l_FontFamily, v_intSize, l_fs, GraphicsUnit.Point)
-
-
-        CreateFont = l_objFont
-    End Function
-
     Public Sub SecurityUsers(ByVal Sys As clsSystem, ByVal v_blnUserOnly As Boolean)
         Dim swForm As New frmSW(Sys)
         Dim defaultFields As New DefFields

@@ -32,6 +32,8 @@ INSERT INTO RefParent (Tab_LinkID, TableName, User_Reference, DefWhereClause, De
   (54, 'Company', 'Company Defaults', NULL, 'N'),
   (55, 'Company', 'UPS Shipping Information', NULL, 'N'),
   (56, 'Company', 'FedEx Shipping Information', NULL, 'N');
+-- The wizard pages edit the company's own row: no Add there (nor its Ctrl+A / Ctrl+R hot keys, which HideAdd turns off).
+UPDATE RefParent SET HideAdd = 'Y' WHERE Tab_LinkID BETWEEN 53 AND 56;
 
 INSERT INTO RefDBSpecific (Tab_LinkID, DBType, SysRowIDType, SysRowID) VALUES
   (3, -1, 'N', 'RowID'),

@@ -6,15 +6,6 @@ Imports CyraFen
 ''' </summary>
 Public Class CyraFenTests
 
-    Private Shared Function OpenDB(ByVal v_strDSN As String) As clsCommonDBLayer
-        Dim objDB As New clsCommonDBLayer
-        objDB.ConnectionType = clsCommonDBLayer.ConnectionTypeType.DBNetwork
-        objDB.ODBCDSName = v_strDSN
-        objDB.DefNullNumeric = 0
-        objDB.DefNullString = ""
-        Return objDB
-    End Function
-
     Private Shared Function NewSys() As clsSystem
         Dim Sys As New clsSystem With {.INIFile = IO.Path.Combine(IO.Path.GetTempPath(), "T010-none.INI")}
         Sys.LoadConfiguration()

@@ -3,18 +3,9 @@
 ''' </summary>
 Public Class DatabaseTests
 
-    Private Shared Function OpenHazShipper() As clsCommonDBLayer
-        Dim objDB As New clsCommonDBLayer
-        objDB.ConnectionType = clsCommonDBLayer.ConnectionTypeType.DBNetwork
-        objDB.ODBCDSName = "HazShipper"
-        objDB.DefNullNumeric = 0
-        objDB.DefNullString = ""
-        Return objDB
-    End Function
-
     <Fact>
     Public Sub ShipmentRowsAreWrittenReadBackTypedAndCopiedByAddToDB()
-        Dim objDB As clsCommonDBLayer = OpenHazShipper()
+        Dim objDB As clsCommonDBLayer = OpenDB("HazShipper")
         Dim ars As Arrayset = Nothing
         objDB.ExecuteSQL("DELETE FROM Shipments WHERE CompanyID = 'T009'")
         Try
@@ -58,7 +49,7 @@ Public Class DatabaseTests
 
     <Fact>
     Public Sub RolledBackWorkIsGoneAndCommittedWorkStays()
-        Dim objDB As clsCommonDBLayer = OpenHazShipper()
+        Dim objDB As clsCommonDBLayer = OpenDB("HazShipper")
         Dim arrRows As Object = Nothing
         Dim ds As DataSet = Nothing
         objDB.ExecuteSQL("DELETE FROM Customers WHERE CompanyID = 'T009'")
@@ -82,7 +73,7 @@ Public Class DatabaseTests
 
     <Fact>
     Public Sub BadStatementsAndBadDataSourcesReportTheirError()
-        Dim objDB As clsCommonDBLayer = OpenHazShipper()
+        Dim objDB As clsCommonDBLayer = OpenDB("HazShipper")
         Dim ars As Arrayset = Nothing
         Assert.ThrowsAny(Of Exception)(Sub() objDB.ExecuteSQL("UPDATE NoSuchTable SET x = 1"))
         objDB.Silent = True
@@ -102,7 +93,7 @@ Public Class DatabaseTests
     <Fact>
     Public Sub SeededShippingUserReachesItsMenuNodesOnly()
         Dim objSecurity As New clsSecurity
-        objSecurity.objCommonDB = OpenHazShipper()
+        objSecurity.objCommonDB = OpenDB("HazShipper")
         objSecurity.UserNbr = 2
         Dim blnViewOnly As Boolean = True
         Assert.True(objSecurity.ValidUser("Customers", blnViewOnly))

@@ -6,15 +6,6 @@ Imports Haz_Shipment
 ''' </summary>
 Public Class HazShipmentTests
 
-    Private Shared Function OpenDB(ByVal v_strDSN As String) As clsCommonDBLayer
-        Dim objDB As New clsCommonDBLayer
-        objDB.ConnectionType = clsCommonDBLayer.ConnectionTypeType.DBNetwork
-        objDB.ODBCDSName = v_strDSN
-        objDB.DefNullNumeric = 0
-        objDB.DefNullString = ""
-        Return objDB
-    End Function
-
     Private Shared Function NewSys() As clsSystem
         Dim Sys As New clsSystem With {.INIFile = IO.Path.Combine(IO.Path.GetTempPath(), "T007-none.INI")}
         Sys.LoadConfiguration()
@@ -77,12 +68,6 @@ Public Class HazShipmentTests
         End With
     End Function
 
-    Private Shared Function ReadValue(ByVal Sys As clsSystem, ByVal v_strSQL As String) As Object
-        Dim rs As Arrayset = Nothing
-        If Sys.objCommonDB.OpenArraySet(v_strSQL, rs) AndAlso Not rs.IsEmptySet Then Return rs.DefField(1).Value(-1)
-        Return Nothing
-    End Function
-
     <Fact>
     Public Sub ValidShipmentAcceptsAGoodShipmentAndRefusesAForbiddenModeOrAnInactiveCustomer()
         Dim Sys As clsSystem = NewSys()
@@ -90,12 +75,14 @@ Public Class HazShipmentTests
         Try
             Dim lngShipmentID As Long = MakeShipment(Sys)
             Assert.True(HazShipperCommon.ValidShipment(Sys, lngShipmentID, strErrors), strErrors & Sys.Value("HazErrorNumber"))
-            Assert.Equal(1, NC(ReadValue(Sys, "SELECT ValidShip FROM Shipments WHERE ShipmentID = " & lngShipmentID)))
+            Assert.Equal(1, NC(ReadValue(Sys.objCommonDB, "SELECT ValidShip FROM Shipments WHERE ShipmentID = " & lngShipmentID)))
+            ' Saving the material set its package's hazard label, which the 3D box and the labels print.
+            Assert.Equal("3 3", ReadValue(Sys.objCommonDB, "SELECT CONCAT(Label1, ' ', Class1) FROM ShipPackage WHERE ShipmentID = " & lngShipmentID))
 
             Sys.objHazCommonDB.ExecuteSQL("INSERT INTO HazmatMode (RegType, ModeID, HazmatID) VALUES (1, 7051, 1)")
             Assert.False(HazShipperCommon.ValidShipment(Sys, lngShipmentID, strErrors))
             Assert.Contains("FORBIDDEN for T007 Truck", strErrors)
-            Assert.Equal(0, NC(ReadValue(Sys, "SELECT ValidShip FROM Shipments WHERE ShipmentID = " & lngShipmentID)))
+            Assert.Equal(0, NC(ReadValue(Sys.objCommonDB, "SELECT ValidShip FROM Shipments WHERE ShipmentID = " & lngShipmentID)))
 
             Sys.objCommonDB.ExecuteSQL("UPDATE Customers SET Inactive = 1 WHERE CompanyID = 'T007'")
             Assert.False(HazShipperCommon.ValidShipment(Sys, lngShipmentID, strErrors))
@@ -135,7 +122,7 @@ Public Class HazShipmentTests
             HazShipment.FillTemplateName(Sys, 1, lngTemplateID, strName)
             Assert.Equal("T007 Acetone", strName)
             Assert.NotEqual(lngShipmentID, lngTemplateID)
-            Assert.Equal("One litre", ReadValue(Sys, "SELECT TemplateNotes FROM Shipments WHERE Template <> 0 AND ShipmentID = " & lngTemplateID))
+            Assert.Equal("One litre", ReadValue(Sys.objCommonDB, "SELECT TemplateNotes FROM Shipments WHERE Template <> 0 AND ShipmentID = " & lngTemplateID))
 
             Dim lngPackageID As Long, lngChemicalID As Long
             Dim lngCopyID As Long = HazShipperCommonAll.CopyShipment(Sys, lngTemplateID, "", "", 0, "T007C", False, "PO 77", 0, 1, lngPackageID, lngChemicalID)
@@ -146,7 +133,7 @@ Public Class HazShipmentTests
             Assert.Equal(7051L, objCopy.ModeID)
             Assert.Equal("T007 Truck", objCopy.ModeDesc)
             Assert.True(objCopy.Domestic)
-            Assert.Equal(lngPackageID, NC(ReadValue(Sys, "SELECT PackageID FROM ShipChemical WHERE UNNum = 'UN1090' AND ChemicalID = " & lngChemicalID)))
+            Assert.Equal(lngPackageID, NC(ReadValue(Sys.objCommonDB, "SELECT PackageID FROM ShipChemical WHERE UNNum = 'UN1090' AND ChemicalID = " & lngChemicalID)))
             Dim strErrors As String = ""
             Assert.True(HazShipperCommon.ValidShipment(Sys, lngCopyID, strErrors), strErrors)
         Finally
@@ -190,9 +177,9 @@ Public Class HazShipmentTests
             Assert.Equal("T007 Truck", objCert.Title)
 
             ClientServerCode.EndOfDayProcessing49CFR(Sys, False, objCert, True)
-            Assert.Equal(1, NC(ReadValue(Sys, "SELECT Posted FROM Shipments WHERE ShipmentID = " & lngShipmentID)))
-            Assert.Equal("5-5", ReadValue(Sys, "SELECT EODNumber FROM Shipments WHERE ShipmentID = " & lngShipmentID))
-            Assert.Equal(6, NC(ReadValue(Sys, "SELECT EODNumber FROM Company WHERE CompanyID = 'T007'")))
+            Assert.Equal(1, NC(ReadValue(Sys.objCommonDB, "SELECT Posted FROM Shipments WHERE ShipmentID = " & lngShipmentID)))
+            Assert.Equal("5-5", ReadValue(Sys.objCommonDB, "SELECT EODNumber FROM Shipments WHERE ShipmentID = " & lngShipmentID))
+            Assert.Equal(6, NC(ReadValue(Sys.objCommonDB, "SELECT EODNumber FROM Company WHERE CompanyID = 'T007'")))
         Finally
             Cleanup(Sys)
         End Try
@@ -209,7 +196,7 @@ Public Class HazShipmentTests
                 Sys.objCommonDB.OpenArraySet("SELECT ShipmentID, CancelShipment FROM Shipments WHERE ShipmentID = " & lngShipmentID, rs)
                 ClientServerCode.CancelShipment(Sys, rs, blnRefresh)
                 Assert.True(blnRefresh)
-                Assert.Equal(intExpected, NC(ReadValue(Sys, "SELECT CancelShipment FROM Shipments WHERE ShipmentID = " & lngShipmentID)))
+                Assert.Equal(intExpected, NC(ReadValue(Sys.objCommonDB, "SELECT CancelShipment FROM Shipments WHERE ShipmentID = " & lngShipmentID)))
             Next
         Finally
             Cleanup(Sys)
@@ -225,10 +212,10 @@ Public Class HazShipmentTests
             Dim lngImportNum As Long = StageImport(Sys, 70071, "T7G")
             Dim lngShipmentID As Long = HazShipperCommonAll.SilentShipmentImport(Sys, lngImportNum, strErrors, False)
             Assert.True(lngShipmentID > 0, strErrors)
-            Assert.Equal(lngImportNum, NC(ReadValue(Sys, "SELECT ImportNum FROM Shipments WHERE ShipmentID = " & lngShipmentID)))
-            Assert.Equal("PO 88", ReadValue(Sys, "SELECT UserField FROM Shipments WHERE ShipmentID = " & lngShipmentID))
-            Assert.Equal(2.5, NC(ReadValue(Sys, "SELECT Qty FROM ShipChemical WHERE HazMatID = 1 AND ShipmentID = " & lngShipmentID)))
-            Assert.Equal(1, NC(ReadValue(Sys, "SELECT ValidShip FROM Shipments WHERE ShipmentID = " & lngShipmentID)))
+            Assert.Equal(lngImportNum, NC(ReadValue(Sys.objCommonDB, "SELECT ImportNum FROM Shipments WHERE ShipmentID = " & lngShipmentID)))
+            Assert.Equal("PO 88", ReadValue(Sys.objCommonDB, "SELECT UserField FROM Shipments WHERE ShipmentID = " & lngShipmentID))
+            Assert.Equal(2.5, NC(ReadValue(Sys.objCommonDB, "SELECT Qty FROM ShipChemical WHERE HazMatID = 1 AND ShipmentID = " & lngShipmentID)))
+            Assert.Equal(1, NC(ReadValue(Sys.objCommonDB, "SELECT ValidShip FROM Shipments WHERE ShipmentID = " & lngShipmentID)))
 
             lngImportNum = StageImport(Sys, 70072, "NOPACK")
             Assert.Equal(0L, HazShipperCommonAll.SilentShipmentImport(Sys, lngImportNum, strErrors, False))

@@ -12,7 +12,7 @@ Public Class HazShipperInterfaceTests
 
     Private ReadOnly m_strHome As String = Environ("HOME")
     Private ReadOnly m_strData As String = Path.Combine(Path.GetTempPath(), "T009_" & Guid.NewGuid().ToString("N"))
-    Private ReadOnly objDB As New clsCommonDBLayer With {.ConnectionType = clsCommonDBLayer.ConnectionTypeType.DBNetwork, .ODBCDSName = "HazShipper", .DefNullNumeric = 0, .DefNullString = ""}
+    Private ReadOnly objDB As clsCommonDBLayer = OpenDB("HazShipper")
     Private ReadOnly objHaz As New clsHazShipperInterface With {.UserID = "shipper", .Password = "SHIPPER", .CompanyID = "1", .RegType = Utility.RegTypeType.CFR}
 
     Public Sub New()
@@ -41,12 +41,6 @@ Public Class HazShipperInterfaceTests
         objDB.ExecuteSQL("DELETE FROM Customers WHERE CustomerID LIKE 'T009%'")
         objDB.ExecuteSQL("DELETE FROM Modes WHERE ModeID = 9051")
     End Sub
-
-    Private Function ReadValue(ByVal v_strSQL As String) As Object
-        Dim rs As Arrayset = Nothing
-        If objDB.OpenArraySet(v_strSQL, rs) AndAlso Not rs.IsEmptySet Then Return rs.DefField(1).Value(-1)
-        Return Nothing
-    End Function
 
     ''' <summary>
     ''' Runs one interface call while the message loop is idle: a hidden form of the interface gets the activation
@@ -86,21 +80,21 @@ Public Class HazShipperInterfaceTests
         Assert.Empty(Answer(Sub() objHaz.UpdateCustomer("T009A", "Pat", "Lee", "Lee Labs", "2 Lab Road", "", "Columbus", "", "OH", "43004", "USA",
                                                          "Pat Lee", "Buyer", "614-555-0100", "", "", "", "1", False, "800-424-9300")))
         Assert.Empty(Answer(Sub() objHaz.AddEditCustomer("1", "T009A", "USA", Organization:="O'Brien Labs", City:="Dayton")))
-        Assert.Equal(1, NC(ReadValue("SELECT COUNT(*) FROM Customers WHERE CompanyID = '1' AND CustomerID = 'T009A'")))
-        Assert.Equal("O'Brien Labs Dayton  0", CStr(ReadValue("SELECT CONCAT(OrganizationName, ' ', City, ' ', FirstName, ' ', Inactive) FROM Customers WHERE CustomerID = 'T009A'")))
+        Assert.Equal(1, NC(ReadValue(objDB, "SELECT COUNT(*) FROM Customers WHERE CompanyID = '1' AND CustomerID = 'T009A'")))
+        Assert.Equal("O'Brien Labs Dayton  0", CStr(ReadValue(objDB, "SELECT CONCAT(OrganizationName, ' ', City, ' ', FirstName, ' ', Inactive) FROM Customers WHERE CustomerID = 'T009A'")))
     End Sub
 
     <Fact>
     Public Sub UpdateTrackNumStoresTheNumberAndCancelShipmentCancelsTheShipment()
         objDB.ExecuteSQL("INSERT INTO Shipments (CompanyID, RegType, CustomerID, CustName, CancelShipment) VALUES ('1', 1, 'T009C', '', 0)")
-        Dim lngShipmentID As Long = NC(ReadValue("SELECT MAX(ShipmentID) FROM Shipments WHERE CustomerID = 'T009C'"))
+        Dim lngShipmentID As Long = NC(ReadValue(objDB, "SELECT MAX(ShipmentID) FROM Shipments WHERE CustomerID = 'T009C'"))
 
         Assert.Empty(Answer(Sub() objHaz.UpdateTrackNum(lngShipmentID, "1Z999AA10123456784")))
-        Assert.Equal("1Z999AA10123456784 1Z999AA10123456784", CStr(ReadValue("SELECT CONCAT(CustName, ' ', UserField) FROM Shipments WHERE ShipmentID = " & lngShipmentID)))
+        Assert.Equal("1Z999AA10123456784 1Z999AA10123456784", CStr(ReadValue(objDB, "SELECT CONCAT(CustName, ' ', UserField) FROM Shipments WHERE ShipmentID = " & lngShipmentID)))
 
         ' CancelShipment answers False once the shipment is cancelled, as the code has it.
         Assert.False(objHaz.CancelShipment(lngShipmentID))
-        Assert.Equal(1, NC(ReadValue("SELECT CancelShipment FROM Shipments WHERE ShipmentID = " & lngShipmentID)))
+        Assert.Equal(1, NC(ReadValue(objDB, "SELECT CancelShipment FROM Shipments WHERE ShipmentID = " & lngShipmentID)))
     End Sub
 
     <Fact>
@@ -116,8 +110,8 @@ Public Class HazShipperInterfaceTests
         ' The shipment screen opens on the shipment imported from the staged line; the user leaves it.
         Assert.Empty(Answer(Sub() objHaz.Show(), Sub(frm) If TypeOf frm Is frmShipments Then CType(frm.Controls("CtlHaz_Shipment1"), Haz_Shipment.ctlHaz_Shipment).ExitShipment() Else frm.Close()))
         Assert.True(objHaz.ShipmentID > 0, objHaz.InterfaceErrorNumber & " " & objHaz.InterfaceErrorDescription)
-        Assert.Equal(objHaz.ImportNum, NC(ReadValue("SELECT ImportNum FROM Shipments WHERE ShipmentID = " & objHaz.ShipmentID)))
-        Assert.Equal("T009C PO 9", CStr(ReadValue("SELECT CONCAT(CustomerID, ' ', UserField) FROM Shipments WHERE ShipmentID = " & objHaz.ShipmentID)))
+        Assert.Equal(objHaz.ImportNum, NC(ReadValue(objDB, "SELECT ImportNum FROM Shipments WHERE ShipmentID = " & objHaz.ShipmentID)))
+        Assert.Equal("T009C PO 9", CStr(ReadValue(objDB, "SELECT CONCAT(CustomerID, ' ', UserField) FROM Shipments WHERE ShipmentID = " & objHaz.ShipmentID)))
 
         ' The papers dialog opens on the shipment and offers its declaration; the user enters a reference and prints
         ' no paper (the demo's printed papers need the program folder's images\Demo.jpg, which the test host lacks).
@@ -133,7 +127,7 @@ Public Class HazShipperInterfaceTests
                                 End If
                             End Sub))
         Assert.Equal("Shipper Declaration", strPaper)
-        Assert.Equal("REF 9", CStr(ReadValue("SELECT ReferenceNum FROM Shipments WHERE ShipmentID = " & objHaz.ShipmentID)))
+        Assert.Equal("REF 9", CStr(ReadValue(objDB, "SELECT ReferenceNum FROM Shipments WHERE ShipmentID = " & objHaz.ShipmentID)))
     End Sub
 
 End Class

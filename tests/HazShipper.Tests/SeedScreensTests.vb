@@ -6,13 +6,6 @@
 ''' </summary>
 Public Class SeedScreensTests
 
-    Private Shared Function OpenDB(ByVal v_strDSN As String) As clsCommonDBLayer
-        Dim objDB As New clsCommonDBLayer With {.ConnectionType = clsCommonDBLayer.ConnectionTypeType.DBNetwork, .ODBCDSName = v_strDSN}
-        objDB.DefNullNumeric = 0
-        objDB.DefNullString = ""
-        Return objDB
-    End Function
-
     <Fact>
     Public Sub EverySeededScreenOpensAndListsItsRows()
         Dim Sys As New clsSystem With {.INIFile = IO.Path.Combine(IO.Path.GetTempPath(), "TSeed-none.INI")}
@@ -43,6 +36,8 @@ Public Class SeedScreensTests
                 Assert.False(ctl.UnloadForm, strList)
                 Assert.True(grd.Items.Count > 0, strList)
                 If blnWizard Then Assert.True(ctl.SaveReference(), strList)
+                ' A wizard page starts no new Company row, not even through Ctrl+A.
+                If blnWizard Then ctl.HotKeys(Keys.A, New KeyEventArgs(Keys.A Or Keys.Control)) : Assert.Equal("NOACT", ctl.strActivity)
                 frm.Close()
             Next
             Assert.Equal("", strMessages)
