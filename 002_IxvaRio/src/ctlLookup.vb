@@ -563,7 +563,7 @@ Error_Handler:
     End Property
     Public ReadOnly Property Text() As String
         Get
-            Return Value().ToString
+            Return If(intCtlType = pCOMBO, cboField.Text, If(intCtlType = pNUMERIC, dblField.Text, txtField.Text))
         End Get
     End Property
     Public Property Enabled() As Boolean

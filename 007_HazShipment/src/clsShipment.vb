@@ -33,7 +33,7 @@ Public Class clsShipment
     Public ModeNum As Integer
     Public ModeDesc As String = ""
     Public RegDescript As String = ""
-    Public CustomerID As String = ""
+    Private m_strCustomerID As String = ""
     Public CustomerCountry As String = ""
     Public State As String = ""
     Public CompanyCountry As String = ""
@@ -185,6 +185,17 @@ Public Class clsShipment
         End If
     End Function
 
+    ''' <summary>The customer; setting it loads the company's and customer's countries, which the rules read.</summary>
+    Public Property CustomerID() As String
+        Get
+            Return m_strCustomerID
+        End Get
+        Set(ByVal value As String)
+            m_strCustomerID = value
+            If Not Sys Is Nothing Then LoadCountries()
+        End Set
+    End Property
+
     ''' <summary>
     ''' Loads the Shipments row (nothing when ShipmentID is 0), then the company's and customer's
     ''' countries and the regulation title. Returns whether the Shipments row was found.
@@ -254,6 +265,13 @@ Public Class clsShipment
             End With
         End If
 
+        If Not LoadShipment Then LoadCountries()
+        RegDescript = GetRegTitle(Sys.objCommonDB, RegType)
+    End Function
+
+    Private Sub LoadCountries()
+        Dim rs As Arrayset = Nothing
+
         'The sending address is the user's department's when the user has one, else the company's.
         If Len(Sys.objSecurity.Department) > 0 Then
             Sys.objCommonDB.OpenArraySet("SELECT Country, State FROM Departments WHERE CompanyID = ? AND Department = ?", rs, Sys.objSecurity.CompanyID, Sys.objSecurity.Department)
@@ -275,8 +293,7 @@ Public Class clsShipment
             CustomerCountry = UCase(Trim(CC(rs.DefField("Country").Value(-1))))
             State = UCase(Trim(CC(rs.DefField("State").Value(-1))))
         End If
-        RegDescript = GetRegTitle(Sys.objCommonDB, RegType)
-    End Function
+    End Sub
 
     ''' <summary>
     ''' Writes the shipment: a new Shipments row when ShipmentID is 0 (ShipmentID then holds the new

@@ -75,8 +75,8 @@ INSERT INTO OuterPackaging (CompanyID, OuterPackID, OuterPack, Description, RegT
   VALUES ('1', 1, '4G', 'Fibreboard box', 1, '4G', 1, 0.5), ('1', 2, '1A1', 'Steel drum, non-removable head', 1, '1A1', 1, 10);
 INSERT INTO InnerPackaging (CompanyID, InnerPackID, InnerPack, InnerPackaging, RegType, ListOrder)
   VALUES ('1', '1', 'Glass', 'Glass bottle', 1, 1), ('1', '2', 'Plastic', 'Plastic bottle', 1, 2);
-INSERT INTO Customers (CompanyID, CustomerID, FirstName, LastName, Address, City, State, PostalCode, Country)
-  VALUES ('1', '1', 'Receiving', 'Dock', '1 Main Street', 'Harrisburg', 'PA', '17101', 'USA');
+INSERT INTO Customers (CompanyID, CustomerID, FirstName, LastName, Address, City, State, PostalCode, Country, Inactive)
+  VALUES ('1', '1', 'Receiving', 'Dock', '1 Main Street', 'Harrisburg', 'PA', '17101', 'USA', 0);
 INSERT INTO Carriers (CompanyID, Carrier) VALUES ('1', 'Ground');
 INSERT INTO Modes (RegType, ModeId, ModeNum, ModeDesc, Notes, NOLTDQTY, NOEXCEPTEDQTY, NOHAZARDOUSWASTE, NORADIOACTIVE)
   VALUES (1, 5, 5, 'Ground', 'Ground', 0, 0, 0, 0), (1, 7, 7, 'Air', 'Air', 0, 0, 0, 0);

@@ -16,8 +16,9 @@ Public Class CyraFenTests
     End Function
 
     Private Shared Function RunReport(ByVal Sys As clsSystem, ByVal v_strName As String, Optional ByVal v_strFilter As String = "",
-                                      Optional ByVal v_lngChemicalID As Long = 0, Optional ByVal v_lngPackageID As Long = 0) As String
-        Dim FORM As New frmReports With {.Sys = Sys, .M_strReportName = v_strName, .M_strReportFilter = v_strFilter, .ShipmentID = 810001,
+                                      Optional ByVal v_lngChemicalID As Long = 0, Optional ByVal v_lngPackageID As Long = 0,
+                                      Optional ByVal v_lngShipmentID As Long = 810001) As String
+        Dim FORM As New frmReports With {.Sys = Sys, .M_strReportName = v_strName, .M_strReportFilter = v_strFilter, .ShipmentID = v_lngShipmentID,
                                          .ChemicalID = v_lngChemicalID, .PackageID = v_lngPackageID, .PrinterName = ""}
         FORM.LoadReport()
         Return System.Text.Encoding.UTF8.GetString(Convert.FromBase64String(FORM.Base64Report()))
@@ -25,24 +26,54 @@ Public Class CyraFenTests
 
     Private Shared Sub MakeShipment(ByVal objDB As clsCommonDBLayer)
         DeleteShipment(objDB)
+        objDB.ExecuteSQL("INSERT INTO Modes (RegType, ModeID, ModeNum, ModeDesc) VALUES (1, 8106, 6, 'T010 UPS Ground')")
         objDB.ExecuteSQL("INSERT INTO Shipments (ShipmentID, CompanyID, RegType, ModeID, CustomerID, CustName, CompanyName, EmergencyNum, EmployeeName, ShipDate, Tendered, TotalCharge) " &
-                         "VALUES (810001, 'T010', 1, 6, 810001, 'Acme Labs', 'T010 Chemicals', '800-555-0101', 'Pat Shipper', '2025-03-04', 1, 12.5)")
+                         "VALUES (810001, 'T010', 1, 8106, 810001, 'Acme Labs', 'T010 Chemicals', '800-555-0101', 'Pat Shipper', '2025-03-04', 1, 12.5)")
         objDB.ExecuteSQL("INSERT INTO Customers (CustomerID, CompanyID, OrganizationName, Address, Address2, City, State, PostalCode, Country) VALUES (810001, 'T010', 'Acme Labs', '1 Main St', '', 'Springfield', 'IL', '62701', 'USA')")
-        objDB.ExecuteSQL("INSERT INTO ShipPackage (PackageID, ShipmentID, Boxtype, OverPackID, Expected, Ship1732, Ship17313, OverPacked, NumOverPacks, WeightType, Label1, Label2, Label3, Label4, Label5, Label6, Label7, Label8, Label9) " &
-                         "VALUES (810001, 810001, 'Fiberboard box', 0, 0, 0, 0, 0, 1, 'lbs', 0, 0, 0, 0, 0, 0, 0, 0, 0)")
-        objDB.ExecuteSQL("INSERT INTO ShipChemical (ChemicalID, PackageID, ShipmentID, CompanyID, UNNum, DOTName, ShippingName, Class, ClassDOT, PackGroup, QtyAndUnits, Qty, RegType, ModeNum, PackageQTY, ShipmentCount, LTDQTY, ShowSpecBox, USEIDLABELLTDQTY, UseBoxNetQty, UseGrossWeight, ShipMarine, HazardousWaste, ShipExc, ShipNonBulk, AirCargo, NoShippingPapers, ExtendedDesc, AddBasic, Labels) " &
-                         "VALUES (810001, 810001, 810001, 'T010', 'UN1090', 'Acetone', 'Acetone', '3', '3', 'II', '1 L', 1, 1, 6, 1, 1, '', 0, 0, 0, 0, 0, 0, 0, 0, 0, 0, '', '', '3'), " &
-                         "(810002, 810001, 810001, 'T010', 'UN1263', 'Paint', 'Paint', '3', '3', 'III', '4 L', 4, 1, 6, 1, 1, '', 0, 0, 0, 0, 0, 0, 0, 0, 0, 0, '', '', '3')")
+        objDB.ExecuteSQL("INSERT INTO ShipPackage (PackageID, ShipmentID, Boxtype, OuterQty, OverPackID, Expected, Ship1732, Ship17313, OverPacked, NumOverPacks, WeightType, Label1, Label2, Label3, Label4, Label5, Label6, Label7, Label8, Label9) " &
+                         "VALUES (810001, 810001, 'Fiberboard box', 1, 0, 0, 0, 0, 0, 1, 'lbs', 0, 0, 0, 0, 0, 0, 0, 0, 0), (810002, 810001, 'Fiberboard box', 1, 0, 0, 0, 0, 0, 1, 'lbs', 0, 0, 0, 0, 0, 0, 0, 0, 0)")
+        objDB.ExecuteSQL("INSERT INTO ShipChemical (ChemicalID, PackageID, ShipmentID, CompanyID, UNNum, DOTName, ShippingName, Class, ClassDOT, PkGroup, QtyAndUnits, Qty, RegType, LTDQTY, ShowSpecBox, UseBoxNetQty, UseGrossWeight, ShipMarine, HazardousWaste, ShipExc, ShipNonBulk, AirCargo, NoShippingPapers, ExtendedDesc, AddBasic, Labels) " &
+                         "VALUES (810001, 810001, 810001, 'T010', 'UN1090', 'Acetone', 'Acetone', '3', '3', 'II', '1 L', 1, 1, '', 0, 0, 0, 0, 0, 0, 0, 0, 0, '', '', '3'), " &
+                         "(810002, 810002, 810001, 'T010', 'UN1263', 'Paint', 'Paint', '3', '3', 'III', '4 L', 4, 1, '', 0, 0, 0, 0, 0, 0, 0, 0, 0, '', '', '3')")
         ' What the 3D box reads: material, name add-ons and the UPS package limit; and each line's weight.
-        objDB.ExecuteSQL("UPDATE ShipChemical SET Units = 'L', Exceptions = '', HazardZone = '', RQ = '', RadioLabelType = '', HazmatDeclared = 0, PkgRevID = 0, ShowUN = 0, UseAirEligibility = 0, " &
+        objDB.ExecuteSQL("UPDATE ShipChemical SET UnitsAbbr = 'L', Exceptions = '', HazardZone = '', RQ = '', RadioLabelType = '', HazmatDeclared = 0, PkgRevID = 0, ShowUN = 0, UseAirEligibility = 0, " &
                          "Material = ShippingName, PSNAddOn = IF(ChemicalID = 810001, 'solution', ''), TechnicalName2 = IF(ChemicalID = 810001, '(ketone)', ''), UPSPackLimit = 30, TotalVolume = 1, ShipNonBulk = 1, Weight = ChemicalID - 810001 + 5 WHERE ShipmentID = 810001")
     End Sub
 
+    ''' <summary>
+    ''' The same shipment as the program saves it (007's clsShipment, clsPackage and clsChemical, new IDs): paint
+    ''' and acetone (seeded HazmatID 1), each in its own fibreboard box, by a UPS ground mode (ModeNum 6). Returns acetone's package.
+    ''' </summary>
+    Private Shared Function SaveShipment(ByVal Sys As clsSystem) As Haz_Shipment.clsPackage
+        DeleteShipment(Sys.objCommonDB)
+        Sys.DBType = clsSystem.DBTypeType.DBMySQL
+        Sys.objCommonDB.ExecuteSQL("INSERT INTO Customers (CustomerID, CompanyID, OrganizationName, Address, Address2, City, State, PostalCode, Country) VALUES (810001, 'T010', 'Acme Labs', '1 Main St', '', 'Springfield', 'IL', '62701', 'USA')")
+        Sys.objCommonDB.ExecuteSQL("INSERT INTO Modes (RegType, ModeID, ModeNum, ModeDesc) VALUES (1, 8106, 6, 'T010 UPS Ground')")
+        Sys.objCommonDB.ExecuteSQL("INSERT INTO OuterPackaging (CompanyID, OuterPackID, OuterPack, OuterPapers, RegType, CFRCode) VALUES ('T010', 8101, '4G', 'Fiberboard box', 1, '4G')")
+        Dim ValidShip As New Haz_Shipment.clsValidShip With {.Sys = Sys}
+        With ValidShip
+            .Shipment.RegType = 1 : .Shipment.ModeID = 8106 : .Shipment.CustomerID = "810001"
+            .Shipment.SaveShipment()
+            For Each strName In {"Paint", "Acetone"}
+                .Package.PackageID = 0 : .Package.ShipmentID = .Shipment.ShipmentID : .Package.OuterQty = 1 : .Package.OuterPackID = 8101 : .Package.WeightType = "lbs"
+                .Package.SavePackage()
+                .Chemical.ChemicalID = 0 : .Chemical.ShipmentID = .Shipment.ShipmentID : .Chemical.PackageID = .Package.PackageID
+                .Chemical.HazmatID = 1 : .Chemical.UnitsAbbr = "L" : .Chemical.InnerQty = 1 : .Chemical.ShipNonBulk = True : .Chemical.LTDQTY = "" : .Chemical.HazardZone = "" : .Chemical.ExtendedDesc = "" : .Chemical.RadioLabelType = ""
+                .Chemical.Qty = If(strName = "Paint", 4, 1) : .Chemical.QtyAndUnits = .Chemical.Qty & " L" : .Chemical.UPSPackLimit = 30 : .Chemical.TotalVolume = 1
+                If strName = "Paint" Then .Chemical.UNNum = "UN1263" : .Chemical.Material = "Paint" : .Chemical.DOTName = "Paint" : .Chemical.PKGroup = "III"
+                .Chemical.SaveChemical()
+            Next
+            Return .Package
+        End With
+    End Function
+
     Private Shared Sub DeleteShipment(ByVal objDB As clsCommonDBLayer)
-        objDB.ExecuteSQL("DELETE FROM ShipChemical WHERE ShipmentID = 810001")
-        objDB.ExecuteSQL("DELETE FROM ShipPackage WHERE ShipmentID = 810001")
-        objDB.ExecuteSQL("DELETE FROM Shipments WHERE ShipmentID = 810001")
+        objDB.ExecuteSQL("DELETE FROM ShipChemical WHERE CompanyID = 'T010'")
+        objDB.ExecuteSQL("DELETE FROM ShipPackage WHERE ShipmentID = 810001 OR CompanyID = 'T010'")
+        objDB.ExecuteSQL("DELETE FROM Shipments WHERE CompanyID = 'T010'")
         objDB.ExecuteSQL("DELETE FROM Customers WHERE CustomerID = 810001")
+        objDB.ExecuteSQL("DELETE FROM OuterPackaging WHERE CompanyID = 'T010'")
+        objDB.ExecuteSQL("DELETE FROM Modes WHERE ModeID = 8106")
     End Sub
 
     <Fact>
@@ -87,25 +118,27 @@ Public Class CyraFenTests
     <Fact>
     Public Sub ThreeDBoxAloneAndInTheFedExPapers()
         Dim Sys As clsSystem = NewSys()
-        MakeShipment(Sys.objCommonDB)
         Try
-            ' A class 3 label and the demo watermark are read from ServerPathReports' images\ folder.
-            Sys.objCommonDB.ExecuteSQL("UPDATE ShipPackage SET Label1 = 1, Class1 = '3' WHERE PackageID = 810001")
+            Dim objPackage As Haz_Shipment.clsPackage = SaveShipment(Sys)
+            Dim lngShipmentID As Long = objPackage.ShipmentID
+            ' The demo watermark and the class 3 label the save set are read from ServerPathReports' images\ folder.
             Sys.g_blnDemo = True
             ' The name is the material, its add-on and second technical name; the UPS limit replaces the 70 lbs text.
-            Dim strText As String = RunReport(Sys, "3DBox", "", 0, 810001)
+            ' No part of the program writes these four columns yet.
+            Sys.objCommonDB.ExecuteSQL("UPDATE ShipChemical SET PSNAddOn = IF(UNNum = 'UN1090', 'solution', ''), TechnicalName2 = IF(UNNum = 'UN1090', '(ketone)', ''), UseBoxNetQty = 0, UseAirEligibility = 0 WHERE ShipmentID = " & lngShipmentID)
+            Dim strText As String = RunReport(Sys, "3DBox", "", 0, objPackage.PackageID, lngShipmentID)
             Assert.Contains("Acetone solution (ketone)", strText)
             Assert.Contains("Total Net Quantity not to Exceed 30 kg", strText)
-            ' FedExCFR: the box, the ground image and the end-of-day page; FedExIATA: the box and the air bill.
-            strText = RunReport(Sys, "FedExCFR")
-            Assert.Equal(3, Split(strText, vbFormFeed).Length)
+            ' FedExCFR: a box per package, the ground image and the end-of-day page; FedExIATA: the boxes and the air bill.
+            strText = RunReport(Sys, "FedExCFR", "", 0, 0, lngShipmentID)
+            Assert.Equal(4, Split(strText, vbFormFeed).Length)
             Assert.Contains("Total Net Quantity not to Exceed 30 kg", strText)
             Assert.Contains("Paint" & vbCrLf & "1 Fiberboard box" & vbCrLf & "UN1263", strText)
-            strText = RunReport(Sys, "FedExIATA")
-            Assert.Equal(2, Split(strText, vbFormFeed).Length)
+            strText = RunReport(Sys, "FedExIATA", "", 0, 0, lngShipmentID)
+            Assert.Equal(3, Split(strText, vbFormFeed).Length)
             Assert.Contains("UN1263" & vbCrLf & "Paint", strText)
-            Sys.objCommonDB.ExecuteSQL("UPDATE ShipChemical SET UPSPackLimit = 0 WHERE ShipmentID = 810001")
-            Assert.Contains("Total Gross Weight not to Exceed 70LBS", RunReport(Sys, "3DBox", "", 0, 810001))
+            Sys.objCommonDB.ExecuteSQL("UPDATE ShipChemical SET UPSPackLimit = 0 WHERE PackageID = " & objPackage.PackageID)
+            Assert.Contains("Total Gross Weight not to Exceed 70LBS", RunReport(Sys, "3DBox", "", 0, objPackage.PackageID, lngShipmentID))
         Finally
             DeleteShipment(Sys.objCommonDB)
         End Try
@@ -120,8 +153,8 @@ Public Class CyraFenTests
                 Sys("FOOTERONLASTPAGE") = strFooter
                 Dim strText As String = RunReport(Sys, "LaserGroundBill")
                 Assert.Contains("1" & vbCrLf & "1" & vbCrLf & "Of", strText)
-                Assert.Contains("Fiberboard box" & vbCrLf & "X" & vbCrLf & "1" & vbCrLf & "5 lbs" & vbCrLf & "Acetone", strText)
-                Assert.Contains("Fiberboard box" & vbCrLf & "X" & vbCrLf & "4" & vbCrLf & "6 lbs" & vbCrLf & "Paint", strText)
+                Assert.Contains("Fiberboard box" & vbCrLf & "X" & vbCrLf & "1 L" & vbCrLf & "5 lbs" & vbCrLf & "Acetone", strText)
+                Assert.Contains("Fiberboard box" & vbCrLf & "X" & vbCrLf & "4 L" & vbCrLf & "6 lbs" & vbCrLf & "Paint", strText)
                 Assert.Contains("Total Weight" & vbCrLf & "6 lbs", strText)
                 Assert.Contains("12.50", strText)
             Next
