@@ -129,7 +129,7 @@ Partial Class mdiMain
         '
         'cmdCFR
         '
-        Me.cmdCFR.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.cmdCFR.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.ImageAndText
         Me.cmdCFR.Image = CType(resources.GetObject("cmdCFR.Image"), System.Drawing.Image)
         Me.cmdCFR.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
         Me.cmdCFR.ImageTransparentColor = System.Drawing.Color.Magenta
@@ -139,7 +139,7 @@ Partial Class mdiMain
         '
         'cmdCFRUPS
         '
-        Me.cmdCFRUPS.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.cmdCFRUPS.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.ImageAndText
         Me.cmdCFRUPS.Image = CType(resources.GetObject("cmdCFRUPS.Image"), System.Drawing.Image)
         Me.cmdCFRUPS.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
         Me.cmdCFRUPS.ImageTransparentColor = System.Drawing.Color.Magenta
@@ -149,7 +149,7 @@ Partial Class mdiMain
         '
         'cmdCFRFedEx
         '
-        Me.cmdCFRFedEx.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.cmdCFRFedEx.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.ImageAndText
         Me.cmdCFRFedEx.Image = CType(resources.GetObject("cmdCFRFedEx.Image"), System.Drawing.Image)
         Me.cmdCFRFedEx.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
         Me.cmdCFRFedEx.ImageTransparentColor = System.Drawing.Color.White
@@ -159,7 +159,7 @@ Partial Class mdiMain
         '
         'cmdCFRTruck
         '
-        Me.cmdCFRTruck.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.cmdCFRTruck.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.ImageAndText
         Me.cmdCFRTruck.Image = CType(resources.GetObject("cmdCFRTruck.Image"), System.Drawing.Image)
         Me.cmdCFRTruck.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
         Me.cmdCFRTruck.ImageTransparentColor = System.Drawing.Color.Magenta
@@ -169,7 +169,7 @@ Partial Class mdiMain
         '
         'cmdCFRCOMAT
         '
-        Me.cmdCFRCOMAT.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.cmdCFRCOMAT.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.ImageAndText
         Me.cmdCFRCOMAT.Image = CType(resources.GetObject("cmdCFRCOMAT.Image"), System.Drawing.Image)
         Me.cmdCFRCOMAT.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
         Me.cmdCFRCOMAT.ImageTransparentColor = System.Drawing.Color.Magenta
@@ -200,7 +200,7 @@ Partial Class mdiMain
         '
         'cmdIATA
         '
-        Me.cmdIATA.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.cmdIATA.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.ImageAndText
         Me.cmdIATA.Image = CType(resources.GetObject("cmdIATA.Image"), System.Drawing.Image)
         Me.cmdIATA.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
         Me.cmdIATA.ImageTransparentColor = System.Drawing.Color.Magenta
@@ -210,7 +210,7 @@ Partial Class mdiMain
         '
         'cmdIATAUPS
         '
-        Me.cmdIATAUPS.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.cmdIATAUPS.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.ImageAndText
         Me.cmdIATAUPS.Image = CType(resources.GetObject("cmdIATAUPS.Image"), System.Drawing.Image)
         Me.cmdIATAUPS.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
         Me.cmdIATAUPS.ImageTransparentColor = System.Drawing.Color.Magenta
@@ -220,7 +220,7 @@ Partial Class mdiMain
         '
         'cmdIATAFedEx
         '
-        Me.cmdIATAFedEx.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.cmdIATAFedEx.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.ImageAndText
         Me.cmdIATAFedEx.Image = CType(resources.GetObject("cmdIATAFedEx.Image"), System.Drawing.Image)
         Me.cmdIATAFedEx.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
         Me.cmdIATAFedEx.ImageTransparentColor = System.Drawing.Color.White
@@ -230,7 +230,7 @@ Partial Class mdiMain
         '
         'cmdIATAAirborne
         '
-        Me.cmdIATAAirborne.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.cmdIATAAirborne.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.ImageAndText
         Me.cmdIATAAirborne.Image = CType(resources.GetObject("cmdIATAAirborne.Image"), System.Drawing.Image)
         Me.cmdIATAAirborne.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
         Me.cmdIATAAirborne.ImageTransparentColor = System.Drawing.Color.Magenta
@@ -259,13 +259,13 @@ Partial Class mdiMain
         '
         'cmdIMO
         '
-        Me.cmdIMO.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.cmdIMO.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.ImageAndText
         Me.cmdIMO.Image = CType(resources.GetObject("cmdIMO.Image"), System.Drawing.Image)
         Me.cmdIMO.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
         Me.cmdIMO.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.cmdIMO.Name = "cmdIMO"
         Me.cmdIMO.Size = New System.Drawing.Size(186, 36)
-        Me.cmdIMO.Text = "Enter an IMDG Shjpment"
+        Me.cmdIMO.Text = "Enter an IMDG Shipment."
         '
         'ToolStripSeparator8
         '
@@ -288,13 +288,13 @@ Partial Class mdiMain
         '
         'cmdTDG
         '
-        Me.cmdTDG.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.cmdTDG.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.ImageAndText
         Me.cmdTDG.Image = CType(resources.GetObject("cmdTDG.Image"), System.Drawing.Image)
         Me.cmdTDG.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
         Me.cmdTDG.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.cmdTDG.Name = "cmdTDG"
         Me.cmdTDG.Size = New System.Drawing.Size(186, 42)
-        Me.cmdTDG.Text = "ToolStripButton1"
+        Me.cmdTDG.Text = "Enter a TDG Shipment."
         '
         'ToolStripSeparator1
         '
@@ -303,7 +303,7 @@ Partial Class mdiMain
         '
         'cmdCustomers
         '
-        Me.cmdCustomers.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.cmdCustomers.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.ImageAndText
         Me.cmdCustomers.Image = CType(resources.GetObject("cmdCustomers.Image"), System.Drawing.Image)
         Me.cmdCustomers.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
         Me.cmdCustomers.ImageTransparentColor = System.Drawing.Color.Magenta
