@@ -64,10 +64,11 @@ INSERT INTO SecNodes (Field1, Field2, Field3, Field4, Field5, Field6, Field7, Fi
 -- Field3 = xx_crypt("N").
 INSERT INTO SecAccess (Field1, Field2, Field3) SELECT Field1, '26', '55' FROM SecNodes;
 
--- The rest of the jobs mdiMain.StartEvent handles by title, made as the rows above (Field4 no tip). The code itself
--- hides some of them (GetNextMenu: &Backup/Restore outside Access, Recover Shipments without the RECOVER flag,
--- Reprint a NOTOC, a regulation's submenu &Int Air/&IMO/&TDG without its licence). "Print Certification" holds the
--- Certification rows below.
+-- The rest of the jobs mdiMain.StartEvent handles by title, made as the rows above (Field4 no tip). ADMIN and
+-- TECHUSER see every node; group 1 keeps the grants above (ADMIN grants more in the Menu Security Tree). The code
+-- itself hides some of them (GetNextMenu: &Backup/Restore outside Access, Recover Shipments without the RECOVER flag,
+-- Reprint a NOTOC, a regulation's submenu &Int Air/&IMO/&TDG when the licence or the user's certification lacks it).
+-- "Print Certification" holds the Certification rows below.
 INSERT INTO SecNodes (Field1, Field2, Field3, Field4, Field5, Field6, Field7, Field8, Field9, Field10) VALUES
   ('262526', '26', '15448174878078094578897491938678879392', '', '54465562', 101, 0, 0, 0, 3), -- &Change Departments
   ('262527', '26', '156093749193948909648299749177', '', '54465562', 102, 0, 0, 0, 4), -- &Startup Wizard
@@ -133,11 +134,6 @@ INSERT INTO SecNodes (Field1, Field2, Field3, Field4, Field5, Field6, Field7, Fi
   ('312527', '31', '155382767887927809428091787886788793', '', '54465562', 602, 0, 0, 0, 3), -- &License Agreement
   ('312528', '31', '15597880829293917493828887', '', '54465562', 603, 0, 0, 0, 4), -- &Registration
   ('312529', '31', '487893095978809485749382888792', '', '54465562', 604, 0, 0, 0, 5); -- Get Regulations
-
--- Group 1 may use these too, except the Shipments menu's new items (SHIPPER ships under 49-CFR, as above) and the
--- Misc Security Tree (security is ADMIN's).
-INSERT INTO SecAccess (Field1, Field2, Field3) SELECT Field1, '26', '55' FROM SecNodes
-  WHERE Field6 > 100 AND Field6 NOT BETWEEN 200 AND 299 AND Field6 NOT BETWEEN 2000 AND 2999 AND Field6 <> 302;
 
 -- The daily certifications "Print Certification" lists (49-CFR, RegType 1), each printing its carrier's end-of-day
 -- report: UPS (its ground and air shipments) and FedEx (ModeID 10).
