@@ -164,10 +164,12 @@ Public Class clsCommonDB
 
     ''' <summary>
     ''' Gives the command one positional parameter per value, for the ? markers in order. SqlClient
-    ''' takes named markers only, so there each ? becomes @p1, @p2 ...
+    ''' takes named markers only, so there each ? becomes @p1, @p2 ... The ODBC data source is MariaDB,
+    ''' which quotes names with back-quotes where Access takes brackets ([DeptUPS#]).
     ''' </summary>
     Private Sub AddParams(ByVal r_objCommand As IDbCommand, ByVal v_arrParams() As Object)
         Dim l_objParam As IDbDataParameter
+        If TypeOf r_objCommand Is OdbcCommand Then r_objCommand.CommandText = QuoteNames(r_objCommand.CommandText)
         For l_intParam As Integer = 0 To UBound(v_arrParams)
             l_objParam = r_objCommand.CreateParameter
             l_objParam.ParameterName = "@p" & (l_intParam + 1)
@@ -176,6 +178,27 @@ Public Class clsCommonDB
             If TypeOf r_objCommand Is SqlCommand Then r_objCommand.CommandText = Replace(r_objCommand.CommandText, "?", l_objParam.ParameterName, 1, 1)
         Next
     End Sub
+
+    ''' <summary>
+    ''' The SQL with each bracketed name outside quoted strings ([UPS#]) in back-quotes (`UPS#`).
+    ''' </summary>
+    Private Function QuoteNames(ByVal v_strSQL As String) As String
+        Dim l_chrQuote As Char = Nothing
+        Dim l_objSQL As New System.Text.StringBuilder(v_strSQL)
+        For l_intPos As Integer = 0 To l_objSQL.Length - 1
+            Select Case l_objSQL(l_intPos)
+                Case "'"c, Chr(34)
+                    If l_chrQuote = Nothing Then
+                        l_chrQuote = l_objSQL(l_intPos)
+                    ElseIf l_chrQuote = l_objSQL(l_intPos) Then
+                        l_chrQuote = Nothing
+                    End If
+                Case "["c, "]"c
+                    If l_chrQuote = Nothing Then l_objSQL(l_intPos) = "`"c
+            End Select
+        Next
+        Return l_objSQL.ToString
+    End Function
 
     ''' <summary>
     ''' ContinuousConnection is forced on so the connection holding the transaction is not closed

@@ -28,7 +28,7 @@ Partial Public Class FedExEndOfDay950
                  "PrintPaperWork.ShipmentCount, PrintPaperWork.Labels, PrintPaperWork.ShipMarine, " & _
                  "PrintPaperWork.RADIOLABELTYPE, PrintPaperWork.ExtendedDesc, PrintPaperWork.Ship17313, " & _
                  "PrintPaperWork.OverPackType, PrintPaperWork2.FedExShipperName, PrintPaperWork2.EmergencyNum, " & _
-                 "PrintPaperWork.ExplosiveID, PrintPaperWork.DOTName, PrintPaperWork.ChemicalID, PrintPaperWork.AddBasic " & _
+                 "PrintPaperWork.ExplosiveID, PrintPaperWork.DOTName, PrintPaperWork.Auth, PrintPaperWork.ChemicalID, PrintPaperWork.AddBasic " & _
                  "FROM PrintPaperWork INNER JOIN PrintPaperWork2 ON PrintPaperWork2.ChemicalID = PrintPaperWork.ChemicalID " & _
                  "WHERE " & ReportFilter & " ORDER BY PrintPaperWork.ShipmentID, PrintPaperWork.OverPackID DESC, " & _
                  "PrintPaperWork.PackageID, PrintPaperwork.AirCargo DESC, PrintPaperWork.ChemicalID"

@@ -131,10 +131,12 @@ Module WebPrinting
             m_objReport.ReportTitle = M_strReportTitle
             m_objReport.Document.Printer.PrinterName = ""
 
-        Case "NOTOC"
+        Case "NOTOC", "CAPTAIN"
             m_objReport = New NOTOC
             m_objReport.Sys = Sys
-            m_objReport.NOTOCID = NOTOCID
+            m_objReport.ReportFilter = M_strReportFilter
+            m_objReport.ReportTitle = M_strReportTitle
+            If NOTOCID <> 0 Then m_objReport.NOTOCID = NOTOCID
 
         Case "LASERAIRBILL", "LASERAIRBILLALT"
             ' The GARLAVIA flag takes precedence over FOOTERONLASTPAGE. Any value other than "Y",

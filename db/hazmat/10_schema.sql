@@ -387,7 +387,16 @@ CREATE TABLE Zip (
 );
 
 CREATE TABLE CheckLists (
-  RowID INT NOT NULL AUTO_INCREMENT PRIMARY KEY
+  RowID INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
+  CheckListType VARCHAR(50) NULL,
+  Section1 VARCHAR(255) NULL,
+  ListOrder INT NULL,
+  SubOrder INT NULL,
+  Description TEXT NULL,
+  chkYes INT NULL,
+  chkNo INT NULL,
+  chkNA INT NULL,
+  PageBreakAfter INT NULL
 );
 
 CREATE TABLE SeqNumbers (

@@ -22,3 +22,11 @@ INSERT INTO SeqNumbers (HazmatID) VALUES (3);
 
 INSERT INTO Regulations (RegType, RegulationID, Description, ShipPop)
   VALUES (1, '173.150', 'Exceptions for Class 3 (flammable and combustible liquids).', '');
+
+-- The acceptance check lists the Checklists report prints (types NON-RADIOACTIVE and NON-RADIOACTIVE CFR).
+INSERT INTO CheckLists (CheckListType, Section1, ListOrder, SubOrder, Description, chkYes, chkNo, chkNA, PageBreakAfter)
+  VALUES ('NON-RADIOACTIVE', 'DOCUMENTATION', 1, 0, 'Two copies of the shipper''s declaration, in English, are given.', 1, 1, 0, 0),
+         ('NON-RADIOACTIVE', 'DOCUMENTATION', 2, 0, 'The air waybill shows the dangerous goods statement.', 1, 1, 1, 0),
+         ('NON-RADIOACTIVE', 'PACKAGES', 3, 0, 'Each package bears its UN number, proper shipping name and hazard labels.', 1, 1, 0, 0),
+         ('NON-RADIOACTIVE CFR', 'SHIPPING PAPERS', 1, 0, 'The shipping paper gives the basic description and the emergency response number.', 1, 1, 0, 0),
+         ('NON-RADIOACTIVE CFR', 'PACKAGES', 2, 0, 'Each package is marked and labelled as 49 CFR 172 requires.', 1, 1, 1, 0);

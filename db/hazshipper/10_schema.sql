@@ -24,11 +24,21 @@ CREATE TABLE Certification (
 );
 
 CREATE TABLE CheckListsSaved (
-  RowID INT NOT NULL AUTO_INCREMENT PRIMARY KEY
+  RowID INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
+  CheckListType VARCHAR(50) NULL,
+  ShipmentID INT NULL,
+  Comments TEXT NULL,
+  EmployeeID VARCHAR(255) NULL,
+  CreatedDate DATETIME NULL
 );
 
 CREATE TABLE CheckListsSavedDetail (
-  RowID INT NOT NULL AUTO_INCREMENT PRIMARY KEY
+  RowID INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
+  CheckListsSaved_RowID INT NULL,
+  CheckLists_RowID INT NULL,
+  chkYes INT NULL,
+  chkNo INT NULL,
+  chkNA INT NULL
 );
 
 CREATE TABLE Company (
@@ -664,7 +674,8 @@ CREATE TABLE SecUsers (
   Expiration DATETIME NULL,
   ExpirationIATA DATETIME NULL,
   ExpirationIMO DATETIME NULL,
-  ExpirationTDG DATETIME NULL
+  ExpirationTDG DATETIME NULL,
+  Location VARCHAR(255) NULL
 );
 
 CREATE TABLE SecUsers_audit (
@@ -1084,9 +1095,14 @@ CREATE TABLE TechnicalNames (
   UNNum VARCHAR(255) NULL
 );
 
-CREATE TABLE TemplateBarCodes (
-  TemplateName VARCHAR(255) NULL
-);
+-- The bar-code list: each line of the shipments saved as templates.
+CREATE VIEW TemplateBarCodes AS SELECT
+  s.TemplateName, s.TemplateNotes, s.CompanyID, s.RegType, p.OuterQty, c.Material, c.TechnicalName2,
+  c.TotalVolume, c.RegUnits, c.RQ, c.Class, c.UNNum, c.PkGroup
+FROM Shipments s
+  INNER JOIN ShipPackage p ON p.ShipmentID = s.ShipmentID
+  INNER JOIN ShipChemical c ON c.PackageID = p.PackageID
+WHERE s.Template <> 0;
 
 CREATE TABLE TransLog (
   CompanyID VARCHAR(255) NULL,
@@ -1194,6 +1210,8 @@ CREATE VIEW PrintPaperWork AS SELECT
   s.DeptState AS DeptState,
   c.DeptUPS AS DeptUPS,
   c.DeptUPSNum AS DeptUPSNum,
+  c.DeptUPSNum AS `DeptUPS#`,
+  s.UPSNum AS `UPS#`,
   s.DeptZip AS DeptZip,
   c.DOTName AS DOTName,
   s.EmergencyNum AS EmergencyNum,
