@@ -174,7 +174,7 @@ Public Class frmPapers
                         RanReport = .RanReport
                     End With
 
-                Case pLASERGROUNDBILL  '4
+                Case pLASERGROUNDBILL, pBILLOFLADING  '4, 6
                     Dim objTruckHighway As New frmTruckHighway
                     With objTruckHighway
                         .Sys = Sys
@@ -216,7 +216,6 @@ Public Class frmPapers
                         RanReport = .TagVariant
                     End With
 
-                Case pBILLOFLADING  '6
             End Select
 
         End If
@@ -421,10 +420,27 @@ Public Class frmPapers
                         End With
 
                     Case Else
+                        ' A ground shipment handed to UPS or FedEx (its carrier, from the company's
+                        ' Carriers) is first offered that carrier's hazardous materials form.
+                        If InStr(UCase(.Carrier), "UPS") > 0 Or InStr(UCase(.Carrier), "FEDEX") > 0 Then
+                            intRadio = intRadio + 1
+                            With CType(ctlFrame1.Controls("_optPrint_" & intRadio), RadioButton)
+                                .Text = IIf(InStr(UCase(m_objShipment.Carrier), "UPS") > 0, "UPS Hazardous Materials Form", "FedEx Ground Form")
+                                .Tag = IIf(InStr(UCase(m_objShipment.Carrier), "UPS") > 0, pUPSHAZMATFORM, pFEDEXGROUND)
+                                .Visible = True
+                                .Checked = True
+                            End With
+                        End If
                         intRadio = intRadio + 1
                         With CType(ctlFrame1.Controls("_optPrint_" & intRadio), RadioButton)
-                            .Text = "Laser Ground Bill"
-                            .Tag = pLASERGROUNDBILL
+                            ' By motor or rail the same form is the straight bill of lading.
+                            If m_objShipment.ModeNum = clsShipment.Motor Or m_objShipment.ModeNum = clsShipment.Rail Then
+                                .Text = "Straight Bill of Lading"
+                                .Tag = pBILLOFLADING
+                            Else
+                                .Text = "Laser Ground Bill"
+                                .Tag = pLASERGROUNDBILL
+                            End If
                             .Visible = True
                             .Checked = True
                         End With

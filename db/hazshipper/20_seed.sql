@@ -11,6 +11,8 @@ INSERT INTO Company (CompanyID, Name, Address, City, State, Zip, Country, Flags,
   VALUES ('1', 'Your Company Name', 'Your Company Address', 'Mechanicsburg', 'PA', '17055', 'USA', '', '', 'Your Company Name', 5);
 INSERT INTO Departments (CompanyID, Department, Name, Inactive, Address, City, State, Zip, Country)
   VALUES ('1', 'SHIPPING', 'Shipping', 0, 'Your Company Address', 'Mechanicsburg', 'PA', '17055', 'USA');
+-- The label layout that a shipment's Print Label prints (ctlHaz_Shipment): 0, the paper label.
+UPDATE Company SET LaserLabel = '0' WHERE CompanyID = '1';
 
 -- Users: ADMIN (password ADMIN) and SHIPPER (password SHIPPER, group 1, certified for 49-CFR).
 -- Field1 = xx_crypt(user number), Field4 = xx_crypt(user id), Field6 = xx_crypt(password), Field5/7/8 = xx_crypt("Y"|"N").
@@ -78,6 +80,8 @@ INSERT INTO InnerPackaging (CompanyID, InnerPackID, InnerPack, InnerPackaging, R
 INSERT INTO Customers (CompanyID, CustomerID, FirstName, LastName, Address, City, State, PostalCode, Country, Inactive)
   VALUES ('1', '1', 'Receiving', 'Dock', '1 Main Street', 'Harrisburg', 'PA', '17101', 'USA', 0);
 INSERT INTO Carriers (CompanyID, Carrier) VALUES ('1', 'Ground');
+-- A ground shipment given to one of these carriers is offered its form among the shipping papers (frmPapers).
+INSERT INTO Carriers (CompanyID, Carrier) VALUES ('1', 'UPS'), ('1', 'FedEx');
 INSERT INTO Modes (RegType, ModeId, ModeNum, ModeDesc, Notes, NOLTDQTY, NOEXCEPTEDQTY, NOHAZARDOUSWASTE, NORADIOACTIVE)
   VALUES (1, 5, 5, 'Ground', 'Ground', 0, 0, 0, 0), (1, 7, 7, 'Air', 'Air', 0, 0, 0, 0);
 -- The units a material line is given in (the shipment screens and clsChemical read them here).
