@@ -1211,7 +1211,7 @@ CREATE VIEW PrintPaperWork AS SELECT
   c.DeptUPS AS DeptUPS,
   c.DeptUPSNum AS DeptUPSNum,
   c.DeptUPSNum AS `DeptUPS#`,
-  s.UPSNum AS `UPS#`,
+  c.CompanyUPSNum AS `UPS#`,
   s.DeptZip AS DeptZip,
   c.DOTName AS DOTName,
   s.EmergencyNum AS EmergencyNum,
