@@ -375,6 +375,8 @@ Partial Public Class ctlReference
         ' Copies the dialog's settings so that the chosen printer is used.
         MyPrintDocument.PrinterSettings = MyPrintDialog.PrinterSettings
         MyPrintDocument.DefaultPageSettings = MyPrintDialog.PrinterSettings.DefaultPageSettings
+        ' Mono's print dialog keeps the 0 x 0 custom paper: the printer's paper of the kind it names (Letter) gives the size.
+        MyPrintDocument.DefaultPageSettings.PaperSize = If(MyPrintDocument.PrinterSettings.PaperSizes.Cast(Of PaperSize).FirstOrDefault(Function(p) p.Kind.ToString = MyPrintDocument.DefaultPageSettings.PaperSize.PaperName), MyPrintDocument.DefaultPageSettings.PaperSize)
         ' Set after DefaultPageSettings is assigned, because that assignment brings in the
         ' dialog's margins. 40 is hundredths of an inch, so each margin is 0.4 inch.
         MyPrintDocument.DefaultPageSettings.Margins = New Margins(40, 40, 40, 40)
@@ -416,6 +418,8 @@ Partial Public Class ctlReference
         MyPrintDocument.DocumentName = txtTitle
         MyPrintDocument.PrinterSettings = MyPrintDialog.PrinterSettings
         MyPrintDocument.DefaultPageSettings = MyPrintDialog.PrinterSettings.DefaultPageSettings
+        ' Mono's print dialog keeps the 0 x 0 custom paper: the printer's paper of the kind it names (Letter) gives the size.
+        MyPrintDocument.DefaultPageSettings.PaperSize = If(MyPrintDocument.PrinterSettings.PaperSizes.Cast(Of PaperSize).FirstOrDefault(Function(p) p.Kind.ToString = MyPrintDocument.DefaultPageSettings.PaperSize.PaperName), MyPrintDocument.DefaultPageSettings.PaperSize)
         MyPrintDocument.DefaultPageSettings.Margins = New Margins(40, 40, 40, 40)
 
         ' Initialize the ListViewPrinter

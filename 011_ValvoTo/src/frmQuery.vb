@@ -78,6 +78,8 @@ Public Class frmQuery
             ' Sets the page settings of the Print Document according to print
             ' dialog.
             MyPrintDocument.DefaultPageSettings = MyPrintDialog.PrinterSettings.DefaultPageSettings
+            ' Mono's print dialog keeps the 0 x 0 custom paper: the printer's paper of the kind it names (Letter) gives the size.
+            MyPrintDocument.DefaultPageSettings.PaperSize = If(MyPrintDocument.PrinterSettings.PaperSizes.Cast(Of PaperSize).FirstOrDefault(Function(p) p.Kind.ToString = MyPrintDocument.DefaultPageSettings.PaperSize.PaperName), MyPrintDocument.DefaultPageSettings.PaperSize)
             ' Margins are set after copying the dialog page settings, so they override any margins
             ' chosen there.
             MyPrintDocument.DefaultPageSettings.Margins = _
