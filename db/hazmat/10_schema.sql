@@ -192,6 +192,7 @@ CREATE TABLE HazmatActivity (
 
 -- The modes each material is forbidden by (clsValidShip counts rows by RegType, ModeID and HazmatID: a row forbids).
 CREATE TABLE HazmatMode (
+  RowID INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
   RegType INT NULL,
   ModeID INT NULL,
   HazmatID INT NULL

@@ -1,0 +1,63 @@
+-- Regulatory data for a shipment of each regulation the demo turns on (RegType 1 49-CFR, 2 IATA, 3 IMO, 4 TDG):
+-- the transport modes the code branches on (clsShipment's ModeNum: 1 motor, 2 aircraft, 3 cargo aircraft only,
+-- 4 rail, 5 vessel, 6 UPS ground, 7 UPS air, 8 FedEx ground; ModeID 10 is the FedEx certification's mode and 12
+-- FedEx air), a few materials of each regulation with their packing rows, and a material a mode forbids.
+-- The demo lists only materials with ShowForDemo set (frmShipWizChemical).
+
+INSERT INTO Modes (RegType, ModeId, ModeNum, ModeDesc, Notes, NOLTDQTY, NOEXCEPTEDQTY, NOHAZARDOUSWASTE, NORADIOACTIVE) VALUES
+  (1, 1, 1, 'Highway', 'Highway', 0, 0, 0, 0),
+  (1, 2, 2, 'Passenger Aircraft', 'Passenger Aircraft', 0, 0, 0, 0),
+  (1, 3, 3, 'Cargo Aircraft Only', 'Cargo Aircraft Only', 0, 0, 0, 0),
+  (1, 4, 4, 'Rail', 'Rail', 0, 0, 0, 0),
+  (1, 6, 6, 'UPS Ground', 'UPS Ground', 0, 0, 0, 0),
+  (1, 10, 8, 'FedEx Ground', 'FedEx Ground', 0, 0, 0, 0),
+  (1, 12, 2, 'FedEx Air', 'FedEx Air', 0, 0, 0, 0),
+  (2, 201, 2, 'Passenger and Cargo Aircraft', 'Passenger and Cargo Aircraft', 0, 0, 0, 0),
+  (2, 202, 3, 'Cargo Aircraft Only', 'Cargo Aircraft Only', 0, 0, 0, 0),
+  (3, 302, 5, 'Vessel', 'Vessel', 0, 0, 0, 0),
+  (4, 401, 1, 'Road', 'Road', 0, 0, 0, 0),
+  (4, 402, 4, 'Rail', 'Rail', 0, 0, 0, 0);
+
+UPDATE Hazmat SET ShowForDemo = 1 WHERE RegType = 1 AND HazmatID IN (1, 2, 3);
+
+INSERT INTO Labels_Classes (RegType, LabelID, ClassID, Class, Description) VALUES
+  (2, 3, 3, '3', 'Flammable Liquid'), (2, 8, 8, '8', 'Corrosive'),
+  (3, 3, 3, '3', 'Flammable Liquid'), (3, 8, 8, '8', 'Corrosive'),
+  (4, 3, 3, '3', 'Flammable Liquid'), (4, 8, 8, '8', 'Corrosive');
+
+-- IATA: NonBulk the passenger packing instruction, BulkShip the cargo one, PassLimits/CargoLimits per package.
+INSERT INTO Hazmat (RegType, HazmatID, UNNum, ProperName, Material, MaterialFullName, Class, ClassDOT, PKGroup, Labels, Label1,
+                    Subsidiary, Subsidiary2, ModeID, OuterPackID, ShippingUnits, ERGNum, Forbidden, Flags, ShowForDemo,
+                    NonBulk, BulkShip, PassLimits, CargoLimits, LTDLimit, Exceptions) VALUES
+  (2, 101, 'UN1090', 'E2', 'Acetone', 'Acetone', '3', '3', 'II', '3', 3, '', '', 201, 11, 'L', 127, 0, '', 1, '353', '364', 5, 60, 1, 'Y341'),
+  (2, 102, 'UN1993', 'E1', 'Flammable liquid, n.o.s.', 'Flammable liquid, n.o.s.', '3', '3', 'III', '3', 3, '', '', 201, 11, 'L', 128, 0, '', 1, '355', '366', 60, 220, 10, 'Y344'),
+  (2, 103, 'UN1830', 'E2', 'Sulphuric acid', 'Sulphuric acid', '8', '8', 'II', '8', 8, '', '', 201, 12, 'L', 137, 0, '', 1, '851', '855', 1, 30, 0.5, 'Y840'),
+-- IMO and TDG: the packing instructions are in Hazmat_IMO_Packing / Hazmat_TDG_Packing.
+  (3, 201, 'UN1090', 'E2', 'Acetone', 'Acetone', '3', '3', 'II', '3', 3, '', '', 302, 21, 'L', 127, 0, '', 1, '', '', 0, 0, 1, ''),
+  (3, 202, 'UN1263', 'E1', 'Paint', 'Paint', '3', '3', 'III', '3', 3, '', '', 302, 21, 'L', 128, 0, '', 1, '', '', 0, 0, 5, ''),
+  (3, 203, 'UN1830', 'E2', 'Sulphuric acid', 'Sulphuric acid', '8', '8', 'II', '8', 8, '', '', 302, 22, 'L', 137, 0, '', 1, '', '', 0, 0, 1, ''),
+  (4, 301, 'UN1090', 'E2', 'Acetone', 'Acetone', '3', '3', 'II', '3', 3, '', '', 401, 31, 'L', 127, 0, '', 1, '', '', 0, 0, 1, ''),
+  (4, 302, 'UN1170', 'E2', 'Ethanol', 'Ethanol', '3', '3', 'II', '3', 3, '', '', 401, 31, 'L', 127, 0, '', 1, '', '', 0, 0, 1, ''),
+  (4, 303, 'UN1824', 'E2', 'Sodium hydroxide solution', 'Sodium hydroxide solution', '8', '8', 'II', '8', 8, '', '', 401, 32, 'L', 154, 0, '', 1, '', '', 0, 0, 1, '');
+
+INSERT INTO Hazmat_IMO_Packing (HazmatID, Instruction, InstructionType) VALUES
+  (201, 'P001', 'PACKING'), (201, 'IBC02', 'IBC'), (201, 'T4', 'TANK'),
+  (202, 'P001', 'PACKING'), (202, 'IBC03', 'IBC'), (202, 'T2', 'TANK'),
+  (203, 'P001', 'PACKING'), (203, 'IBC02', 'IBC'), (203, 'T8', 'TANK');
+INSERT INTO Hazmat_TDG_Packing (HazmatID, Instruction, InstructionType) VALUES
+  (301, 'P001', 'PACKING'), (301, 'IBC02', 'IBC'), (301, 'T4', 'TANK'),
+  (302, 'P001', 'PACKING'), (302, 'IBC02', 'IBC'), (302, 'T4', 'TANK'),
+  (303, 'P001', 'PACKING'), (303, 'IBC02', 'IBC'), (303, 'T7', 'TANK');
+
+-- The IATA packing instructions the materials name, for every UN number.
+INSERT INTO IATARegs (CodeID, UNID, NoInner, NoSingle, OperatorVar, StateVar, OuterPackagings) VALUES
+  ('353', 'ALL', 0, 0, '', '', '4G 1A2'), ('364', 'ALL', 0, 0, '', '', '4G 1A2'),
+  ('355', 'ALL', 0, 0, '', '', '4G 1A2'), ('366', 'ALL', 0, 0, '', '', '4G 1A2'),
+  ('851', 'ALL', 0, 0, '', '', '4G 1A2'), ('855', 'ALL', 0, 0, '', '', '4G 1A2');
+
+-- Sulfuric acid may not go by the 49-CFR Air mode: clsValidShip refuses it there with its FORBIDDEN message.
+INSERT INTO HazmatMode (RegType, ModeID, HazmatID) VALUES (1, 7, 3);
+
+-- Zip codes the customer and company screens look up (ZipFind; 87 lists the ones a prefix matches).
+INSERT INTO Zip (ZipNum, ZipCode, City, State, Country) VALUES
+  (1, '17055', 'Mechanicsburg', 'PA', 'USA'), (2, '17050', 'Mechanicsburg', 'PA', 'USA'), (3, '17101', 'Harrisburg', 'PA', 'USA');

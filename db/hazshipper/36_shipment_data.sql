@@ -1,0 +1,69 @@
+-- Company data for a shipment of each regulation (RegType 1 49-CFR, 2 IATA, 3 IMO, 4 TDG): the same modes as the
+-- HAZMAT database (db/hazmat/35_shipment_data.sql; the code reads Modes through both connections), the company's
+-- default mode of each regulation, inner and outer packaging of each regulation (the 3D packing report draws the
+-- outer packaging's FormType: BOX, DRUM or CYLINDER), a customer in Canada, and one shipment of each regulation
+-- with a package and a material, so that View All Shipments, Search and the material, overpack and
+-- certification screens have a row to show.
+
+INSERT INTO Modes (RegType, ModeId, ModeNum, ModeDesc, Notes, NOLTDQTY, NOEXCEPTEDQTY, NOHAZARDOUSWASTE, NORADIOACTIVE) VALUES
+  (1, 1, 1, 'Highway', 'Highway', 0, 0, 0, 0),
+  (1, 2, 2, 'Passenger Aircraft', 'Passenger Aircraft', 0, 0, 0, 0),
+  (1, 3, 3, 'Cargo Aircraft Only', 'Cargo Aircraft Only', 0, 0, 0, 0),
+  (1, 4, 4, 'Rail', 'Rail', 0, 0, 0, 0),
+  (1, 6, 6, 'UPS Ground', 'UPS Ground', 0, 0, 0, 0),
+  (1, 10, 8, 'FedEx Ground', 'FedEx Ground', 0, 0, 0, 0),
+  (1, 12, 2, 'FedEx Air', 'FedEx Air', 0, 0, 0, 0),
+  (2, 201, 2, 'Passenger and Cargo Aircraft', 'Passenger and Cargo Aircraft', 0, 0, 0, 0),
+  (2, 202, 3, 'Cargo Aircraft Only', 'Cargo Aircraft Only', 0, 0, 0, 0),
+  (3, 302, 5, 'Vessel', 'Vessel', 0, 0, 0, 0),
+  (4, 401, 1, 'Road', 'Road', 0, 0, 0, 0),
+  (4, 402, 4, 'Rail', 'Rail', 0, 0, 0, 0);
+
+UPDATE Company SET DefaultModeIATA = 201, DefaultModeIMO = 302, DefaultModeTDG = 401 WHERE CompanyID = '1';
+
+UPDATE OuterPackaging SET FormType = 'BOX', OuterPapers = Description WHERE CompanyID = '1' AND OuterPackID = 1;
+UPDATE OuterPackaging SET FormType = 'DRUM', OuterPapers = Description WHERE CompanyID = '1' AND OuterPackID = 2;
+INSERT INTO OuterPackaging (CompanyID, OuterPackID, OuterPack, Description, OuterPapers, RegType, CFRCode, UNSpecBox, weight, FormType) VALUES
+  ('1', 3, 'DOT-3AA', 'Steel cylinder', 'Steel cylinder', 1, 'DOT-3AA', 1, 60, 'CYLINDER'),
+  ('1', 11, '4G', 'Fibreboard box', 'Fibreboard box', 2, '4G', 1, 0.5, 'BOX'),
+  ('1', 12, '1A1', 'Steel drum, non-removable head', 'Steel drum, non-removable head', 2, '1A1', 1, 10, 'DRUM'),
+  ('1', 21, '4G', 'Fibreboard box', 'Fibreboard box', 3, '4G', 1, 0.5, 'BOX'),
+  ('1', 22, '1A1', 'Steel drum, non-removable head', 'Steel drum, non-removable head', 3, '1A1', 1, 10, 'DRUM'),
+  ('1', 31, '4G', 'Fibreboard box', 'Fibreboard box', 4, '4G', 1, 0.5, 'BOX'),
+  ('1', 32, '1A1', 'Steel drum, non-removable head', 'Steel drum, non-removable head', 4, '1A1', 1, 10, 'DRUM');
+INSERT INTO InnerPackaging (CompanyID, InnerPackID, InnerPack, InnerPackaging, RegType, ListOrder, Inactive) VALUES
+  ('1', 'GL', 'Glass', 'Glass bottle', 2, 1, 0), ('1', 'PL', 'Plastic', 'Plastic bottle', 2, 2, 0),
+  ('1', 'GL', 'Glass', 'Glass bottle', 3, 1, 0), ('1', 'PL', 'Plastic', 'Plastic bottle', 3, 2, 0),
+  ('1', 'GL', 'Glass', 'Glass bottle', 4, 1, 0), ('1', 'PL', 'Plastic', 'Plastic bottle', 4, 2, 0);
+
+INSERT INTO Countries (CompanyID, Country) VALUES ('1', 'CANADA');
+INSERT INTO Customers (CompanyID, CustomerID, FirstName, LastName, OrganizationName, Address, City, State, PostalCode, Country, Inactive)
+  VALUES ('1', '2', 'Receiving', 'Dock', 'Maple Labs', '2 King Street', 'Toronto', 'ON', 'M5H 1A1', 'CANADA', 0);
+
+-- One shipment of each regulation (ShipmentID 11-14): one package, one material of 1 L in a glass bottle; shipment
+-- 11 also has an overpack.
+INSERT INTO Shipments (ShipmentID, CompanyID, Template, TemplateName, RegType, ModeID, CustomerID, CustName, Department, ShipDate,
+                       Posted, CertPrinted, CertID, HoldShipment, CancelShipment, Log2Manifest, ValidShip) VALUES
+  (11, '1', 0, '', 1, 5, '1', 'Receiving Dock', 'SHIPPING', CURDATE(), 0, 0, 0, 0, 0, 0, 1),
+  (12, '1', 0, '', 2, 201, '1', 'Receiving Dock', 'SHIPPING', CURDATE(), 0, 0, 0, 0, 0, 0, 1),
+  (13, '1', 0, '', 3, 302, '2', 'Maple Labs', 'SHIPPING', CURDATE(), 0, 0, 0, 0, 0, 0, 1),
+  (14, '1', 0, '', 4, 401, '2', 'Maple Labs', 'SHIPPING', CURDATE(), 0, 0, 0, 0, 0, 0, 1);
+INSERT INTO ShipOverPack (OverPackID, CompanyID, ShipmentID, RegType, OuterPackID, NumOverPacks, OverPackMarkings, CargoShipment)
+  VALUES (1, '1', 11, 1, 1, 1, 'OVERPACK', 0);
+INSERT INTO ShipPackage (PackageID, CompanyID, ShipmentID, RegType, OuterPackID, OuterQty, Weight, WeightType, OverPackID, OverPacked,
+                         Label1, Class1, NumOverPacks) VALUES
+  (11, '1', 11, 1, 1, 1, 3, 'lbs', 1, 1, 3, '3', 1),
+  (12, '1', 12, 2, 11, 1, 3, 'lbs', 0, 0, 3, '3', 0),
+  (13, '1', 13, 3, 21, 1, 3, 'lbs', 0, 0, 3, '3', 0),
+  (14, '1', 14, 4, 31, 1, 3, 'lbs', 0, 0, 3, '3', 0);
+INSERT INTO ShipChemical (ChemicalID, CompanyID, ShipmentID, PackageID, RegType, HazmatID, UNNum, ShippingName, Class, ClassDOT, PkGroup,
+                          Labels, InnerPackaging_RowID, InnerPackID, InnerQty, Qty, UnitsAbbr, Weight, ShipNonBulk, TotalVolume,
+                          AddBasic, TechnicalName, RQ, ExplosiveID, HZones, LTDQTY, HazardZone, ExtendedDesc, RadioLabelType) VALUES
+  (11, '1', 11, 11, 1, 1, 'UN1090', 'UN1090, Acetone, 3, PG II', '3', '3', 'II', '3',
+   (SELECT RowID FROM InnerPackaging WHERE CompanyID = '1' AND RegType = 1 AND InnerPackID = '1'), '1', 1, 1, 'L', 2, 1, 1, '', '', '', '', '', '', '', '', ''),
+  (12, '1', 12, 12, 2, 101, 'UN1090', 'UN1090, Acetone, 3, PG II', '3', '3', 'II', '3',
+   (SELECT RowID FROM InnerPackaging WHERE CompanyID = '1' AND RegType = 2 AND InnerPackID = 'GL'), 'GL', 1, 1, 'L', 2, 1, 1, '', '', '', '', '', '', '', '', ''),
+  (13, '1', 13, 13, 3, 201, 'UN1090', 'UN1090, Acetone, 3, PG II', '3', '3', 'II', '3',
+   (SELECT RowID FROM InnerPackaging WHERE CompanyID = '1' AND RegType = 3 AND InnerPackID = 'GL'), 'GL', 1, 1, 'L', 2, 1, 1, '', '', '', '', '', '', '', '', ''),
+  (14, '1', 14, 14, 4, 301, 'UN1090', 'UN1090, Acetone, 3, PG II', '3', '3', 'II', '3',
+   (SELECT RowID FROM InnerPackaging WHERE CompanyID = '1' AND RegType = 4 AND InnerPackID = 'GL'), 'GL', 1, 1, 'L', 2, 1, 1, '', '', '', '', '', '', '', '', '');
