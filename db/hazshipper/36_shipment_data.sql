@@ -19,6 +19,10 @@ INSERT INTO Modes (RegType, ModeId, ModeNum, ModeDesc, Notes, NOLTDQTY, NOEXCEPT
   (4, 401, 1, 'Road', 'Road', 0, 0, 0, 0),
   (4, 402, 4, 'Rail', 'Rail', 0, 0, 0, 0);
 
+-- The text of the error the IMO and TDG rules report when no packing instruction is chosen.
+INSERT INTO HazShipper_Import_Errors_Table (ErrorCode, ErrorDescription) VALUES
+  (75, 'Instructions on Packing/IBC/Tank/LTD QTY are required when shipping by sea!');
+
 UPDATE Company SET DefaultModeIATA = 201, DefaultModeIMO = 302, DefaultModeTDG = 401 WHERE CompanyID = '1';
 
 UPDATE OuterPackaging SET FormType = 'BOX', OuterPapers = Description WHERE CompanyID = '1' AND OuterPackID = 1;
@@ -58,12 +62,12 @@ INSERT INTO ShipPackage (PackageID, CompanyID, ShipmentID, RegType, OuterPackID,
   (14, '1', 14, 4, 31, 1, 3, 'lbs', 0, 0, 3, '3', 0);
 INSERT INTO ShipChemical (ChemicalID, CompanyID, ShipmentID, PackageID, RegType, HazmatID, UNNum, ShippingName, Class, ClassDOT, PkGroup,
                           Labels, InnerPackaging_RowID, InnerPackID, InnerQty, Qty, UnitsAbbr, Weight, ShipNonBulk, TotalVolume,
-                          AddBasic, TechnicalName, RQ, ExplosiveID, HZones, LTDQTY, HazardZone, ExtendedDesc, RadioLabelType) VALUES
+                          AddBasic, TechnicalName, RQ, ExplosiveID, HZones, LTDQTY, HazardZone, ExtendedDesc, RadioLabelType, IMOInstruction) VALUES
   (11, '1', 11, 11, 1, 1, 'UN1090', 'UN1090, Acetone, 3, PG II', '3', '3', 'II', '3',
-   (SELECT RowID FROM InnerPackaging WHERE CompanyID = '1' AND RegType = 1 AND InnerPackID = '1'), '1', 1, 1, 'L', 2, 1, 1, '', '', '', '', '', '', '', '', ''),
+   (SELECT RowID FROM InnerPackaging WHERE CompanyID = '1' AND RegType = 1 AND InnerPackID = '1'), '1', 1, 1, 'L', 2, 1, 1, '', '', '', '', '', '', '', '', '', ''),
   (12, '1', 12, 12, 2, 101, 'UN1090', 'UN1090, Acetone, 3, PG II', '3', '3', 'II', '3',
-   (SELECT RowID FROM InnerPackaging WHERE CompanyID = '1' AND RegType = 2 AND InnerPackID = 'GL'), 'GL', 1, 1, 'L', 2, 1, 1, '', '', '', '', '', '', '', '', ''),
+   (SELECT RowID FROM InnerPackaging WHERE CompanyID = '1' AND RegType = 2 AND InnerPackID = 'GL'), 'GL', 1, 1, 'L', 2, 1, 1, '', '', '', '', '', '', '', '', '', ''),
   (13, '1', 13, 13, 3, 201, 'UN1090', 'UN1090, Acetone, 3, PG II', '3', '3', 'II', '3',
-   (SELECT RowID FROM InnerPackaging WHERE CompanyID = '1' AND RegType = 3 AND InnerPackID = 'GL'), 'GL', 1, 1, 'L', 2, 1, 1, '', '', '', '', '', '', '', '', ''),
+   (SELECT RowID FROM InnerPackaging WHERE CompanyID = '1' AND RegType = 3 AND InnerPackID = 'GL'), 'GL', 1, 1, 'L', 2, 1, 1, '', '', '', '', '', '', '', '', '', 'P001'),
   (14, '1', 14, 14, 4, 301, 'UN1090', 'UN1090, Acetone, 3, PG II', '3', '3', 'II', '3',
-   (SELECT RowID FROM InnerPackaging WHERE CompanyID = '1' AND RegType = 4 AND InnerPackID = 'GL'), 'GL', 1, 1, 'L', 2, 1, 1, '', '', '', '', '', '', '', '', '');
+   (SELECT RowID FROM InnerPackaging WHERE CompanyID = '1' AND RegType = 4 AND InnerPackID = 'GL'), 'GL', 1, 1, 'L', 2, 1, 1, '', '', '', '', '', '', '', '', '', 'P001');

@@ -1,0 +1,124 @@
+Imports Haz_Shipment
+
+''' <summary>
+''' The shipment screens (db/hazshipper/35_shipment_screens.sql) and each regulation's shipment data
+''' (db/hazmat/35_shipment_data.sql, db/hazshipper/36_shipment_data.sql) on the seeded company 1: a shipment is opened
+''' from View All Shipments (screen 28's Shipment button) and found by the shipment screen's Search (screen 51), and a
+''' shipment of each regulation is saved as the wizard's last step saves it. Rows made here are deleted again.
+''' </summary>
+Public Class ShipmentScreenTests
+
+    Private Shared Function NewSys() As clsSystem
+        Dim Sys As New clsSystem With {.INIFile = IO.Path.Combine(IO.Path.GetTempPath(), "T018-none.INI")}
+        Sys.LoadConfiguration()
+        Sys.objCommonDB = OpenDB("HazShipper")
+        Sys.objHazCommonDB = OpenDB("HAZMAT")
+        Sys.objRefCommonDB = Sys.objCommonDB
+        Sys.objSecurity = New clsSecurity With {.CompanyID = "1", .Department = "", .Flags = "", .UserID = "SHIPPER"}
+        Sys.DBType = clsSystem.DBTypeType.DBMySQL
+        Return Sys
+    End Function
+
+    ''' <summary>Shows screen v_lngTable of 007's frmSW as the menu or the shipment screen opens it.</summary>
+    Private Shared Function OpenScreen(ByVal Sys As clsSystem, ByVal v_lngTable As Long, ByVal v_strWhere As String) As frmSW
+        Dim frm As New frmSW(Sys) With {.objCommonDB = Sys.objCommonDB, .objRefCommonDB = Sys.objRefCommonDB, .TableNumber = v_lngTable, .WhereClause = v_strWhere}
+        frm.Show()
+        Return frm
+    End Function
+
+    ''' <summary>Picks the listed row whose first column reads v_strKey, then presses the record's button captioned v_strButton.</summary>
+    Private Shared Sub PickAndPress(ByVal frm As frmSW, ByVal v_strKey As String, ByVal v_strButton As String)
+        Dim grd = CType(frm.Controls.Find("grdReference", True)(0), ListView)
+        Dim item As ListViewItem = grd.Items.Cast(Of ListViewItem).First(Function(i) i.Text = v_strKey)
+        grd.SelectedItems.Clear()
+        item.Selected = True
+        Dim btn As Button = Nothing
+        Dim Find As Action(Of Control) = Sub(c)
+                                             For Each child As Control In c.Controls
+                                                 If TypeOf child Is Button AndAlso child.Text = v_strButton AndAlso child.Visible Then btn = child
+                                                 Find(child)
+                                             Next
+                                         End Sub
+        Find(frm)
+        Assert.NotNull(btn)
+        btn.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub AShipmentOpensFromViewAllShipmentsAndIsFoundBySearch()
+        Dim Sys As clsSystem = NewSys()
+        Dim frm As frmSW = OpenScreen(Sys, 28, "Shipments.CompanyID = '1'")
+        Try
+            PickAndPress(frm, "11", "Shipment")
+            Dim frmShip = Application.OpenForms.OfType(Of frmShipments).FirstOrDefault()
+            Assert.NotNull(frmShip)
+            Assert.Equal(11, frmShip.ShipmentID)
+            Assert.Equal(1, CType(frmShip.Controls.Find("flxPackage", True)(0), DataGridView).Rows.Count)
+            frmShip.Close()
+        Finally
+            frm.Close()
+        End Try
+
+        ' The shipment screen's Search lists the materials of the regulation's shipments; Select hands the shipment on.
+        ScreenWizardCode.g_lngShipmentID = 0
+        frm = OpenScreen(Sys, 51, "PrintPaperwork.CompanyID = '1' AND PrintPaperwork.RegType = 3")
+        PickAndPress(frm, "13", "Select")
+        Assert.Equal(13, ScreenWizardCode.g_lngShipmentID)
+        Assert.False(frm.Visible)
+        ScreenWizardCode.g_lngShipmentID = 0
+    End Sub
+
+    ''' <summary>
+    ''' A shipment of each regulation, with its seeded mode, packaging and material, saved as the wizard's last step
+    ''' saves it (shipment, package, material, then the whole shipment's validation) is valid.
+    ''' </summary>
+    <Theory>
+    <InlineData(1, 1, 1, "1", 1, "1")>
+    <InlineData(2, 201, 11, "GL", 101, "1")>
+    <InlineData(3, 302, 21, "GL", 201, "2")>
+    <InlineData(4, 401, 31, "GL", 301, "2")>
+    Public Sub AShipmentOfEachRegulationSavesValid(ByVal v_intRegType As Integer, ByVal v_lngModeID As Long, ByVal v_lngOuterPackID As Long,
+                                                   ByVal v_strInnerPackID As String, ByVal v_lngHazmatID As Long, ByVal v_strCustomerID As String)
+        Dim Sys As clsSystem = NewSys()
+        Dim ValidShip As New clsValidShip With {.Sys = Sys}
+        Dim strErrors As String = ""
+        Try
+            With ValidShip
+                .Shipment.RegType = v_intRegType
+                .Shipment.ModeID = v_lngModeID
+                .Shipment.CustomerID = v_strCustomerID
+                Sys.objCommonDB.BeginTrans()
+                .Shipment.SaveShipment()
+                .Package.ShipmentID = .Shipment.ShipmentID
+                .Package.OuterQty = 1
+                .Package.OuterPackID = v_lngOuterPackID
+                .Package.Weight = 3
+                .Package.WeightType = "lbs"
+                .Package.SavePackage()
+                .Chemical.ShipmentID = .Shipment.ShipmentID
+                .Chemical.PackageID = .Package.PackageID
+                .Chemical.HazmatID = v_lngHazmatID
+                .Chemical.InnerPackaging_RowID = NC(ReadValue(Sys.objCommonDB, "SELECT RowID FROM InnerPackaging WHERE CompanyID = '1' AND RegType = " & v_intRegType & " AND InnerPackID = '" & v_strInnerPackID & "'"))
+                .Chemical.InnerPackID = v_strInnerPackID
+                .Chemical.UnitsAbbr = "L"
+                .Chemical.InnerQty = 1
+                .Chemical.Qty = 1
+                .Chemical.Weight = 2
+                .Chemical.ShipNonBulk = True
+                ' IMO and TDG: the packing instruction the wizard's package step picks from Hazmat_IMO/TDG_Packing.
+                If v_intRegType >= 3 Then .Chemical.IMOInstruction = "P001"
+                .Chemical.SaveChemical()
+                Dim blnValid As Boolean = HazShipperCommon.ValidShipment(Sys, .Shipment.ShipmentID, strErrors, Nothing, False, 0, "", "", "", "", 0, "", False, "", 0)
+                Sys.objCommonDB.CommitTrans()
+                Assert.True(blnValid, strErrors)
+                Assert.Equal("UN1090", ReadValue(Sys.objCommonDB, "SELECT UNNum FROM ShipChemical WHERE ShipmentID = " & .Shipment.ShipmentID))
+                Assert.Equal(1, NC(ReadValue(Sys.objCommonDB, "SELECT ValidShip FROM Shipments WHERE ShipmentID = " & .Shipment.ShipmentID)))
+            End With
+        Finally
+            For Each strTable As String In {"ShipChemical", "ShipPackage", "ShipPackage_audit", "Shipments"}
+                Sys.objCommonDB.ExecuteSQL("DELETE FROM " & strTable & " WHERE ShipmentID = ?", ValidShip.Shipment.ShipmentID)
+            Next
+        End Try
+    End Sub
+
+End Class
