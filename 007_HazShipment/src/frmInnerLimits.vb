@@ -272,7 +272,7 @@ Public Class frmInnerLimits
         Dim objColumn As New DataGridViewColumn
 
         objColumn.HeaderText = v_strTitle
-        objColumn.Width = v_lngWidth
+        objColumn.Width = Math.Max(v_lngWidth, objColumn.MinimumWidth)
         objColumn.CellTemplate = New DataGridViewTextBoxCell
         objColumn.AutoSizeMode = DataGridViewAutoSizeColumnMode.None
 

@@ -102,7 +102,7 @@ Public Class frmShipWizChemical
             strSQL = "SELECT HazmatID, MaterialFullName, Class, UNNum, PKGroup " & _
                         "FROM Hazmat " & _
                         "WHERE RegType = " & ValidShip.Shipment.RegType & " AND ShowForDemo <> 0 AND (ExpirationDate > " & _
-                        SQLDate(0, Now, Nothing) & " OR ExpirationDate Is Null)"
+                        SQLDate(Sys.DBType, Now, Nothing) & " OR ExpirationDate Is Null)"
             If Sys.objHazCommonDB.OpenArraySet(strSQL, rsTemp) Then
                 If Not rsTemp.IsEmptySet Then
                     rsTemp.MoveFirst()
@@ -355,7 +355,7 @@ Public Class frmShipWizChemical
 
         Dim NewColumn As New DataGridViewColumn
         NewColumn.HeaderText = v_strTitle
-        NewColumn.Width = v_lngWidth
+        NewColumn.Width = Math.Max(v_lngWidth, NewColumn.MinimumWidth)
         NewColumn.CellTemplate = New DataGridViewTextBoxCell()
         NewColumn.AutoSizeMode = DataGridViewAutoSizeColumnMode.None
         NewColumn.DefaultCellStyle.Alignment = v_intAlign

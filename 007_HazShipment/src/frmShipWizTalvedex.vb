@@ -342,7 +342,7 @@ Public Class frmShipWizTalvedex
         AddColumn = New DataGridViewColumn
         With AddColumn
             .HeaderText = v_strTitle
-            .Width = v_lngWidth
+            .Width = Math.Max(v_lngWidth, .MinimumWidth)
             .CellTemplate = New DataGridViewTextBoxCell
             .AutoSizeMode = DataGridViewAutoSizeColumnMode.None
             .DefaultCellStyle.Alignment = v_intAlign
