@@ -4,8 +4,9 @@
 -- FedEx air), a few materials of each regulation with their packing rows, and a material a mode forbids.
 -- The demo lists only materials with ShowForDemo set (frmShipWizChemical).
 
+-- ModeID 5 is the truck mode (clsValidShip's US-Canada border rule asks for it): a motor mode (ModeNum 1).
+UPDATE Modes SET ModeNum = 1 WHERE RegType = 1 AND ModeId = 5;
 INSERT INTO Modes (RegType, ModeId, ModeNum, ModeDesc, Notes, NOLTDQTY, NOEXCEPTEDQTY, NOHAZARDOUSWASTE, NORADIOACTIVE) VALUES
-  (1, 1, 1, 'Highway', 'Highway', 0, 0, 0, 0),
   (1, 2, 2, 'Passenger Aircraft', 'Passenger Aircraft', 0, 0, 0, 0),
   (1, 3, 3, 'Cargo Aircraft Only', 'Cargo Aircraft Only', 0, 0, 0, 0),
   (1, 4, 4, 'Rail', 'Rail', 0, 0, 0, 0),

@@ -5,8 +5,9 @@
 -- with a package and a material, so that View All Shipments, Search and the material, overpack and
 -- certification screens have a row to show.
 
+-- ModeID 5 is the truck mode (clsValidShip's US-Canada border rule asks for it): a motor mode (ModeNum 1).
+UPDATE Modes SET ModeNum = 1 WHERE RegType = 1 AND ModeId = 5;
 INSERT INTO Modes (RegType, ModeId, ModeNum, ModeDesc, Notes, NOLTDQTY, NOEXCEPTEDQTY, NOHAZARDOUSWASTE, NORADIOACTIVE) VALUES
-  (1, 1, 1, 'Highway', 'Highway', 0, 0, 0, 0),
   (1, 2, 2, 'Passenger Aircraft', 'Passenger Aircraft', 0, 0, 0, 0),
   (1, 3, 3, 'Cargo Aircraft Only', 'Cargo Aircraft Only', 0, 0, 0, 0),
   (1, 4, 4, 'Rail', 'Rail', 0, 0, 0, 0),

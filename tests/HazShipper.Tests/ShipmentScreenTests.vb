@@ -73,7 +73,7 @@ Public Class ShipmentScreenTests
     ''' saves it (shipment, package, material, then the whole shipment's validation) is valid.
     ''' </summary>
     <Theory>
-    <InlineData(1, 1, 1, "1", 1, "1")>
+    <InlineData(1, 5, 1, "1", 1, "1")>
     <InlineData(2, 201, 11, "GL", 101, "1")>
     <InlineData(3, 302, 21, "GL", 201, "2")>
     <InlineData(4, 401, 31, "GL", 301, "2")>
