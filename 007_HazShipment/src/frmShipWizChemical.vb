@@ -60,7 +60,7 @@ Public Class frmShipWizChemical
             ' case, rows flagged UPSOnly are excluded. SQLDate gets 0 when HazDataPath is set,
             ' otherwise 2.
             .WhereClause = "HazMat.RegType = " & ValidShip.Shipment.RegType & IIf(Sys.g_blnDemo, " AND HazMat.ShowForDemo <> 0", "") & " AND " & _
-                           "(Hazmat.ExpirationDate > " & SQLDate(IIf(Len(Trim(Sys.Value("HazDataPath"))) > 0, 0, 2), Now, Nothing) & " or Hazmat.ExpirationDate Is Null)" & " AND " & _
+                           "(Hazmat.ExpirationDate > " & SQLDate(IIf(Len(Trim(Sys.Value("HazDataPath"))) > 0, 0, Sys.DBType), Now, Nothing) & " or Hazmat.ExpirationDate Is Null)" & " AND " & _
                             IIf(ValidShip.Shipment.RegType = 1 And (ValidShip.Shipment.ModeNum = 7 Or ValidShip.Shipment.ModeNum = 6), " (HazMat.UPSNone = 0 OR Hazmat.UPSNone Is Null)", " (Hazmat.UPSOnly = 0 OR Hazmat.UPSOnly Is Null)")
             .Default2Search = True
             .TableNumber = 23
@@ -139,7 +139,7 @@ Public Class frmShipWizChemical
             strSQL = "SELECT HazMatID, UNNum, MaterialFullName, Class, PkGroup, Exceptions FROM HazMat " & _
                     "WHERE RegType = " & ValidShip.Shipment.RegType & " AND HazMatID = " & v_lngHazMatID & _
                         IIf(Sys.g_blnDemo, " AND HazMat.ShowForDemo <> 0", "") & " AND " & _
-                        "(ExpirationDate > " & SQLDate(IIf(Len(Trim(Sys.Value("HazDataPath"))) > 0, 0, 2), Now, Nothing) & " or ExpirationDate Is Null) " & _
+                        "(ExpirationDate > " & SQLDate(IIf(Len(Trim(Sys.Value("HazDataPath"))) > 0, 0, Sys.DBType), Now, Nothing) & " or ExpirationDate Is Null) " & _
                     "ORDER BY UnNum, PkGroup, MaterialFullName"
 
         Else
@@ -148,7 +148,7 @@ Public Class frmShipWizChemical
                     "WHERE RegType = " & ValidShip.Shipment.RegType & " AND " & _
                         "(UNNum Like '%" & ApConv(v_strUnNum) & "%' OR MaterialFullName Like '" & ApConv(v_strUnNum) & "%' OR " & _
                         "Class Like '" & ApConv(v_strUnNum) & "%') " & IIf(Sys.g_blnDemo, " AND HazMat.ShowForDemo <> 0", "") & " AND " & _
-                            "(ExpirationDate > " & SQLDate(IIf(Len(Trim(Sys.Value("HazDataPath"))) > 0, 0, 2), Now, Nothing) & " or ExpirationDate Is Null) AND " & _
+                            "(ExpirationDate > " & SQLDate(IIf(Len(Trim(Sys.Value("HazDataPath"))) > 0, 0, Sys.DBType), Now, Nothing) & " or ExpirationDate Is Null) AND " & _
                             "(Flags Is Null OR Flags = '' OR Flags = '" & Sys.objSecurity.Flags & "') " & _
                     "ORDER BY MaterialFullName, PKGroup"
         End If
