@@ -24,10 +24,16 @@ Partial Public Class ctlHaz_Shipment
         InitializeComponent()
     End Sub
 
+    ' The client size last laid out: moving the children raises Resize again at the same size,
+    ' which is skipped, so the screen is laid out once per real resize.
+    Private m_szLaidOut As Size
+
     Private Sub UserControl_Resize(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Resize
         Dim lBottom As Long
         Dim lTop As Long
 
+        If Me.ClientRectangle.Size = m_szLaidOut Then Exit Sub
+        m_szLaidOut = Me.ClientRectangle.Size
 
         'The decision has been made to only support 800X600 and higher
         '580X385
@@ -77,9 +83,10 @@ Partial Public Class ctlHaz_Shipment
 
         ' Errors from the repaint call are ignored so that a resize never stops here.
         On Error Resume Next
-        ' Marks the control for repainting, and DoEvents then lets pending repaints run.
+        ' Marks the control for repainting, and Update then runs the pending repaints (without
+        ' handling other messages, which could resize the control again inside this handler).
         Me.Invalidate(True)
-        Application.DoEvents()
+        Me.Update()
 
         On Error GoTo 0
 

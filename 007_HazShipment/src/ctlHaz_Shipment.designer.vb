@@ -689,7 +689,6 @@ Partial Class ctlHaz_Shipment
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(192.0!, 192.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
-        Me.AutoSize = True
         Me.Controls.Add(Me.fraCargoOnly)
         Me.Controls.Add(Me.cmdExit)
         Me.Controls.Add(Me.cmdNewShipment)

@@ -27,7 +27,6 @@ Partial Class frmShipments
         '
         'ctlHaz_Shipment1
         '
-        Me.ctlHaz_Shipment1.AutoSize = True
         Me.ctlHaz_Shipment1.Location = New System.Drawing.Point(-1, 0)
         Me.ctlHaz_Shipment1.Name = "ctlHaz_Shipment1"
         Me.ctlHaz_Shipment1.Size = New System.Drawing.Size(616, 355)
@@ -37,7 +36,6 @@ Partial Class frmShipments
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
-        Me.AutoSize = True
         Me.ClientSize = New System.Drawing.Size(564, 356)
         Me.Controls.Add(Me.ctlHaz_Shipment1)
         Me.Name = "frmShipments"
