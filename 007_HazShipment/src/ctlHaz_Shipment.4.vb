@@ -103,7 +103,7 @@ Partial Public Class ctlHaz_Shipment
 #End Region
 
 #Region "Package Label with Revision"
-    Private Sub cmdOverPackBox_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub cmdOverPackBox_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdOverpackBox.Click
         Me.cmdOverpackBox.Enabled = False
         System.Windows.Forms.Application.DoEvents()
 
@@ -336,7 +336,7 @@ Partial Public Class ctlHaz_Shipment
 
     End Sub
 
-    Private Sub cmdOverPackBox_GotFocus(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub cmdOverPackBox_GotFocus(ByVal sender As Object, ByVal e As EventArgs) Handles cmdOverpackBox.GotFocus
         Me.lblDetailStatus.Text = Me.ToolTip1.GetToolTip(Me.cmdOverpackBox)
         System.Windows.Forms.Application.DoEvents()
     End Sub
@@ -386,7 +386,7 @@ Partial Public Class ctlHaz_Shipment
                             strSQL = "SELECT Hazmat.Exceptions, Hazmat.BulkShip, Hazmat.NonBulk FROM Hazmat WHERE RegType = " & _
                                          rs.DefField("RegType").Value & " AND " & _
                                          "HazmatID = " & rs.DefField("HazMatID").Value & " AND " & _
-                                         "(Hazmat.ExpirationDate > " & SQLDate(0, Now, Nothing) & " or Hazmat.ExpirationDate Is Null)"
+                                         "(Hazmat.ExpirationDate > " & SQLDate(Sys.DBType, Now, Nothing) & " or Hazmat.ExpirationDate Is Null)"
 
                             If Me.Sys.objHazCommonDB.OpenArraySet(strSQL, rs2) Then
                                 If Not rs2.IsEmptySet Then
