@@ -272,8 +272,8 @@ Partial Public Class ctlHaz_Shipment
         strError = ""
         rstTemp = Nothing
 
-        ' The shipment is saved inside this transaction before any check runs. Only a failed
-        ' ValidShipment rolls it back and only a passing one commits it.
+        ' The shipment is saved inside this transaction before any check runs. A failed border
+        ' check or ValidShipment rolls it back and only a passing one commits it.
         Sys.objCommonDB.BeginTrans()
         Dim blnOK As Boolean = True
 
@@ -290,9 +290,11 @@ Partial Public Class ctlHaz_Shipment
         ' USA. It applies only when RegType is 1 and the mode is one of the IDs listed.
         If (objShipment.ModeID = 6 Or objShipment.ModeID = 7 Or objShipment.ModeID = 8 Or objShipment.ModeID = 9 Or objShipment.ModeID = 16 Or objShipment.ModeID = 17) And (objShipment.RegType = 1 And (UCase(objShipment.CompanyCountry) = "USA" And UCase(objShipment.CustomerCountry) = "CANADA" Or UCase(objShipment.CompanyCountry) = "CANADA" And UCase(objShipment.CustomerCountry) = "USA")) Then
             ClientServerCode.MyMsgBox("You are trying to ship a chemical across the USA-Canadian border using UPS Ground or a UPS Domestic Air Service.  You must select the UPS Ground Crossborder Canada or an IATA mode of transportation.")
+            Sys.objCommonDB.RollBack()
             blnOK = False
         ElseIf cboModeID.ItemData(cboModeID.ListIndex) = 14 And (UCase(objShipment.CompanyCountry) = "USA" And UCase(objShipment.CustomerCountry) = "USA") Then
             ClientServerCode.MyMsgBox("You are trying to ship a chemical domestically inside the USA or Canada using UPS Ground Crossborder Canada.")
+            Sys.objCommonDB.RollBack()
             blnOK = False
         Else
             ' For RegType 2, every package is loaded and saved again under the changed shipment
