@@ -53,7 +53,8 @@ Public Module HazShipment
         End If
         For i As Integer = 0 To UBound(v_arrPairs) Step 2
             strSet = strSet & IIf(i = 0, "", ", ") & v_arrPairs(i) & " = ?"
-            arrValues(i \ 2) = IIf(TypeOf v_arrPairs(i + 1) Is Date AndAlso IsEmptyDate(v_arrPairs(i + 1)), Nothing, v_arrPairs(i + 1))
+            ' A text never set (Nothing) is saved as "", as the papers read it; an empty date as NULL.
+            arrValues(i \ 2) = IIf(TypeOf v_arrPairs(i + 1) Is Date AndAlso IsEmptyDate(v_arrPairs(i + 1)), Nothing, IIf(v_arrPairs(i + 1) Is Nothing, "", v_arrPairs(i + 1)))
         Next
         arrValues(UBound(arrValues)) = r_lngKey
         Sys.objCommonDB.ExecuteSQL("UPDATE " & v_strTable & " SET " & strSet & " WHERE " & v_strKey & " = ?", arrValues)

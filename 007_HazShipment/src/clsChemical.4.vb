@@ -147,6 +147,11 @@ Partial Public Class clsChemical
                         SpecialDefault = (.DefField("SpecialDefault").Value <> 0)
                         Subsidiary1 = .DefField("Subsidiary").Value
                         Subsidiary2 = .DefField("Subsidiary2").Value
+                        ' The basic description the papers print: UN number, name, class (with
+                        ' its subsidiary risk) and packing group, e.g. "UN1090, Acetone, 3, PG II".
+                        ShippingName = UNNum & ", " & Material & ", " & ClassDOT &
+                            IIf(Len(Trim(Subsidiary1 & "")) > 0, " (" & Subsidiary1 & ")", "") &
+                            IIf(Len(Trim(PKGroup & "")) > 0, ", PG " & PKGroup, "")
                         TruckMax = .DefField("InnerMax").Value
                         UPS1 = .DefField("UPSAirLimit").Value
                         UPS2 = .DefField("UPSAirLimit2").Value
