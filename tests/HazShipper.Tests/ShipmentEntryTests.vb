@@ -1,0 +1,90 @@
+Imports Haz_Shipment
+
+''' <summary>
+''' Entering a shipment as the wizard does: its material step, and a shipment saved with only what the wizard sets,
+''' printed. Rows are made here under company 'T019' (customer 819001, mode 8196, outer packaging 8191).
+''' </summary>
+Public Class ShipmentEntryTests
+
+    Private Shared Function NewSys() As clsSystem
+        Dim Sys As New clsSystem With {.INIFile = IO.Path.Combine(IO.Path.GetTempPath(), "T019-none.INI")}
+        Sys.LoadConfiguration()
+        Sys.objCommonDB = OpenDB("HazShipper")
+        Sys.objHazCommonDB = OpenDB("HAZMAT")
+        Sys.objSecurity = New clsSecurity With {.CompanyID = "T019", .Department = "", .Flags = "", .UserID = "T019"}
+        Sys.DBType = clsSystem.DBTypeType.DBMySQL
+        Return Sys
+    End Function
+
+    Private Shared Sub Cleanup(ByVal Sys As clsSystem)
+        With Sys.objCommonDB
+            .ExecuteSQL("DELETE FROM ShipChemical WHERE ShipmentID IN (SELECT ShipmentID FROM Shipments WHERE CompanyID = 'T019')")
+            .ExecuteSQL("DELETE FROM ShipPackage WHERE ShipmentID IN (SELECT ShipmentID FROM Shipments WHERE CompanyID = 'T019')")
+            .ExecuteSQL("DELETE FROM Shipments WHERE CompanyID = 'T019'")
+            .ExecuteSQL("DELETE FROM Customers WHERE CustomerID = 819001")
+            .ExecuteSQL("DELETE FROM OuterPackaging WHERE CompanyID = 'T019'")
+            .ExecuteSQL("DELETE FROM Modes WHERE ModeID = 8196")
+        End With
+    End Sub
+
+    <Fact>
+    Public Sub TheWizardsMaterialStepListsTheDemoMaterialsAndReturnsThePickedOne()
+        Dim Sys As clsSystem = NewSys()
+        Dim objShowForDemo As Object = ReadValue(Sys.objHazCommonDB, "SELECT ShowForDemo FROM Hazmat WHERE RegType = 1 AND HazmatID = 1")
+        Sys.objHazCommonDB.ExecuteSQL("UPDATE Hazmat SET ShowForDemo = 1 WHERE RegType = 1 AND HazmatID = 1")
+        Try
+            Sys.g_blnDemo = True
+            Dim ValidShip As New clsValidShip With {.Sys = Sys}
+            ValidShip.Shipment.RegType = 1
+            ' Returning to the step with a material shows it; the demo list offers the materials flagged for the demo.
+            Dim frm As New frmShipWizChemical With {.Sys = Sys, .ValidShip = ValidShip, .HazMatID = 1, .ModeDesc = "Ground", .CustomerID = "1"}
+            frm.Show()
+            Dim Find As Func(Of String, Object) = Function(v_strName) frm.Controls.Find(v_strName, True)(0)
+            Assert.Equal(1, Find("flxHazMat").Rows.Count)
+            Assert.Equal("UN1090", Find("flxHazMat").Rows(0).Cells(3).Value)
+            Assert.True(Find("cboUNNum").ListCount >= 1)
+            frm.HazMatID = 0
+            Find("cmdNext").PerformClick()
+            Assert.True(frm.OK2Continue)
+            Assert.Equal(1L, frm.HazMatID)
+            frm.Dispose()
+        Finally
+            Sys.objHazCommonDB.ExecuteSQL("UPDATE Hazmat SET ShowForDemo = " & If(IsNothing(objShowForDemo) OrElse IsDBNull(objShowForDemo), "NULL", CStr(NC(objShowForDemo))) & " WHERE RegType = 1 AND HazmatID = 1")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ASavedShipmentPrintsIts3DBoxAndGroundBillWithTheMaterialsShippingName()
+        Dim Sys As clsSystem = NewSys()
+        Cleanup(Sys)
+        Try
+            Sys.objCommonDB.ExecuteSQL("INSERT INTO Customers (CustomerID, CompanyID, OrganizationName, Address, City, State, PostalCode, Country) VALUES (819001, 'T019', 'Acme Labs', '1 Main St', 'Springfield', 'IL', '62701', 'USA')")
+            Sys.objCommonDB.ExecuteSQL("INSERT INTO Modes (RegType, ModeID, ModeNum, ModeDesc) VALUES (1, 8196, 5, 'T019 Ground')")
+            Sys.objCommonDB.ExecuteSQL("INSERT INTO OuterPackaging (CompanyID, OuterPackID, OuterPack, OuterPapers, RegType, CFRCode, FormType) VALUES ('T019', 8191, '4G', 'Fiberboard box', 1, '4G', 'BOX')")
+            ' Only what the wizard's steps set: customer and mode; the material; the package and its quantity.
+            Dim ValidShip As New clsValidShip With {.Sys = Sys}
+            With ValidShip
+                .Shipment.RegType = 1 : .Shipment.ModeID = 8196 : .Shipment.CustomerID = "819001"
+                .Shipment.SaveShipment()
+                .Package.ShipmentID = .Shipment.ShipmentID : .Package.OuterQty = 1 : .Package.OuterPackID = 8191 : .Package.Weight = 5 : .Package.WeightType = "lbs"
+                .Package.SavePackage()
+                .Chemical.ShipmentID = .Shipment.ShipmentID : .Chemical.PackageID = .Package.PackageID
+                .Chemical.HazmatID = 1 : .Chemical.Qty = 1 : .Chemical.UnitsAbbr = "L" : .Chemical.QtyAndUnits = "1 L"
+                .Chemical.SaveChemical()
+            End With
+            Assert.Equal("UN1090, Acetone, 3, PG II", ReadValue(Sys.objCommonDB, "SELECT ShippingName FROM ShipChemical WHERE ChemicalID = " & ValidShip.Chemical.ChemicalID))
+            Dim RunReport As Func(Of String, String) =
+                Function(v_strName)
+                    Dim frm As New CyraFen.frmReports With {.Sys = Sys, .M_strReportName = v_strName, .M_strReportFilter = "", .ShipmentID = ValidShip.Shipment.ShipmentID,
+                                                            .ChemicalID = 0, .PackageID = ValidShip.Package.PackageID, .PrinterName = ""}
+                    frm.LoadReport()
+                    Return System.Text.Encoding.UTF8.GetString(Convert.FromBase64String(frm.Base64Report()))
+                End Function
+            Assert.Contains("Acetone", RunReport("3DBox"))
+            Assert.Contains("UN1090, Acetone, 3, PG II", RunReport("LaserGroundBill"))
+        Finally
+            Cleanup(Sys)
+        End Try
+    End Sub
+
+End Class
