@@ -23,15 +23,16 @@ Partial Public Class ctlHaz_Shipment
         With flxPackage
             ' The flag stops selection changes made while loading chemicals from re-entering this
             ' handler.
-            If .SelectedRows.Count > 0 And Not m_blnNoRowChange Then
+            ' The row entered (e.RowIndex) is read, since the selection moves to it only after CellEnter.
+            If e.RowIndex >= 0 And Not m_blnNoRowChange Then
                 m_blnNoRowChange = True
-                SetRowAttributes(flxPackage, .SelectedRows(0), False)
+                SetRowAttributes(flxPackage, .Rows(e.RowIndex), False)
                 'if no package row is selected then there aren't any packages
                 'in the flex grid
-                LoadChemicals(.SelectedRows(0).Cells(3).Value)
-                SetRowAttributes(flxPackage, .SelectedRows(0), True)
+                LoadChemicals(.Rows(e.RowIndex).Cells(3).Value)
+                SetRowAttributes(flxPackage, .Rows(e.RowIndex), True)
                 'there is a row
-                Select Case flxPackage.SelectedRows(0).Cells(4).Value
+                Select Case flxPackage.Rows(e.RowIndex).Cells(4).Value
                     Case "BOX"
                         cmd3DBox.Text = "3D Box"
                     Case "DRUM"
@@ -40,8 +41,8 @@ Partial Public Class ctlHaz_Shipment
                         cmd3DBox.Text = "3D Cylinder"
                 End Select
                 ' Column 5 marks an overpack. The overpack regulations button also needs CFR.
-                cmdOverpackBox.Visible = flxPackage.SelectedRows(0).Cells(5).Value = "Yes"
-                cmdOverpackRegs.Visible = flxPackage.SelectedRows(0).Cells(5).Value = "Yes" And m_intRegType = RegTypeType.CFR
+                cmdOverpackBox.Visible = flxPackage.Rows(e.RowIndex).Cells(5).Value = "Yes"
+                cmdOverpackRegs.Visible = flxPackage.Rows(e.RowIndex).Cells(5).Value = "Yes" And m_intRegType = RegTypeType.CFR
 
                 m_blnNoRowChange = False
             End If
