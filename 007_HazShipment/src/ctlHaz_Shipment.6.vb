@@ -23,15 +23,16 @@ Partial Public Class ctlHaz_Shipment
         With flxPackage
             ' The flag stops selection changes made while loading chemicals from re-entering this
             ' handler.
-            If .SelectedRows.Count > 0 And Not m_blnNoRowChange Then
+            ' The row entered (e.RowIndex) is read, since the selection moves to it only after CellEnter.
+            If e.RowIndex >= 0 And Not m_blnNoRowChange Then
                 m_blnNoRowChange = True
-                SetRowAttributes(flxPackage, .SelectedRows(0), False)
+                SetRowAttributes(flxPackage, .Rows(e.RowIndex), False)
                 'if no package row is selected then there aren't any packages
                 'in the flex grid
-                LoadChemicals(.SelectedRows(0).Cells(3).Value)
-                SetRowAttributes(flxPackage, .SelectedRows(0), True)
+                LoadChemicals(.Rows(e.RowIndex).Cells(3).Value)
+                SetRowAttributes(flxPackage, .Rows(e.RowIndex), True)
                 'there is a row
-                Select Case flxPackage.SelectedRows(0).Cells(4).Value
+                Select Case flxPackage.Rows(e.RowIndex).Cells(4).Value
                     Case "BOX"
                         cmd3DBox.Text = "3D Box"
                     Case "DRUM"
@@ -40,8 +41,8 @@ Partial Public Class ctlHaz_Shipment
                         cmd3DBox.Text = "3D Cylinder"
                 End Select
                 ' Column 5 marks an overpack. The overpack regulations button also needs CFR.
-                cmdOverpackBox.Visible = flxPackage.SelectedRows(0).Cells(5).Value = "Yes"
-                cmdOverpackRegs.Visible = flxPackage.SelectedRows(0).Cells(5).Value = "Yes" And m_intRegType = RegTypeType.CFR
+                cmdOverpackBox.Visible = flxPackage.Rows(e.RowIndex).Cells(5).Value = "Yes"
+                cmdOverpackRegs.Visible = flxPackage.Rows(e.RowIndex).Cells(5).Value = "Yes" And m_intRegType = RegTypeType.CFR
 
                 m_blnNoRowChange = False
             End If
@@ -272,8 +273,8 @@ Partial Public Class ctlHaz_Shipment
         strError = ""
         rstTemp = Nothing
 
-        ' The shipment is saved inside this transaction before any check runs. Only a failed
-        ' ValidShipment rolls it back and only a passing one commits it.
+        ' The shipment is saved inside this transaction before any check runs. A failed border
+        ' check or ValidShipment rolls it back and only a passing one commits it.
         Sys.objCommonDB.BeginTrans()
         Dim blnOK As Boolean = True
 
@@ -290,9 +291,11 @@ Partial Public Class ctlHaz_Shipment
         ' USA. It applies only when RegType is 1 and the mode is one of the IDs listed.
         If (objShipment.ModeID = 6 Or objShipment.ModeID = 7 Or objShipment.ModeID = 8 Or objShipment.ModeID = 9 Or objShipment.ModeID = 16 Or objShipment.ModeID = 17) And (objShipment.RegType = 1 And (UCase(objShipment.CompanyCountry) = "USA" And UCase(objShipment.CustomerCountry) = "CANADA" Or UCase(objShipment.CompanyCountry) = "CANADA" And UCase(objShipment.CustomerCountry) = "USA")) Then
             ClientServerCode.MyMsgBox("You are trying to ship a chemical across the USA-Canadian border using UPS Ground or a UPS Domestic Air Service.  You must select the UPS Ground Crossborder Canada or an IATA mode of transportation.")
+            Sys.objCommonDB.RollBack()
             blnOK = False
         ElseIf cboModeID.ItemData(cboModeID.ListIndex) = 14 And (UCase(objShipment.CompanyCountry) = "USA" And UCase(objShipment.CustomerCountry) = "USA") Then
             ClientServerCode.MyMsgBox("You are trying to ship a chemical domestically inside the USA or Canada using UPS Ground Crossborder Canada.")
+            Sys.objCommonDB.RollBack()
             blnOK = False
         Else
             ' For RegType 2, every package is loaded and saved again under the changed shipment
