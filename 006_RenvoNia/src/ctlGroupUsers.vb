@@ -48,7 +48,7 @@ Public Class ctlGroupUsers
         If objCommonDB.OpenSQL(strSQL, vntData, Nothing, False, {xx_crypt(m_lngGroupNbr), CC(objSecurity.CompanyID)}) Then
             If Not IsNothing(vntData) Then
                 For i = 0 To UBound(vntData, 1)
-                    If IsDBNull(vntData(i, 2)) Or IsNothing(vntData(i, 2)) Then
+                    If Len(CC(vntData(i, 2))) = 0 Then
                         ctlMultiSelect1.AddItemLeftBox(xx_uncrypt(CC(vntData(i, 1))), -1, Val(xx_uncrypt(CC(vntData(i, 0)))))
                     Else
                         ctlMultiSelect1.AddItemRightBox(xx_uncrypt(CC(vntData(i, 1))), -1, Val(xx_uncrypt(CC(vntData(i, 0)))))

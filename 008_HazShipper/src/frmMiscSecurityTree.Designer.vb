@@ -36,7 +36,6 @@ Partial Class frmMiscSecurityTree
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
-        Me.AutoSize = True
         Me.ClientSize = New System.Drawing.Size(578, 390)
         Me.Controls.Add(Me.CtlSecurityTree1)
         Me.Name = "frmMiscSecurityTree"

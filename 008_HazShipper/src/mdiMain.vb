@@ -218,6 +218,24 @@ Public Class mdiMain
     End Sub
 
     ''' <summary>
+    ''' The Groups screen's "Assign Users" button: frmGroupUsers for the selected SecGroups row, whose Field1 holds
+    ''' the group number through xx_crypt.
+    ''' </summary>
+    Private Sub AssignGroupUsers(ByVal lngTableNumber As Long, ByVal strFieldKey As String, ByVal strFieldKeyType As String, ByVal varValue As Object, ByVal r_objSW As TorviLin.clsSW)
+
+        Dim frmGroup As New frmGroupUsers
+        Dim rs As Arrayset = Nothing
+
+        If objCommonDB.OpenArraySet("SELECT Field1 FROM SecGroups WHERE " & strFieldKey & " = ?", rs, varValue) AndAlso Not rs.IsEmptySet Then
+            frmGroup.objCommonDB = objCommonDB
+            frmGroup.objSecurity = objSecurity
+            frmGroup.GroupNbr = Nc(xx_uncrypt(rs.DefField(1).Value(-1)))
+            frmGroup.ShowDialog()
+        End If
+
+    End Sub
+
+    ''' <summary>
     ''' Opens the product web site in the default browser. A failure shows the error number and
     ''' description instead of raising.
     ''' </summary>
@@ -916,6 +934,8 @@ L0:
 
                     frmSW.TableNumber = 3
                     frmSW.Text = "Groups"
+                    ' frmSW shows the "Assign Users" button for screen 3; its click opens the group's users here.
+                    AddHandler CType(frmSW.Controls("CtlReference1"), TorviLin.ctlReference).ExtraButtonClick, AddressOf AssignGroupUsers
                     frmSW.MdiParent = ProjectMain.g_mdiMain
                     frmSW.Show()
 

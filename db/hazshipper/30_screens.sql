@@ -82,7 +82,7 @@ INSERT INTO RefTab (Tab_LinkID, TabID, TabNumber, TabDescription) VALUES
   (56, 1, 1, 'General');
 
 INSERT INTO RefColumn (Tab_LinkID, Col_ID, SLabel, CName, Description, CType, CReq, CCombo, Encrypt, Visible, Enabled, CProp, CheckType, TabIndex, LabelText) VALUES
-  (3, 1, 'Group Number', 'FIELD1', 'Group Number', 'C', 'Y', 'N', 'Y', 'Y', 'Y', 'E', 'N', 1, NULL),
+  (3, 1, 'Group Number', 'FIELD1', 'Group Number', 'C', 'Y', 'N', 'Y', 'Y', 'Y', 'A', 'N', 1, NULL), -- CProp 'A': the key a saved new row is found again by
   (3, 2, 'Group Name', 'FIELD2', 'Group Name', 'C', 'N', 'N', 'Y', 'Y', 'Y', 'E', 'N', 2, NULL),
   (4, 1, 'User ID', 'FIELD4', 'User ID', 'C', 'Y', 'N', 'Y', 'Y', 'Y', 'E', 'N', 1, NULL),
   (4, 2, 'First Name', 'FIELD2', 'First Name', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 2, NULL),
