@@ -50,7 +50,6 @@ Partial Class frmLicense
 		Me.AcceptButton = Me.cmdOK
 		Me.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
 		Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
-		Me.AutoSize = True
 		Me.ClientSize = New System.Drawing.Size(685, 431)
 		Me.Controls.Add(Me.txtLicense)
 		Me.Controls.Add(Me.cmdOK)
