@@ -8,9 +8,10 @@ Public Class StartTests
 
     ''' <summary>
     ''' As Sub Main and Main_Login do: connects through the shipped settings (in a data folder under a temporary
-    ''' home), logs the seeded SHIPPER in, checks the licence and builds the main window's menu.
+    ''' home), logs the seeded SHIPPER (or the user named, whose password is the same) in, checks the licence and
+    ''' builds the main window's menu.
     ''' </summary>
-    Private Shared Function Start() As mdiMain
+    Friend Shared Function Start(Optional ByVal v_strUser As String = "SHIPPER") As mdiMain
         Dim strHome As String = Environ("HOME")
         Dim strDir As String = AppDomain.CurrentDomain.BaseDirectory
         Dim strData As String = Path.Combine(Path.GetTempPath(), "StartTests_" & Guid.NewGuid().ToString("N"))
@@ -30,7 +31,7 @@ Public Class StartTests
             Directory.Delete(strData, True)
         End Try
 
-        Assert.True(LogUserIn(ProjectMain.objCommonDB, objSecurity, "shipper", "SHIPPER", "1", strMsg, blnLoginFailure, blnPasswordFailure), strMsg)
+        Assert.True(LogUserIn(ProjectMain.objCommonDB, objSecurity, LCase(v_strUser), v_strUser, "1", strMsg, blnLoginFailure, blnPasswordFailure), strMsg)
         ProjectMain.objSecurity = objSecurity
         ProjectMain.Sys.objSecurity = objSecurity
         objSecurity.objCommonDB = ProjectMain.objCommonDB
@@ -44,7 +45,7 @@ Public Class StartTests
         Return ProjectMain.g_mdiMain
     End Function
 
-    Private Shared Function MenuItem(ByVal objItems As ToolStripItemCollection, ByVal ParamArray arrPath() As String) As ToolStripMenuItem
+    Friend Shared Function MenuItem(ByVal objItems As ToolStripItemCollection, ByVal ParamArray arrPath() As String) As ToolStripMenuItem
         Dim objItem As ToolStripMenuItem = objItems.OfType(Of ToolStripMenuItem)().FirstOrDefault(Function(o) o.Text = arrPath(0))
         If objItem Is Nothing OrElse arrPath.Length = 1 Then Return objItem
         Return MenuItem(objItem.DropDownItems, arrPath.Skip(1).ToArray())
