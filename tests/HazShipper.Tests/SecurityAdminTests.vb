@@ -75,7 +75,7 @@ Public Class SecurityAdminTests
 
     <Fact>
     Public Sub PurgeShipmentsRemovesTheShipmentsShippedBeforeTheDateWithTheirPackagesAndMaterials()
-        Dim frmMain As mdiMain = StartTests.Start()
+        Dim frmMain As mdiMain = StartTests.Start("ADMIN")
         Dim objDB As clsCommonDBLayer = ProjectMain.objCommonDB
         Dim blnPurged As Boolean = False
         Const strIDs As String = " WHERE ShipmentID IN (90213, 90214, 90215)"
