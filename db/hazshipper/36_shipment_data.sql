@@ -20,9 +20,34 @@ INSERT INTO Modes (RegType, ModeId, ModeNum, ModeDesc, Notes, NOLTDQTY, NOEXCEPT
   (4, 401, 1, 'Road', 'Road', 0, 0, 0, 0),
   (4, 402, 4, 'Rail', 'Rail', 0, 0, 0, 0);
 
--- The text of the error the IMO and TDG rules report when no packing instruction is chosen.
+-- The texts of the errors the shipment rules report (GetErrorDesc reads them by code; the code's comments give them).
 INSERT INTO HazShipper_Import_Errors_Table (ErrorCode, ErrorDescription) VALUES
-  (75, 'Instructions on Packing/IBC/Tank/LTD QTY are required when shipping by sea!');
+  (1, 'You haven''t selected a hazardous material for this package!'),
+  (2, 'FORBIDDEN can not be shipped at anytime!'),
+  (3, 'You have not specified a UN number for this material!'),
+  (4, 'This material is FORBIDDEN for UPS AIR Shipment!'),
+  (5, 'This material is FORBIDDEN for UPS Ground Shipment!'),
+  (6, 'This material is FORBIDDEN for this shipment method!'),
+  (24, 'You have not specified the number of inner receptacles in that package!'),
+  (25, 'The quantity in each inner receptacle may not be negative!'),
+  (26, 'You have not specified the package type that is in that container!'),
+  (27, 'You have not specified the unit of measure for the material in that container!'),
+  (28, 'You have not specified an amount of that container in that overpack!'),
+  (29, 'You have not specified an available package type on the chemical or overpack package you''ve chosen!'),
+  (30, 'You have not specified a weight for that overpack!'),
+  (31, 'You do not have a weight associated with that material in that package!'),
+  (32, 'FedEx Ground will not accept this material for shipment by Ground.'),
+  (70, 'Only 3 materials per package allowed!'),
+  (75, 'Instructions on Packing/IBC/Tank/LTD QTY are required when shipping by sea!'),
+  (80, 'Hazardous Waste is not allowed for passenger aircraft by FedEx!'),
+  (85, 'You have selected a shipping method that FORBIDS lithium batteries to be shipped via this method!'),
+  (101, 'You have selected a shipping method that FORBIDS all materials other than lithium batteries!'),
+  (133, 'You have specified more material than the total item(s) within this package and overpack specified!'),
+  (142, 'Materials labeled Recurring or Miscellaneous Dangerous Goods or containing A2 Special Provision not valid with FedEx Express. Change to Ground or another carrier.'),
+  (152, 'Wastes shall not be shipped by this method. Call [FX-05].'),
+  (158, 'Explosives require a weight!'),
+  (187, 'Can ONLY be shipped via UPS!'),
+  (199, 'Materials labeled Lithium Batteries, Poison inhalation Hazard or other Dangerous goods are not accepted at a FedEx tradeshow!');
 
 UPDATE Company SET DefaultModeIATA = 201, DefaultModeIMO = 302, DefaultModeTDG = 401 WHERE CompanyID = '1';
 
@@ -63,12 +88,13 @@ INSERT INTO ShipPackage (PackageID, CompanyID, ShipmentID, RegType, OuterPackID,
   (14, '1', 14, 4, 31, 1, 3, 'lbs', 0, 0, 3, '3', 0);
 INSERT INTO ShipChemical (ChemicalID, CompanyID, ShipmentID, PackageID, RegType, HazmatID, UNNum, ShippingName, Class, ClassDOT, PkGroup,
                           Labels, InnerPackaging_RowID, InnerPackID, InnerQty, Qty, UnitsAbbr, Weight, ShipNonBulk, TotalVolume,
-                          AddBasic, TechnicalName, RQ, ExplosiveID, HZones, LTDQTY, HazardZone, ExtendedDesc, RadioLabelType, IMOInstruction) VALUES
+                          AddBasic, TechnicalName, RQ, ExplosiveID, HZones, LTDQTY, HazardZone, ExtendedDesc, RadioLabelType, IMOInstruction,
+                          ValidChemical, Multiplier) VALUES
   (11, '1', 11, 11, 1, 1, 'UN1090', 'UN1090, Acetone, 3, PG II', '3', '3', 'II', '3',
-   (SELECT RowID FROM InnerPackaging WHERE CompanyID = '1' AND RegType = 1 AND InnerPackID = '1'), '1', 1, 1, 'L', 2, 1, 1, '', '', '', '', '', '', '', '', '', ''),
+   (SELECT RowID FROM InnerPackaging WHERE CompanyID = '1' AND RegType = 1 AND InnerPackID = '1'), '1', 1, 1, 'L', 2, 1, 1, '', '', '', '', '', '', '', '', '', '', 1, 1),
   (12, '1', 12, 12, 2, 101, 'UN1090', 'UN1090, Acetone, 3, PG II', '3', '3', 'II', '3',
-   (SELECT RowID FROM InnerPackaging WHERE CompanyID = '1' AND RegType = 2 AND InnerPackID = 'GL'), 'GL', 1, 1, 'L', 2, 1, 1, '', '', '', '', '', '', '', '', '', ''),
+   (SELECT RowID FROM InnerPackaging WHERE CompanyID = '1' AND RegType = 2 AND InnerPackID = 'GL'), 'GL', 1, 1, 'L', 2, 1, 1, '', '', '', '', '', '', '', '', '', '', 1, 1),
   (13, '1', 13, 13, 3, 201, 'UN1090', 'UN1090, Acetone, 3, PG II', '3', '3', 'II', '3',
-   (SELECT RowID FROM InnerPackaging WHERE CompanyID = '1' AND RegType = 3 AND InnerPackID = 'GL'), 'GL', 1, 1, 'L', 2, 1, 1, '', '', '', '', '', '', '', '', '', 'P001'),
+   (SELECT RowID FROM InnerPackaging WHERE CompanyID = '1' AND RegType = 3 AND InnerPackID = 'GL'), 'GL', 1, 1, 'L', 2, 1, 1, '', '', '', '', '', '', '', '', '', 'P001', 1, 1),
   (14, '1', 14, 14, 4, 301, 'UN1090', 'UN1090, Acetone, 3, PG II', '3', '3', 'II', '3',
-   (SELECT RowID FROM InnerPackaging WHERE CompanyID = '1' AND RegType = 4 AND InnerPackID = 'GL'), 'GL', 1, 1, 'L', 2, 1, 1, '', '', '', '', '', '', '', '', '', 'P001');
+   (SELECT RowID FROM InnerPackaging WHERE CompanyID = '1' AND RegType = 4 AND InnerPackID = 'GL'), 'GL', 1, 1, 'L', 2, 1, 1, '', '', '', '', '', '', '', '', '', 'P001', 1, 1);
