@@ -6,7 +6,8 @@
 -- Pickers (frmSW closes on any button and hands the row's key on): 23 a material (Hazmat, HAZMAT data), 51 a
 -- shipment (from the shipment screen's Search), 87 a zip code (Zip, HAZMAT data).
 -- The material record (Info on the shipment screen): 26 49-CFR, 41 IATA, 75 IMO, 124 TDG, on ShipChemical.
--- 46 the materials a mode forbids (HazmatMode, HAZMAT data), 57 the shipment's overpacks, 61 the additions to the
+-- 46 the materials a mode forbids (HazmatMode, HAZMAT data), 57 the shipment's overpacks (both keyed by an auto-number,
+-- type and property 'A', read back after an add), 61 the additions to the
 -- basic description, 69/71 the UPS/FedEx certification selection (Print, and Cancel toggles the shipment's
 -- cancel flag), 92 the Airborne form of the papers.
 
@@ -58,7 +59,7 @@ INSERT INTO RefColumn (Tab_LinkID, Col_ID, SLabel, CName, Description, CType, CR
   (23, 5, 'Packing Group', 'PKGROUP', 'Packing Group', 'C', 'N', 'N', 'N', 'Y', 'N', 'E', 'N', 5, NULL),
   (23, 6, 'Regulation', 'REGTYPE', 'Regulation', 'N', 'N', 'N', 'N', 'N', 'N', 'E', 'N', 6, NULL),
   (23, 7, 'Select', 'CMDSELECT', 'Select', 'U', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 7, 'Select'),
-  (46, 1, 'Row', 'ROWID', 'Row', 'N', 'N', 'N', 'N', 'N', 'Y', 'E', 'N', 1, NULL),
+  (46, 1, 'Row', 'ROWID', 'Row', 'A', 'N', 'N', 'N', 'N', 'Y', 'A', 'N', 1, NULL),
   (46, 2, 'Regulation', 'REGTYPE', 'Regulation', 'N', 'N', 'N', 'N', 'N', 'Y', 'E', 'N', 2, NULL),
   (46, 3, 'Mode', 'MODEID', 'Mode', 'N', 'N', 'N', 'N', 'N', 'Y', 'E', 'N', 3, NULL),
   (46, 4, 'Material', 'HAZMATID', 'Material', 'N', 'Y', 'Y', 'N', 'Y', 'Y', 'E', 'N', 4, NULL),
@@ -69,7 +70,7 @@ INSERT INTO RefColumn (Tab_LinkID, Col_ID, SLabel, CName, Description, CType, CR
   (51, 5, 'UN Number', 'UNNUM', 'UN Number', 'C', 'N', 'N', 'N', 'Y', 'N', 'E', 'N', 5, NULL),
   (51, 6, 'Shipping Name', 'SHIPPINGNAME', 'Shipping Name', 'C', 'N', 'N', 'N', 'Y', 'N', 'E', 'N', 6, NULL),
   (51, 7, 'Select', 'CMDSELECT', 'Select', 'U', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 7, 'Select'),
-  (57, 1, 'Overpack', 'OVERPACKID', 'Overpack', 'N', 'N', 'N', 'N', 'N', 'Y', 'E', 'N', 1, NULL),
+  (57, 1, 'Overpack', 'OVERPACKID', 'Overpack', 'A', 'N', 'N', 'N', 'N', 'Y', 'A', 'N', 1, NULL),
   (57, 2, 'Shipment', 'SHIPMENTID', 'Shipment', 'N', 'N', 'N', 'N', 'N', 'Y', 'E', 'N', 2, NULL),
   (57, 3, 'Regulation', 'REGTYPE', 'Regulation', 'N', 'N', 'N', 'N', 'N', 'Y', 'E', 'N', 3, NULL),
   (57, 4, 'Company', 'COMPANYID', 'Company', 'C', 'N', 'N', 'N', 'N', 'Y', 'E', 'N', 4, NULL),
