@@ -135,19 +135,20 @@ INSERT INTO RefColumn (Tab_LinkID, Col_ID, SLabel, CName, Description, CType, CR
         UNION SELECT 19, 'Material...', 'CMDHAZMATID', 'U', 'N', 'Y', 'Y', 'Material...'
         UNION SELECT 20, 'Shipment', 'CMDSHIPMENT', 'U', 'N', 'N', 'Y', 'Shipment') c;
 
--- Check boxes and buttons are placed after the captioned fields (CTop in twips, 480 a row from 225).
+-- Check boxes and buttons are placed after the captioned fields (CTop in twips, 480 a row; on the screens opened as
+-- dialogs the fields start a row lower than on those in the main window).
 UPDATE RefColumn SET CTop = 3585, CSize = 3000 WHERE Tab_LinkID = 22 AND Col_ID = 12;
 UPDATE RefColumn SET CTop = 3105, CSize = 3000 WHERE Tab_LinkID = 28 AND Col_ID = 8;
-UPDATE RefColumn SET CTop = 2625, CSize = 3000 WHERE Tab_LinkID IN (23, 51) AND Col_ID = 7;
-UPDATE RefColumn SET CTop = 2145, CSize = 3000 WHERE Tab_LinkID = 87 AND Col_ID = 6;
-UPDATE RefColumn SET CTop = 1665, CSize = 3000 WHERE Tab_LinkID = 92 AND Col_ID = 4;
-UPDATE RefColumn SET CTop = 1665, CSize = 3000 WHERE Tab_LinkID = 61 AND Col_ID = 6;
-UPDATE RefColumn SET CTop = 2625, CSize = 3000 WHERE Tab_LinkID IN (69, 71) AND Col_ID = 7;
-UPDATE RefColumn SET CTop = 3105, CSize = 3000 WHERE Tab_LinkID IN (69, 71) AND Col_ID = 8;
-UPDATE RefColumn SET CTop = 3585, CSize = 3000 WHERE Tab_LinkID IN (69, 71) AND Col_ID = 9;
-UPDATE RefColumn SET CTop = 6465, CSize = 3000 WHERE Tab_LinkID IN (26, 41, 75, 124) AND Col_ID = 18;
-UPDATE RefColumn SET CTop = 6945, CSize = 3000 WHERE Tab_LinkID IN (26, 41, 75, 124) AND Col_ID = 19;
-UPDATE RefColumn SET CTop = 7425, CSize = 3000 WHERE Tab_LinkID IN (26, 41, 75, 124) AND Col_ID = 20;
+UPDATE RefColumn SET CTop = 3105, CSize = 3000 WHERE Tab_LinkID IN (23, 51) AND Col_ID = 7;
+UPDATE RefColumn SET CTop = 2625, CSize = 3000 WHERE Tab_LinkID = 87 AND Col_ID = 6;
+UPDATE RefColumn SET CTop = 2145, CSize = 3000 WHERE Tab_LinkID = 92 AND Col_ID = 4;
+UPDATE RefColumn SET CTop = 2145, CSize = 3000 WHERE Tab_LinkID = 61 AND Col_ID = 6;
+UPDATE RefColumn SET CTop = 3105, CSize = 3000 WHERE Tab_LinkID IN (69, 71) AND Col_ID = 7;
+UPDATE RefColumn SET CTop = 3585, CSize = 3000 WHERE Tab_LinkID IN (69, 71) AND Col_ID = 8;
+UPDATE RefColumn SET CTop = 4065, CSize = 3000 WHERE Tab_LinkID IN (69, 71) AND Col_ID = 9;
+UPDATE RefColumn SET CTop = 6945, CSize = 3000 WHERE Tab_LinkID IN (26, 41, 75, 124) AND Col_ID = 18;
+UPDATE RefColumn SET CTop = 7425, CSize = 3000 WHERE Tab_LinkID IN (26, 41, 75, 124) AND Col_ID = 19;
+UPDATE RefColumn SET CTop = 7905, CSize = 3000 WHERE Tab_LinkID IN (26, 41, 75, 124) AND Col_ID = 20;
 
 INSERT INTO RefGrid (Tab_LinkID, Col_ID, SLabel, Sort, CSize, Link, Grid_Ref, Display, SortSearch, Link_Tab_LinkID) VALUES
   (23, 2, 'UN Number', 'A', 1200, 'N', 1, 'Y', 'Y', 0),
