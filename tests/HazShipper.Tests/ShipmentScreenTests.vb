@@ -54,6 +54,7 @@ Public Class ShipmentScreenTests
             Assert.NotNull(frmShip)
             Assert.Equal(11, frmShip.ShipmentID)
             Assert.Equal(1, CType(frmShip.Controls.Find("flxPackage", True)(0), DataGridView).Rows.Count)
+            Assert.Equal(1, CType(frmShip.Controls.Find("flxChemical", True)(0), DataGridView).Rows.Count)
             frmShip.Close()
         Finally
             frm.Close()
