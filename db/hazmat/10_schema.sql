@@ -186,8 +186,18 @@ CREATE TABLE Hazmat_TDG_Packing (
   InstructionType TEXT NULL
 );
 
+-- A copy of each material saved on the Hazardous Materials screens (ScreenWizardCode.Add2ActivityTable copies the
+-- columns it shares with Hazmat and adds who, when and what).
 CREATE TABLE HazmatActivity (
-  RowID INT NOT NULL AUTO_INCREMENT PRIMARY KEY
+  RowID INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
+  RegType INT NULL,
+  HazmatID INT NULL,
+  UNNum VARCHAR(255) NULL,
+  ProperName TEXT NULL,
+  ActivityDate DATETIME NULL,
+  ActivityType VARCHAR(20) NULL,
+  ActUser VARCHAR(50) NULL,
+  ComputerName VARCHAR(255) NULL
 );
 
 -- The modes each material is forbidden by (clsValidShip counts rows by RegType, ModeID and HazmatID: a row forbids).
