@@ -64,22 +64,26 @@ CREATE TABLE CompatibleExplosives (
 );
 
 CREATE TABLE Conversions (
+  RowID INT NOT NULL AUTO_INCREMENT PRIMARY KEY, -- the row's key on its reference screen
   Factor VARCHAR(255) NULL,
   RegUnits VARCHAR(255) NULL,
   UnitUnit VARCHAR(255) NULL
 );
 
 CREATE TABLE Countries (
+  RowID INT NOT NULL AUTO_INCREMENT PRIMARY KEY, -- the row's key on its reference screen
   CompanyID VARCHAR(255) NULL,
   Country VARCHAR(255) NULL
 );
 
 CREATE TABLE Excepted (
+  RowID INT NOT NULL AUTO_INCREMENT PRIMARY KEY, -- the row's key on its reference screen
   EInner VARCHAR(255) NULL,
   EOuter VARCHAR(255) NULL
 );
 
 CREATE TABLE Explosive (
+  RowID INT NOT NULL AUTO_INCREMENT PRIMARY KEY, -- the row's key on its reference screen
   PackMethod VARCHAR(255) NULL,
   UNNum VARCHAR(255) NULL
 );
@@ -208,6 +212,7 @@ CREATE TABLE HazmatMode (
 );
 
 CREATE TABLE IATARegs (
+  RowID INT NOT NULL AUTO_INCREMENT PRIMARY KEY, -- the row's key on its reference screen
   CodeID VARCHAR(255) NULL,
   NoInner INT NULL,
   NoSingle INT NULL,
@@ -287,6 +292,7 @@ CREATE TABLE Modes (
 );
 
 CREATE TABLE NewExplosive (
+  RowID INT NOT NULL AUTO_INCREMENT PRIMARY KEY, -- the row's key on its reference screen
   InnerRec VARCHAR(255) NULL,
   Intermediate VARCHAR(255) NULL,
   OuterRec VARCHAR(255) NULL,
@@ -295,9 +301,17 @@ CREATE TABLE NewExplosive (
 );
 
 CREATE TABLE Operators (
+  RowID INT NOT NULL AUTO_INCREMENT PRIMARY KEY, -- the row's key on its reference screen
   CarrierVar VARCHAR(255) NULL,
   Variations VARCHAR(255) NULL
 );
+-- The state variations that the IATA packaging instructions name (ClientServerCode.ShowStateVars, screen 39).
+CREATE TABLE StateVars (
+  RowID INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
+  StateVar VARCHAR(255) NULL,
+  Variations TEXT NULL
+);
+
 
 CREATE TABLE Organic (
   MassRequired VARCHAR(255) NULL,

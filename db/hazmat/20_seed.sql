@@ -22,3 +22,31 @@ INSERT INTO SeqNumbers (HazmatID) VALUES (3);
 
 INSERT INTO Regulations (RegType, RegulationID, Description, ShipPop)
   VALUES (1, '173.150', 'Exceptions for Class 3 (flammable and combustible liquids).', '');
+
+-- A few rows for each regulatory list the Reference menu opens (screens 16-20, 27, 34, 37-39, 74, 83, 88, 101, 107,
+-- 114, 126, 132), so each shows a list to work on.
+INSERT INTO Hazmat (RegType, HazmatID, UNNum, ProperName, Class, PKGroup, Labels, ERGNum)
+  VALUES (2, 11, 'UN1090', 'Acetone', '3', 'II', '3', 127), (3, 12, 'UN1090', 'ACETONE', '3', 'II', '3', 127),
+         (4, 13, 'UN1090', 'ACETONE', '3', 'II', '3', 127);
+UPDATE SeqNumbers SET HazmatID = 13, CFRRegsID = 2, CFRRegsDetailID = 2, IMORegsID = 1, ADRRegsID = 1;
+INSERT INTO RadioActive (RadioActiveID, Nuclide, Element, A1Value, A2Value, RQLimit)
+  VALUES (1, 'Co-60', 'Cobalt', '0.4', '0.4', '0.01'), (2, 'Cs-137', 'Caesium', '2', '0.6', '1');
+INSERT INTO Conversions (UnitUnit, Factor, RegUnits) VALUES ('ML', 0.001, 'L');
+INSERT INTO Explosive (UNNum, PackMethod) VALUES ('UN0012', 'P130'), ('UN0014', 'P130');
+INSERT INTO NewExplosive (PackMethod, Packing, InnerRec, Intermediate, OuterRec)
+  VALUES ('P130', 'Boxes', 'Not necessary', 'Not necessary', 'Boxes of steel');
+INSERT INTO OrganicPacking (OrganicPackID, PackingType, Description, InnerLimit, OuterLimit, RegType)
+  VALUES (1, 'OP1', 'Packing method OP1', '0.5 kg', '0.5 kg', 1), (2, 'OP2', 'Packing method OP2', '0.5 kg', '10 kg', 1);
+INSERT INTO Organic (OrganicID, UNNum, Material, PackMethod, Percentage, RegType)
+  VALUES (1, 'UN3101', 'tert-Butyl peroxyacetate', 'OP5', '52-77', 1), (2, 'UN3105', 'Acetyl acetone peroxide', 'OP7', '42', 1);
+INSERT INTO IATARegs (CodeID, UNID, OuterPackagings, OperatorVar, StateVar, NoInner, NoSingle)
+  VALUES ('353', 'UN1090', 'Boxes, drums, jerricans', 'FX-02', 'USG-04', 0, 0), ('364', 'UN1090', 'Boxes, drums', '', '', 0, 0);
+INSERT INTO Operators (CarrierVar, Variations) VALUES ('FX-02', 'FedEx: dangerous goods in airway bill'), ('UP-01', 'UPS: no passenger aircraft');
+INSERT INTO StateVars (StateVar, Variations) VALUES ('USG-04', 'USA: hazardous materials registration'), ('CAG-01', 'Canada: TDG');
+INSERT INTO RQTable (RQID, TechnicalName, RQValue) VALUES (1, 'Acetone', '5000'), (2, 'Sulfuric acid', '1000');
+INSERT INTO Countries (CompanyID, Country) VALUES ('1', 'USA'), ('1', 'CANADA');
+INSERT INTO Excepted (EInner, EOuter) VALUES ('30 g', '1 kg'), ('1 g', '300 g');
+INSERT INTO CFRRegs (CFRRegsID, UNID, MetalLimit, GlassLimit, PlasticsLimit) VALUES (1, 1090, '5 L', '1 L', '4 L'), (2, 1830, '1 L', '1 L', '1 L');
+INSERT INTO CFRRegsDetail (CFRRegsDetailID, CFRRegsID, PGI, PGII, PGIII, MetalLimit) VALUES (1, 1, '', 'Y', '', '5 L'), (2, 2, '', 'Y', '', '1 L');
+INSERT INTO IMORegs (IMORegsID, UNID, MetalLimit, GlassLimit, PlasticsLimit) VALUES (1, 1090, '5 L', '1 L', '5 L');
+INSERT INTO ADRRegs (ADRRegsID, UNID) VALUES (1, 1090);

@@ -21,7 +21,7 @@ INSERT INTO RefParent (Tab_LinkID, TableName, User_Reference, DefWhereClause, De
   (10, 'TechnicalNames', 'Technical Names', NULL, 'N'),
   (11, 'Regulations', 'Regulations', NULL, 'N'),
   (14, 'Labels_Classes', 'Labels', NULL, 'N'),
-  (15, 'Hazmat', 'Hazardous Materials', NULL, 'N'),
+  (15, 'Hazmat', 'Hazardous Materials', 'Hazmat.RegType = 1', 'N'),
   (22, 'Shipments', 'Templates', 'Shipments.Template <> 0', 'N'),
   (28, 'Shipments', 'Shipments', 'Shipments.Template = 0', 'N'),
   (32, 'Countries', 'Countries', NULL, 'N'),
@@ -334,3 +334,277 @@ INSERT INTO RefCombo (Tab_LinkID, Col_ID, Combo_Tab_LinkID, Combo_Col_ID, Add_Co
   (54, 6, 140, 1, 0, 'Y', 'Y', 1, 1000),
   (54, 6, 140, 2, 0, 'N', 'N', 2, 1500),
   (54, 6, 140, 3, 0, 'N', 'N', 3, 1500);
+
+-- The screens the menu, the startup wizard and the NOTOC list open beyond those above (008 mdiMain, ProjectMain,
+-- HazShipperOnly), each on the table its handlers (ScreenWizardCode, ClientServerCode) read, with the fields and
+-- buttons they name. 115 is the detail of 114, shown on its tab. A number field flagged S takes its next value from
+-- SeqNumbers. Training Maintenance (68) opens an Access training database, which does not run here.
+INSERT INTO RefParent (Tab_LinkID, TableName, User_Reference, DefWhereClause, Default2Search) VALUES
+  (16, 'RadioActive', 'Radioactives', NULL, 'N'),
+  (17, 'Conversions', 'Conversion Units', NULL, 'N'),
+  (18, 'Explosive', 'Explosives', NULL, 'N'),
+  (19, 'OrganicPacking', 'Organic Packing', NULL, 'N'),
+  (20, 'Organic', 'Organic', NULL, 'N'),
+  (27, 'NewExplosive', 'Explosives Maintenance', NULL, 'N'),
+  (37, 'IATARegs', 'Packaging Instructions (IATA)', NULL, 'N'),
+  (38, 'Operators', 'Operator Variations (IATA)', NULL, 'N'),
+  (39, 'StateVars', 'State Variations (IATA)', NULL, 'N'),
+  (50, 'Shipments', 'NOTOC', 'Shipments.Template = 0 AND Shipments.RegType = 2', 'N'),
+  (52, 'Certification', 'Certifications', NULL, 'N'),
+  (73, 'Hazmat', 'Emergency Response Guidebook', 'Hazmat.RegType = 1', 'N'),
+  (83, 'IMORegs', 'Packaging Instructions (IMO)', NULL, 'N'),
+  (88, 'RQTable', 'Hazardous Substances', NULL, 'N'),
+  (101, 'Countries', 'Countries (Secured)', NULL, 'N'),
+  (107, 'Excepted', 'Excepted Quantities', NULL, 'N'),
+  (114, 'CFRRegs', 'Packaging Instructions (CFR)', NULL, 'N'),
+  (115, 'CFRRegsDetail', 'Packaging Instructions (CFR) Detail', NULL, 'N'),
+  (132, 'ADRRegs', 'Packaging Instructions (ADR)', NULL, 'N');
+
+INSERT INTO RefDBSpecific (Tab_LinkID, DBType, SysRowIDType, SysRowID) VALUES
+  (16, -1, 'N', 'RadioActiveID'),
+  (17, -1, 'N', 'RowID'),
+  (18, -1, 'N', 'RowID'),
+  (19, -1, 'N', 'OrganicPackID'),
+  (20, -1, 'N', 'OrganicID'),
+  (27, -1, 'N', 'RowID'),
+  (37, -1, 'N', 'RowID'),
+  (38, -1, 'N', 'RowID'),
+  (39, -1, 'N', 'RowID'),
+  (50, -1, 'N', 'ShipmentID'),
+  (52, -1, 'N', 'CertID'),
+  (73, -1, 'N', 'HazmatID'),
+  (83, -1, 'N', 'IMORegsID'),
+  (88, -1, 'N', 'RQID'),
+  (101, -1, 'N', 'RowID'),
+  (107, -1, 'N', 'RowID'),
+  (114, -1, 'N', 'CFRRegsID'),
+  (115, -1, 'N', 'CFRRegsDetailID'),
+  (132, -1, 'N', 'ADRRegsID');
+
+INSERT INTO RefTab (Tab_LinkID, TabID, TabNumber, TabDescription) VALUES
+  (16, 1, 1, 'General'),
+  (17, 1, 1, 'General'),
+  (18, 1, 1, 'General'),
+  (19, 1, 1, 'General'),
+  (20, 1, 1, 'General'),
+  (27, 1, 1, 'General'),
+  (37, 1, 1, 'General'),
+  (38, 1, 1, 'General'),
+  (39, 1, 1, 'General'),
+  (50, 1, 1, 'General'),
+  (52, 1, 1, 'General'),
+  (73, 1, 1, 'General'),
+  (83, 1, 1, 'General'),
+  (88, 1, 1, 'General'),
+  (101, 1, 1, 'General'),
+  (107, 1, 1, 'General'),
+  (114, 1, 1, 'General'),
+  (115, 1, 1, 'General'),
+  (132, 1, 1, 'General');
+
+INSERT INTO RefColumn (Tab_LinkID, Col_ID, SLabel, CName, Description, CType, CReq, CCombo, Encrypt, Visible, Enabled, CProp, CheckType, TabIndex, LabelText) VALUES
+  (16, 1, 'Radioactive ID', 'RADIOACTIVEID', 'Radioactive ID', 'N', 'Y', 'N', 'N', 'Y', 'Y', 'A', 'N', 1, NULL),
+  (16, 2, 'Nuclide', 'NUCLIDE', 'Nuclide', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 2, NULL),
+  (16, 3, 'Element', 'ELEMENT', 'Element', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 3, NULL),
+  (16, 4, 'A1 Value', 'A1VALUE', 'A1 Value', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 4, NULL),
+  (16, 5, 'A2 Value', 'A2VALUE', 'A2 Value', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 5, NULL),
+  (16, 6, 'RQ Limit', 'RQLIMIT', 'RQ Limit', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 6, NULL),
+  (17, 1, 'Unit', 'UNITUNIT', 'Unit', 'C', 'Y', 'N', 'N', 'Y', 'Y', 'A', 'N', 1, NULL),
+  (17, 2, 'Factor', 'FACTOR', 'Factor', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 2, NULL),
+  (17, 3, 'Regulated Units', 'REGUNITS', 'Regulated Units', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 3, NULL),
+  (18, 1, 'UN Number', 'UNNUM', 'UN Number', 'C', 'Y', 'N', 'N', 'Y', 'Y', 'A', 'N', 1, NULL),
+  (18, 2, 'Packing Method', 'PACKMETHOD', 'Packing Method', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 2, NULL),
+  (19, 1, 'Organic Pack ID', 'ORGANICPACKID', 'Organic Pack ID', 'N', 'Y', 'N', 'N', 'Y', 'Y', 'A', 'N', 1, NULL),
+  (19, 2, 'Packing Type', 'PACKINGTYPE', 'Packing Type', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 2, NULL),
+  (19, 3, 'Description', 'DESCRIPTION', 'Description', 'M', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 3, NULL),
+  (19, 4, 'Inner Limit', 'INNERLIMIT', 'Inner Limit', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 4, NULL),
+  (19, 5, 'Outer Limit', 'OUTERLIMIT', 'Outer Limit', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 5, NULL),
+  (19, 6, 'Regulation', 'REGTYPE', 'Regulation', 'N', 'N', 'N', 'N', 'N', 'Y', 'E', 'N', 6, NULL),
+  (20, 1, 'Organic ID', 'ORGANICID', 'Organic ID', 'N', 'Y', 'N', 'N', 'Y', 'Y', 'A', 'N', 1, NULL),
+  (20, 2, 'UN Number', 'UNNUM', 'UN Number', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 2, NULL),
+  (20, 3, 'Material', 'MATERIAL', 'Material', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 3, NULL),
+  (20, 4, 'Packing Method', 'PACKMETHOD', 'Packing Method', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 4, NULL),
+  (20, 5, 'Percentage', 'PERCENTAGE', 'Percentage', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 5, NULL),
+  (20, 6, 'Notes', 'NOTES', 'Notes', 'M', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 6, NULL),
+  (20, 7, 'Regulation', 'REGTYPE', 'Regulation', 'N', 'N', 'N', 'N', 'N', 'Y', 'E', 'N', 7, NULL),
+  (27, 1, 'Packing Method', 'PACKMETHOD', 'Packing Method', 'C', 'Y', 'N', 'N', 'Y', 'Y', 'A', 'N', 1, NULL),
+  (27, 2, 'Packing', 'PACKING', 'Packing', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 2, NULL),
+  (27, 3, 'Inner Receptacle', 'INNERREC', 'Inner Receptacle', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 3, NULL),
+  (27, 4, 'Intermediate', 'INTERMEDIATE', 'Intermediate', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 4, NULL),
+  (27, 5, 'Outer Receptacle', 'OUTERREC', 'Outer Receptacle', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 5, NULL),
+  (37, 1, 'Packing Instruction', 'CODEID', 'Packing Instruction', 'C', 'Y', 'N', 'N', 'Y', 'Y', 'A', 'N', 1, NULL),
+  (37, 2, 'UN Number', 'UNID', 'UN Number', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 2, NULL),
+  (37, 3, 'Outer Packagings', 'OUTERPACKAGINGS', 'Outer Packagings', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 3, NULL),
+  (37, 4, 'Operator Variations', 'OPERATORVAR', 'Operator Variations', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 4, NULL),
+  (37, 5, 'State Variations', 'STATEVAR', 'State Variations', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 5, NULL),
+  (37, 6, 'No Inner', 'NOINNER', 'No Inner', 'B', 'N', 'N', 'N', 'Y', 'Y', 'E', 'Y', 6, NULL),
+  (37, 7, 'No Single', 'NOSINGLE', 'No Single', 'B', 'N', 'N', 'N', 'Y', 'Y', 'E', 'Y', 7, NULL),
+  (37, 8, 'Operator Variations...', 'CMDOPERVARS', 'Operator Variations...', 'U', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 8, 'Operator Variations...'),
+  (37, 9, 'State Variations...', 'CMDSTATEVARS', 'State Variations...', 'U', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 9, 'State Variations...'),
+  (37, 10, 'Update All Same PI', 'CMDUPDATE', 'Update All Same PI', 'U', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 10, 'Update All Same PI'),
+  (38, 1, 'Operator Variation', 'CARRIERVAR', 'Operator Variation', 'C', 'Y', 'N', 'N', 'Y', 'Y', 'A', 'N', 1, NULL),
+  (38, 2, 'Variations', 'VARIATIONS', 'Variations', 'M', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 2, NULL),
+  (38, 3, 'Shipment', 'CMDSHIPMENT', 'Shipment', 'U', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 3, 'Shipment'),
+  (39, 1, 'State Variation', 'STATEVAR', 'State Variation', 'C', 'Y', 'N', 'N', 'Y', 'Y', 'A', 'N', 1, NULL),
+  (39, 2, 'Variations', 'VARIATIONS', 'Variations', 'M', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 2, NULL),
+  (39, 3, 'Shipment', 'CMDSHIPMENT', 'Shipment', 'U', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 3, 'Shipment'),
+  (50, 1, 'Shipment', 'SHIPMENTID', 'Shipment', 'N', 'Y', 'N', 'N', 'Y', 'Y', 'A', 'N', 1, NULL),
+  (50, 2, 'Ship Date', 'SHIPDATE', 'Ship Date', 'D', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 2, NULL),
+  (50, 3, 'Customer Name', 'CUSTNAME', 'Customer Name', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 3, NULL),
+  (50, 4, 'Mode', 'MODEID', 'Mode', 'N', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 4, NULL),
+  (50, 5, 'Print NOTOC', 'CMDPRINTNOTOC', 'Print NOTOC', 'U', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 5, 'Print NOTOC'),
+  (52, 1, 'Certification ID', 'CERTID', 'Certification ID', 'N', 'Y', 'N', 'N', 'Y', 'Y', 'A', 'N', 1, NULL),
+  (52, 2, 'Name', 'CERTNAME', 'Name', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 2, NULL),
+  (52, 3, 'Regulation', 'REGTYPE', 'Regulation', 'N', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 3, NULL),
+  (52, 4, 'Mode', 'MODEID', 'Mode', 'N', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 4, NULL),
+  (52, 5, 'Report', 'REPORTNAME', 'Report', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 5, NULL),
+  (52, 6, 'All Modes', 'REGALL', 'All Modes', 'B', 'N', 'N', 'N', 'Y', 'Y', 'E', 'Y', 6, NULL),
+  (52, 7, 'UPS All', 'UPSALL', 'UPS All', 'B', 'N', 'N', 'N', 'Y', 'Y', 'E', 'Y', 7, NULL),
+  (52, 8, 'UPS Ground', 'UPSGROUND', 'UPS Ground', 'B', 'N', 'N', 'N', 'Y', 'Y', 'E', 'Y', 8, NULL),
+  (52, 9, 'UPS Air', 'UPSAIR', 'UPS Air', 'B', 'N', 'N', 'N', 'Y', 'Y', 'E', 'Y', 9, NULL),
+  (73, 1, 'UN Number', 'UNNUM', 'UN Number', 'C', 'Y', 'N', 'N', 'Y', 'Y', 'E', 'N', 1, NULL),
+  (73, 2, 'Proper Shipping Name', 'PROPERNAME', 'Proper Shipping Name', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 2, NULL),
+  (73, 3, 'ERG Number', 'ERGNUM', 'ERG Number', 'N', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 3, NULL),
+  (73, 4, 'Show ERG Guide', 'CMDERG', 'Show ERG Guide', 'U', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 4, 'Show ERG Guide'),
+  (73, 5, 'Hazmat ID', 'HAZMATID', 'Hazmat ID', 'S', 'N', 'N', 'N', 'N', 'Y', 'A', 'N', 5, NULL),
+  (73, 6, 'Regulation', 'REGTYPE', 'Regulation', 'N', 'N', 'N', 'N', 'N', 'Y', 'E', 'N', 6, NULL),
+  (83, 1, 'IMO Regs ID', 'IMOREGSID', 'IMO Regs ID', 'S', 'N', 'N', 'N', 'Y', 'Y', 'A', 'N', 1, NULL),
+  (83, 2, 'UN Number', 'UNID', 'UN Number', 'N', 'Y', 'N', 'N', 'Y', 'Y', 'E', 'N', 2, NULL),
+  (83, 3, 'Metal Limit', 'METALLIMIT', 'Metal Limit', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 3, NULL),
+  (83, 4, 'Glass Limit', 'GLASSLIMIT', 'Glass Limit', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 4, NULL),
+  (83, 5, 'Plastics Limit', 'PLASTICSLIMIT', 'Plastics Limit', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 5, NULL),
+  (83, 6, 'No Inner Limit', 'NOINNERLIMIT', 'No Inner Limit', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 6, NULL),
+  (83, 7, 'Replicate to UN Number', 'CMDREPLICATE', 'Replicate to UN Number', 'U', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 7, 'Replicate to UN Number'),
+  (88, 1, 'RQ ID', 'RQID', 'RQ ID', 'N', 'Y', 'N', 'N', 'Y', 'Y', 'A', 'N', 1, NULL),
+  (88, 2, 'Technical Name', 'TECHNICALNAME', 'Technical Name', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 2, NULL),
+  (88, 3, 'RQ Value', 'RQVALUE', 'RQ Value', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 3, NULL),
+  (101, 1, 'Country', 'COUNTRY', 'Country', 'C', 'Y', 'N', 'N', 'Y', 'Y', 'A', 'N', 1, NULL),
+  (101, 2, 'Company', 'COMPANYID', 'Company', 'C', 'N', 'N', 'N', 'N', 'Y', 'E', 'N', 2, NULL),
+  (107, 1, 'Inner', 'EINNER', 'Inner', 'C', 'Y', 'N', 'N', 'Y', 'Y', 'A', 'N', 1, NULL),
+  (107, 2, 'Outer', 'EOUTER', 'Outer', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 2, NULL),
+  (114, 1, 'CFR Regs ID', 'CFRREGSID', 'CFR Regs ID', 'S', 'N', 'N', 'N', 'Y', 'Y', 'A', 'N', 1, NULL),
+  (114, 2, 'UN Number', 'UNID', 'UN Number', 'N', 'Y', 'N', 'N', 'Y', 'Y', 'E', 'N', 2, NULL),
+  (114, 3, 'Metal Limit', 'METALLIMIT', 'Metal Limit', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 3, NULL),
+  (114, 4, 'Glass Limit', 'GLASSLIMIT', 'Glass Limit', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 4, NULL),
+  (114, 5, 'Plastics Limit', 'PLASTICSLIMIT', 'Plastics Limit', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 5, NULL),
+  (114, 6, 'No Inner Limit', 'NOINNERLIMIT', 'No Inner Limit', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 6, NULL),
+  (114, 7, 'Replicate to UN Number', 'CMDREPLICATE', 'Replicate to UN Number', 'U', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 7, 'Replicate to UN Number'),
+  (115, 1, 'Detail ID', 'CFRREGSDETAILID', 'Detail ID', 'S', 'N', 'N', 'N', 'Y', 'Y', 'A', 'N', 1, NULL),
+  (115, 2, 'CFR Regs ID', 'CFRREGSID', 'CFR Regs ID', 'N', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 2, NULL),
+  (115, 3, 'PG I', 'PGI', 'PG I', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 3, NULL),
+  (115, 4, 'PG II', 'PGII', 'PG II', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 4, NULL),
+  (115, 5, 'PG III', 'PGIII', 'PG III', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 5, NULL),
+  (115, 6, 'Metal Limit', 'METALLIMIT', 'Metal Limit', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 6, NULL),
+  (132, 1, 'ADR Regs ID', 'ADRREGSID', 'ADR Regs ID', 'S', 'N', 'N', 'N', 'Y', 'Y', 'A', 'N', 1, NULL),
+  (132, 2, 'UN Number', 'UNID', 'UN Number', 'N', 'Y', 'N', 'N', 'Y', 'Y', 'E', 'N', 2, NULL);
+
+UPDATE RefColumn SET CTop = 2625, CSize = 3000 WHERE Tab_LinkID = 37 AND Col_ID = 6;
+UPDATE RefColumn SET CTop = 3105, CSize = 3000 WHERE Tab_LinkID = 37 AND Col_ID = 7;
+UPDATE RefColumn SET CTop = 3585, CSize = 3000 WHERE Tab_LinkID = 37 AND Col_ID = 8;
+UPDATE RefColumn SET CTop = 4065, CSize = 3000 WHERE Tab_LinkID = 37 AND Col_ID = 9;
+UPDATE RefColumn SET CTop = 4545, CSize = 3000 WHERE Tab_LinkID = 37 AND Col_ID = 10;
+UPDATE RefColumn SET CTop = 1185, CSize = 3000 WHERE Tab_LinkID = 38 AND Col_ID = 3;
+UPDATE RefColumn SET CTop = 1185, CSize = 3000 WHERE Tab_LinkID = 39 AND Col_ID = 3;
+UPDATE RefColumn SET CTop = 2145, CSize = 3000 WHERE Tab_LinkID = 50 AND Col_ID = 5;
+UPDATE RefColumn SET CTop = 2625, CSize = 3000 WHERE Tab_LinkID = 52 AND Col_ID = 6;
+UPDATE RefColumn SET CTop = 3105, CSize = 3000 WHERE Tab_LinkID = 52 AND Col_ID = 7;
+UPDATE RefColumn SET CTop = 3585, CSize = 3000 WHERE Tab_LinkID = 52 AND Col_ID = 8;
+UPDATE RefColumn SET CTop = 4065, CSize = 3000 WHERE Tab_LinkID = 52 AND Col_ID = 9;
+UPDATE RefColumn SET SeqName = 'SeqNumbers', SeqFieldName = 'HazmatID' WHERE Tab_LinkID = 73 AND Col_ID = 5;
+UPDATE RefColumn SET CTop = 1665, CSize = 3000 WHERE Tab_LinkID = 73 AND Col_ID = 4;
+UPDATE RefColumn SET SeqName = 'SeqNumbers', SeqFieldName = 'IMORegsID' WHERE Tab_LinkID = 83 AND Col_ID = 1;
+UPDATE RefColumn SET CTop = 3105, CSize = 3000 WHERE Tab_LinkID = 83 AND Col_ID = 7;
+UPDATE RefColumn SET SeqName = 'SeqNumbers', SeqFieldName = 'CFRRegsID' WHERE Tab_LinkID = 114 AND Col_ID = 1;
+UPDATE RefColumn SET CTop = 3105, CSize = 3000 WHERE Tab_LinkID = 114 AND Col_ID = 7;
+UPDATE RefColumn SET SeqName = 'SeqNumbers', SeqFieldName = 'CFRRegsDetailID' WHERE Tab_LinkID = 115 AND Col_ID = 1;
+UPDATE RefColumn SET SeqName = 'SeqNumbers', SeqFieldName = 'ADRRegsID' WHERE Tab_LinkID = 132 AND Col_ID = 1;
+
+INSERT INTO RefGrid (Tab_LinkID, Col_ID, SLabel, Sort, CSize, Link, Grid_Ref, Display, SortSearch, Link_Tab_LinkID) VALUES
+  (16, 1, 'Radioactive ID', 'A', 1500, 'N', 1, 'Y', 'Y', 0),
+  (16, 2, 'Nuclide', '', 1500, 'N', 2, 'Y', 'Y', 0),
+  (16, 3, 'Element', '', 1500, 'N', 3, 'Y', 'Y', 0),
+  (17, 1, 'Unit', 'A', 1500, 'N', 1, 'Y', 'Y', 0),
+  (17, 2, 'Factor', '', 1500, 'N', 2, 'Y', 'Y', 0),
+  (17, 3, 'Regulated Units', '', 1500, 'N', 3, 'Y', 'Y', 0),
+  (18, 1, 'UN Number', 'A', 1500, 'N', 1, 'Y', 'Y', 0),
+  (18, 2, 'Packing Method', '', 1500, 'N', 2, 'Y', 'Y', 0),
+  (19, 1, 'Organic Pack ID', 'A', 1500, 'N', 1, 'Y', 'Y', 0),
+  (19, 2, 'Packing Type', '', 1500, 'N', 2, 'Y', 'Y', 0),
+  (19, 3, 'Description', '', 1500, 'N', 3, 'Y', 'Y', 0),
+  (20, 1, 'Organic ID', 'A', 1500, 'N', 1, 'Y', 'Y', 0),
+  (20, 2, 'UN Number', '', 1500, 'N', 2, 'Y', 'Y', 0),
+  (20, 3, 'Material', '', 1500, 'N', 3, 'Y', 'Y', 0),
+  (27, 1, 'Packing Method', 'A', 1500, 'N', 1, 'Y', 'Y', 0),
+  (27, 2, 'Packing', '', 1500, 'N', 2, 'Y', 'Y', 0),
+  (27, 3, 'Inner Receptacle', '', 1500, 'N', 3, 'Y', 'Y', 0),
+  (37, 1, 'Packing Instruction', 'A', 1500, 'N', 1, 'Y', 'Y', 0),
+  (37, 2, 'UN Number', '', 1500, 'N', 2, 'Y', 'Y', 0),
+  (37, 3, 'Outer Packagings', '', 1500, 'N', 3, 'Y', 'Y', 0),
+  (38, 1, 'Operator Variation', 'A', 1500, 'N', 1, 'Y', 'Y', 0),
+  (38, 2, 'Variations', '', 1500, 'N', 2, 'Y', 'Y', 0),
+  (39, 1, 'State Variation', 'A', 1500, 'N', 1, 'Y', 'Y', 0),
+  (39, 2, 'Variations', '', 1500, 'N', 2, 'Y', 'Y', 0),
+  (50, 1, 'Shipment', 'A', 1500, 'N', 1, 'Y', 'Y', 0),
+  (50, 2, 'Ship Date', '', 1500, 'N', 2, 'Y', 'Y', 0),
+  (50, 3, 'Customer Name', '', 1500, 'N', 3, 'Y', 'Y', 0),
+  (52, 1, 'Certification ID', 'A', 1500, 'N', 1, 'Y', 'Y', 0),
+  (52, 2, 'Name', '', 1500, 'N', 2, 'Y', 'Y', 0),
+  (52, 3, 'Regulation', '', 1500, 'N', 3, 'Y', 'Y', 0),
+  (73, 1, 'UN Number', 'A', 1500, 'N', 1, 'Y', 'Y', 0),
+  (73, 2, 'Proper Shipping Name', '', 1500, 'N', 2, 'Y', 'Y', 0),
+  (73, 3, 'ERG Number', '', 1500, 'N', 3, 'Y', 'Y', 0),
+  (83, 1, 'IMO Regs ID', 'A', 1500, 'N', 1, 'Y', 'Y', 0),
+  (83, 2, 'UN Number', '', 1500, 'N', 2, 'Y', 'Y', 0),
+  (83, 3, 'Metal Limit', '', 1500, 'N', 3, 'Y', 'Y', 0),
+  (88, 1, 'RQ ID', 'A', 1500, 'N', 1, 'Y', 'Y', 0),
+  (88, 2, 'Technical Name', '', 1500, 'N', 2, 'Y', 'Y', 0),
+  (88, 3, 'RQ Value', '', 1500, 'N', 3, 'Y', 'Y', 0),
+  (101, 1, 'Country', 'A', 1500, 'N', 1, 'Y', 'Y', 0),
+  (107, 1, 'Inner', 'A', 1500, 'N', 1, 'Y', 'Y', 0),
+  (107, 2, 'Outer', '', 1500, 'N', 2, 'Y', 'Y', 0),
+  (114, 1, 'CFR Regs ID', 'A', 1500, 'N', 1, 'Y', 'Y', 0),
+  (114, 2, 'UN Number', '', 1500, 'N', 2, 'Y', 'Y', 0),
+  (114, 3, 'Metal Limit', '', 1500, 'N', 3, 'Y', 'Y', 0),
+  (115, 1, 'Detail ID', 'A', 1500, 'N', 1, 'Y', 'Y', 0),
+  (115, 2, 'CFR Regs ID', '', 1500, 'N', 2, 'Y', 'Y', 0),
+  (115, 3, 'PG I', '', 1500, 'N', 3, 'Y', 'Y', 0),
+  (132, 1, 'ADR Regs ID', 'A', 1500, 'N', 1, 'Y', 'Y', 0),
+  (132, 2, 'UN Number', '', 1500, 'N', 2, 'Y', 'Y', 0);
+
+-- The regulation's copies of a screen: Hazardous Materials for IATA (34), IMO (74) and TDG (126) as 15; the shipment
+-- lists for IATA (35), IMO (77), TDG (120) and the recent shipments (134) as 28; the templates for IATA (36), IMO (79)
+-- and TDG (121) as 22; the Users screen of the SELVAVIK flag (63) as 4.
+INSERT INTO RefParent (Tab_LinkID, TableName, User_Reference, DefWhereClause, Default2Search, HideAdd) VALUES
+  (34, 'Hazmat', 'Hazardous Materials (IATA)', 'Hazmat.RegType = 2', 'N', NULL),
+  (74, 'Hazmat', 'Hazardous Materials (IMO)', 'Hazmat.RegType = 3', 'N', NULL),
+  (126, 'Hazmat', 'Hazardous Materials (TDG)', 'Hazmat.RegType = 4', 'N', NULL),
+  (35, 'Shipments', 'Shipments (IATA)', 'Shipments.Template = 0 AND Shipments.RegType = 2', 'N', NULL),
+  (77, 'Shipments', 'Shipments (IMO)', 'Shipments.Template = 0 AND Shipments.RegType = 3', 'N', NULL),
+  (120, 'Shipments', 'Shipments (TDG)', 'Shipments.Template = 0 AND Shipments.RegType = 4', 'N', NULL),
+  (134, 'Shipments', 'Recover Shipments', 'Shipments.Template = 0', 'N', 'Y'),
+  (36, 'Shipments', 'Templates (IATA)', 'Shipments.Template <> 0 AND Shipments.RegType = 2', 'N', NULL),
+  (79, 'Shipments', 'Templates (IMO)', 'Shipments.Template <> 0 AND Shipments.RegType = 3', 'N', NULL),
+  (121, 'Shipments', 'Templates (TDG)', 'Shipments.Template <> 0 AND Shipments.RegType = 4', 'N', NULL),
+  (63, 'SecUsers', 'Employees', NULL, 'N', NULL);
+INSERT INTO RefDBSpecific (Tab_LinkID, DBType, SysRowIDType, SysRowID)
+  SELECT c.n, DBType, SysRowIDType, SysRowID FROM RefDBSpecific,
+    (SELECT 34 n, 15 f UNION SELECT 74, 15 UNION SELECT 126, 15 UNION SELECT 35, 28 UNION SELECT 77, 28 UNION SELECT 120, 28
+     UNION SELECT 134, 28 UNION SELECT 36, 22 UNION SELECT 79, 22 UNION SELECT 121, 22 UNION SELECT 63, 4) c WHERE Tab_LinkID = c.f;
+INSERT INTO RefTab (Tab_LinkID, TabID, TabNumber, TabDescription)
+  SELECT c.n, TabID, TabNumber, TabDescription FROM RefTab,
+    (SELECT 34 n, 15 f UNION SELECT 74, 15 UNION SELECT 126, 15 UNION SELECT 35, 28 UNION SELECT 77, 28 UNION SELECT 120, 28
+     UNION SELECT 134, 28 UNION SELECT 36, 22 UNION SELECT 79, 22 UNION SELECT 121, 22 UNION SELECT 63, 4) c WHERE Tab_LinkID = c.f;
+INSERT INTO RefColumn (Tab_LinkID, Col_ID, SLabel, CName, Description, CType, CReq, CDefVal, CCombo, Encrypt, Visible, Enabled, CProp, CheckType, TabIndex, LabelText, CTop, CSize, SeqName, SeqFieldName)
+  SELECT c.n, Col_ID, SLabel, CName, Description, CType, CReq, CDefVal, CCombo, Encrypt, Visible, Enabled, CProp, CheckType, TabIndex, LabelText, CTop, CSize, SeqName, SeqFieldName FROM RefColumn,
+    (SELECT 34 n, 15 f UNION SELECT 74, 15 UNION SELECT 126, 15 UNION SELECT 35, 28 UNION SELECT 77, 28 UNION SELECT 120, 28
+     UNION SELECT 134, 28 UNION SELECT 36, 22 UNION SELECT 79, 22 UNION SELECT 121, 22 UNION SELECT 63, 4) c WHERE Tab_LinkID = c.f;
+UPDATE RefColumn SET CDefVal = CASE Tab_LinkID WHEN 34 THEN '2' WHEN 74 THEN '3' ELSE '4' END WHERE Tab_LinkID IN (34, 74, 126) AND CName = 'REGTYPE';
+INSERT INTO RefGrid (Tab_LinkID, Col_ID, SLabel, Sort, CSize, Link, Grid_Ref, Display, SortSearch, Link_Tab_LinkID)
+  SELECT c.n, Col_ID, SLabel, Sort, CSize, Link, Grid_Ref, Display, SortSearch, Link_Tab_LinkID FROM RefGrid,
+    (SELECT 34 n, 15 f UNION SELECT 74, 15 UNION SELECT 126, 15 UNION SELECT 35, 28 UNION SELECT 77, 28 UNION SELECT 120, 28
+     UNION SELECT 134, 28 UNION SELECT 36, 22 UNION SELECT 79, 22 UNION SELECT 121, 22 UNION SELECT 63, 4) c WHERE Tab_LinkID = c.f;
+INSERT INTO RefCombo (Tab_LinkID, Col_ID, Combo_Tab_LinkID, Combo_Col_ID, Add_Col_ID, Col2Bind, Col2Sort, Combo_Ref, CSize)
+  SELECT c.n, Col_ID, Combo_Tab_LinkID, Combo_Col_ID, Add_Col_ID, Col2Bind, Col2Sort, Combo_Ref, CSize FROM RefCombo,
+    (SELECT 35 n, 28 f UNION SELECT 77, 28 UNION SELECT 120, 28 UNION SELECT 134, 28 UNION SELECT 36, 22 UNION SELECT 79, 22
+     UNION SELECT 121, 22) c WHERE Tab_LinkID = c.f;
+UPDATE RefColumn SET CDefVal = '1' WHERE Tab_LinkID IN (19, 20, 73) AND CName = 'REGTYPE';
