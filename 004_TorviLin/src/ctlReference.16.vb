@@ -3,7 +3,9 @@ Partial Public Class ctlReference
 
     Private Sub SW_Change(ByVal UniqueID As Object)
         'Purpose : Handles the event untoward for change
-        If arrFieldProp(UniqueID, 1) = "D" Then
+        ' A lookup (column 9) picked from its list starts the edit as a date change does; typing starts it in
+        ' SW_KeyPress first.
+        If arrFieldProp(UniqueID, 1) = "D" Or arrFieldProp(UniqueID, 9) = "Y" Then
             If strActivity = "NOACT" Then
                 If arrFieldProp(UniqueID, 16) = "N" And arrFieldProp(UniqueID, 15) = "Y" Then
                     If strActivity = "NOACT" Then

@@ -1049,6 +1049,7 @@ L0:
                     frmSW.objRefCommonDB = objRefCommonDB
                     frmSW.TableNumber = 83
                     frmSW.MdiParent = ProjectMain.g_mdiMain
+                    frmSW.Show()
 
                 Case "PACKAGING INSTRUCTIONS (ADR)"
 
@@ -1059,6 +1060,7 @@ L0:
                     frmSW.objRefCommonDB = objRefCommonDB
                     frmSW.TableNumber = 132
                     frmSW.MdiParent = ProjectMain.g_mdiMain
+                    frmSW.Show()
 
                 Case "OPERATOR VARIATIONS (IATA)"
 

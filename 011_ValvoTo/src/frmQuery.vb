@@ -182,8 +182,9 @@ Public Class frmQuery
                 ' is shown as data too.
                 For lngCntRow2 = 0 To lngColCnt
                     tmpRow = New DataGridViewRow
-                    ' The row height is fixed because users cannot resize rows.
-                    tmpRow.Height = 17
+                    ' The row height is fixed because users cannot resize rows. It is at least the font's height
+                    ' with the cell's borders and padding, which Mono needs to draw the text at all.
+                    tmpRow.Height = Math.Max(17, Me.flxQuery.Font.Height + 5)
                     tmpRow.CreateCells(Me.flxQuery)
                     tmpRow.DefaultCellStyle.BackColor = System.Drawing.SystemColors.Window
                     For c2Width = 0 To lngRowCnt

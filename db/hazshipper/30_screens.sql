@@ -608,3 +608,21 @@ INSERT INTO RefCombo (Tab_LinkID, Col_ID, Combo_Tab_LinkID, Combo_Col_ID, Add_Co
     (SELECT 35 n, 28 f UNION SELECT 77, 28 UNION SELECT 120, 28 UNION SELECT 134, 28 UNION SELECT 36, 22 UNION SELECT 79, 22
      UNION SELECT 121, 22) c WHERE Tab_LinkID = c.f;
 UPDATE RefColumn SET CDefVal = '1' WHERE Tab_LinkID IN (19, 20, 73) AND CName = 'REGTYPE';
+
+-- Jobs of the reference screen that a RefParent or RefGrids row turns on, each on one screen: Replace/Merge of the
+-- customer ID and Import on Customers; add-on-the-fly of a department typed on Report Defaults that is not on the
+-- Departments list; the tree of the departments by company on that lookup; the details (115) of a CFR packaging
+-- instruction as a child grid on its Details tab, linked by CFRRegsID.
+UPDATE RefParent SET ReplaceMerge = 2, ShowImport = 'Y' WHERE Tab_LinkID = 5;
+UPDATE RefParent SET AddOnFly = 'Y' WHERE Tab_LinkID = 60;
+UPDATE RefCombo SET BranchCol = 'Y' WHERE Tab_LinkID = 72 AND Col_ID = 3 AND Combo_Col_ID = 5;
+INSERT INTO RefTab (Tab_LinkID, TabID, TabNumber, TabDescription) VALUES (114, 2, 2, 'Details');
+INSERT INTO RefGrids (Tab_LinkID, Grid_ID, Grid_Name, Child_Tab_LinkID, GridTop, GridLeft, GridHeight, GridWidth, GridTab) VALUES
+  (114, 1, 'Details', 115, 225, 225, 2500, 6000, 2);
+INSERT INTO RefGridsFields (Tab_LinkID, Grid_ID, Child_Col_ID, CSize, SLabel, Sort, Link, Column_Ref) VALUES
+  (114, 1, 1, 1000, 'Detail ID', 'A', 'N', 1),
+  (114, 1, 3, 1000, 'PG I', '', 'N', 2),
+  (114, 1, 4, 1000, 'PG II', '', 'N', 3),
+  (114, 1, 5, 1000, 'PG III', '', 'N', 4),
+  (114, 1, 6, 1500, 'Metal Limit', '', 'N', 5);
+INSERT INTO RefGridsLink (Tab_LinkID, Grid_ID, Col_ID, Child_Col_ID) VALUES (114, 1, 1, 2);
