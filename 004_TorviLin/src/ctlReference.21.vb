@@ -220,7 +220,8 @@ Partial Public Class ctlReference
                     ' at grid column 1 and field row i of rsTemp matches grid column i + 1.
                     colGrid = New DataGridViewColumn()
                     colGrid.HeaderText = "Sys Row ID"
-                    colGrid.Width = 0
+                    ' The narrowest width a column takes (a width below MinimumWidth throws); it is hidden anyway.
+                    colGrid.Width = colGrid.MinimumWidth
                     colGrid.Visible = False
                     colGrid.CellTemplate = New DataGridViewTextBoxCell()
                     colGrid.AutoSizeMode = DataGridViewAutoSizeColumnMode.None

@@ -337,7 +337,7 @@ INSERT INTO RefCombo (Tab_LinkID, Col_ID, Combo_Tab_LinkID, Combo_Col_ID, Add_Co
 
 -- The screens the menu, the startup wizard and the NOTOC list open beyond those above (008 mdiMain, ProjectMain,
 -- HazShipperOnly), each on the table its handlers (ScreenWizardCode, ClientServerCode) read, with the fields and
--- buttons they name. 115 is the detail of 114, shown on its tab. A number field flagged S takes its next value from
+-- buttons they name. 113 is the detail of 114, shown on its tab. A number field flagged S takes its next value from
 -- SeqNumbers. Training Maintenance (68) opens an Access training database, which does not run here.
 INSERT INTO RefParent (Tab_LinkID, TableName, User_Reference, DefWhereClause, Default2Search) VALUES
   (16, 'RadioActive', 'Radioactives', NULL, 'N'),
@@ -357,7 +357,7 @@ INSERT INTO RefParent (Tab_LinkID, TableName, User_Reference, DefWhereClause, De
   (101, 'Countries', 'Countries (Secured)', NULL, 'N'),
   (107, 'Excepted', 'Excepted Quantities', NULL, 'N'),
   (114, 'CFRRegs', 'Packaging Instructions (CFR)', NULL, 'N'),
-  (115, 'CFRRegsDetail', 'Packaging Instructions (CFR) Detail', NULL, 'N'),
+  (113, 'CFRRegsDetail', 'Packaging Instructions (CFR) Detail', NULL, 'N'),
   (132, 'ADRRegs', 'Packaging Instructions (ADR)', NULL, 'N');
 
 INSERT INTO RefDBSpecific (Tab_LinkID, DBType, SysRowIDType, SysRowID) VALUES
@@ -378,7 +378,7 @@ INSERT INTO RefDBSpecific (Tab_LinkID, DBType, SysRowIDType, SysRowID) VALUES
   (101, -1, 'N', 'RowID'),
   (107, -1, 'N', 'RowID'),
   (114, -1, 'N', 'CFRRegsID'),
-  (115, -1, 'N', 'CFRRegsDetailID'),
+  (113, -1, 'N', 'CFRRegsDetailID'),
   (132, -1, 'N', 'ADRRegsID');
 
 INSERT INTO RefTab (Tab_LinkID, TabID, TabNumber, TabDescription) VALUES
@@ -399,7 +399,7 @@ INSERT INTO RefTab (Tab_LinkID, TabID, TabNumber, TabDescription) VALUES
   (101, 1, 1, 'General'),
   (107, 1, 1, 'General'),
   (114, 1, 1, 'General'),
-  (115, 1, 1, 'General'),
+  (113, 1, 1, 'General'),
   (132, 1, 1, 'General');
 
 INSERT INTO RefColumn (Tab_LinkID, Col_ID, SLabel, CName, Description, CType, CReq, CCombo, Encrypt, Visible, Enabled, CProp, CheckType, TabIndex, LabelText) VALUES
@@ -489,12 +489,12 @@ INSERT INTO RefColumn (Tab_LinkID, Col_ID, SLabel, CName, Description, CType, CR
   (114, 5, 'Plastics Limit', 'PLASTICSLIMIT', 'Plastics Limit', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 5, NULL),
   (114, 6, 'No Inner Limit', 'NOINNERLIMIT', 'No Inner Limit', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 6, NULL),
   (114, 7, 'Replicate to UN Number', 'CMDREPLICATE', 'Replicate to UN Number', 'U', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 7, 'Replicate to UN Number'),
-  (115, 1, 'Detail ID', 'CFRREGSDETAILID', 'Detail ID', 'S', 'N', 'N', 'N', 'Y', 'Y', 'A', 'N', 1, NULL),
-  (115, 2, 'CFR Regs ID', 'CFRREGSID', 'CFR Regs ID', 'N', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 2, NULL),
-  (115, 3, 'PG I', 'PGI', 'PG I', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 3, NULL),
-  (115, 4, 'PG II', 'PGII', 'PG II', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 4, NULL),
-  (115, 5, 'PG III', 'PGIII', 'PG III', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 5, NULL),
-  (115, 6, 'Metal Limit', 'METALLIMIT', 'Metal Limit', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 6, NULL),
+  (113, 1, 'Detail ID', 'CFRREGSDETAILID', 'Detail ID', 'S', 'N', 'N', 'N', 'Y', 'Y', 'A', 'N', 1, NULL),
+  (113, 2, 'CFR Regs ID', 'CFRREGSID', 'CFR Regs ID', 'N', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 2, NULL),
+  (113, 3, 'PG I', 'PGI', 'PG I', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 3, NULL),
+  (113, 4, 'PG II', 'PGII', 'PG II', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 4, NULL),
+  (113, 5, 'PG III', 'PGIII', 'PG III', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 5, NULL),
+  (113, 6, 'Metal Limit', 'METALLIMIT', 'Metal Limit', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 6, NULL),
   (132, 1, 'ADR Regs ID', 'ADRREGSID', 'ADR Regs ID', 'S', 'N', 'N', 'N', 'Y', 'Y', 'A', 'N', 1, NULL),
   (132, 2, 'UN Number', 'UNID', 'UN Number', 'N', 'Y', 'N', 'N', 'Y', 'Y', 'E', 'N', 2, NULL);
 
@@ -516,7 +516,7 @@ UPDATE RefColumn SET SeqName = 'SeqNumbers', SeqFieldName = 'IMORegsID' WHERE Ta
 UPDATE RefColumn SET CTop = 3105, CSize = 3000 WHERE Tab_LinkID = 83 AND Col_ID = 7;
 UPDATE RefColumn SET SeqName = 'SeqNumbers', SeqFieldName = 'CFRRegsID' WHERE Tab_LinkID = 114 AND Col_ID = 1;
 UPDATE RefColumn SET CTop = 3105, CSize = 3000 WHERE Tab_LinkID = 114 AND Col_ID = 7;
-UPDATE RefColumn SET SeqName = 'SeqNumbers', SeqFieldName = 'CFRRegsDetailID' WHERE Tab_LinkID = 115 AND Col_ID = 1;
+UPDATE RefColumn SET SeqName = 'SeqNumbers', SeqFieldName = 'CFRRegsDetailID' WHERE Tab_LinkID = 113 AND Col_ID = 1;
 UPDATE RefColumn SET SeqName = 'SeqNumbers', SeqFieldName = 'ADRRegsID' WHERE Tab_LinkID = 132 AND Col_ID = 1;
 
 INSERT INTO RefGrid (Tab_LinkID, Col_ID, SLabel, Sort, CSize, Link, Grid_Ref, Display, SortSearch, Link_Tab_LinkID) VALUES
@@ -565,9 +565,9 @@ INSERT INTO RefGrid (Tab_LinkID, Col_ID, SLabel, Sort, CSize, Link, Grid_Ref, Di
   (114, 1, 'CFR Regs ID', 'A', 1500, 'N', 1, 'Y', 'Y', 0),
   (114, 2, 'UN Number', '', 1500, 'N', 2, 'Y', 'Y', 0),
   (114, 3, 'Metal Limit', '', 1500, 'N', 3, 'Y', 'Y', 0),
-  (115, 1, 'Detail ID', 'A', 1500, 'N', 1, 'Y', 'Y', 0),
-  (115, 2, 'CFR Regs ID', '', 1500, 'N', 2, 'Y', 'Y', 0),
-  (115, 3, 'PG I', '', 1500, 'N', 3, 'Y', 'Y', 0),
+  (113, 1, 'Detail ID', 'A', 1500, 'N', 1, 'Y', 'Y', 0),
+  (113, 2, 'CFR Regs ID', '', 1500, 'N', 2, 'Y', 'Y', 0),
+  (113, 3, 'PG I', '', 1500, 'N', 3, 'Y', 'Y', 0),
   (132, 1, 'ADR Regs ID', 'A', 1500, 'N', 1, 'Y', 'Y', 0),
   (132, 2, 'UN Number', '', 1500, 'N', 2, 'Y', 'Y', 0);
 
@@ -611,14 +611,14 @@ UPDATE RefColumn SET CDefVal = '1' WHERE Tab_LinkID IN (19, 20, 73) AND CName = 
 
 -- Jobs of the reference screen that a RefParent or RefGrids row turns on, each on one screen: Replace/Merge of the
 -- customer ID and Import on Customers; add-on-the-fly of a department typed on Report Defaults that is not on the
--- Departments list; the tree of the departments by company on that lookup; the details (115) of a CFR packaging
+-- Departments list; the tree of the departments by company on that lookup; the details (113) of a CFR packaging
 -- instruction as a child grid on its Details tab, linked by CFRRegsID.
 UPDATE RefParent SET ReplaceMerge = 2, ShowImport = 'Y' WHERE Tab_LinkID = 5;
 UPDATE RefParent SET AddOnFly = 'Y' WHERE Tab_LinkID = 60;
 UPDATE RefCombo SET BranchCol = 'Y' WHERE Tab_LinkID = 72 AND Col_ID = 3 AND Combo_Col_ID = 5;
 INSERT INTO RefTab (Tab_LinkID, TabID, TabNumber, TabDescription) VALUES (114, 2, 2, 'Details');
 INSERT INTO RefGrids (Tab_LinkID, Grid_ID, Grid_Name, Child_Tab_LinkID, GridTop, GridLeft, GridHeight, GridWidth, GridTab) VALUES
-  (114, 1, 'Details', 115, 225, 225, 2500, 6000, 2);
+  (114, 1, 'Details', 113, 225, 225, 2500, 6000, 2);
 INSERT INTO RefGridsFields (Tab_LinkID, Grid_ID, Child_Col_ID, CSize, SLabel, Sort, Link, Column_Ref) VALUES
   (114, 1, 1, 1000, 'Detail ID', 'A', 'N', 1),
   (114, 1, 3, 1000, 'PG I', '', 'N', 2),

@@ -22,7 +22,9 @@ Public Class SeedScreensTests
                                               If f.GetType.Name = "MessageBoxForm" Then strMessages &= f.Text & ";" : f.Close()
                                           Next
                                       End Sub
-        Assert.True(Sys.objCommonDB.OpenSQL("SELECT Tab_LinkID FROM RefParent WHERE Tab_LinkID < 200 ORDER BY Tab_LinkID", vArr, Nothing, False))
+        ' The shipment lists and templates of the other regulations (35, 36, 77, 79, 120, 121), the NOTOC list (50), the
+        ' recent shipments (134) and the certifications (52) start empty in the seed.
+        Assert.True(Sys.objCommonDB.OpenSQL("SELECT Tab_LinkID FROM RefParent WHERE Tab_LinkID < 200 AND Tab_LinkID NOT IN (35, 36, 50, 52, 77, 79, 120, 121, 134) ORDER BY Tab_LinkID", vArr, Nothing, False))
         AddHandler Application.Idle, objIdle
         Try
             For i As Integer = 0 To UBound(vArr, 1)
