@@ -93,7 +93,7 @@ Partial Public Class ctlReference
 									For intRow = 0 To intRows
 										grdRow = New DataGridViewRow
 										' 255 twips is 17 pixels at 96 DPI.
-										grdRow.Height = Utility.Twips2Pixel(255)
+										grdRow.Height = Math.Max(Utility.Twips2Pixel(255), grd.Font.Height + 5) ' tall enough for Mono to draw the text
 										grdRow.CreateCells(grd)
 										grdRow.DefaultCellStyle.BackColor = SystemColors.Window
 
@@ -283,7 +283,7 @@ Partial Public Class ctlReference
 
 									For intRow = 0 To intRows
 										grdRow = New DataGridViewRow
-										grdRow.Height = Utility.Twips2Pixel(255)
+										grdRow.Height = Math.Max(Utility.Twips2Pixel(255), grd.Font.Height + 5) ' tall enough for Mono to draw the text
 										grdRow.CreateCells(grd)
 										grdRow.DefaultCellStyle.BackColor = SystemColors.Window
 
