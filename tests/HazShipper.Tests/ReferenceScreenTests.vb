@@ -1,0 +1,191 @@
+Imports System.Reflection
+
+''' <summary>
+''' The seeded reference screens (db/hazshipper/30_screens.sql) as the main menu opens them (007's frmSW with its
+''' TableNumber): a new customer is found again by its key after the save, and the jobs that the screens' RefParent
+''' and RefGrids rows turn on: Replace on Customers, Import on Customers, the tree of the Department lookup on Report
+''' Defaults (whose pick starts the edit), and the details of a CFR packaging instruction as a child grid.
+''' </summary>
+Public Class ReferenceScreenTests
+
+    Private Shared Function NewSystem() As clsSystem
+        Dim Sys As New clsSystem With {.INIFile = IO.Path.Combine(IO.Path.GetTempPath(), "TRef17-none.INI")}
+        Sys.LoadConfiguration()
+        Sys.objCommonDB = OpenDB("HazShipper")
+        Sys.objHazCommonDB = OpenDB("HAZMAT")
+        Sys.objRefCommonDB = Sys.objCommonDB
+        Sys.objSecurity = New clsSecurity With {.CompanyID = "1", .Department = "", .Flags = "", .UserID = "SHIPPER"}
+        Sys.DBType = clsSystem.DBTypeType.DBMySQL
+        Return Sys
+    End Function
+
+    Private Shared Function OpenScreen(ByVal Sys As clsSystem, ByVal v_lngTable As Long, ByRef r_ctl As TorviLin.ctlReference) As Haz_Shipment.frmSW
+        Dim frm As New Haz_Shipment.frmSW(Sys) With {.objCommonDB = Sys.objCommonDB, .objRefCommonDB = Sys.objRefCommonDB, .TableNumber = v_lngTable}
+        frm.Show()
+        r_ctl = CType(frm.Controls.Find("CtlReference1", True)(0), TorviLin.ctlReference)
+        Assert.False(r_ctl.UnloadForm)
+        Return frm
+    End Function
+
+    ' The control of the screen's field named v_strCName (RefColumn.CName).
+    Private Shared Function Field(ByVal ref As TorviLin.ctlReference, ByVal v_strCName As String) As Object
+        Dim arr = GetType(TorviLin.ctlReference).GetField("arrFieldProp", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(ref)
+        For i As Integer = 0 To UBound(arr, 1)
+            If arr(i, 0) = v_strCName Then Return arr(i, 44)
+        Next
+        Return Nothing
+    End Function
+
+    Private Shared Sub SelectRow(ByVal ref As TorviLin.ctlReference, ByVal v_strText As String)
+        Dim grd = CType(ref.Controls.Find("grdReference", True)(0), ListView)
+        grd.SelectedItems.Clear()
+        grd.Items.Cast(Of ListViewItem).First(Function(i) Trim(i.Text) = v_strText).Selected = True
+    End Sub
+
+    ' Hands each dialog of the type v_dlgType once to v_dlgAction and answers a message box Yes.
+    Private Shared Function Answer(ByVal v_dlgType As Type, ByVal v_dlgAction As Action(Of Form)) As Timer
+        Dim tmr As New Timer With {.Interval = 100}
+        AddHandler tmr.Tick, Sub()
+                                 For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                     If f.GetType.Name = "MessageBoxForm" Then
+                                         f.DialogResult = DialogResult.Yes
+                                     ElseIf f.GetType Is v_dlgType AndAlso f.Tag Is Nothing Then
+                                         f.Tag = 1
+                                         f.BeginInvoke(v_dlgAction, f)
+                                     End If
+                                 Next
+                             End Sub
+        tmr.Start()
+        Return tmr
+    End Function
+
+    <Fact>
+    Public Sub NewAndReplicatedCustomersAreSavedAndFoundAgain()
+        Dim Sys = NewSystem(), ref As TorviLin.ctlReference = Nothing
+        Dim frm = OpenScreen(Sys, 5, ref)
+        Try
+            ref.HotKeys(Keys.A, New KeyEventArgs(Keys.A Or Keys.Control))
+            Assert.Equal("ADD", ref.strActivity)
+            Field(ref, "CUSTOMERID").Text = "T17A"
+            Field(ref, "FIRSTNAME").Text = "Tess"
+            Assert.True(ref.SaveReference())
+            Assert.Equal("Tess", ReadValue(Sys.objCommonDB, "SELECT FirstName FROM Customers WHERE CustomerID = 'T17A'"))
+            ' The saved row is found again by its key and is the list's selected row.
+            Assert.Equal("T17A", CType(ref.Controls.Find("grdReference", True)(0), ListView).SelectedItems(0).Tag)
+
+            ' Replicate keeps the fields but the key, which the new row gets.
+            ref.HotKeys(Keys.R, New KeyEventArgs(Keys.R Or Keys.Control))
+            Assert.Equal("", Field(ref, "CUSTOMERID").Text)
+            Assert.Equal("Tess", Field(ref, "FIRSTNAME").Text)
+            Field(ref, "CUSTOMERID").Text = "T17B"
+            Assert.True(ref.SaveReference())
+            Assert.Equal("Tess", ReadValue(Sys.objCommonDB, "SELECT FirstName FROM Customers WHERE CustomerID = 'T17B'"))
+        Finally
+            frm.Close()
+            Sys.objCommonDB.ExecuteSQL("DELETE FROM Customers WHERE CustomerID IN ('T17A', 'T17B')")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ReplaceOnCustomersRenamesTheCustomerWhereverItIsUsed()
+        Dim Sys = NewSystem(), ref As TorviLin.ctlReference = Nothing
+        Dim strOld As String = ReadValue(Sys.objCommonDB, "SELECT CustomerID FROM Company WHERE CompanyID = '1'")
+        Sys.objCommonDB.ExecuteSQL("INSERT INTO Customers (CustomerID, FirstName, CompanyID, Inactive) VALUES ('T17C', 'Carl', '1', 0)")
+        Sys.objCommonDB.ExecuteSQL("UPDATE Company SET CustomerID = 'T17C' WHERE CompanyID = '1'")
+        Dim frm = OpenScreen(Sys, 5, ref)
+        Dim tmr = Answer(GetType(TorviLin.frmReplaceMerge), Sub(f)
+                                                                CType(f.Controls.Find("txtNewValue", True)(0), CyleNix.ctlTextBox).Text = "T17D"
+                                                                CType(f.Controls.Find("cmdDoIt", True)(0), Button).PerformClick()
+                                                            End Sub)
+        Try
+            Dim mnu = CType(CType(ref.Controls.Find("SWToolBar", True)(0), ToolStrip).Items("cmdFieldReplace"), ToolStripDropDownItem)
+            Assert.True(mnu.Available)
+            SelectRow(ref, "T17C")
+            mnu.DropDownItems("cmdReplace").PerformClick()
+            Assert.Equal("Carl", ReadValue(Sys.objCommonDB, "SELECT FirstName FROM Customers WHERE CustomerID = 'T17D'"))
+            Assert.Equal("T17D", ReadValue(Sys.objCommonDB, "SELECT CustomerID FROM Company WHERE CompanyID = '1'"))
+        Finally
+            tmr.Stop()
+            frm.Close()
+            Sys.objCommonDB.ExecuteSQL("DELETE FROM Customers WHERE CustomerID IN ('T17C', 'T17D')")
+            Sys.objCommonDB.ExecuteSQL("UPDATE Company SET CustomerID = ? WHERE CompanyID = '1'", strOld)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ImportOnCustomersAddsTheFilesRowsForTheCompany()
+        Dim Sys = NewSystem(), ref As TorviLin.ctlReference = Nothing
+        Dim strFile As String = IO.Path.Combine(IO.Path.GetTempPath(), "TRef17-customers.csv")
+        IO.File.WriteAllText(strFile, "CUSTOMERID,FIRSTNAME,COMPANYID" & vbLf & "T17E,Erin,X" & vbLf & "T17F,Fred,X" & vbLf)
+        Dim frm = OpenScreen(Sys, 5, ref)
+        Try
+            Assert.True(CType(ref.Controls.Find("SWToolBar", True)(0), ToolStrip).Items("cmdImport").Available)
+            ' As ctlReference.ImportData hands the screen to the import form.
+            Dim frmImport As New TorviLin.frmImportData With {.RefParent = ref, .objSWCommonDB = Sys.objCommonDB, .objRefCommonDB = Sys.objRefCommonDB,
+                                                              .TableNumber = 5, .TableName = "Customers"}
+            Assert.Equal(2L, frmImport.ImportFile(strFile))
+            ' The screen's handler (SWJustBeforeImportOfEachRecord) gives each row the user's company.
+            Assert.Equal("Erin|1", ReadValue(Sys.objCommonDB, "SELECT CONCAT(FirstName, '|', CompanyID) FROM Customers WHERE CustomerID = 'T17E'"))
+            Assert.Equal("Fred|1", ReadValue(Sys.objCommonDB, "SELECT CONCAT(FirstName, '|', CompanyID) FROM Customers WHERE CustomerID = 'T17F'"))
+        Finally
+            frm.Close()
+            IO.File.Delete(strFile)
+            Sys.objCommonDB.ExecuteSQL("DELETE FROM Customers WHERE CustomerID IN ('T17E', 'T17F')")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub DepartmentPickedFromTheTreeStartsTheEditAndIsSaved()
+        Dim Sys = NewSystem(), ref As TorviLin.ctlReference = Nothing
+        Dim frm = OpenScreen(Sys, 72, ref)
+        Dim tmr = Answer(GetType(IxvaRio.frmTree), Sub(f)
+                                                       CType(f, IxvaRio.frmTree).Value = "SHIPPING"
+                                                       CType(f, IxvaRio.frmTree).ItemSelected = True
+                                                       f.Close()
+                                                   End Sub)
+        Try
+            Dim lkp = CType(Field(ref, "DEPARTMENT"), IxvaRio.ctlLookup)
+            Dim cmdTree = CType(lkp.Controls.Find("cmdTree", True)(0), Button)
+            Assert.True(cmdTree.Visible)
+            Assert.Equal("NOACT", ref.strActivity)
+            cmdTree.PerformClick()
+            Assert.Equal("EDIT", ref.strActivity)
+            Assert.True(ref.SaveReference())
+            Assert.Equal("SHIPPING", ReadValue(Sys.objCommonDB, "SELECT Department FROM Reports WHERE ReportName = 'Shipping Papers'"))
+        Finally
+            tmr.Stop()
+            frm.Close()
+            Sys.objCommonDB.ExecuteSQL("UPDATE Reports SET Department = NULL WHERE ReportName = 'Shipping Papers'")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CFRInstructionDetailsShowOnTheirTabAndAreAddedThere()
+        Dim Sys = NewSystem(), ref As TorviLin.ctlReference = Nothing
+        Dim frm = OpenScreen(Sys, 114, ref)
+        Dim tmr = Answer(GetType(TorviLin.frmRefModal), Sub(f)
+                                                            Dim child = CType(f.Controls.Find("ctlReference1", True)(0), TorviLin.ctlReference)
+                                                            Field(child, "PGI").Text = "T17"
+                                                            child.SaveReference()
+                                                            f.Close()
+                                                        End Sub)
+        Try
+            SelectRow(ref, "1")
+            Dim tabs = CType(ref.Controls.Find("tabReference", True)(0), TabControl)
+            tabs.SelectedIndex = 1
+            GetType(TorviLin.ctlReference).GetMethod("tabReference_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(ref, {tabs, EventArgs.Empty})
+            Dim grd = tabs.TabPages(1).Controls.OfType(Of DataGridView)().First()
+            Assert.Equal(1, grd.Rows.Count)
+            Assert.Equal("5 L", grd.Rows(0).Cells(5).Value)
+            ' The tab's Add opens the detail screen on a new row linked to this instruction.
+            tabs.TabPages(1).Controls.OfType(Of Button)().First(Function(b) b.Text = "Add").PerformClick()
+            Assert.Equal(1, CInt(ReadValue(Sys.objHazCommonDB, "SELECT CFRRegsID FROM CFRRegsDetail WHERE PGI = 'T17'")))
+            Assert.Equal(2, grd.Rows.Count)
+        Finally
+            tmr.Stop()
+            frm.Close()
+            Sys.objHazCommonDB.ExecuteSQL("DELETE FROM CFRRegsDetail WHERE PGI = 'T17'")
+        End Try
+    End Sub
+
+End Class
