@@ -589,16 +589,16 @@ CREATE TABLE RegulationType (
 
 CREATE TABLE Reports (
   RowID INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
-  BottomMargin VARCHAR(255) NULL,
+  BottomMargin DOUBLE NULL,
   CompanyID VARCHAR(255) NULL,
-  Copies VARCHAR(255) NULL,
+  Copies INT NULL,
   Department VARCHAR(255) NULL,
-  LeftMargin VARCHAR(255) NULL,
+  LeftMargin DOUBLE NULL,
   PaperTray VARCHAR(255) NULL,
   PrinterName VARCHAR(255) NULL,
   ReportName VARCHAR(255) NULL,
-  RightMargin VARCHAR(255) NULL,
-  TopMargin VARCHAR(255) NULL
+  RightMargin DOUBLE NULL,
+  TopMargin DOUBLE NULL
 );
 
 CREATE TABLE RunOnceSQL (

@@ -42,13 +42,17 @@ Public Class ReferenceScreenTests
         grd.Items.Cast(Of ListViewItem).First(Function(i) Trim(i.Text) = v_strText).Selected = True
     End Sub
 
-    ' Hands each dialog of the type v_dlgType once to v_dlgAction and answers a message box Yes.
+    Private Shared m_dlgAnswer As DialogResult
+
+    ' Hands each dialog of the type v_dlgType once to v_dlgAction and answers a message box with m_dlgAnswer (Yes
+    ' until the test closes its screen).
     Private Shared Function Answer(ByVal v_dlgType As Type, ByVal v_dlgAction As Action(Of Form)) As Timer
         Dim tmr As New Timer With {.Interval = 100}
+        m_dlgAnswer = DialogResult.Yes
         AddHandler tmr.Tick, Sub()
                                  For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
                                      If f.GetType.Name = "MessageBoxForm" Then
-                                         f.DialogResult = DialogResult.Yes
+                                         f.DialogResult = m_dlgAnswer
                                      ElseIf f.GetType Is v_dlgType AndAlso f.Tag Is Nothing Then
                                          f.Tag = 1
                                          f.BeginInvoke(v_dlgAction, f)
@@ -105,8 +109,9 @@ Public Class ReferenceScreenTests
             Assert.Equal("Carl", ReadValue(Sys.objCommonDB, "SELECT FirstName FROM Customers WHERE CustomerID = 'T17D'"))
             Assert.Equal("T17D", ReadValue(Sys.objCommonDB, "SELECT CustomerID FROM Company WHERE CompanyID = '1'"))
         Finally
-            tmr.Stop()
+            m_dlgAnswer = DialogResult.No
             frm.Close()
+            tmr.Stop()
             Sys.objCommonDB.ExecuteSQL("DELETE FROM Customers WHERE CustomerID IN ('T17C', 'T17D')")
             Sys.objCommonDB.ExecuteSQL("UPDATE Company SET CustomerID = ? WHERE CompanyID = '1'", strOld)
         End Try
@@ -153,9 +158,10 @@ Public Class ReferenceScreenTests
             Assert.True(ref.SaveReference())
             Assert.Equal("SHIPPING", ReadValue(Sys.objCommonDB, "SELECT Department FROM Reports WHERE ReportName = 'Shipping Papers'"))
         Finally
-            tmr.Stop()
+            m_dlgAnswer = DialogResult.No
             frm.Close()
-            Sys.objCommonDB.ExecuteSQL("UPDATE Reports SET Department = NULL WHERE ReportName = 'Shipping Papers'")
+            tmr.Stop()
+            Sys.objCommonDB.ExecuteSQL("UPDATE Reports SET Department = 'SHIPPING', TopMargin = 0, LeftMargin = 0, RightMargin = 0, BottomMargin = 0 WHERE ReportName = 'Shipping Papers'")
         End Try
     End Sub
 
@@ -182,8 +188,9 @@ Public Class ReferenceScreenTests
             Assert.Equal(1, CInt(ReadValue(Sys.objHazCommonDB, "SELECT CFRRegsID FROM CFRRegsDetail WHERE PGI = 'T17'")))
             Assert.Equal(2, grd.Rows.Count)
         Finally
-            tmr.Stop()
+            m_dlgAnswer = DialogResult.No
             frm.Close()
+            tmr.Stop()
             Sys.objHazCommonDB.ExecuteSQL("DELETE FROM CFRRegsDetail WHERE PGI = 'T17'")
         End Try
     End Sub
