@@ -1069,6 +1069,7 @@ L0:
                     frmSW.objRefCommonDB = objRefCommonDB
                     frmSW.TableNumber = 83
                     frmSW.MdiParent = ProjectMain.g_mdiMain
+                    frmSW.Show()
 
                 Case "PACKAGING INSTRUCTIONS (ADR)"
 
@@ -1079,6 +1080,7 @@ L0:
                     frmSW.objRefCommonDB = objRefCommonDB
                     frmSW.TableNumber = 132
                     frmSW.MdiParent = ProjectMain.g_mdiMain
+                    frmSW.Show()
 
                 Case "OPERATOR VARIATIONS (IATA)"
 

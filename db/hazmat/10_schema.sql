@@ -64,22 +64,26 @@ CREATE TABLE CompatibleExplosives (
 );
 
 CREATE TABLE Conversions (
+  RowID INT NOT NULL AUTO_INCREMENT PRIMARY KEY, -- the row's key on its reference screen
   Factor VARCHAR(255) NULL,
   RegUnits VARCHAR(255) NULL,
   UnitUnit VARCHAR(255) NULL
 );
 
 CREATE TABLE Countries (
+  RowID INT NOT NULL AUTO_INCREMENT PRIMARY KEY, -- the row's key on its reference screen
   CompanyID VARCHAR(255) NULL,
   Country VARCHAR(255) NULL
 );
 
 CREATE TABLE Excepted (
+  RowID INT NOT NULL AUTO_INCREMENT PRIMARY KEY, -- the row's key on its reference screen
   EInner VARCHAR(255) NULL,
   EOuter VARCHAR(255) NULL
 );
 
 CREATE TABLE Explosive (
+  RowID INT NOT NULL AUTO_INCREMENT PRIMARY KEY, -- the row's key on its reference screen
   PackMethod VARCHAR(255) NULL,
   UNNum VARCHAR(255) NULL
 );
@@ -186,8 +190,18 @@ CREATE TABLE Hazmat_TDG_Packing (
   InstructionType TEXT NULL
 );
 
+-- A copy of each material saved on the Hazardous Materials screens (ScreenWizardCode.Add2ActivityTable copies the
+-- columns it shares with Hazmat and adds who, when and what).
 CREATE TABLE HazmatActivity (
-  RowID INT NOT NULL AUTO_INCREMENT PRIMARY KEY
+  RowID INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
+  RegType INT NULL,
+  HazmatID INT NULL,
+  UNNum VARCHAR(255) NULL,
+  ProperName TEXT NULL,
+  ActivityDate DATETIME NULL,
+  ActivityType VARCHAR(20) NULL,
+  ActUser VARCHAR(50) NULL,
+  ComputerName VARCHAR(255) NULL
 );
 
 -- The modes each material is forbidden by (clsValidShip counts rows by RegType, ModeID and HazmatID: a row forbids).
@@ -199,6 +213,7 @@ CREATE TABLE HazmatMode (
 );
 
 CREATE TABLE IATARegs (
+  RowID INT NOT NULL AUTO_INCREMENT PRIMARY KEY, -- the row's key on its reference screen
   CodeID VARCHAR(255) NULL,
   NoInner INT NULL,
   NoSingle INT NULL,
@@ -278,6 +293,7 @@ CREATE TABLE Modes (
 );
 
 CREATE TABLE NewExplosive (
+  RowID INT NOT NULL AUTO_INCREMENT PRIMARY KEY, -- the row's key on its reference screen
   InnerRec VARCHAR(255) NULL,
   Intermediate VARCHAR(255) NULL,
   OuterRec VARCHAR(255) NULL,
@@ -286,9 +302,17 @@ CREATE TABLE NewExplosive (
 );
 
 CREATE TABLE Operators (
+  RowID INT NOT NULL AUTO_INCREMENT PRIMARY KEY, -- the row's key on its reference screen
   CarrierVar VARCHAR(255) NULL,
   Variations VARCHAR(255) NULL
 );
+-- The state variations that the IATA packaging instructions name (ClientServerCode.ShowStateVars, screen 39).
+CREATE TABLE StateVars (
+  RowID INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
+  StateVar VARCHAR(255) NULL,
+  Variations TEXT NULL
+);
+
 
 CREATE TABLE Organic (
   MassRequired VARCHAR(255) NULL,
