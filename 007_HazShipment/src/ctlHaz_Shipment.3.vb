@@ -86,8 +86,8 @@ Partial Public Class ctlHaz_Shipment
     End Sub
 
     Private Sub cboModeID_GotFocus(ByVal UniqueID As Object) Handles cboModeID.GotFocus
-        ' Focus handlers copy the control's tooltip into the status label. DoEvents makes the
-        ' label repaint at once.
+        ' Focus handlers copy the control's tooltip into the status label. Update repaints it at
+        ' once without handling other messages, so the click that gave the focus still arrives.
         lblDetailStatus.Text = ToolTip1.GetToolTip(CType(cboModeID, System.Windows.Forms.Control))
 
         'Stores the CurrentMode in the eventuality that the 
@@ -95,7 +95,7 @@ Partial Public Class ctlHaz_Shipment
         m_prevModeID = cboModeID.ItemData(cboModeID.ListIndex)
         m_strPrevMode = cboModeID.Text
 
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
 
     End Sub
 
@@ -165,7 +165,7 @@ TheExit:
 
     Private Sub cmd3DBox_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmd3DBox.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(cmd3DBox)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
 
     End Sub
     Private Sub cmdAddCustomer_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdAddCustomer.Click
@@ -200,7 +200,7 @@ TheExit:
 
     Private Sub cmdAddCustomer_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdAddCustomer.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(cmdAddCustomer)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
 
     End Sub
 
@@ -247,7 +247,7 @@ TheExit:
 
     Private Sub cmdAddTemplateMaterial_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdAddTemplateMaterial.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(cmdAddTemplateMaterial)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
 
     End Sub
 
@@ -285,7 +285,7 @@ TheExit:
 
     Private Sub cmdAddTemplatePackage_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdAddTemplatePackage.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(cmdAddTemplatePackage)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
 
     End Sub
     Private Sub cmdDeleteChemical_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdDeleteChemical.Click
@@ -361,7 +361,7 @@ TheExit:
 
     Private Sub cmdDeleteChemical_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdDeleteChemical.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(cmdDeleteChemical)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
 
     End Sub
     Private Sub cmdDeletePackage_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdDeletePackage.Click
@@ -413,7 +413,7 @@ TheExit:
 
     Private Sub cmdDeletePackage_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdDeletePackage.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(cmdDeletePackage)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
 
     End Sub
 
@@ -450,7 +450,7 @@ TheExit:
 
     Private Sub cmdExit_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdExit.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(cmdExit)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
 
     End Sub
 
@@ -491,7 +491,7 @@ TheExit:
 
     Private Sub cmdInfo_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdInfo.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(cmdInfo)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
 
     End Sub
 
@@ -556,7 +556,7 @@ TheExit:
 
     Private Sub cmdMSDS_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdMSDS.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(cmdMSDS)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
 
     End Sub
 
@@ -592,7 +592,7 @@ TheExit:
 
     Private Sub cmdNewChemical_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdNewChemical.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(cmdNewChemical)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
 
     End Sub
 

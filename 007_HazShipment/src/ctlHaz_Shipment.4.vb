@@ -32,10 +32,10 @@ Partial Public Class ctlHaz_Shipment
     End Sub
 
     Private Sub cmdNewPackage_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdNewPackage.GotFocus
-        ' Every GotFocus handler copies the button's tooltip into the status label. DoEvents lets
-        ' the label repaint right away.
+        ' Every GotFocus handler copies the button's tooltip into the status label. Update repaints
+        ' it right away without handling other messages, so the click that gave the focus still arrives.
         Me.lblDetailStatus.Text = Me.ToolTip1.GetToolTip(Me.cmdNewPackage)
-        System.Windows.Forms.Application.DoEvents()
+        Me.lblDetailStatus.Update()
     End Sub
 #End Region
 
@@ -62,7 +62,7 @@ Partial Public Class ctlHaz_Shipment
 
     Private Sub cmdNewShipment_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdNewShipment.GotFocus
         Me.lblDetailStatus.Text = Me.ToolTip1.GetToolTip(Me.cmdNewShipment)
-        System.Windows.Forms.Application.DoEvents()
+        Me.lblDetailStatus.Update()
     End Sub
 #End Region
 
@@ -98,7 +98,7 @@ Partial Public Class ctlHaz_Shipment
 
     Private Sub cmdOverPack_GotFocus(ByVal sender As Object, ByVal e As EventArgs) Handles cmdOverPack.GotFocus
         Me.lblDetailStatus.Text = Me.ToolTip1.GetToolTip(Me.cmdOverPack)
-        System.Windows.Forms.Application.DoEvents()
+        Me.lblDetailStatus.Update()
     End Sub
 #End Region
 
@@ -338,7 +338,7 @@ Partial Public Class ctlHaz_Shipment
 
     Private Sub cmdOverPackBox_GotFocus(ByVal sender As Object, ByVal e As EventArgs) Handles cmdOverpackBox.GotFocus
         Me.lblDetailStatus.Text = Me.ToolTip1.GetToolTip(Me.cmdOverpackBox)
-        System.Windows.Forms.Application.DoEvents()
+        Me.lblDetailStatus.Update()
     End Sub
 #End Region
 
@@ -361,7 +361,7 @@ Partial Public Class ctlHaz_Shipment
 
     Private Sub cmdOverpackRegs_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdOverpackRegs.GotFocus
         Me.lblDetailStatus.Text = Me.ToolTip1.GetToolTip(Me.cmdOverpackRegs)
-        System.Windows.Forms.Application.DoEvents()
+        Me.lblDetailStatus.Update()
     End Sub
 #End Region
 
@@ -421,7 +421,7 @@ Partial Public Class ctlHaz_Shipment
 
     Private Sub cmdPackaging_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdPackaging.GotFocus
         Me.lblDetailStatus.Text = Me.ToolTip1.GetToolTip(Me.cmdPackaging)
-        System.Windows.Forms.Application.DoEvents()
+        Me.lblDetailStatus.Update()
     End Sub
 
 #End Region

@@ -67,7 +67,7 @@ Partial Public Class ctlHaz_Shipment
     ''' </summary>
     Private Sub cmdPrintLabel_GotFocus(sender As Object, e As EventArgs) Handles cmdPrintLabel.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(cmdPrintLabel)
-        Application.DoEvents()
+        lblDetailStatus.Update()
 
     End Sub
     Private Sub cmdPrintShippingPapers_Click(sender As Object, e As EventArgs) Handles cmdPrintShippingPapers.Click
@@ -93,7 +93,7 @@ Partial Public Class ctlHaz_Shipment
 
     Private Sub cmdPrintShippingPapers_GotFocus(sender As Object, e As EventArgs) Handles cmdPrintShippingPapers.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(cmdPrintShippingPapers)
-        Application.DoEvents()
+        lblDetailStatus.Update()
 
     End Sub
     Private Sub cmdRegulations_Click(sender As Object, e As EventArgs) Handles cmdRegulations.Click
@@ -218,7 +218,7 @@ Partial Public Class ctlHaz_Shipment
 
     Private Sub cmdReminder_GotFocus(sender As Object, e As EventArgs) Handles cmdReminder.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(cmdReminder)
-        Application.DoEvents()
+        lblDetailStatus.Update()
 
     End Sub
     Private Sub cmdSaveTemplate_Click(sender As Object, e As EventArgs) Handles cmdSaveTemplate.Click
@@ -289,7 +289,7 @@ Partial Public Class ctlHaz_Shipment
 
     Private Sub cmdSaveTemplate_GotFocus(sender As Object, e As EventArgs) Handles cmdSaveTemplate.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(cmdSaveTemplate)
-        Application.DoEvents()
+        lblDetailStatus.Update()
 
     End Sub
 
@@ -344,7 +344,7 @@ Partial Public Class ctlHaz_Shipment
 
     Private Sub cmdSProvisions_GotFocus(sender As Object, e As EventArgs) Handles cmdSProvisions.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(cmdSProvisions)
-        Application.DoEvents()
+        lblDetailStatus.Update()
 
     End Sub
 
@@ -399,7 +399,7 @@ Partial Public Class ctlHaz_Shipment
 
     Private Sub cmdVariations_GotFocus(sender As Object, e As EventArgs) Handles cmdVariations.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(cmdVariations)
-        Application.DoEvents()
+        lblDetailStatus.Update()
 
     End Sub
 
@@ -441,7 +441,7 @@ Partial Public Class ctlHaz_Shipment
 
     Private Sub cmdViewChemical_GotFocus(sender As Object, e As EventArgs) Handles cmdViewChemical.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(cmdViewChemical)
-        Application.DoEvents()
+        lblDetailStatus.Update()
 
     End Sub
     Private Sub flxChemical_Click(sender As Object, e As EventArgs) Handles flxChemical.Click

@@ -15,8 +15,8 @@ Partial Public Class ctlHaz_Shipment
 
     Private Sub flxPackage_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles flxPackage.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(flxPackage)
-        ' DoEvents lets the status label repaint before focus handling goes on.
-        System.Windows.Forms.Application.DoEvents()
+        ' Update repaints the status label before focus handling goes on, without handling other messages.
+        lblDetailStatus.Update()
     End Sub
 
     Private Sub flxPackage_RowColChange(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles flxPackage.CellEnter
@@ -427,7 +427,7 @@ Partial Public Class ctlHaz_Shipment
         lblDetailStatus.Text = ToolTip1.GetToolTip(lkpCustomer)
         m_strPrevCust = lkpCustomer.Value(False)
 
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
 
     Private Sub lkpTemplateName_Change(ByVal UniqueID As Object) Handles lkpTemplateName.Change
@@ -516,7 +516,7 @@ Partial Public Class ctlHaz_Shipment
     Private Sub lkpTemplateName_GotFocus(ByVal UniqueID As Object) Handles lkpTemplateName.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(lkpTemplateName)
 
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
 
     Public Sub DetermineCert(ByVal v_intCertID As Integer, ByVal v_strTitle As String, Optional ByVal v_strPrinterName As String = "", Optional ByVal v_blnSilent As Boolean = False)

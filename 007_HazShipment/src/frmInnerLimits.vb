@@ -22,8 +22,8 @@ Public Class frmInnerLimits
 
     Private Sub cmdCancel_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdCancel.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(cmdCancel)
-        ' DoEvents repaints the status line at once, before focus handling goes on.
-        Application.DoEvents()
+        ' Update repaints the status line at once, before focus handling goes on, without handling other messages.
+        lblDetailStatus.Update()
 
     End Sub
 
@@ -43,7 +43,7 @@ Public Class frmInnerLimits
 
     Private Sub cmdHelp_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdHelp.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(cmdHelp)
-        Application.DoEvents()
+        lblDetailStatus.Update()
 
     End Sub
 
@@ -63,7 +63,7 @@ Public Class frmInnerLimits
 
     Private Sub cmdOK_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOK.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(cmdOK)
-        Application.DoEvents()
+        lblDetailStatus.Update()
 
     End Sub
 
@@ -76,7 +76,7 @@ Public Class frmInnerLimits
 
     Private Sub flxLimits_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles flxLimits.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(flxLimits)
-        Application.DoEvents()
+        lblDetailStatus.Update()
 
     End Sub
 

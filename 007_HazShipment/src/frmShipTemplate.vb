@@ -21,7 +21,7 @@ Public Class frmShipTemplate
     Private Sub cmdCancel_GotFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdCancel.GotFocus
         ' cmdCancel and cmdOK have no tooltip set, so focusing them clears the status line.
         lblDetailStatus.Text = ToolTip1.GetToolTip(CType(cmdCancel, System.Windows.Forms.Control))
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
 
     End Sub
 
@@ -55,7 +55,7 @@ Public Class frmShipTemplate
 
     Private Sub cmdOK_GotFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdOK.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(CType(cmdOK, System.Windows.Forms.Control))
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
 
     End Sub
 
@@ -117,11 +117,11 @@ Public Class frmShipTemplate
 
     Private Sub lkpTemplateName_GotFocus(ByVal UniqueID As Object) Handles lkpTemplateName.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(CType(lkpTemplateName, System.Windows.Forms.Control))
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
 
     Private Sub txtNotes_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtNotes.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(CType(txtNotes, System.Windows.Forms.Control))
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
 End Class

@@ -192,47 +192,47 @@ Public Class frmShipWizChemical
     End Sub
 
     ''' <summary>
-    ''' Each GotFocus handler copies the control's tooltip into the status line, and DoEvents
-    ''' repaints it at once.
+    ''' Each GotFocus handler copies the control's tooltip into the status line, and Update
+    ''' repaints it at once without handling other messages, so the click that gave the focus still arrives.
     ''' </summary>
     Private Sub cboUNNum_GotFocus(ByVal Uniqueid As Object) Handles cboUNNum.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(cboUNNum)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
 
     Private Sub chkAddExemptions_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkAddExemptions.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(chkAddExemptions)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
 
     Private Sub chkAddMixture_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkAddMixture.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(chkAddMixture)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
 
     Private Sub chkAddSolution_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkAddSolution.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(chkAddSolution)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
 
     Private Sub chkAddSample_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkAddSample.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(chkAddSample)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
 
     Private Sub chkAddLTDQTYRadioActive_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkAddLTDQTYRadioActive.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(chkAddLTDQTYRadioActive)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
 
     Private Sub chkHazardousWaste_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkHazardousWaste.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(chkHazardousWaste)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
 
     Private Sub chkShipMarine_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkShipMarine.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(chkShipMarine)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
 
     Private Sub cmdBack_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdBack.Click
@@ -241,7 +241,7 @@ Public Class frmShipWizChemical
     End Sub
     Private Sub cmdBack_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdBack.GotFocus
         lblDetailStatus.Text = ""
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
 
     Private Sub cmdCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
@@ -254,7 +254,7 @@ Public Class frmShipWizChemical
     End Sub
     Private Sub cmdCancel_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdCancel.GotFocus
         lblDetailStatus.Text = ""
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
     Private Sub cmdHelp_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdHelp.Click
         ' RegTypes 3 and 4 share help topic 1060. Any other RegType shows no help.
@@ -316,7 +316,7 @@ Public Class frmShipWizChemical
     End Sub
     Private Sub cmdNext_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdNext.GotFocus
         lblDetailStatus.Text = ""
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
 
     ''' <summary>
@@ -343,11 +343,11 @@ Public Class frmShipWizChemical
     End Sub
     Private Sub cmdUNNum_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdUNNum.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(cmdUNNum)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
     Private Sub flxHazMat_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles flxHazMat.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(flxHazMat)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
     Private Function AddColumn(ByVal v_strTitle As String,
                        ByVal v_lngWidth As Long,
@@ -436,7 +436,7 @@ Public Class frmShipWizChemical
 
     Private Sub txtUNNum_GotFocus(ByVal UniqueID As Object) Handles txtUNNum.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(txtUNNum)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
     Private Sub flxHazMat_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles flxHazMat.KeyDown
         If e.KeyData = Windows.Forms.Keys.Enter Then
@@ -449,21 +449,21 @@ Public Class frmShipWizChemical
 
     Private Sub chk173_301_GotFocus(sender As Object, e As EventArgs) Handles chk173_301.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(chk173_301)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
 
     Private Sub chkNOS_GotFocus(sender As Object, e As EventArgs) Handles chkNOS.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(chkNOS)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
 
     Private Sub chkPreApproval_GotFocus(sender As Object, e As EventArgs) Handles chkPreApproval.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(chkPreApproval)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
 
     Private Sub chkReverseLogistics_GotFocus(sender As Object, e As EventArgs) Handles chkReverseLogistics.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(chkReverseLogistics)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
 End Class

@@ -64,13 +64,13 @@ Partial Public Class frmShipWizChemical2
 
     Private Sub cboAuthPKGroup_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboAuthPKGroup.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(CType(cboAuthPKGroup, System.Windows.Forms.Control))
-        ' DoEvents lets the status label repaint before focus handling goes on.
-        System.Windows.Forms.Application.DoEvents()
+        ' Update repaints the status label before focus handling goes on, without handling other messages.
+        lblDetailStatus.Update()
     End Sub
     
     Private Sub cboHazardZone_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboHazardZone.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(CType(cboHazardZone, System.Windows.Forms.Control))
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
     
     ''' <summary>
@@ -93,7 +93,7 @@ Partial Public Class frmShipWizChemical2
     
     Private Sub cboRadioActive_GotFocus(ByVal uniqueid As object) Handles cboRadioActive.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(CType(cboRadioActive, System.Windows.Forms.Control))
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
     
     Private Sub chkNoEx_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkNoEx.Click
@@ -105,12 +105,12 @@ Partial Public Class frmShipWizChemical2
     
     Private Sub chkNOS_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkNOS.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(CType(chkNOS, System.Windows.Forms.Control))
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
     
     Private Sub chkRiskGroup4_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkRiskGroup4.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(CType(chkRiskGroup4, System.Windows.Forms.Control))
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
     
     Private Sub cmdBack_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdBack.Click
@@ -121,7 +121,7 @@ Partial Public Class frmShipWizChemical2
     
     Private Sub cmdBack_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdBack.GotFocus
         lblDetailStatus.Text = ""
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
     
     Private Sub cmdCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
@@ -136,7 +136,7 @@ Partial Public Class frmShipWizChemical2
     
     Private Sub cmdCancel_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdCancel.GotFocus
         lblDetailStatus.Text = ""
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
     
     Private Sub cmdHelp_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdHelp.Click
@@ -359,7 +359,7 @@ Partial Public Class frmShipWizChemical2
     
     Private Sub cmdNext_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdNext.GotFocus
         lblDetailStatus.Text = ""
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
     
     

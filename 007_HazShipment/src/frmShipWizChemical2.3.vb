@@ -470,125 +470,125 @@ Partial Class frmShipWizChemical2
     End Sub
 
     ''' <summary>
-    ''' Each GotFocus handler copies the control's tooltip into the status label. DoEvents lets the
-    ''' label repaint before focus handling continues.
+    ''' Each GotFocus handler copies the control's tooltip into the status label. Update repaints the
+    ''' label before focus handling continues, without handling other messages.
     ''' </summary>
     Private Sub optNormal_GotFocus(sender As Object, e As EventArgs) Handles optNormal.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(optNormal)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
 
     Private Sub _optPKGroup_0_GotFocus(sender As Object, e As EventArgs) Handles _optPKGroup_0.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(_optPKGroup_0)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
 
     Private Sub _optPKGroup_1_GotFocus(sender As Object, e As EventArgs) Handles _optPKGroup_1.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(_optPKGroup_1)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
 
     Private Sub _optPKGroup_2_GotFocus(sender As Object, e As EventArgs) Handles _optPKGroup_2.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(_optPKGroup_2)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
 
     Private Sub _optPKGroup_3_GotFocus(sender As Object, e As EventArgs) Handles _optPKGroup_3.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(_optPKGroup_3)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
 
     Private Sub optSpecial_GotFocus(sender As Object, e As EventArgs) Handles optSpecial.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(optSpecial)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
 
     End Sub
 
     Private Sub txtAuth_GotFocus(uniqueid As Object) Handles txtAuth.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(txtAuth)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
 
     End Sub
 
     Private Sub txtAuth2_GotFocus(uniqueid As Object) Handles txtAuth2.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(txtAuth2)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
 
     End Sub
 
     Private Sub txtAuthCargo_GotFocus(uniqueid As Object) Handles txtAuthCargo.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(txtAuthCargo)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
 
     Private Sub txtAuthClass_GotFocus(uniqueid As Object) Handles txtAuthClass.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(txtAuthClass)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
 
 
     End Sub
 
     Private Sub txtConcentration_GotFocus(uniqueid As Object) Handles txtConcentration.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(txtConcentration)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
 
     Private Sub txtDimensions_GotFocus(uniqueid As Object) Handles txtDimensions.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(txtDimensions)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
 
 
     End Sub
 
     Private Sub txtElement_GotFocus(sender As Object, e As EventArgs) Handles txtElement.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(txtElement)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
 
     Private Sub txtExplosiveID_GotFocus(uniqueid As Object) Handles txtExplosiveID.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(txtExplosiveID)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
 
     Private Sub txtRadioAddElement_GotFocus(uniqueid As Object) Handles txtRadioAddElement.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(txtRadioAddElement)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
 
     End Sub
 
     Private Sub txtRadioDesc_GotFocus(uniqueid As Object) Handles txtRadioDesc.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(txtRadioDesc)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
 
     Private Sub txtRadioQty_GotFocus(uniqueid As Object) Handles txtRadioQty.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(txtRadioQty)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
 
 
     End Sub
 
     Private Sub txtSRL_GotFocus(uniqueid As Object) Handles txtSRL.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(txtSRL)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
 
     End Sub
 
     Private Sub txtTransport_GotFocus(uniqueid As Object) Handles txtTransport.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(txtTransport)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
 
 
     End Sub
 
     Private Sub chkPyrophoric_GotFocus(sender As Object, e As EventArgs) Handles chkPyrophoric.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(chkPyrophoric)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
 
     Private Sub txtCSI_GotFocus(UniqueID As Object) Handles txtCSI.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(txtCSI)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
 
     Private Sub txtCSI_Load(sender As Object, e As EventArgs) Handles txtCSI.Load

@@ -41,11 +41,11 @@ Public Class frmShipWizLithium
 
     Private Sub cboNetWeight_GotFocus(sender As Object, e As EventArgs) Handles cboNetWeight.GotFocus
         Me.lblDetailStatus.Text = Me.ToolTip1.GetToolTip(Me.cboNetWeight)
-        Application.DoEvents()
+        Me.lblDetailStatus.Update()
     End Sub
     Private Sub cboWeight_GotFocus(sender As Object, e As EventArgs) Handles cboWeight.GotFocus
         Me.lblDetailStatus.Text = Me.ToolTip1.GetToolTip(Me.cboWeight)
-        Application.DoEvents()
+        Me.lblDetailStatus.Update()
     End Sub
     Private Sub cmdBack_Click(sender As Object, e As EventArgs) Handles cmdBack.Click
         Me.BackOne = True
@@ -232,10 +232,10 @@ Public Class frmShipWizLithium
     End Sub
     Private Sub txtNetWeight_GotFocus(UniquID As Object) Handles txtNetWeight.GotFocus
         Me.lblDetailStatus.Text = Me.ToolTip1.GetToolTip(Me.txtNetWeight)
-        Application.DoEvents()
+        Me.lblDetailStatus.Update()
     End Sub
     Private Sub txtWeight_GotFocus(UniquID As Object) Handles txtWeight.GotFocus
         Me.lblDetailStatus.Text = Me.ToolTip1.GetToolTip(Me.txtWeight)
-        Application.DoEvents()
+        Me.lblDetailStatus.Update()
     End Sub
 End Class

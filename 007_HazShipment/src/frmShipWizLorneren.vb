@@ -88,7 +88,7 @@ Public Class frmShipWizLorneren
         '-- Display the tool tip in the label at the bottom of the screen.
         lblDetailStatus.Text = Me.ToolTip1.GetToolTip(cboModeID)        ' Show tool tip.
 
-        System.Windows.Forms.Application.DoEvents()                                                       ' Give the label time to display.
+        lblDetailStatus.Update()                                                       ' Give the label time to display.
     End Sub
 
     Private Sub cboUnitsAbbr_GotFocus(ByVal UniqueID As Object) Handles cboUnitsAbbr.GotFocus
@@ -96,7 +96,7 @@ Public Class frmShipWizLorneren
         '-- Display the tool tip in the label at the bottom of the screen.
         lblDetailStatus.Text = Me.ToolTip1.GetToolTip(cboUnitsAbbr)        ' Show tool tip.
 
-        System.Windows.Forms.Application.DoEvents()                                                       ' Give the label time to display.
+        lblDetailStatus.Update()                                                       ' Give the label time to display.
     End Sub
 
     Private Sub cmdBack_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBack.Click
@@ -111,7 +111,7 @@ Public Class frmShipWizLorneren
         '-- Clear status label.
         lblDetailStatus.Text = ""
 
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
 
     End Sub
 
@@ -131,7 +131,7 @@ Public Class frmShipWizLorneren
         '-- Clear status label.
         lblDetailStatus.Text = ""
 
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
 
     Private Sub cmdHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdHelp.Click
@@ -179,7 +179,7 @@ Public Class frmShipWizLorneren
         '-- Clear status label.
         lblDetailStatus.Text = ""
 
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
 
     End Sub
 
@@ -214,7 +214,7 @@ Public Class frmShipWizLorneren
         '-- Display the tool tip in the label at the bottom of the screen.
         lblDetailStatus.Text = ToolTip1.GetToolTip(lkpCustomer)         ' Show tool tip.
 
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
 
     End Sub
 
@@ -305,7 +305,7 @@ Public Class frmShipWizLorneren
         '-- Display the tool tip in the label at the bottom of the screen.
         lblDetailStatus.Text = ToolTip1.GetToolTip(lkpTemplateName)         ' Show tool tip.
 
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
 
     Private Sub txtExplosiveID_GotFocus(ByVal UniqueID As Object) Handles txtExplosiveID.GotFocus
@@ -313,7 +313,7 @@ Public Class frmShipWizLorneren
         '-- Display the tool tip in the label at the bottom of the screen.
         lblDetailStatus.Text = ToolTip1.GetToolTip(txtExplosiveID)        ' Show tool tip.
 
-        System.Windows.Forms.Application.DoEvents()                                                       ' Give the label time to display.
+        lblDetailStatus.Update()                                                       ' Give the label time to display.
     End Sub
 
     Private Sub txtQty_GotFocus(ByVal UniqueID As Object) Handles txtExplosiveID.GotFocus
@@ -321,6 +321,6 @@ Public Class frmShipWizLorneren
         '-- Display the tool tip in the label at the bottom of the screen.
         lblDetailStatus.Text = ToolTip1.GetToolTip(txtQty)        ' Show tool tip.
 
-        System.Windows.Forms.Application.DoEvents()                                                       ' Give the label time to display.
+        lblDetailStatus.Update()                                                       ' Give the label time to display.
     End Sub
 End Class

@@ -41,7 +41,7 @@ Partial Class frmShipWizMain
 	Private Sub cboModeID_GotFocus(ByVal Uniqueid As Object) Handles cboModeID.GotFocus
 		' Each control's focus handler copies its tooltip into the status line.
 		lblDetailStatus.Text = ToolTip1.GetToolTip(cboModeID) '8/16/06
-		System.Windows.Forms.Application.DoEvents()
+		lblDetailStatus.Update()
 	End Sub
 
 	Private Sub cmdBack_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdBack.Click
@@ -52,7 +52,7 @@ Partial Class frmShipWizMain
 
 	Private Sub cmdBack_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdBack.GotFocus
 		lblDetailStatus.Text = "" '8/16/06
-		System.Windows.Forms.Application.DoEvents()
+		lblDetailStatus.Update()
 	End Sub
 
 	Private Sub cmdCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
@@ -61,7 +61,7 @@ Partial Class frmShipWizMain
 
     Private Sub cmdCancel_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdCancel.GotFocus
         lblDetailStatus.Text = "" '8/16/06
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
 	Private Sub cmdHelp_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdHelp.Click
 		HelpFile.ShowHelp((Me), ToolTip1, "1053", False, False)
@@ -78,7 +78,7 @@ Partial Class frmShipWizMain
 
 		'8/7/06
 		lblDetailStatus.Text = ToolTip1.GetToolTip(cmdModeNotes)
-		System.Windows.Forms.Application.DoEvents()
+		lblDetailStatus.Update()
 
 	End Sub
 
@@ -127,7 +127,7 @@ Partial Class frmShipWizMain
 	End Sub
     Private Sub cmdNext_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdNext.GotFocus
         lblDetailStatus.Text = "" '8/16/06
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
 	Private Sub cmdTemplate_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdTemplate.Click
 
@@ -225,7 +225,7 @@ Partial Class frmShipWizMain
 	End Sub
 	Private Sub lkpCustomer_GotFocus(ByVal UniqueID As Object) Handles lkpCustomer.GotFocus
 		lblDetailStatus.Text = ToolTip1.GetToolTip(lkpCustomer) '8/16/06
-		System.Windows.Forms.Application.DoEvents()
+		lblDetailStatus.Update()
 	End Sub
 	Private Sub DefaultsForTemplate()
 
@@ -259,18 +259,18 @@ Partial Class frmShipWizMain
 
 	Private Sub txtLoadNum_GotFocus(ByVal UniqueID As Object) Handles txtLoadNum.GotFocus
 		lblDetailStatus.Text = ToolTip1.GetToolTip(txtLoadNum) '8/16/06
-		System.Windows.Forms.Application.DoEvents()
+		lblDetailStatus.Update()
 	End Sub
 	Private Sub txtTemplateName_GotFocus(ByVal UniqueID As Object) Handles txtTemplateName.GotFocus
 		lblDetailStatus.Text = ToolTip1.GetToolTip(txtTemplateName) '8/16/06
-		System.Windows.Forms.Application.DoEvents()
+		lblDetailStatus.Update()
 	End Sub
 	Private Sub txtUserField_GotFocus(ByVal UniqueID As Object) Handles txtUserField.GotFocus
 		lblDetailStatus.Text = ToolTip1.GetToolTip(txtUserField) '8/16/06
-		System.Windows.Forms.Application.DoEvents()
+		lblDetailStatus.Update()
 	End Sub
 	Private Sub txtUPSNumValvidor_GotFocus(ByVal UniqueID As Object) Handles txtUPSNumValvidor.GotFocus
 		lblDetailStatus.Text = ToolTip1.GetToolTip(txtUPSNumValvidor)
-		System.Windows.Forms.Application.DoEvents()
+		lblDetailStatus.Update()
 	End Sub
 End Class

@@ -40,7 +40,7 @@ Public Class frmShipWizMainIATA
     Private Sub cboModeID_GotFocus(ByVal UniqueID As Object) Handles cboModeID.GotFocus
 
         lblDetailStatus.Text = Me.ToolTip1.GetToolTip(cboModeID)
-        Application.DoEvents()
+        lblDetailStatus.Update()
 
     End Sub
 
@@ -54,7 +54,7 @@ Public Class frmShipWizMainIATA
     Private Sub cmdBack_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdBack.GotFocus
 
         lblDetailStatus.Text = ""
-        Application.DoEvents()
+        lblDetailStatus.Update()
 
     End Sub
 
@@ -73,7 +73,7 @@ Public Class frmShipWizMainIATA
     Private Sub cmdCancel_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdCancel.GotFocus
 
         lblDetailStatus.Text = ""
-        Application.DoEvents()
+        lblDetailStatus.Update()
 
     End Sub
 
@@ -92,7 +92,7 @@ Public Class frmShipWizMainIATA
     Private Sub cmdModeNotes_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdModeNotes.GotFocus
 
         lblDetailStatus.Text = Me.ToolTip1.GetToolTip(cmdModeNotes)
-        Application.DoEvents()
+        lblDetailStatus.Update()
 
     End Sub
 
@@ -137,7 +137,7 @@ Public Class frmShipWizMainIATA
     Private Sub cmdNext_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdNext.GotFocus
 
         lblDetailStatus.Text = ""
-        Application.DoEvents()
+        lblDetailStatus.Update()
 
     End Sub
 
@@ -232,7 +232,7 @@ Public Class frmShipWizMainIATA
     Private Sub lkpCustomer_GotFocus(ByVal UniqueID As Object) Handles lkpCustomer.GotFocus
 
         lblDetailStatus.Text = Me.ToolTip1.GetToolTip(lkpCustomer)
-        Application.DoEvents()
+        lblDetailStatus.Update()
 
     End Sub
 
@@ -283,28 +283,28 @@ Public Class frmShipWizMainIATA
     Private Sub txtTemplateName_GotFocus(ByVal UniqueID As Object) Handles txtTemplateName.GotFocus
 
         lblDetailStatus.Text = Me.ToolTip1.GetToolTip(txtTemplateName)
-        Application.DoEvents()
+        lblDetailStatus.Update()
 
     End Sub
 
     Private Sub txtAirportArr_GotFocus(ByVal UniqueID As Object) Handles txtAirportArr.GotFocus
 
         lblDetailStatus.Text = Me.ToolTip1.GetToolTip(txtAirportArr)
-        Application.DoEvents()
+        lblDetailStatus.Update()
 
     End Sub
 
     Private Sub txtAuth_GotFocus(ByVal UniqueID As Object) Handles txtAuth.GotFocus
 
         lblDetailStatus.Text = Me.ToolTip1.GetToolTip(txtAuth)
-        Application.DoEvents()
+        lblDetailStatus.Update()
 
     End Sub
 
     Private Sub txtUserField_GotFocus(ByVal UniqueID As Object) Handles txtUserField.GotFocus
 
         lblDetailStatus.Text = Me.ToolTip1.GetToolTip(txtUserField)
-        Application.DoEvents()
+        lblDetailStatus.Update()
 
     End Sub
 
@@ -312,7 +312,7 @@ Public Class frmShipWizMainIATA
     Private Sub txtWayBill_GotFocus(ByVal UniqueID As Object) Handles txtWayBill.GotFocus
 
         lblDetailStatus.Text = Me.ToolTip1.GetToolTip(txtWayBill)
-        Application.DoEvents()
+        lblDetailStatus.Update()
 
     End Sub
 

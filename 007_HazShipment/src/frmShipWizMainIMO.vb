@@ -36,7 +36,7 @@ Public Class frmShipWizMainIMO
 
   Private Sub cboModeID_GotFocus(ByVal UniqueID As Object) Handles cboModeID.GotFocus
     lblDetailStatus.Text = ToolTip1.GetToolTip(cboModeID)
-    System.Windows.Forms.Application.DoEvents()
+    lblDetailStatus.Update()
   End Sub
 
   Private Sub cmdBack_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBack.Click
@@ -49,7 +49,7 @@ Public Class frmShipWizMainIMO
 
   Private Sub cmdBack_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBack.GotFocus
     lblDetailStatus.Text = ""
-    System.Windows.Forms.Application.DoEvents()
+    lblDetailStatus.Update()
   End Sub
 
   Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
@@ -63,7 +63,7 @@ Public Class frmShipWizMainIMO
 
   Private Sub cmdCancel_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.GotFocus
     lblDetailStatus.Text = ""
-    System.Windows.Forms.Application.DoEvents()
+    lblDetailStatus.Update()
   End Sub
 
   Private Sub cmdHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdHelp.Click
@@ -76,7 +76,7 @@ Public Class frmShipWizMainIMO
 
   Private Sub cmdModeNotes_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdModeNotes.GotFocus
     lblDetailStatus.Text = ToolTip1.GetToolTip(cmdModeNotes)
-    System.Windows.Forms.Application.DoEvents()
+    lblDetailStatus.Update()
   End Sub
 
   Private Sub cmdNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdNext.Click
@@ -114,7 +114,7 @@ Public Class frmShipWizMainIMO
 
   Private Sub cmdNext_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdNext.GotFocus
     lblDetailStatus.Text = ""
-    System.Windows.Forms.Application.DoEvents()
+    lblDetailStatus.Update()
   End Sub
 
   Private Sub cmdTemplate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTemplate.Click
@@ -173,7 +173,7 @@ Public Class frmShipWizMainIMO
 
   Private Sub lkpCustomer_GotFocus(ByVal UniqueID As Object) Handles lkpCustomer.GotFocus
     lblDetailStatus.Text = ToolTip1.GetToolTip(lkpCustomer)
-    System.Windows.Forms.Application.DoEvents()
+    lblDetailStatus.Update()
   End Sub
 
   Private Sub DefaultsForTemplate()
@@ -210,12 +210,12 @@ Public Class frmShipWizMainIMO
 
   Private Sub txtTemplateName_GotFocus(ByVal UniqueID As Object) Handles txtTemplateName.GotFocus
     lblDetailStatus.Text = ToolTip1.GetToolTip(txtTemplateName)
-    System.Windows.Forms.Application.DoEvents()
+    lblDetailStatus.Update()
   End Sub
 
   Private Sub txtUserField_GotFocus(ByVal UniqueID As Object) Handles txtUserField.GotFocus
     lblDetailStatus.Text = ToolTip1.GetToolTip(txtUserField)
-    System.Windows.Forms.Application.DoEvents()
+    lblDetailStatus.Update()
   End Sub
 
 End Class

@@ -133,7 +133,7 @@ Public Class frmShipWizOrganic
 
     Private Sub cboOrganicID_GotFocus(ByVal UniqueID As Object) Handles cboOrganicID.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(cboOrganicID)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
 
     ''' <summary>
@@ -190,7 +190,7 @@ Public Class frmShipWizOrganic
 
     Private Sub cboOrganicPackID_GotFocus(ByVal UniqueID As Object) Handles cboOrganicPackID.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(cboOrganicPackID)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
 
     Private Sub cmdBack_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBack.Click
@@ -201,7 +201,7 @@ Public Class frmShipWizOrganic
 
     Private Sub cmdBack_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdBack.GotFocus
         lblDetailStatus.Text = ""
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
 
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
@@ -215,7 +215,7 @@ Public Class frmShipWizOrganic
 
     Private Sub cmdCancel_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdCancel.GotFocus
         lblDetailStatus.Text = ""
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
 
     Private Sub cmdHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdHelp.Click
@@ -253,7 +253,7 @@ Public Class frmShipWizOrganic
 
     Private Sub cmdNext_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdNext.GotFocus
         lblDetailStatus.Text = ""
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
 
     Private Sub Form_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -355,27 +355,27 @@ Public Class frmShipWizOrganic
 
     Private Sub txtConcentration_GotFocus(ByVal UniqueID As Object) Handles txtConcentration.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(txtConcentration)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
 
     Private Sub txtInnerPack_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtInnerPack.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(txtInnerPack)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
 
     Private Sub txtOuterPack_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtOuterPack.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(txtOuterPack)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
 
     Private Sub txtPackMethod_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPackMethod.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(txtPackMethod)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
 
     Private Sub txtProperName_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtProperName.Enter
         lblDetailStatus.Text = ToolTip1.GetToolTip(txtProperName)
         MsgBox(ValidShip.Chemical.OrganicTable)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
 End Class

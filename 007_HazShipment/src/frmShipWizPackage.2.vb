@@ -411,19 +411,19 @@ Partial Public Class frmShipWizPackage
     End Sub
 	
 	Private Sub cboInnerPackID_GotFocus(ByVal UniqueID As Object) Handles cboInnerPackID.GotFocus
-		' The status line mirrors the control's tooltip. DoEvents repaints it right away.
+		' The status line mirrors the control's tooltip. Update repaints it right away, without handling other messages.
 		lblDetailStatus.Text = ToolTip1.GetToolTip(cboInnerPackID)
-		System.Windows.Forms.Application.DoEvents()
+		lblDetailStatus.Update()
 	End Sub
 	
 	Private Sub cboOuterPackID_GotFocus(ByVal UniqueID As Object) Handles cboOuterPackID.GotFocus
 		lblDetailStatus.Text = ToolTip1.GetToolTip(cboOuterPackID)
-		System.Windows.Forms.Application.DoEvents()
+		lblDetailStatus.Update()
 	End Sub
 	
 	Private Sub cboOverPackedID_GotFocus(ByVal UniqueID As Object) Handles cboOverPackedID.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(cboOverPackedID)
-		System.Windows.Forms.Application.DoEvents()
+		lblDetailStatus.Update()
 	End Sub
 	
 	Private Sub cboPacking_Change(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboPacking.SelectedIndexChanged
@@ -471,12 +471,12 @@ Partial Public Class frmShipWizPackage
 	
 	Private Sub cboUnitsAbbr_GotFocus(ByVal UniqueID As Object) Handles cboUnitsAbbr.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(cboUnitsAbbr)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
 	End Sub
 	
 	Private Sub cboWeight_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboWeight.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(cboWeight)
-		System.Windows.Forms.Application.DoEvents()
+		lblDetailStatus.Update()
 	End Sub
 	
 	Private Sub optExcepted_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optExcepted.Click
@@ -502,7 +502,7 @@ Partial Public Class frmShipWizPackage
 	
 	Private Sub optExcepted_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optExcepted.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(optExcepted)
-		System.Windows.Forms.Application.DoEvents()
+		lblDetailStatus.Update()
 	End Sub
 	
 	Private Sub chkOverPacked_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkOverPacked.Click
@@ -511,7 +511,7 @@ Partial Public Class frmShipWizPackage
 	
 	Private Sub chkOverPacked_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkOverPacked.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(chkOverPacked)
-		System.Windows.Forms.Application.DoEvents()
+		lblDetailStatus.Update()
 	End Sub
 	
 	Private Sub cmdBack_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBack.Click
@@ -522,7 +522,7 @@ Partial Public Class frmShipWizPackage
 	
 	Private Sub cmdBack_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBack.GotFocus
 		lblDetailStatus.Text = ""
-		System.Windows.Forms.Application.DoEvents()
+		lblDetailStatus.Update()
 	End Sub
 	
 	Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click

@@ -53,7 +53,7 @@ Partial Public Class frmShipWizPackage
 	Private Sub cmdCancel_GotFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdCancel.GotFocus
         
         lblDetailStatus.Text = ""
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
 	End Sub
 	
 	''' <summary>
@@ -98,7 +98,7 @@ Partial Public Class frmShipWizPackage
 	
 	Private Sub cmdInnerCalc_GotFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdInnerCalc.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(cmdInnerCalc)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
 	End Sub
 	
 	Private Sub cmdInnerLimits_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdInnerLimits.Click
@@ -138,7 +138,7 @@ Partial Public Class frmShipWizPackage
 	Private Sub cmdNext_GotFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdNext.GotFocus
         
         lblDetailStatus.Text = ""
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
 	End Sub
 	
 	Private Sub cmdReminder_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdReminder.Click
@@ -161,7 +161,7 @@ Partial Public Class frmShipWizPackage
 	
 	Private Sub cmdReminder_GotFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdReminder.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(cmdReminder)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
 	End Sub
 	
 	''' <summary>
@@ -474,7 +474,7 @@ Partial Public Class frmShipWizPackage
 	
 	Private Sub optAirCargo_GotFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optAirCargo.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(optAirCargo)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
 	End Sub
 	
 	Private Sub optLTDQTY_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optLTDQTY.Click
@@ -510,7 +510,7 @@ Partial Public Class frmShipWizPackage
 
 	Private Sub optLTDQTY_GotFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optLTDQTY.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(optLTDQTY)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
 	End Sub
 	
 	Private Sub optShip17313_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optShip17313.Click
@@ -532,7 +532,7 @@ Partial Public Class frmShipWizPackage
 	
 	Private Sub optShip17313_GotFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optShip17313.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(optShip17313)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
 	End Sub
 	
 	Private Sub optShip1734_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optShip1734.Click
@@ -574,7 +574,7 @@ Partial Public Class frmShipWizPackage
 	
 	Private Sub optShipExc_GotFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optShipExc.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(optShipExc)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
 	End Sub
 	
 	Private Sub optShipNonBulk_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optShipNonBulk.Click
@@ -606,16 +606,16 @@ Partial Public Class frmShipWizPackage
 	
 	Private Sub optShipNonBulk_GotFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optShipNonBulk.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(optShipNonBulk)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
 	End Sub
 	
 	''' <summary>
-	''' The GotFocus handlers copy the control's tooltip into the status line. DoEvents repaints it
-	''' right away.
+	''' The GotFocus handlers copy the control's tooltip into the status line. Update repaints it
+	''' right away, without handling other messages.
 	''' </summary>
 	Private Sub txtCharges_GotFocus(ByVal UniqueID As Object) Handles txtCharges.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(txtCharges)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
 	End Sub
 	
 	''' <summary>
@@ -630,7 +630,7 @@ Partial Public Class frmShipWizPackage
 	
 	Private Sub txtChemicalWeight_GotFocus(ByVal UniqueID As Object) Handles txtChemicalWeight.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(txtChemicalWeight)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
 	End Sub
 	
 	Private Sub txtInnerQty_Change(ByVal UniqueID As Object) Handles txtInnerQty.Change
@@ -639,22 +639,22 @@ Partial Public Class frmShipWizPackage
 
 	Private Sub txtInnerQty_GotFocus(ByVal UniqueID As Object) Handles txtInnerQty.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(txtInnerQty)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
 	End Sub
 	
 	Private Sub txtNumOverPacks_GotFocus(ByVal UniqueID As Object) Handles txtNumOverPacks.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(txtNumOverPacks)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
 	End Sub
 	
 	Private Sub txtOuterQty_GotFocus(ByVal UniqueID As Object) Handles txtOuterQty.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(txtOuterQty)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
 	End Sub
 	
 	Private Sub txtOverPackMarkings_GotFocus(ByVal UniqueID As Object) Handles txtOverPackMarkings.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(txtOverPackMarkings)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
 	End Sub
 	
 	Private Sub txtQty_Change(ByVal UniqueID As Object) Handles txtQty.Change
@@ -663,17 +663,17 @@ Partial Public Class frmShipWizPackage
 	
 	Private Sub txtQty_GotFocus(ByVal UniqueID As Object) Handles txtQty.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(txtQty)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
 	End Sub
 	
 	Private Sub txtRate_GotFocus(ByVal UniqueID As Object) Handles txtRate.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(txtRate)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
 	End Sub
 	
 	Private Sub txtWeight_GotFocus(ByVal UniqueID As Object) Handles txtWeight.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(txtWeight)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
 	End Sub
 
     ''' <summary>

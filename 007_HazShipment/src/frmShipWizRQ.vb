@@ -125,17 +125,17 @@ Public Class frmShipWizRQ
     End Sub
 
     ''' <summary>
-    ''' DoEvents lets the status label repaint with the control's tool tip before focus handling
-    ''' goes on.
+    ''' Update repaints the status label with the control's tool tip before focus handling
+    ''' goes on, without handling other messages.
     ''' </summary>
     Private Sub cboShortName_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboShortName.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(cboShortName)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
 
     Private Sub chkSaveName_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkSaveName.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(chkSaveName)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
 
     Private Sub cmdBack_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdBack.Click
@@ -146,7 +146,7 @@ Public Class frmShipWizRQ
 
     Private Sub cmdBack_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdBack.GotFocus
         lblDetailStatus.Text = ""
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
 
     Private Sub cmdCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
@@ -157,7 +157,7 @@ Public Class frmShipWizRQ
 
     Private Sub cmdCancel_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdCancel.GotFocus
         lblDetailStatus.Text = ""
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
 
     Private Sub cmdClear_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdClear.Click
@@ -202,7 +202,7 @@ Public Class frmShipWizRQ
 
     Private Sub cmdClear_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdClear.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(cmdClear)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
 
     Private Sub cmdHelp_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdHelp.Click
@@ -223,7 +223,7 @@ Public Class frmShipWizRQ
 
     Private Sub cmdNext_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdNext.GotFocus
         lblDetailStatus.Text = ""
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
 
     Private Sub cmdTransfer_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdTransfer.Click
@@ -310,7 +310,7 @@ Public Class frmShipWizRQ
 
     Private Sub cmdTransfer_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdTransfer.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(cmdTransfer)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
 
     Private Sub Form_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -459,42 +459,42 @@ Public Class frmShipWizRQ
 
     Private Sub _lkpDesc_1_GotFocus(ByVal UniqueID As Object) Handles _lkpDesc_1.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(_lkpDesc_1)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
 
     Private Sub _lkpDesc_2_GotFocus(ByVal UniqueID As Object) Handles _lkpDesc_2.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(_lkpDesc_2)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
 
     Private Sub _lkpDesc_3_GotFocus(ByVal UniqueID As Object) Handles _lkpDesc_3.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(_lkpDesc_3)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
 
     Private Sub txtBuildRQ_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtBuildRQ.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(txtBuildRQ)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
 
     Private Sub _txtWeight_1_GotFocus(ByVal UniqueID As Object) Handles _txtWeight_1.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(_txtWeight_1)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
 
     Private Sub _txtWeight_2_GotFocus(ByVal UniqueID As Object) Handles _txtWeight_2.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(_txtWeight_2)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
 
     Private Sub _txtWeight_3_GotFocus(ByVal UniqueID As Object) Handles _txtWeight_3.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(_txtWeight_3)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
 
     Private Sub txtMarinePollutant_GotFocus(ByVal UniqueID As Object) Handles txtMarinePollutant.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(txtMarinePollutant)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
 
 End Class

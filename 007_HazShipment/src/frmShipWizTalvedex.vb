@@ -224,16 +224,16 @@ Public Class frmShipWizTalvedex
         End With
     End Sub
     ''' <summary>
-    ''' Each GotFocus handler copies the control's tooltip into the status line. DoEvents lets the
-    ''' label repaint at once.
+    ''' Each GotFocus handler copies the control's tooltip into the status line. Update repaints the
+    ''' label at once, without handling other messages.
     ''' </summary>
     Private Sub cboModeID_GotFocus(ByVal UniqueID As Object) Handles cboModeID.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(cboModeID)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
     Private Sub cboUnitsAbbr_GotFocus(ByVal UniqueID As Object) Handles cboUnitsAbbr.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(cboUnitsAbbr)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
     Private Sub cmdBack_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdBack.Click
         BackOne = True
@@ -241,7 +241,7 @@ Public Class frmShipWizTalvedex
     End Sub
     Private Sub cmdBack_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdBack.GotFocus
         lblDetailStatus.Text = ""
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
     Private Sub cmdCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
         If MsgBox("Are you Sure You Want to Cancel This Package!", _
@@ -252,7 +252,7 @@ Public Class frmShipWizTalvedex
     End Sub
     Private Sub cmdCancel_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdCancel.GotFocus
         lblDetailStatus.Text = ""
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
     Private Sub cmdHelp_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdHelp.Click
         Call HelpFile.ShowHelp(Me, ToolTip1, "", False, False)
@@ -311,7 +311,7 @@ Public Class frmShipWizTalvedex
     End Sub
     Private Sub cmdNext_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdNext.GotFocus
         lblDetailStatus.Text = ""
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
     Private Sub cmdUNNum_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdUNNum.Click
         ' An empty search shows a prompt and returns focus to the search box instead of querying.
@@ -335,7 +335,7 @@ Public Class frmShipWizTalvedex
     End Sub
     Private Sub flxTemplates_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles flxTemplates.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(flxTemplates)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
     Private Function AddColumn(ByVal v_strTitle As String, ByVal v_lngWidth As Long, _
                              Optional ByVal v_intAlign As DataGridViewContentAlignment = DataGridViewContentAlignment.MiddleCenter) As DataGridViewColumn
@@ -387,18 +387,18 @@ Public Class frmShipWizTalvedex
     End Sub
     Private Sub lkpCustomer_GotFocus(ByVal UnqueID As Object) Handles lkpCustomer.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(lkpCustomer)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
     Private Sub txtExplosiveID_GotFocus(ByVal UnqueID As Object) Handles txtExplosiveID.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(txtExplosiveID)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
     Private Sub txtQty_GotFocus(ByVal UnqueID As Object) Handles txtQty.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(txtQty)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
     Private Sub txtTemplateSearch_GotFocus(ByVal UnqueID As Object) Handles txtTemplateSearch.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(txtTemplateSearch)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
 End Class

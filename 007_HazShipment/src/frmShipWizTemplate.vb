@@ -109,7 +109,7 @@ Public Class frmShipWizTemplate
     '******************************************************
     Private Sub cmdNext_GotFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdNext.GotFocus
         lblDetailStatus.Text = ""
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
     '******************************************************
     'Back Button
@@ -127,7 +127,7 @@ Public Class frmShipWizTemplate
     '******************************************************
     Private Sub cmdBack_GotFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdBack.GotFocus
         lblDetailStatus.Text = ""
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
     '******************************************************
     'Template Button
@@ -163,7 +163,7 @@ Public Class frmShipWizTemplate
     '******************************************************
     Private Sub cmdCancel_GotFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdCancel.GotFocus
         lblDetailStatus.Text = ""
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
     '******************************************************
     'Help Button
@@ -178,22 +178,22 @@ Public Class frmShipWizTemplate
 
     Private Sub cboModeID_GotFocus(ByVal UniqueID As Object) Handles cboModeID.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(cboModeID)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
 
     Private Sub lkpCustomer_GotFocus(ByVal UniqueID As Object) Handles lkpCustomer.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(lkpCustomer)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
 
     Private Sub txtTemplateName_GotFocus(ByVal UniqueID As Object) Handles txtTemplateName.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(txtTemplateName)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
 
     Private Sub txtUserField_GotFocus(ByVal UniqueID As Object) Handles txtUserField.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(txtUserField)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
 
     ''' <summary>
@@ -201,7 +201,7 @@ Public Class frmShipWizTemplate
     ''' </summary>
     Private Sub txtWayBill_Change(ByVal UniqueID As Object) Handles txtWayBill.GotFocus
         lblDetailStatus.Text = ToolTip1.GetToolTip(txtWayBill)
-        System.Windows.Forms.Application.DoEvents()
+        lblDetailStatus.Update()
     End Sub
 
 #End Region
