@@ -9,6 +9,8 @@ Partial Public Class ctlHaz_Shipment
     Private Sub SetupGrids()
         Dim X As DataGridViewColumn
 
+        ' Each reset of the shipment lays the grids out anew, so the columns of the last one go first.
+        flxPackage.Columns.Clear() : flxChemical.Columns.Clear()
         flxPackage.Columns.Add(AddColumn("Qty", 33))
         X = AddColumn("Outer Packaging", 233)
         X.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft
