@@ -324,6 +324,7 @@ Partial Public Class frmShipWizPackage
 			ValidShip.Chemical.OuterPackID = 0
 		End If
         ValidShip.Chemical.UnitsAbbr = cboUnitsAbbr.Text
+        ValidShip.Chemical.QtyAndUnits = ValidShip.Chemical.Qty & " " & ValidShip.Chemical.UnitsAbbr
 		ValidShip.Chemical.ShipBulk = optAirCargo.Checked
 		ValidShip.Chemical.ShipExc = optShipExc.Checked
 		ValidShip.Chemical.ShipNonBulk = optShipNonBulk.Checked
