@@ -49,7 +49,7 @@ Partial Class ctlDoubleBox
         'ctlDoubleBox
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Inherit
         Me.Controls.Add(Me.txtTextBox)
         Me.Controls.Add(Me.txtNumericBox)
         Me.Name = "ctlDoubleBox"
