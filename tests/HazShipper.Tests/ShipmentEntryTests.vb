@@ -54,6 +54,23 @@ Public Class ShipmentEntryTests
     End Sub
 
     <Fact>
+    Public Sub TheWizardsPackageStepKeepsTheQuantityAndUnitsThatTheScreenAndPapersShow()
+        Dim Sys As clsSystem = NewSys()
+        Dim ValidShip As New clsValidShip With {.Sys = Sys}
+        ValidShip.Shipment.RegType = 1
+        ValidShip.Chemical.HazmatID = 1
+        Dim frm As New frmShipWizPackage With {.Sys = Sys, .ValidShip = ValidShip}
+        frm.Show()
+        Dim Find As Func(Of String, Object) = Function(v_strName) frm.Controls.Find(v_strName, True)(0)
+        Find("txtQty").Value = 2
+        Find("cboUnitsAbbr").Value(True) = "L"
+        Find("cmdNext").PerformClick()
+        Assert.True(frm.OK2Continue)
+        Assert.Equal("2 L", ValidShip.Chemical.QtyAndUnits)
+        frm.Dispose()
+    End Sub
+
+    <Fact>
     Public Sub ASavedShipmentPrintsIts3DBoxAndGroundBillWithTheMaterialsShippingName()
         Dim Sys As clsSystem = NewSys()
         Cleanup(Sys)
