@@ -353,7 +353,7 @@ Public Class UPSForm
                             Me.txtUPSNum.Text = CC(.Item("UPSNum"))
                             ' A non-blank DeptCompanyID replaces the shipment account number with
                             ' the department one.
-                            If Len(Trim(CC(.Item("DeptCompanyID")))) > 0 Then Me.txtUPSNum.Text = .Item("DeptUPSNum")
+                            If Len(Trim(CC(.Item("DeptCompanyID")))) > 0 Then Me.txtUPSNum.Text = CC(.Item("DeptUPSNum"))
                             ' ModeNum 7 hides both air labels and shows the ground label. Any
                             ' other value does the reverse.
                             Me.txtAir.Visible = .Item("ModeNum") <> 7

@@ -839,7 +839,7 @@ CREATE TABLE ShipChemical (
   Qvalue TEXT NULL,
   RadioTypeDesc TEXT NULL,
   RegulationSet TEXT NULL,
-  ShowSpecBox TEXT NULL,
+  ShowSpecBox INT NULL DEFAULT 0,
   SubsidiaryLabel TEXT NULL,
   TotalGrossWeight DOUBLE NULL,
   TotalQty DOUBLE NULL,

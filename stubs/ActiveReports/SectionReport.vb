@@ -216,9 +216,15 @@ Public Module PrintExtension
         dlg.Document.PrinterSettings = document.Printer.PrinterSettings
         If showPrintDialog AndAlso dlg.ShowDialog() <> DialogResult.OK Then Return False
         Dim intPage As Integer = 0
+        Dim intLine As Integer = 0
+        ' A page's lines that do not fit on one sheet go on over the next sheets.
         AddHandler dlg.Document.PrintPage, Sub(sender, e)
-                                               e.Graphics.DrawString(document.Pages(intPage).ToString(), SystemFonts.DefaultFont, Brushes.Black, e.MarginBounds)
-                                               intPage += 1
+                                               Dim astrLines As String() = document.Pages(intPage).ToString().Replace(vbCr, "").Split(CChar(vbLf))
+                                               Dim intFit As Integer = Math.Max(1, CInt(Math.Floor(e.MarginBounds.Height / SystemFonts.DefaultFont.GetHeight(e.Graphics))))
+                                               Dim strText As String = String.Join(vbCrLf, astrLines.Skip(intLine).Take(intFit))
+                                               e.Graphics.DrawString(strText, SystemFonts.DefaultFont, Brushes.Black, e.MarginBounds, New StringFormat(StringFormatFlags.NoWrap))
+                                               intLine += intFit
+                                               If intLine >= astrLines.Length Then intPage += 1 : intLine = 0
                                                e.HasMorePages = intPage < document.Pages.Count
                                            End Sub
         If document.Pages.Count > 0 Then dlg.Document.Print()
