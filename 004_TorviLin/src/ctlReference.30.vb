@@ -199,6 +199,9 @@ Partial Public Class ctlReference
     ''' </summary>
     Private Sub MyPrintDocument_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles MyPrintDocument.PrintPage
         Dim HasMorePages As Boolean
+        ' Mono draws a printed page's text in points and its lines and boxes in hundredths of an inch: both are
+        ' taken in points and scaled to hundredths, so the text stays in its cells.
+        e.Graphics.PageUnit = GraphicsUnit.Point : e.Graphics.ScaleTransform(0.72F, 0.72F)
         If m_blnListView Then
             HasMorePages = MyListViewPrinter.DrawDataGridView(e.Graphics)
         Else

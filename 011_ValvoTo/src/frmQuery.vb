@@ -111,6 +111,9 @@ Public Class frmQuery
         ' DrawDataGridView returns True while rows remain for another page; leaving HasMorePages
         ' False ends the job. MyDataGridViewPrinter is only created after the print dialog is
         ' confirmed, so this handler relies on Print being called only from that path.
+        ' Mono draws a printed page's text in points and its lines and boxes in hundredths of an inch: both are
+        ' taken in points and scaled to hundredths, so the text stays in its cells.
+        e.Graphics.PageUnit = GraphicsUnit.Point : e.Graphics.ScaleTransform(0.72F, 0.72F)
         If MyDataGridViewPrinter.DrawDataGridView(e.Graphics) Then
             e.HasMorePages = True
         End If

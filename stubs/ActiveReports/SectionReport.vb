@@ -219,6 +219,8 @@ Public Module PrintExtension
         Dim intLine As Integer = 0
         ' A page's lines that do not fit on one sheet go on over the next sheets.
         AddHandler dlg.Document.PrintPage, Sub(sender, e)
+                                               ' Mono draws printed text in points and the page's bounds in hundredths of an inch: both in points, scaled.
+                                               e.Graphics.PageUnit = GraphicsUnit.Point : e.Graphics.ScaleTransform(0.72F, 0.72F)
                                                Dim astrLines As String() = document.Pages(intPage).ToString().Replace(vbCr, "").Split(CChar(vbLf))
                                                Dim intFit As Integer = Math.Max(1, CInt(Math.Floor(e.MarginBounds.Height / SystemFonts.DefaultFont.GetHeight(e.Graphics))))
                                                Dim strText As String = String.Join(vbCrLf, astrLines.Skip(intLine).Take(intFit))
