@@ -110,7 +110,8 @@ Public Class ctlQueryBuilder
 
 
             rowNew = New DataGridViewRow
-            rowNew.Height = 17
+            ' Mono paints no text in a row under 18 pixels high: every row here is 18.
+            rowNew.Height = 18
             rowNew.CreateCells(flxSelect)
             rowNew.DefaultCellStyle.BackColor = System.Drawing.SystemColors.Window
 
@@ -167,7 +168,7 @@ Public Class ctlQueryBuilder
 
             With flxWhere
                 rowNew = New DataGridViewRow
-                rowNew.Height = 17
+                rowNew.Height = 18
                 rowNew.CreateCells(flxWhere)
                 rowNew.DefaultCellStyle.BackColor = System.Drawing.SystemColors.Window
 
@@ -262,7 +263,7 @@ Public Class ctlQueryBuilder
         flxSelect.Rows.Clear()
         For i = 1 To colSelect.Count
             rowNew = New DataGridViewRow
-            rowNew.Height = 17
+            rowNew.Height = 18
             rowNew.CreateCells(flxSelect)
             rowNew.DefaultCellStyle.BackColor = System.Drawing.SystemColors.Window
             rowNew.Cells(0).Value = colSelect.Item(i).FieldName
@@ -336,7 +337,7 @@ Public Class ctlQueryBuilder
             For intCount = 1 To colSelect.Count
                 objSelect = colSelect.Item(intCount)
                 rowNew = New DataGridViewRow
-                rowNew.Height = 17
+                rowNew.Height = 18
                 rowNew.CreateCells(flxSelect)
                 rowNew.DefaultCellStyle.BackColor = System.Drawing.SystemColors.Window
 
@@ -361,7 +362,7 @@ Public Class ctlQueryBuilder
 
                 rowNew = New DataGridViewRow
 
-                rowNew.Height = 17
+                rowNew.Height = 18
                 rowNew.CreateCells(flxWhere)
                 rowNew.DefaultCellStyle.BackColor = System.Drawing.SystemColors.Window
                 rowNew.Cells(1).Value = objWhere.FieldName
@@ -496,7 +497,7 @@ Public Class ctlQueryBuilder
                     objSelect = colSelect.Item(i)
 
                     pRS = New DataGridViewRow
-                    pRS.Height = 17
+                    pRS.Height = 18
                     pRS.CreateCells(flxSelect)
                     pRS.DefaultCellStyle.BackColor = System.Drawing.SystemColors.Window
 

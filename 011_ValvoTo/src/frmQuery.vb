@@ -187,8 +187,9 @@ Public Class frmQuery
                 ' is shown as data too.
                 For lngCntRow2 = 0 To lngColCnt
                     tmpRow = New DataGridViewRow
-                    ' The row height is fixed because users cannot resize rows.
-                    tmpRow.Height = 17
+                    ' The row height is fixed because users cannot resize rows. Mono paints no text in a row under 18
+                    ' pixels high (the query builder's rows are 18 too).
+                    tmpRow.Height = 18
                     tmpRow.CreateCells(Me.flxQuery)
                     tmpRow.DefaultCellStyle.BackColor = System.Drawing.SystemColors.Window
                     For c2Width = 0 To lngRowCnt
