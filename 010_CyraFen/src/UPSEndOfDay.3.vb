@@ -25,6 +25,7 @@ Partial Public Class UPSEndOfDay
         ' The ORDER BY keeps each package's rows together inside its shipment, which the PackageID
         ' group relies on. OverPackID DESC and AirCargo DESC put the higher value first at their
         ' level, and ChemicalID fixes the order of the remaining rows.
+        ' An empty ReportFilter (its default) leaves out the WHERE and selects every row.
         strSQL = "SELECT PrintPaperWork.EmergencyNum, " &
                     "PrintPaperWork.CompanyAdd1, " &
                     "PrintPaperWork.CompanyUPSNum, " &
@@ -94,7 +95,7 @@ Partial Public Class UPSEndOfDay
                 "FROM PrintPaperWork " &
                 "INNER JOIN PrintPaperWork2 " &
                     "ON PrintPaperWork2.ChemicalID = PrintPaperWork.ChemicalID " &
-                "WHERE " & ReportFilter & " " &
+                If(ReportFilter = "", "", "WHERE " & ReportFilter & " ") &
                 "ORDER BY PrintPaperWork.ShipmentID, " &
                     "PrintPaperWork.OverPackID DESC, " &
                     "PrintPaperWork.PackageID, " &

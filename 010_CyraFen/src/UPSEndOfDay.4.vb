@@ -69,7 +69,7 @@ Partial Public Class UPSEndOfDay
     ' The total stays 0 when the query fails or returns no rows.
     txtTotPackages.Text = CStr(0)
     ' Grouping by ShipmentID gives one row per shipment.
-    If Sys.objCommonDB.OpenArraySet("SELECT Count(*), ShipmentID FROM PrintPaperWork WHERE " & ReportFilter & " GROUP BY ShipmentID", rs) Then
+    If Sys.objCommonDB.OpenArraySet("SELECT Count(*), ShipmentID FROM PrintPaperWork " & If(ReportFilter = "", "", "WHERE " & ReportFilter) & " GROUP BY ShipmentID", rs) Then
       If Not rs.IsEmptySet Then
         txtTotPackages.Text = CStr(rs.ArrayCount + 1)
       End If

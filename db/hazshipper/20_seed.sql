@@ -138,10 +138,11 @@ INSERT INTO SecNodes (Field1, Field2, Field3, Field4, Field5, Field6, Field7, Fi
   ('312529', '31', '487893095978809485749382888792', '', '54465562', 604, 0, 0, 0, 5); -- Get Regulations
 
 -- The daily certifications "Print Certification" lists (49-CFR, RegType 1), each printing its carrier's end-of-day
--- report: UPS (its ground and air shipments) and FedEx (ModeID 10).
+-- report: UPS (its ground and air shipments) and FedEx (ModeID 10). The shipment control's PrintFedExCert and
+-- PrintUPSCert (the interface's) ask for CertID 1 and 2.
 INSERT INTO Certification (CertID, CertName, ModeID, RegAll, RegType, UPSAir, UPSAll, UPSGround, ReportName) VALUES
-  (1, 'UPS', 6, 0, 1, 0, 1, 0, 'UPSEndOfDay'),
-  (3, 'FedEx', 10, 0, 1, 0, 0, 0, 'FedExEndOfDay');
+  (2, 'UPS', 6, 0, 1, 0, 1, 0, 'UPSEndOfDay'),
+  (1, 'FedEx', 10, 0, 1, 0, 0, 0, 'FedExEndOfDay');
 
 -- The start's one-time steps (ProjectMain.RunCustomCode) are already done on a new database.
 INSERT INTO RunOnceSQL (UniqueID, RunDate) VALUES (10000, NOW()), (10001, NOW());

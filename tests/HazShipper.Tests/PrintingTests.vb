@@ -33,9 +33,9 @@ Public Class PrintingTests
         objDB.ExecuteSQL("INSERT INTO Customers (CustomerID, CompanyID, OrganizationName, City, State, PostalCode, Country) VALUES (820001, 'T020', 'Acme Labs', 'Springfield', 'IL', '62701', 'USA')")
         objDB.ExecuteSQL("INSERT INTO ShipPackage (PackageID, ShipmentID, Boxtype, OuterQty, OverPackID, Expected, Ship1732, Ship17313, OverPacked, NumOverPacks, WeightType, Label1, Label2, Label3, Label4, Label5, Label6, Label7, Label8, Label9) " &
                          "VALUES (820001, 820001, 'Fiberboard box', 1, 0, 0, 0, 0, 0, 1, 'lbs', 0, 0, 0, 0, 0, 0, 0, 0, 0)")
-        objDB.ExecuteSQL("INSERT INTO ShipChemical (ChemicalID, PackageID, ShipmentID, CompanyID, UNNum, DOTName, ShippingName, Class, ClassDOT, PkGroup, QtyAndUnits, Qty, RegType, LTDQTY, ShowSpecBox, UseBoxNetQty, UseGrossWeight, " &
+        objDB.ExecuteSQL("INSERT INTO ShipChemical (ChemicalID, PackageID, ShipmentID, CompanyID, UNNum, DOTName, ShippingName, Class, ClassDOT, PkGroup, QtyAndUnits, Qty, RegType, LTDQTY, UseBoxNetQty, UseGrossWeight, " &
                          "ShipMarine, HazardousWaste, ShipExc, ShipNonBulk, AirCargo, NoShippingPapers, ExtendedDesc, AddBasic, Labels, Auth, CompanyUPSNum, DeptUPSNum) " &
-                         "VALUES (820001, 820001, 820001, 'T020', 'UN1090', 'Acetone', 'Acetone', '3', '3', 'II', '1 L', 1, 2, '', 0, 0, 0, 0, 0, 0, 0, 0, 0, '', '', '3', 'A20', 20201, 20202)")
+                         "VALUES (820001, 820001, 820001, 'T020', 'UN1090', 'Acetone', 'Acetone', '3', '3', 'II', '1 L', 1, 2, '', 0, 0, 0, 0, 0, 0, 0, 0, '', '', '3', 'A20', 20201, 20202)")
     End Sub
 
     Private Shared Sub DeleteRows(ByVal objDB As clsCommonDBLayer)
@@ -43,6 +43,7 @@ Public Class PrintingTests
         objDB.ExecuteSQL("DELETE FROM ShipPackage WHERE ShipmentID = 820001")
         objDB.ExecuteSQL("DELETE FROM Shipments WHERE CompanyID = 'T020'")
         objDB.ExecuteSQL("DELETE FROM Customers WHERE CustomerID = 820001")
+        objDB.ExecuteSQL("DELETE FROM Departments WHERE CompanyID = 'T020'")
         objDB.ExecuteSQL("DELETE FROM CheckListsSavedDetail WHERE CheckListsSaved_RowID IN (SELECT RowID FROM CheckListsSaved WHERE ShipmentID = 820001)")
         objDB.ExecuteSQL("DELETE FROM CheckListsSaved WHERE ShipmentID = 820001")
     End Sub
@@ -123,6 +124,36 @@ Public Class PrintingTests
         Finally
             DeleteRows(Sys.objCommonDB)
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub UPSFormOfADepartmentsShipmentPrintsWithoutItsOwnUPSNumber()
+        Dim Sys As clsSystem = NewSys()
+        MakeShipment(Sys.objCommonDB)
+        Try
+            ' A 49-CFR UPS ground shipment of a department, its material saved without the flags the app never writes
+            ' (ShowSpecBox) nor a department UPS number.
+            Sys.objCommonDB.ExecuteSQL("INSERT INTO Departments (CompanyID, Department) VALUES ('T020', 'T020 DOCK')")
+            Sys.objCommonDB.ExecuteSQL("UPDATE Shipments SET RegType = 1, ModeID = 6, Department = 'T020 DOCK' WHERE ShipmentID = 820001")
+            Sys.objCommonDB.ExecuteSQL("UPDATE ShipChemical SET RegType = 1, DeptUPSNum = NULL WHERE ChemicalID = 820001")
+            Dim strText As String = RunReport(Sys, "UPSForm")
+            Assert.Contains("Acetone,", strText)
+            Assert.Contains("Acme Labs", strText)
+        Finally
+            DeleteRows(Sys.objCommonDB)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TheShipmentControlsCertificationsAreFedExsAndUPSs()
+        ' ctlHaz_Shipment.PrintFedExCert and PrintUPSCert (the interface's) ask DetermineCert for CertID 1 and 2.
+        Dim Sys As clsSystem = NewSys()
+        Dim objFedEx As New Haz_Shipment.clsCert With {.Sys = Sys, .CertID = 1}
+        Dim objUPS As New Haz_Shipment.clsCert With {.Sys = Sys, .CertID = 2}
+        objFedEx.Init()
+        objUPS.Init()
+        Assert.Equal({"FedExEndOfDay", "UPSEndOfDay"}, {objFedEx.ReportName, objUPS.ReportName})
+        Assert.Equal(1, objUPS.RegType)
     End Sub
 
 End Class
