@@ -316,10 +316,6 @@ L0:
 
             ' Option Compare Text makes these Case matches case-insensitive.
             Select Case UCase(l_strName)
-                Case "EMERGENCY &RESPONSE GUIDEBOOK"
-
-                    Process.Start(HazShipperCommon.AppPath & "\ERG2020.pdf")
-
                 Case "&LOGIN AS A DIFFERENT USER"
                     HazShipperOnly.LoginAsDiffUser()
 
