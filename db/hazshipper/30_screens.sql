@@ -612,13 +612,14 @@ UPDATE RefColumn SET CDefVal = '1' WHERE Tab_LinkID IN (19, 20, 73) AND CName = 
 -- Jobs of the reference screen that a RefParent or RefGrids row turns on, each on one screen: Replace/Merge of the
 -- customer ID and Import on Customers; add-on-the-fly of a department typed on Report Defaults that is not on the
 -- Departments list; the tree of the departments by company on that lookup; the details (113) of a CFR packaging
--- instruction as a child grid on its Details tab, linked by CFRRegsID.
+-- instruction as a child grid on its Details tab, linked by CFRRegsID (ResizeField lays out its Add, Copy, Open,
+-- Delete and Print buttons in a row below it).
 UPDATE RefParent SET ReplaceMerge = 2, ShowImport = 'Y' WHERE Tab_LinkID = 5;
 UPDATE RefParent SET AddOnFly = 'Y' WHERE Tab_LinkID = 60;
 UPDATE RefCombo SET BranchCol = 'Y' WHERE Tab_LinkID = 72 AND Col_ID = 3 AND Combo_Col_ID = 5;
 INSERT INTO RefTab (Tab_LinkID, TabID, TabNumber, TabDescription) VALUES (114, 2, 2, 'Details');
-INSERT INTO RefGrids (Tab_LinkID, Grid_ID, Grid_Name, Child_Tab_LinkID, GridTop, GridLeft, GridHeight, GridWidth, GridTab) VALUES
-  (114, 1, 'Details', 113, 225, 225, 2500, 6000, 2);
+INSERT INTO RefGrids (Tab_LinkID, Grid_ID, Grid_Name, Child_Tab_LinkID, GridTop, GridLeft, GridHeight, GridWidth, GridTab, ResizeField) VALUES
+  (114, 1, 'Details', 113, 225, 225, 2500, 6000, 2, 'Y');
 INSERT INTO RefGridsFields (Tab_LinkID, Grid_ID, Child_Col_ID, CSize, SLabel, Sort, Link, Column_Ref) VALUES
   (114, 1, 1, 1000, 'Detail ID', 'A', 'N', 1),
   (114, 1, 3, 1000, 'PG I', '', 'N', 2),
