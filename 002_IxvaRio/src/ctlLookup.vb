@@ -59,8 +59,10 @@ Public Class ctlLookup
         End Get
         Set(ByVal value As Boolean)
             m_blnAllowEdit = value
-            ' The combo gets the same setting. FillCombo reapplies it on every fill.
+            ' The combo gets the same setting. FillCombo reapplies it on every fill. An editable
+            ' combo takes typed text (a value not on the list, for add-on-the-fly).
             cboField.AllowEdit = value
+            cboField.Style = IIf(value, ctlComboBox.StyleType.DropDown, ctlComboBox.StyleType.DropDownList)
         End Set
     End Property
 
@@ -503,6 +505,8 @@ Error_Handler:
             Select Case intCtlType
                 Case pCOMBO
                     varOrigionalValue = cboField.Value(v_blnForceSetByFirstColumn)
+                    ' Text typed into an editable combo that matches no row is the value.
+                    If m_blnAllowEdit And cboField.ListIndex < 0 Then varOrigionalValue = cboField.Text
                     If v_blnForceSetByFirstColumn = False Then
                         intTotalColumns = UBound(arrDefinitions, 1)
                         For counter = 1 To intTotalColumns

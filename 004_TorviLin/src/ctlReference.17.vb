@@ -296,7 +296,7 @@ Partial Public Class ctlReference
                 If blnCancel Then
                     'Offer to open a ticket form here
                     strMsg = "Invalid " & arrFieldProp(v_intPropRow, 8) & "!" & Chr(13) & Chr(13) & "Add to Table!"
-                    If MsgBox(strMsg, CType(MsgBoxStyle.DefaultButton1 + MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.Exclamation, MsgBoxStyle), "Validation Error") = MsgBoxResult.Yes Then
+                    If MsgBox(strMsg, CType(MsgBoxStyle.DefaultButton1 + MsgBoxStyle.Question + MsgBoxStyle.YesNo, MsgBoxStyle), "Validation Error") = MsgBoxResult.Yes Then
                         frmTemp = New frmRefModal
                         objTempDefault = New DefFields
                         With frmTemp
