@@ -4,7 +4,8 @@ Imports System.Reflection
 ''' The seeded reference screens (db/hazshipper/30_screens.sql) as the main menu opens them (007's frmSW with its
 ''' TableNumber): a new customer is found again by its key after the save, and the jobs that the screens' RefParent
 ''' and RefGrids rows turn on: Replace on Customers, Import on Customers, the tree of the Department lookup on Report
-''' Defaults (whose pick starts the edit), and the details of a CFR packaging instruction as a child grid.
+''' Defaults (whose pick starts the edit), add-on-the-fly of a department typed there, and the details of a CFR
+''' packaging instruction as a child grid (added, opened, deleted).
 ''' </summary>
 Public Class ReferenceScreenTests
 
@@ -166,6 +167,42 @@ Public Class ReferenceScreenTests
     End Sub
 
     <Fact>
+    Public Sub DepartmentTypedOnReportDefaultsIsAddedOnTheFlyAndSaved()
+        Dim Sys = NewSystem(), ref As TorviLin.ctlReference = Nothing
+        ' As the demo's login leaves them (ProjectMain.CheckForDepartments): no active department yet.
+        Sys.objCommonDB.ExecuteSQL("UPDATE Departments SET Inactive = 1 WHERE CompanyID = '1'")
+        Dim frm = OpenScreen(Sys, 72, ref)
+        ' The "Add to Table" question is answered Yes; the Departments screen opens on a new row holding the typed value.
+        Dim tmr = Answer(GetType(TorviLin.frmRefModal), Sub(f)
+                                                            Dim child = CType(f.Controls.Find("ctlReference1", True)(0), TorviLin.ctlReference)
+                                                            Assert.Equal("T17DEPT", Field(child, "DEPARTMENT").Text)
+                                                            child.SaveReference()
+                                                            f.Close()
+                                                        End Sub)
+        Try
+            Dim cbo = CType(CType(Field(ref, "DEPARTMENT"), IxvaRio.ctlLookup).Controls.Find("cboField", True)(0), CyleNix.ctlComboBox)
+            ' Departments allow add-on-the-fly (RefParent.AddOnFly), so the list takes a typed value.
+            Assert.Equal(ComboBoxStyle.DropDown, cbo.DropDownStyle)
+            ' As the user enters the field, clears it and types a department that is not on the list.
+            GetType(ComboBox).GetMethod("OnGotFocus", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(cbo, {EventArgs.Empty})
+            cbo.SelectedIndex = -1
+            cbo.Text = "T17DEPT"
+            GetType(ComboBox).GetMethod("OnTextUpdate", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(cbo, {EventArgs.Empty})
+            Assert.Equal("EDIT", ref.strActivity)
+            Assert.True(ref.SaveReference())
+            Assert.Equal("T17DEPT", ReadValue(Sys.objCommonDB, "SELECT Department FROM Departments WHERE Department = 'T17DEPT'"))
+            Assert.Equal("T17DEPT", ReadValue(Sys.objCommonDB, "SELECT Department FROM Reports WHERE ReportName = 'Shipping Papers'"))
+        Finally
+            m_dlgAnswer = DialogResult.No
+            frm.Close()
+            tmr.Stop()
+            Sys.objCommonDB.ExecuteSQL("DELETE FROM Departments WHERE Department = 'T17DEPT'")
+            Sys.objCommonDB.ExecuteSQL("UPDATE Departments SET Inactive = 0 WHERE CompanyID = '1'")
+            Sys.objCommonDB.ExecuteSQL("UPDATE Reports SET Department = 'SHIPPING', TopMargin = 0, LeftMargin = 0, RightMargin = 0, BottomMargin = 0 WHERE ReportName = 'Shipping Papers'")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub CFRInstructionDetailsShowOnTheirTabAndAreAddedThere()
         Dim Sys = NewSystem(), ref As TorviLin.ctlReference = Nothing
         Dim frm = OpenScreen(Sys, 114, ref)
@@ -184,9 +221,18 @@ Public Class ReferenceScreenTests
             Assert.Equal(1, grd.Rows.Count)
             Assert.Equal("5 L", grd.Rows(0).Cells(5).Value)
             ' The tab's Add opens the detail screen on a new row linked to this instruction.
-            tabs.TabPages(1).Controls.OfType(Of Button)().First(Function(b) b.Text = "Add").PerformClick()
+            Dim btn = Function(t As String) tabs.TabPages(1).Controls.OfType(Of Button)().First(Function(b) b.Text = t)
+            ' Add, Open and Delete stand side by side below the grid (RefGrids.ResizeField), none under another.
+            Assert.False(btn("Add").Bounds.IntersectsWith(btn("Open").Bounds) OrElse btn("Open").Bounds.IntersectsWith(btn("Delete").Bounds))
+            btn("Add").PerformClick()
             Assert.Equal(1, CInt(ReadValue(Sys.objHazCommonDB, "SELECT CFRRegsID FROM CFRRegsDetail WHERE PGI = 'T17'")))
             Assert.Equal(2, grd.Rows.Count)
+            ' The tab's Delete removes the selected detail row (the question answered Yes).
+            grd.ClearSelection()
+            grd.Rows(1).Selected = True
+            btn("Delete").PerformClick()
+            Assert.Null(ReadValue(Sys.objHazCommonDB, "SELECT CFRRegsID FROM CFRRegsDetail WHERE PGI = 'T17'"))
+            Assert.Equal(1, grd.Rows.Count)
         Finally
             m_dlgAnswer = DialogResult.No
             frm.Close()
