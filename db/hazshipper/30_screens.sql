@@ -273,6 +273,7 @@ INSERT INTO RefGrid (Tab_LinkID, Col_ID, SLabel, Sort, CSize, Link, Grid_Ref, Di
   (14, 1, 'Label', 'A', 1500, 'N', 1, 'Y', 'Y', 0),
   (14, 2, 'Class', '', 1500, 'N', 2, 'Y', 'Y', 0),
   (14, 3, 'Description', '', 1500, 'N', 3, 'Y', 'Y', 0),
+  (14, 4, 'Regulation', '', 1000, 'N', 4, 'Y', 'Y', 0),
   (15, 1, 'UN Number', 'A', 1500, 'N', 1, 'Y', 'Y', 0),
   (15, 2, 'Proper Shipping Name', '', 1500, 'N', 2, 'Y', 'Y', 0),
   (15, 3, 'Class', '', 1500, 'N', 3, 'Y', 'Y', 0),
