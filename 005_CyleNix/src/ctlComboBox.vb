@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Combo box whose rows are ListRow: AddItem splits a line at ColDelim into the row's columns,
-''' the box shows the first column, Value reads and selects by the ValueCol column, and each row
-''' keeps its own ItemData.
+''' the list shows each column at its ColWidths width, the box shows the first column wider than
+''' 1 pixel, Value reads and selects by the ValueCol column, and each row keeps its own ItemData.
 ''' </summary>
 Public Class ctlComboBox
     Inherits System.Windows.Forms.ComboBox
@@ -103,6 +103,7 @@ Public Class ctlComboBox
 
     Public Sub New()
         DisplayMember = "Column1"
+        DrawMode = DrawMode.OwnerDrawFixed
     End Sub
 
     Public Sub AddItem(ByVal v_strItem As String)
@@ -112,8 +113,19 @@ Public Class ctlComboBox
             objRow(intCol + 1) = arrCols(intCol)
         Next
         objRow.Index = Items.Count
+        DisplayMember = "Column" & (ShownCol() + 1)
         m_intNewIndex = Items.Add(objRow)
     End Sub
+    ''' <summary>
+    ''' The column (from 0) the box shows: the first wider than 1 pixel, as callers hide a key
+    ''' column at width 0 or 1; the first column when no widths are set.
+    ''' </summary>
+    Private Function ShownCol() As Integer
+        For intCol As Integer = 0 To Cols - 1
+            If ColWidth(intCol) > 1 Then Return intCol
+        Next
+        Return 0
+    End Function
     Public Sub Clear()
         Items.Clear()
         m_intNewIndex = -1
@@ -233,6 +245,32 @@ Public Class ctlComboBox
         End Set
     End Property
 
+    ''' <summary>
+    ''' Draws a row: in the list each column wider than 1 pixel side by side at its width and
+    ''' ColAlign alignment; in the box, or without widths, the shown column.
+    ''' </summary>
+    Protected Overrides Sub OnDrawItem(ByVal e As DrawItemEventArgs)
+        e.DrawBackground()
+        If e.Index < 0 Then Return
+        Dim objRow As ListRow = CType(Items(e.Index), ListRow)
+        Dim intLeft As Integer = e.Bounds.Left
+        If ColWidths Is Nothing Or (e.State And DrawItemState.ComboBoxEdit) <> 0 Then
+            TextRenderer.DrawText(e.Graphics, GetItemText(objRow), e.Font, e.Bounds, e.ForeColor, TextFormatFlags.VerticalCenter)
+        Else
+            For intCol As Integer = 0 To Cols - 1
+                If ColWidth(intCol) > 1 Then
+                    TextRenderer.DrawText(e.Graphics, CStr(objRow(intCol + 1)), e.Font, New Rectangle(intLeft, e.Bounds.Top, ColWidth(intCol), e.Bounds.Height), e.ForeColor,
+                                          {TextFormatFlags.Left, TextFormatFlags.HorizontalCenter, TextFormatFlags.Right, TextFormatFlags.Left}(ColAlignment(intCol) \ 3) Or TextFormatFlags.VerticalCenter)
+                    intLeft += ColWidth(intCol)
+                End If
+            Next
+        End If
+        e.DrawFocusRectangle()
+    End Sub
+    Protected Overrides Sub OnDropDown(ByVal e As EventArgs)
+        If ListBoxWidth > Width Then DropDownWidth = Math.Min(ListBoxWidth, Screen.FromControl(Me).WorkingArea.Width)
+        MyBase.OnDropDown(e)
+    End Sub
     Protected Overrides Sub OnSelectedIndexChanged(ByVal e As EventArgs)
         MyBase.OnSelectedIndexChanged(e)
         RaiseEvent DropDownChange(UniqueID)
