@@ -114,6 +114,7 @@ Public Class ctlComboBox
         Next
         objRow.Index = Items.Count
         DisplayMember = "Column" & (ShownCol() + 1)
+        If ListBoxWidth > Width Then DropDownWidth = Math.Min(ListBoxWidth, Screen.FromControl(Me).WorkingArea.Width)
         m_intNewIndex = Items.Add(objRow)
     End Sub
     ''' <summary>
@@ -255,21 +256,17 @@ Public Class ctlComboBox
         Dim objRow As ListRow = CType(Items(e.Index), ListRow)
         Dim intLeft As Integer = e.Bounds.Left
         If ColWidths Is Nothing Or (e.State And DrawItemState.ComboBoxEdit) <> 0 Then
-            TextRenderer.DrawText(e.Graphics, GetItemText(objRow), e.Font, e.Bounds, e.ForeColor, TextFormatFlags.VerticalCenter)
+            TextRenderer.DrawText(e.Graphics, GetItemText(objRow), e.Font, e.Bounds, e.ForeColor, TextFormatFlags.SingleLine Or TextFormatFlags.VerticalCenter)
         Else
             For intCol As Integer = 0 To Cols - 1
                 If ColWidth(intCol) > 1 Then
                     TextRenderer.DrawText(e.Graphics, CStr(objRow(intCol + 1)), e.Font, New Rectangle(intLeft, e.Bounds.Top, ColWidth(intCol), e.Bounds.Height), e.ForeColor,
-                                          {TextFormatFlags.Left, TextFormatFlags.HorizontalCenter, TextFormatFlags.Right, TextFormatFlags.Left}(ColAlignment(intCol) \ 3) Or TextFormatFlags.VerticalCenter)
+                                          {TextFormatFlags.Left, TextFormatFlags.HorizontalCenter, TextFormatFlags.Right, TextFormatFlags.Left}(ColAlignment(intCol) \ 3) Or TextFormatFlags.SingleLine Or TextFormatFlags.VerticalCenter)
                     intLeft += ColWidth(intCol)
                 End If
             Next
         End If
         e.DrawFocusRectangle()
-    End Sub
-    Protected Overrides Sub OnDropDown(ByVal e As EventArgs)
-        If ListBoxWidth > Width Then DropDownWidth = Math.Min(ListBoxWidth, Screen.FromControl(Me).WorkingArea.Width)
-        MyBase.OnDropDown(e)
     End Sub
     Protected Overrides Sub OnSelectedIndexChanged(ByVal e As EventArgs)
         MyBase.OnSelectedIndexChanged(e)

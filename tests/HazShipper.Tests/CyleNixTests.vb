@@ -110,4 +110,20 @@ Public Class CyleNixTests
         Assert.Equal(-1, cboBox.ListIndex)
         Assert.Equal("", cboBox.Value)
     End Sub
+
+    <Fact>
+    Public Sub ComboBox_HiddenKeyColumnShowsTheNextColumn()
+        Dim cboBox As New ctlComboBox
+        cboBox.Cols = 2
+        cboBox.ColDelim = "|"
+        cboBox.ColWidth(0) = 1
+        cboBox.ColWidth(1) = 233
+        cboBox.AddItem("17|Benzoyl peroxide")
+        cboBox.AddItem("18|Cumyl hydroperoxide")
+        cboBox.ValueCol = 0
+
+        cboBox.Value = 18
+        Assert.Equal("Cumyl hydroperoxide", cboBox.Text)
+        Assert.Equal("18", cboBox.Value)
+    End Sub
 End Class
