@@ -109,6 +109,8 @@ Partial Public Class clsChemical
                         LTDQTYRestrict = .DefField("LTDQTYRestrict").Value
                         Marine = (.DefField("Marine").Value <> 0)
                         Material = .DefField("Material").Value
+                        ' The proper shipping name the papers and package marks print beside the UN number
+                        DOTName = Material : UPSName = Material
                         MaterialFullName = .DefField("MaterialFullName").Value
                         MaxGrossWeight = .DefField("MaxGrossWeight").Value
                         MaxGrossWeightLTDQTY = .DefField("MaxGrossWeightLTDQTY").Value

@@ -35,6 +35,7 @@ Public Class clsShipment
     Public RegDescript As String = ""
     Private m_strCustomerID As String = ""
     Public CustomerCountry As String = ""
+    Public CustName As String = ""
     Public State As String = ""
     Public CompanyCountry As String = ""
     Public CompanyState As String = ""
@@ -289,7 +290,9 @@ Public Class clsShipment
         End If
         CustomerCountry = ""
         State = ""
-        If Sys.objCommonDB.OpenArraySet("SELECT Country, State FROM Customers WHERE CompanyID = ? AND CustomerID = ?", rs, Sys.objSecurity.CompanyID, CustomerID) AndAlso Not rs.IsEmptySet Then
+        CustName = ""
+        If Sys.objCommonDB.OpenArraySet("SELECT Country, State, OrganizationName FROM Customers WHERE CompanyID = ? AND CustomerID = ?", rs, Sys.objSecurity.CompanyID, CustomerID) AndAlso Not rs.IsEmptySet Then
+            CustName = CC(rs.DefField("OrganizationName").Value(-1))
             CustomerCountry = UCase(Trim(CC(rs.DefField("Country").Value(-1))))
             State = UCase(Trim(CC(rs.DefField("State").Value(-1))))
         End If
@@ -302,7 +305,7 @@ Public Class clsShipment
     Public Sub SaveShipment()
         Dim blnNew As Boolean = (ShipmentID = 0)
 
-        SaveRow(Sys, "Shipments", "ShipmentID", ShipmentID, "RegType", RegType, "ModeID", ModeID, "CustomerID", CustomerID, "Template", Template,
+        SaveRow(Sys, "Shipments", "ShipmentID", ShipmentID, "RegType", RegType, "ModeID", ModeID, "CustomerID", CustomerID, "CustName", CustName, "Template", Template,
             "TemplateName", TemplateName, "UserField", UserField, "Log2Manifest", Log2Manifest, "CertPrinted", CertPrinted, "CertID", CertID,
             "ValidShip", ValidShip, "InvalidShipReason", InvalidShipReason, "ImportNum", ImportNum, "VALVIDORShipment", VALVIDORShipment,
             "Portuguese", Portuguese, "MSDSFileName", MSDSFileName, "LoadNum", LoadNum, "UPSNum", UPSNum, "UPSNumValvidor", UPSNumValvidor,

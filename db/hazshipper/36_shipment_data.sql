@@ -66,6 +66,8 @@ INSERT INTO InnerPackaging (CompanyID, InnerPackID, InnerPack, InnerPackaging, R
   ('1', 'GL', 'Glass', 'Glass bottle', 3, 1, 0), ('1', 'PL', 'Plastic', 'Plastic bottle', 3, 2, 0),
   ('1', 'GL', 'Glass', 'Glass bottle', 4, 1, 0), ('1', 'PL', 'Plastic', 'Plastic bottle', 4, 2, 0);
 
+-- The regulation's title that the wizard pages show after their title (GetRegTitle).
+INSERT INTO RegulationType (RegType, RegDescript) VALUES (1, '49-CFR'), (2, 'IATA'), (3, 'IMDG'), (4, 'TDG');
 INSERT INTO Countries (CompanyID, Country) VALUES ('1', 'CANADA');
 INSERT INTO Customers (CompanyID, CustomerID, FirstName, LastName, OrganizationName, Address, City, State, PostalCode, Country, Inactive)
   VALUES ('1', '2', 'Receiving', 'Dock', 'Maple Labs', '2 King Street', 'Toronto', 'ON', 'M5H 1A1', 'CANADA', 0);
