@@ -32,7 +32,6 @@ Public Class clsShipment
     Private m_lngModeID As Long
     Public ModeNum As Integer
     Public ModeDesc As String = ""
-    Public RegDescript As String = ""
     Private m_strCustomerID As String = ""
     Public CustomerCountry As String = ""
     Public CustName As String = ""
@@ -186,6 +185,13 @@ Public Class clsShipment
         End If
     End Function
 
+    ''' <summary>The regulation's title (RegulationType), which the wizard pages show after their own.</summary>
+    Public ReadOnly Property RegDescript() As String
+        Get
+            Return GetRegTitle(Sys.objCommonDB, RegType)
+        End Get
+    End Property
+
     ''' <summary>The customer; setting it loads the company's and customer's countries, which the rules read.</summary>
     Public Property CustomerID() As String
         Get
@@ -199,7 +205,7 @@ Public Class clsShipment
 
     ''' <summary>
     ''' Loads the Shipments row (nothing when ShipmentID is 0), then the company's and customer's
-    ''' countries and the regulation title. Returns whether the Shipments row was found.
+    ''' countries. Returns whether the Shipments row was found.
     ''' </summary>
     Public Function LoadShipment() As Boolean
         Dim rs As Arrayset = Nothing
@@ -267,7 +273,6 @@ Public Class clsShipment
         End If
 
         If Not LoadShipment Then LoadCountries()
-        RegDescript = GetRegTitle(Sys.objCommonDB, RegType)
     End Function
 
     Private Sub LoadCountries()

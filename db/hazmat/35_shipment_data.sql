@@ -56,6 +56,10 @@ INSERT INTO IATARegs (CodeID, UNID, NoInner, NoSingle, OperatorVar, StateVar, Ou
   ('355', 'ALL', 0, 0, '', '', '4G 1A2'), ('366', 'ALL', 0, 0, '', '', '4G 1A2'),
   ('851', 'ALL', 0, 0, '', '', '4G 1A2'), ('855', 'ALL', 0, 0, '', '', '4G 1A2');
 
+-- The IATA materials' default inner packaging: the wizard's package step reads its quantity limit (CheckQuantityIATA)
+-- by the chosen inner packaging's ID before the user picks one.
+UPDATE Hazmat SET DefaultInner = 'GL' WHERE RegType = 2;
+
 -- Sulfuric acid may not go by the 49-CFR Air mode: clsValidShip refuses it there with its FORBIDDEN message.
 INSERT INTO HazmatMode (RegType, ModeID, HazmatID) VALUES (1, 7, 3);
 
