@@ -325,6 +325,8 @@ Public Class clsShipment
         If blnNew Then
             SaveRow(Sys, "Shipments", "ShipmentID", ShipmentID, "Department", Sys.objSecurity.Department, "EmployeeID", Sys.objSecurity.UserID,
                     "ShipDate", ShipDate, "Posted", False, "EODNumber", "", "CancelShipment", False, "HoldShipment", False)
+            ' The sender's name and address the papers print: the company's and the user's department's, as of this shipment.
+            UpdateShipFromInformation(Sys, ShipmentID, Sys.objSecurity.Department)
         End If
     End Sub
 

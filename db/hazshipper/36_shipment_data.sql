@@ -100,3 +100,35 @@ INSERT INTO ShipChemical (ChemicalID, CompanyID, ShipmentID, PackageID, RegType,
    (SELECT RowID FROM InnerPackaging WHERE CompanyID = '1' AND RegType = 3 AND InnerPackID = 'GL'), 'GL', 1, 1, 'L', 2, 1, 1, '', '', '', '', '', '', '', '', '', 'P001', 1, 1),
   (14, '1', 14, 14, 4, 301, 'UN1090', 'UN1090, Acetone, 3, PG II', '3', '3', 'II', '3',
    (SELECT RowID FROM InnerPackaging WHERE CompanyID = '1' AND RegType = 4 AND InnerPackID = 'GL'), 'GL', 1, 1, 'L', 2, 1, 1, '', '', '', '', '', '', '', '', '', 'P001', 1, 1);
+
+-- Shipments 11-14 as a save through the program leaves them (the wizard's SaveShipment, SavePackage, SaveChemical):
+-- the customer's and the sender's names and addresses, and the texts and flags the papers print and compare.
+UPDATE Customers SET OrganizationName = 'Keystone Supply' WHERE CompanyID = '1' AND CustomerID = '1';
+UPDATE Shipments s INNER JOIN Customers cu ON cu.CompanyID = s.CompanyID AND cu.CustomerID = s.CustomerID
+  INNER JOIN Company c ON c.CompanyID = s.CompanyID
+  INNER JOIN Departments d ON d.CompanyID = s.CompanyID AND d.Department = s.Department
+  SET s.CustName = cu.OrganizationName, s.CompanyName = c.Name, s.CompanyAdd1 = c.Address, s.CompanyAdd2 = c.Address2,
+      s.CompanyCity = c.City, s.CompanyState = c.State, s.CompanyZip = c.Zip, s.CompanyCountry = c.Country, s.CompanyPhone = c.Phone,
+      s.DeptName = d.Name, s.DeptAdd1 = d.Address, s.DeptAdd2 = d.Address2, s.DeptCity = d.City, s.DeptState = d.State,
+      s.DeptZip = d.Zip, s.DeptCountry = d.Country, s.DeptPhone = d.Phone,
+      s.EmployeeID = 'SHIPPER', s.EODNumber = '', s.UserField = '', s.InvalidShipReason = '', s.EmergencyNum = '', s.WayBill = '',
+      s.Handling = '', s.CompanyOrder = '', s.Carrier = '', s.ReferenceNum = '', s.AirPortArr = '', s.AirPortDep = '', s.Auth = '',
+      s.UPSNum = '', s.ImportNum = 0, s.PalletWeight = 0, s.Tendered = 0, s.COD = 0, s.CODAmt = 0, s.CODFee = 0, s.Prepaid = 0,
+      s.Collect = 0, s.FreightCollect = 0, s.TotalCharge = 0, s.TotalValue = 0, s.PerValue = 0, s.ValuePer = 0, s.PackageService = 0,
+      s.Portuguese = 0, s.VALVIDORShipment = 0
+  WHERE s.ShipmentID BETWEEN 11 AND 14;
+UPDATE ShipPackage p INNER JOIN OuterPackaging o ON o.OuterPackID = p.OuterPackID
+  SET p.Boxtype = o.Description, p.OverPackType = CONCAT('All packed in One ', o.Description), p.GrossWeight = 3, p.ShowGrossWeight = 0,
+      p.NumOverPacks = 1, p.OverPackedID = 0, p.Expected = 0, p.Ship1732 = 0, p.Ship17313 = 0, p.QRequired = 0, p.NetWeight = 0,
+      p.Label2 = 0, p.Label3 = 0, p.Label4 = 0, p.Class2 = '', p.Class3 = '', p.Class4 = ''
+  WHERE p.ShipmentID BETWEEN 11 AND 14;
+UPDATE ShipChemical c INNER JOIN ShipPackage p ON p.PackageID = c.PackageID
+  SET c.OuterPackID = p.OuterPackID, c.Material = 'Acetone', c.DOTName = 'Acetone', c.UPSName = 'Acetone', c.QtyAndUnits = '1 L',
+      c.RegUnits = 'L', c.NoShippingPapers = 0, c.AirCargo = '', c.NonBulk = '', c.Exceptions = '', c.Subsidiary1 = '', c.Subsidiary2 = '',
+      c.ShowSpecBox = 1, c.ShowUN = 1, c.Plackard1 = 1, c.LithiumType = 1, c.ShipBulk = 0, c.ShipExc = 0, c.ShipMarine = 0, c.NoRQ = 0,
+      c.RQValue = 0, c.HazardousWaste = 0, c.HazardousSubstance = 0, c.IMOLTDQTY = 0, c.UseGrossWeight = 0, c.RadioType = 0,
+      c.RadioActiveID = 0, c.SubRisk = 0, c.NOS = 0, c.FlashPoint = 0, c.Auth = '', c.UPSDesc = '', c.RadioDesc = '', c.RadioPack = '',
+      c.RadioTypeDesc = ''
+  WHERE c.ShipmentID BETWEEN 11 AND 14;
+-- The IATA shipment goes as Passenger non-bulk: its material's packing instructions, as the wizard's package step saves them.
+UPDATE ShipChemical SET AirCargo = '364', NonBulk = '353', Exceptions = 'Y341' WHERE ShipmentID = 12;

@@ -71,6 +71,23 @@ Public Class ShipmentEntryTests
     End Sub
 
     <Fact>
+    Public Sub AShipmentSavedAsTheWizardSavesItHasItsCustomersNameAndItsMaterialTheProperShippingName()
+        Dim Sys As clsSystem = NewSys()
+        Cleanup(Sys)
+        Try
+            Sys.objCommonDB.ExecuteSQL("INSERT INTO Customers (CustomerID, CompanyID, OrganizationName, Country) VALUES (819001, 'T019', 'Acme Labs', 'USA')")
+            Dim ValidShip As New clsValidShip With {.Sys = Sys}
+            ValidShip.Shipment.RegType = 1 : ValidShip.Shipment.CustomerID = "819001"
+            ValidShip.Shipment.SaveShipment()
+            Assert.Equal("Acme Labs", ReadValue(Sys.objCommonDB, "SELECT CustName FROM Shipments WHERE ShipmentID = " & ValidShip.Shipment.ShipmentID))
+            ValidShip.Chemical.HazmatID = 1
+            Assert.Equal("Acetone", ValidShip.Chemical.DOTName)
+        Finally
+            Cleanup(Sys)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ASavedShipmentPrintsIts3DBoxAndGroundBillWithTheMaterialsShippingName()
         Dim Sys As clsSystem = NewSys()
         Cleanup(Sys)
