@@ -32,9 +32,9 @@ Public Class clsShipment
     Private m_lngModeID As Long
     Public ModeNum As Integer
     Public ModeDesc As String = ""
-    Public RegDescript As String = ""
     Private m_strCustomerID As String = ""
     Public CustomerCountry As String = ""
+    Public CustName As String = ""
     Public State As String = ""
     Public CompanyCountry As String = ""
     Public CompanyState As String = ""
@@ -185,6 +185,13 @@ Public Class clsShipment
         End If
     End Function
 
+    ''' <summary>The regulation's title (RegulationType), which the wizard pages show after their own.</summary>
+    Public ReadOnly Property RegDescript() As String
+        Get
+            Return GetRegTitle(Sys.objCommonDB, RegType)
+        End Get
+    End Property
+
     ''' <summary>The customer; setting it loads the company's and customer's countries, which the rules read.</summary>
     Public Property CustomerID() As String
         Get
@@ -198,7 +205,7 @@ Public Class clsShipment
 
     ''' <summary>
     ''' Loads the Shipments row (nothing when ShipmentID is 0), then the company's and customer's
-    ''' countries and the regulation title. Returns whether the Shipments row was found.
+    ''' countries. Returns whether the Shipments row was found.
     ''' </summary>
     Public Function LoadShipment() As Boolean
         Dim rs As Arrayset = Nothing
@@ -266,7 +273,6 @@ Public Class clsShipment
         End If
 
         If Not LoadShipment Then LoadCountries()
-        RegDescript = GetRegTitle(Sys.objCommonDB, RegType)
     End Function
 
     Private Sub LoadCountries()
@@ -289,7 +295,9 @@ Public Class clsShipment
         End If
         CustomerCountry = ""
         State = ""
-        If Sys.objCommonDB.OpenArraySet("SELECT Country, State FROM Customers WHERE CompanyID = ? AND CustomerID = ?", rs, Sys.objSecurity.CompanyID, CustomerID) AndAlso Not rs.IsEmptySet Then
+        CustName = ""
+        If Sys.objCommonDB.OpenArraySet("SELECT Country, State, OrganizationName FROM Customers WHERE CompanyID = ? AND CustomerID = ?", rs, Sys.objSecurity.CompanyID, CustomerID) AndAlso Not rs.IsEmptySet Then
+            CustName = CC(rs.DefField("OrganizationName").Value(-1))
             CustomerCountry = UCase(Trim(CC(rs.DefField("Country").Value(-1))))
             State = UCase(Trim(CC(rs.DefField("State").Value(-1))))
         End If
@@ -302,7 +310,7 @@ Public Class clsShipment
     Public Sub SaveShipment()
         Dim blnNew As Boolean = (ShipmentID = 0)
 
-        SaveRow(Sys, "Shipments", "ShipmentID", ShipmentID, "RegType", RegType, "ModeID", ModeID, "CustomerID", CustomerID, "Template", Template,
+        SaveRow(Sys, "Shipments", "ShipmentID", ShipmentID, "RegType", RegType, "ModeID", ModeID, "CustomerID", CustomerID, "CustName", CustName, "Template", Template,
             "TemplateName", TemplateName, "UserField", UserField, "Log2Manifest", Log2Manifest, "CertPrinted", CertPrinted, "CertID", CertID,
             "ValidShip", ValidShip, "InvalidShipReason", InvalidShipReason, "ImportNum", ImportNum, "VALVIDORShipment", VALVIDORShipment,
             "Portuguese", Portuguese, "MSDSFileName", MSDSFileName, "LoadNum", LoadNum, "UPSNum", UPSNum, "UPSNumValvidor", UPSNumValvidor,
@@ -317,6 +325,8 @@ Public Class clsShipment
         If blnNew Then
             SaveRow(Sys, "Shipments", "ShipmentID", ShipmentID, "Department", Sys.objSecurity.Department, "EmployeeID", Sys.objSecurity.UserID,
                     "ShipDate", ShipDate, "Posted", False, "EODNumber", "", "CancelShipment", False, "HoldShipment", False)
+            ' The sender's name and address the papers print: the company's and the user's department's, as of this shipment.
+            UpdateShipFromInformation(Sys, ShipmentID, Sys.objSecurity.Department)
         End If
     End Sub
 
