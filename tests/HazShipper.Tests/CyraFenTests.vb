@@ -6,15 +6,6 @@ Imports CyraFen
 ''' </summary>
 Public Class CyraFenTests
 
-    Private Shared Function NewSys() As clsSystem
-        Dim Sys As New clsSystem With {.INIFile = IO.Path.Combine(IO.Path.GetTempPath(), "T010-none.INI")}
-        Sys.LoadConfiguration()
-        Sys.objCommonDB = OpenDB("HazShipper")
-        Sys.objHazCommonDB = OpenDB("HAZMAT")
-        Sys.objSecurity = New clsSecurity With {.CompanyID = "T010", .Department = "", .Flags = "", .UserID = "T010"}
-        Return Sys
-    End Function
-
     Private Shared Function RunReport(ByVal Sys As clsSystem, ByVal v_strName As String, Optional ByVal v_strFilter As String = "",
                                       Optional ByVal v_lngChemicalID As Long = 0, Optional ByVal v_lngPackageID As Long = 0,
                                       Optional ByVal v_lngShipmentID As Long = 810001) As String
@@ -78,7 +69,7 @@ Public Class CyraFenTests
 
     <Fact>
     Public Sub DeclarationsAndLabelsPrintTheShipmentsHazardLines()
-        Dim Sys As clsSystem = NewSys()
+        Dim Sys As clsSystem = NewSys("T010", "T010")
         MakeShipment(Sys.objCommonDB)
         Try
             ' FOOTERONLASTPAGE blank runs LaserMultiModalPF, "Y" LaserMultiModal; the air bill is the same declaration.
@@ -101,7 +92,7 @@ Public Class CyraFenTests
 
     <Fact>
     Public Sub EndOfDayReportListsEachChemicalOfTheFilteredShipments()
-        Dim Sys As clsSystem = NewSys()
+        Dim Sys As clsSystem = NewSys("T010", "T010")
         MakeShipment(Sys.objCommonDB)
         Try
             Dim strText As String = RunReport(Sys, "FedExEndOfDay", "PrintPaperWork.ShipmentID = 810001")
@@ -117,7 +108,7 @@ Public Class CyraFenTests
 
     <Fact>
     Public Sub ThreeDBoxAloneAndInTheFedExPapers()
-        Dim Sys As clsSystem = NewSys()
+        Dim Sys As clsSystem = NewSys("T010", "T010")
         Try
             Dim objPackage As Haz_Shipment.clsPackage = SaveShipment(Sys)
             Dim lngShipmentID As Long = objPackage.ShipmentID
@@ -146,7 +137,7 @@ Public Class CyraFenTests
 
     <Fact>
     Public Sub GroundBillListsEachLineAndTotalsTheWeightAndCharges()
-        Dim Sys As clsSystem = NewSys()
+        Dim Sys As clsSystem = NewSys("T010", "T010")
         MakeShipment(Sys.objCommonDB)
         Try
             For Each strFooter In {"", "Y"}

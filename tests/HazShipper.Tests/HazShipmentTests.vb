@@ -6,17 +6,6 @@ Imports Haz_Shipment
 ''' </summary>
 Public Class HazShipmentTests
 
-    Private Shared Function NewSys() As clsSystem
-        Dim Sys As New clsSystem With {.INIFile = IO.Path.Combine(IO.Path.GetTempPath(), "T007-none.INI")}
-        Sys.LoadConfiguration()
-        Sys.objCommonDB = OpenDB("HazShipper")
-        Sys.objHazCommonDB = OpenDB("HAZMAT")
-        Sys.objSecurity = New clsSecurity With {.CompanyID = "T007", .Department = "", .Flags = "", .UserID = "T007"}
-        Sys.g_strSysType = "G"
-        Sys.DBType = clsSystem.DBTypeType.DBMySQL
-        Return Sys
-    End Function
-
     Private Shared Sub Cleanup(ByVal Sys As clsSystem)
         For Each strTable As String In {"Shipments", "ShipPackage", "ShipPackage_audit", "ShipChemical", "ShipOverPack", "Customers", "Company", "OuterPackaging", "InnerPackaging"}
             Sys.objCommonDB.ExecuteSQL("DELETE FROM " & strTable & " WHERE CompanyID = 'T007'")
@@ -70,7 +59,7 @@ Public Class HazShipmentTests
 
     <Fact>
     Public Sub ValidShipmentAcceptsAGoodShipmentAndRefusesAForbiddenModeOrAnInactiveCustomer()
-        Dim Sys As clsSystem = NewSys()
+        Dim Sys As clsSystem = NewSys("T007", "T007")
         Dim strErrors As String = ""
         Try
             Dim lngShipmentID As Long = MakeShipment(Sys)
@@ -94,7 +83,7 @@ Public Class HazShipmentTests
 
     <Fact>
     Public Sub TheShipmentScreenOpensAShipmentWithItsPackageAndMaterial()
-        Dim Sys As clsSystem = NewSys()
+        Dim Sys As clsSystem = NewSys("T007", "T007")
         Try
             Dim ctlShipment As New ctlHaz_Shipment With {.Sys = Sys, .RegType = 1, .ShowTemplate = True}
             ctlShipment.ShipmentID = MakeShipment(Sys)
@@ -112,7 +101,7 @@ Public Class HazShipmentTests
 
     <Fact>
     Public Sub ATemplateIsSavedFoundByNameAndCopiedIntoANewShipment()
-        Dim Sys As clsSystem = NewSys()
+        Dim Sys As clsSystem = NewSys("T007", "T007")
         Try
             Dim lngShipmentID As Long = MakeShipment(Sys)
             Assert.True(HazShipperCommon.SaveTemplate(Sys, 1, "T007 Acetone", lngShipmentID, "One litre", "T007C"))
@@ -143,7 +132,7 @@ Public Class HazShipmentTests
 
     <Fact>
     Public Sub APackageMayNotWeighLessThanItsContentsNorAMaterialLackItsUnits()
-        Dim Sys As clsSystem = NewSys()
+        Dim Sys As clsSystem = NewSys("T007", "T007")
         Dim strError As String = ""
         Try
             Dim lngShipmentID As Long = MakeShipment(Sys)
@@ -166,7 +155,7 @@ Public Class HazShipmentTests
 
     <Fact>
     Public Sub EndOfDayPostsTheCertifiedShipmentsAndAdvancesTheBookNumber()
-        Dim Sys As clsSystem = NewSys()
+        Dim Sys As clsSystem = NewSys("T007", "T007")
         Try
             Dim lngShipmentID As Long = MakeShipment(Sys)
             Sys.objCommonDB.ExecuteSQL("INSERT INTO Certification (CertID, CertName, ModeID, RegType, RegAll) VALUES (7007, 'T007 Truck', 7051, 1, 0)")
@@ -187,7 +176,7 @@ Public Class HazShipmentTests
 
     <Fact>
     Public Sub CancellingAShipmentTogglesItsCancelFlag()
-        Dim Sys As clsSystem = NewSys()
+        Dim Sys As clsSystem = NewSys("T007", "T007")
         Dim rs As Arrayset = Nothing
         Dim blnRefresh As Boolean
         Try
@@ -205,7 +194,7 @@ Public Class HazShipmentTests
 
     <Fact>
     Public Sub AStagedImportLineBecomesAValidShipmentAndABadOneIsRefused()
-        Dim Sys As clsSystem = NewSys()
+        Dim Sys As clsSystem = NewSys("T007", "T007")
         Dim strErrors As String = ""
         Try
             MakeShipment(Sys)
@@ -227,7 +216,7 @@ Public Class HazShipmentTests
 
     <Fact>
     Public Sub AStandaloneUPSSystemListsOnlyTheUPSModes()
-        Dim Sys As clsSystem = NewSys()
+        Dim Sys As clsSystem = NewSys("T007", "T007")
         Dim cboModes As New CyleNix.ctlComboBox
         Dim ValidShip As New clsValidShip With {.Sys = Sys}
         Dim Modes As Func(Of Long()) = Function()

@@ -7,15 +7,6 @@ Imports CyraFen
 ''' </summary>
 Public Class PrintingTests
 
-    Private Shared Function NewSys() As clsSystem
-        Dim Sys As New clsSystem With {.INIFile = IO.Path.Combine(IO.Path.GetTempPath(), "T020-none.INI")}
-        Sys.LoadConfiguration()
-        Sys.objCommonDB = OpenDB("HazShipper")
-        Sys.objHazCommonDB = OpenDB("HAZMAT")
-        Sys.objSecurity = New clsSecurity With {.CompanyID = "T020", .Department = "", .Flags = "", .UserID = "T020"}
-        Return Sys
-    End Function
-
     Private Shared Function RunReport(ByVal Sys As clsSystem, ByVal v_strName As String, Optional ByVal v_strFilter As String = "",
                                       Optional ByVal v_strCheckListType As String = "", Optional ByVal v_lngShipmentID As Long = 820001) As String
         Dim FORM As New frmReports With {.Sys = Sys, .M_strReportName = v_strName, .M_strReportFilter = v_strFilter, .ShipmentID = v_lngShipmentID,
@@ -56,7 +47,7 @@ Public Class PrintingTests
             Assert.Equal(20202, CInt(ReadValue(objDB, "SELECT PrintPaperWork.[DeptUPS#] As DeptUPSNum FROM PrintPaperWork WHERE PrintPaperWork.ShipmentID = 820001")))
             Assert.Equal("[UPS#] ""x""", ReadValue(objDB, "SELECT '[UPS#] ""x""' FROM PrintPaperWork WHERE ShipmentID = 820001"))
             ' The UPS laser form reads the company's account number through [UPS#]; by UPS air (49-CFR mode 7).
-            Dim Sys As clsSystem = NewSys()
+            Dim Sys As clsSystem = NewSys("T020", "T020")
             objDB.ExecuteSQL("UPDATE Shipments SET RegType = 1 WHERE ShipmentID = 820001")
             Assert.Contains("20201", RunReport(Sys, "UPSLaserForm"))
         Finally
@@ -66,7 +57,7 @@ Public Class PrintingTests
 
     <Fact>
     Public Sub CaptainPrintsTheNOTOCOfTheFilteredShipments()
-        Dim Sys As clsSystem = NewSys()
+        Dim Sys As clsSystem = NewSys("T020", "T020")
         MakeShipment(Sys.objCommonDB)
         Try
             ' The filter that ClientServerCode.ShowNOTOC hands RunReport with the name "Captain".
@@ -82,7 +73,7 @@ Public Class PrintingTests
 
     <Fact>
     Public Sub CheckListPrintsItsItemsAndTheSavedComments()
-        Dim Sys As clsSystem = NewSys()
+        Dim Sys As clsSystem = NewSys("T020", "T020")
         MakeShipment(Sys.objCommonDB)
         Try
             Dim strText As String = RunReport(Sys, "Checklists", "", "NON-RADIOACTIVE CFR", 0)
@@ -101,7 +92,7 @@ Public Class PrintingTests
 
     <Fact>
     Public Sub FedExCertificationPrintsTheAuthorization()
-        Dim Sys As clsSystem = NewSys()
+        Dim Sys As clsSystem = NewSys("T020", "T020")
         MakeShipment(Sys.objCommonDB)
         Try
             Dim strText As String = RunReport(Sys, "FedExEndOfDay950", "PrintPaperWork.ShipmentID = 820001")
@@ -114,7 +105,7 @@ Public Class PrintingTests
 
     <Fact>
     Public Sub BarCodeListPrintsTheCompanysTemplatesOfTheRegulation()
-        Dim Sys As clsSystem = NewSys()
+        Dim Sys As clsSystem = NewSys("T020", "T020")
         MakeShipment(Sys.objCommonDB)
         Try
             Sys.objCommonDB.ExecuteSQL("UPDATE Shipments SET Template = 1, TemplateName = 'T020 ACETONE' WHERE ShipmentID = 820001")
@@ -128,7 +119,7 @@ Public Class PrintingTests
 
     <Fact>
     Public Sub UPSFormOfADepartmentsShipmentPrintsWithoutItsOwnUPSNumber()
-        Dim Sys As clsSystem = NewSys()
+        Dim Sys As clsSystem = NewSys("T020", "T020")
         MakeShipment(Sys.objCommonDB)
         Try
             ' A 49-CFR UPS ground shipment of a department, its material saved without the flags the app never writes
@@ -147,7 +138,7 @@ Public Class PrintingTests
     <Fact>
     Public Sub TheShipmentControlsCertificationsAreFedExsAndUPSs()
         ' ctlHaz_Shipment.PrintFedExCert and PrintUPSCert (the interface's) ask DetermineCert for CertID 1 and 2.
-        Dim Sys As clsSystem = NewSys()
+        Dim Sys As clsSystem = NewSys("T020", "T020")
         Dim objFedEx As New Haz_Shipment.clsCert With {.Sys = Sys, .CertID = 1}
         Dim objUPS As New Haz_Shipment.clsCert With {.Sys = Sys, .CertID = 2}
         objFedEx.Init()

@@ -9,17 +9,6 @@ Imports System.Reflection
 ''' </summary>
 Public Class ReferenceScreenTests
 
-    Private Shared Function NewSystem() As clsSystem
-        Dim Sys As New clsSystem With {.INIFile = IO.Path.Combine(IO.Path.GetTempPath(), "TRef17-none.INI")}
-        Sys.LoadConfiguration()
-        Sys.objCommonDB = OpenDB("HazShipper")
-        Sys.objHazCommonDB = OpenDB("HAZMAT")
-        Sys.objRefCommonDB = Sys.objCommonDB
-        Sys.objSecurity = New clsSecurity With {.CompanyID = "1", .Department = "", .Flags = "", .UserID = "SHIPPER"}
-        Sys.DBType = clsSystem.DBTypeType.DBMySQL
-        Return Sys
-    End Function
-
     Private Shared Function OpenScreen(ByVal Sys As clsSystem, ByVal v_lngTable As Long, ByRef r_ctl As TorviLin.ctlReference) As Haz_Shipment.frmSW
         Dim frm As New Haz_Shipment.frmSW(Sys) With {.objCommonDB = Sys.objCommonDB, .objRefCommonDB = Sys.objRefCommonDB, .TableNumber = v_lngTable}
         frm.Show()
@@ -66,7 +55,7 @@ Public Class ReferenceScreenTests
 
     <Fact>
     Public Sub NewAndReplicatedCustomersAreSavedAndFoundAgain()
-        Dim Sys = NewSystem(), ref As TorviLin.ctlReference = Nothing
+        Dim Sys = NewSys("1", "SHIPPER"), ref As TorviLin.ctlReference = Nothing
         Dim frm = OpenScreen(Sys, 5, ref)
         Try
             ref.HotKeys(Keys.A, New KeyEventArgs(Keys.A Or Keys.Control))
@@ -93,7 +82,7 @@ Public Class ReferenceScreenTests
 
     <Fact>
     Public Sub ReplaceOnCustomersRenamesTheCustomerWhereverItIsUsed()
-        Dim Sys = NewSystem(), ref As TorviLin.ctlReference = Nothing
+        Dim Sys = NewSys("1", "SHIPPER"), ref As TorviLin.ctlReference = Nothing
         Dim strOld As String = ReadValue(Sys.objCommonDB, "SELECT CustomerID FROM Company WHERE CompanyID = '1'")
         Sys.objCommonDB.ExecuteSQL("INSERT INTO Customers (CustomerID, FirstName, CompanyID, Inactive) VALUES ('T17C', 'Carl', '1', 0)")
         Sys.objCommonDB.ExecuteSQL("UPDATE Company SET CustomerID = 'T17C' WHERE CompanyID = '1'")
@@ -120,7 +109,7 @@ Public Class ReferenceScreenTests
 
     <Fact>
     Public Sub ImportOnCustomersAddsTheFilesRowsForTheCompany()
-        Dim Sys = NewSystem(), ref As TorviLin.ctlReference = Nothing
+        Dim Sys = NewSys("1", "SHIPPER"), ref As TorviLin.ctlReference = Nothing
         Dim strFile As String = IO.Path.Combine(IO.Path.GetTempPath(), "TRef17-customers.csv")
         IO.File.WriteAllText(strFile, "CUSTOMERID,FIRSTNAME,COMPANYID" & vbLf & "T17E,Erin,X" & vbLf & "T17F,Fred,X" & vbLf)
         Dim frm = OpenScreen(Sys, 5, ref)
@@ -142,7 +131,7 @@ Public Class ReferenceScreenTests
 
     <Fact>
     Public Sub DepartmentPickedFromTheTreeStartsTheEditAndIsSaved()
-        Dim Sys = NewSystem(), ref As TorviLin.ctlReference = Nothing
+        Dim Sys = NewSys("1", "SHIPPER"), ref As TorviLin.ctlReference = Nothing
         Dim frm = OpenScreen(Sys, 72, ref)
         Dim tmr = Answer(GetType(IxvaRio.frmTree), Sub(f)
                                                        CType(f, IxvaRio.frmTree).Value = "SHIPPING"
@@ -168,7 +157,7 @@ Public Class ReferenceScreenTests
 
     <Fact>
     Public Sub DepartmentTypedOnReportDefaultsIsAddedOnTheFlyAndSaved()
-        Dim Sys = NewSystem(), ref As TorviLin.ctlReference = Nothing
+        Dim Sys = NewSys("1", "SHIPPER"), ref As TorviLin.ctlReference = Nothing
         ' As the demo's login leaves them (ProjectMain.CheckForDepartments): no active department yet.
         Sys.objCommonDB.ExecuteSQL("UPDATE Departments SET Inactive = 1 WHERE CompanyID = '1'")
         Dim frm = OpenScreen(Sys, 72, ref)
@@ -204,7 +193,7 @@ Public Class ReferenceScreenTests
 
     <Fact>
     Public Sub CFRInstructionDetailsShowOnTheirTabAndAreAddedThere()
-        Dim Sys = NewSystem(), ref As TorviLin.ctlReference = Nothing
+        Dim Sys = NewSys("1", "SHIPPER"), ref As TorviLin.ctlReference = Nothing
         Dim frm = OpenScreen(Sys, 114, ref)
         Dim tmr = Answer(GetType(TorviLin.frmRefModal), Sub(f)
                                                             Dim child = CType(f.Controls.Find("ctlReference1", True)(0), TorviLin.ctlReference)

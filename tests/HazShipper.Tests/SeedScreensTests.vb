@@ -8,14 +8,8 @@ Public Class SeedScreensTests
 
     <Fact>
     Public Sub EverySeededScreenOpensAndListsItsRows()
-        Dim Sys As New clsSystem With {.INIFile = IO.Path.Combine(IO.Path.GetTempPath(), "TSeed-none.INI")}
+        Dim Sys As clsSystem = NewSys("1", "SHIPPER")
         Dim vArr As Object = Nothing, strMessages As String = ""
-        Sys.LoadConfiguration()
-        Sys.objCommonDB = OpenDB("HazShipper")
-        Sys.objHazCommonDB = OpenDB("HAZMAT")
-        Sys.objRefCommonDB = Sys.objCommonDB
-        Sys.objSecurity = New clsSecurity With {.CompanyID = "1", .Department = "", .Flags = "", .UserID = "SHIPPER"}
-        Sys.DBType = clsSystem.DBTypeType.DBMySQL
         ' A screen with nothing to list says so in a message box: it is noted and closed.
         Dim objIdle As EventHandler = Sub()
                                           For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()

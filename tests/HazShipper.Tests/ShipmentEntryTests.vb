@@ -6,16 +6,6 @@ Imports Haz_Shipment
 ''' </summary>
 Public Class ShipmentEntryTests
 
-    Private Shared Function NewSys() As clsSystem
-        Dim Sys As New clsSystem With {.INIFile = IO.Path.Combine(IO.Path.GetTempPath(), "T019-none.INI")}
-        Sys.LoadConfiguration()
-        Sys.objCommonDB = OpenDB("HazShipper")
-        Sys.objHazCommonDB = OpenDB("HAZMAT")
-        Sys.objSecurity = New clsSecurity With {.CompanyID = "T019", .Department = "", .Flags = "", .UserID = "T019"}
-        Sys.DBType = clsSystem.DBTypeType.DBMySQL
-        Return Sys
-    End Function
-
     Private Shared Sub Cleanup(ByVal Sys As clsSystem)
         With Sys.objCommonDB
             .ExecuteSQL("DELETE FROM ShipChemical WHERE ShipmentID IN (SELECT ShipmentID FROM Shipments WHERE CompanyID = 'T019')")
@@ -29,7 +19,7 @@ Public Class ShipmentEntryTests
 
     <Fact>
     Public Sub TheWizardsMaterialStepListsTheDemoMaterialsAndReturnsThePickedOne()
-        Dim Sys As clsSystem = NewSys()
+        Dim Sys As clsSystem = NewSys("T019", "T019")
         Dim objShowForDemo As Object = ReadValue(Sys.objHazCommonDB, "SELECT ShowForDemo FROM Hazmat WHERE RegType = 1 AND HazmatID = 1")
         Sys.objHazCommonDB.ExecuteSQL("UPDATE Hazmat SET ShowForDemo = 1 WHERE RegType = 1 AND HazmatID = 1")
         Try
@@ -55,7 +45,7 @@ Public Class ShipmentEntryTests
 
     <Fact>
     Public Sub TheWizardsPackageStepKeepsTheQuantityAndUnitsThatTheScreenAndPapersShow()
-        Dim Sys As clsSystem = NewSys()
+        Dim Sys As clsSystem = NewSys("T019", "T019")
         Dim ValidShip As New clsValidShip With {.Sys = Sys}
         ValidShip.Shipment.RegType = 1
         ValidShip.Chemical.HazmatID = 1
@@ -72,7 +62,7 @@ Public Class ShipmentEntryTests
 
     <Fact>
     Public Sub AShipmentSavedAsTheWizardSavesItHasItsCustomersNameAndItsMaterialTheProperShippingName()
-        Dim Sys As clsSystem = NewSys()
+        Dim Sys As clsSystem = NewSys("T019", "T019")
         Cleanup(Sys)
         Try
             Sys.objCommonDB.ExecuteSQL("INSERT INTO Customers (CustomerID, CompanyID, OrganizationName, Country) VALUES (819001, 'T019', 'Acme Labs', 'USA')")
@@ -89,7 +79,7 @@ Public Class ShipmentEntryTests
 
     <Fact>
     Public Sub ASavedShipmentPrintsIts3DBoxAndGroundBillWithTheMaterialsShippingName()
-        Dim Sys As clsSystem = NewSys()
+        Dim Sys As clsSystem = NewSys("T019", "T019")
         Cleanup(Sys)
         Try
             Sys.objCommonDB.ExecuteSQL("INSERT INTO Customers (CustomerID, CompanyID, OrganizationName, Address, City, State, PostalCode, Country) VALUES (819001, 'T019', 'Acme Labs', '1 Main St', 'Springfield', 'IL', '62701', 'USA')")

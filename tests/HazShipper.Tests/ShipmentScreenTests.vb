@@ -8,17 +8,6 @@ Imports Haz_Shipment
 ''' </summary>
 Public Class ShipmentScreenTests
 
-    Private Shared Function NewSys() As clsSystem
-        Dim Sys As New clsSystem With {.INIFile = IO.Path.Combine(IO.Path.GetTempPath(), "T018-none.INI")}
-        Sys.LoadConfiguration()
-        Sys.objCommonDB = OpenDB("HazShipper")
-        Sys.objHazCommonDB = OpenDB("HAZMAT")
-        Sys.objRefCommonDB = Sys.objCommonDB
-        Sys.objSecurity = New clsSecurity With {.CompanyID = "1", .Department = "", .Flags = "", .UserID = "SHIPPER"}
-        Sys.DBType = clsSystem.DBTypeType.DBMySQL
-        Return Sys
-    End Function
-
     ''' <summary>Shows screen v_lngTable of 007's frmSW as the menu or the shipment screen opens it.</summary>
     Private Shared Function OpenScreen(ByVal Sys As clsSystem, ByVal v_lngTable As Long, ByVal v_strWhere As String) As frmSW
         Dim frm As New frmSW(Sys) With {.objCommonDB = Sys.objCommonDB, .objRefCommonDB = Sys.objRefCommonDB, .TableNumber = v_lngTable, .WhereClause = v_strWhere}
@@ -46,7 +35,7 @@ Public Class ShipmentScreenTests
 
     <Fact>
     Public Sub AShipmentOpensFromViewAllShipmentsAndIsFoundBySearch()
-        Dim Sys As clsSystem = NewSys()
+        Dim Sys As clsSystem = NewSys("1", "SHIPPER")
         Dim frm As frmSW = OpenScreen(Sys, 28, "Shipments.CompanyID = '1'")
         Try
             PickAndPress(frm, "11", "Shipment")
@@ -80,7 +69,7 @@ Public Class ShipmentScreenTests
     <InlineData(4, 401, 31, "GL", 301, "2")>
     Public Sub AShipmentOfEachRegulationSavesValid(ByVal v_intRegType As Integer, ByVal v_lngModeID As Long, ByVal v_lngOuterPackID As Long,
                                                    ByVal v_strInnerPackID As String, ByVal v_lngHazmatID As Long, ByVal v_strCustomerID As String)
-        Dim Sys As clsSystem = NewSys()
+        Dim Sys As clsSystem = NewSys("1", "SHIPPER")
         Dim ValidShip As New clsValidShip With {.Sys = Sys}
         Dim strErrors As String = ""
         Try

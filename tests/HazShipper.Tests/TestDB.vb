@@ -1,6 +1,6 @@
 ''' <summary>
-''' What the database tests share: a connection to an ODBC data source (HazShipper or HAZMAT) that reads database
-''' nulls as 0 and "", and the first column of a query's first row (Nothing where it returns none).
+''' What the database tests share: the program's clsSystem, a connection to an ODBC data source (HazShipper or
+''' HAZMAT) that reads database nulls as 0 and "", and the first column of a query's first row (Nothing where it returns none).
 ''' </summary>
 Friend Module TestDB
 
@@ -12,6 +12,22 @@ Friend Module TestDB
         Dim rs As Arrayset = Nothing
         If objDB.OpenArraySet(v_strSQL, rs) AndAlso Not rs.IsEmptySet Then Return rs.DefField(1).Value(-1)
         Return Nothing
+    End Function
+
+    ''' <summary>
+    ''' The clsSystem the program's start makes under the seeded demo (Gold, every regulation): both connections, the
+    ''' reference screens on the company database, MariaDB, and user v_strUserID of company v_strCompanyID.
+    ''' </summary>
+    Friend Function NewSys(ByVal v_strCompanyID As String, ByVal v_strUserID As String) As clsSystem
+        Dim Sys As New clsSystem With {.INIFile = IO.Path.Combine(IO.Path.GetTempPath(), "TestDB-none.INI")}
+        Sys.LoadConfiguration()
+        Sys.objCommonDB = OpenDB("HazShipper")
+        Sys.objHazCommonDB = OpenDB("HAZMAT")
+        Sys.objRefCommonDB = Sys.objCommonDB
+        Sys.objSecurity = New clsSecurity With {.CompanyID = v_strCompanyID, .Department = "", .Flags = "", .UserID = v_strUserID}
+        Sys.g_strSysType = "G"
+        Sys.DBType = clsSystem.DBTypeType.DBMySQL
+        Return Sys
     End Function
 
 End Module
