@@ -51,6 +51,7 @@ Partial Public Class frmShipWizPackage
         Else
             lblTotalVolume.Text = CStr(0)
         End If
+        ValidShip.Chemical.TotalVolume = CDbl(lblTotalVolume.Text)
         If Not ValidShip.Chemical.IATA_Explosive Then
             If UCase(lblToUnits.Text) = "KG" Then
                 ' For KG, the total is multiplied by 2.205, written to the chemical weight box and
@@ -462,6 +463,7 @@ Partial Public Class frmShipWizPackage
                     If Not .IsEmptySet Then
                         m_dblFactor = CDbl(.DefField("Factor").Value(-1))
                         ValidShip.Chemical.RegUnits = CStr(.DefField("RegUnits").Value(-1))
+                        ValidShip.Chemical.Multiplier = m_dblFactor
                         Call CheckWeights()
                     End If
                 End With

@@ -215,6 +215,22 @@ CREATE TABLE HazmatMode (
 CREATE TABLE IATARegs (
   RowID INT NOT NULL AUTO_INCREMENT PRIMARY KEY, -- the row's key on its reference screen
   CodeID VARCHAR(255) NULL,
+  -- The inner packaging limits, one column per IATA inner packaging ID (CheckQuantityIATA reads the column so named).
+  IP1 DOUBLE NULL,
+  IP2 DOUBLE NULL,
+  IP3 DOUBLE NULL,
+  IP3A DOUBLE NULL,
+  IP4 DOUBLE NULL,
+  IP5 DOUBLE NULL,
+  IP6 DOUBLE NULL,
+  IP7 DOUBLE NULL,
+  IP7A DOUBLE NULL,
+  IP7B DOUBLE NULL,
+  IP7C DOUBLE NULL,
+  IP8 DOUBLE NULL,
+  IP9 DOUBLE NULL,
+  IP10 DOUBLE NULL,
+  IP11 DOUBLE NULL,
   NoInner INT NULL,
   NoSingle INT NULL,
   OperatorVar VARCHAR(255) NULL,

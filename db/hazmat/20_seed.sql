@@ -45,8 +45,8 @@ INSERT INTO OrganicPacking (OrganicPackID, PackingType, Description, InnerLimit,
   VALUES (1, 'OP1', 'Packing method OP1', '0.5 kg', '0.5 kg', 1), (2, 'OP2', 'Packing method OP2', '0.5 kg', '10 kg', 1);
 INSERT INTO Organic (OrganicID, UNNum, Material, PackMethod, Percentage, RegType)
   VALUES (1, 'UN3101', 'tert-Butyl peroxyacetate', 'OP5', '52-77', 1), (2, 'UN3105', 'Acetyl acetone peroxide', 'OP7', '42', 1);
-INSERT INTO IATARegs (CodeID, UNID, OuterPackagings, OperatorVar, StateVar, NoInner, NoSingle)
-  VALUES ('353', 'UN1090', 'Boxes, drums, jerricans', 'FX-02', 'USG-04', 0, 0), ('364', 'UN1090', 'Boxes, drums', '', '', 0, 0);
+INSERT INTO IATARegs (CodeID, UNID, OuterPackagings, OperatorVar, StateVar, NoInner, NoSingle, IP1, IP2)
+  VALUES ('353', 'UN1090', 'Boxes, drums, jerricans', 'FX-02', 'USG-04', 0, 0, 5, 5), ('364', 'UN1090', 'Boxes, drums', '', '', 0, 0, 60, 60);
 INSERT INTO Operators (CarrierVar, Variations) VALUES ('FX-02', 'FedEx: dangerous goods in airway bill'), ('UP-01', 'UPS: no passenger aircraft');
 INSERT INTO StateVars (StateVar, Variations) VALUES ('USG-04', 'USA: hazardous materials registration'), ('CAG-01', 'Canada: TDG');
 INSERT INTO RQTable (RQID, TechnicalName, RQValue) VALUES (1, 'Acetone', '5000'), (2, 'Sulfuric acid', '1000');

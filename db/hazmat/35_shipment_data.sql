@@ -50,15 +50,16 @@ INSERT INTO Hazmat_TDG_Packing (HazmatID, Instruction, InstructionType) VALUES
   (302, 'P001', 'PACKING'), (302, 'IBC02', 'IBC'), (302, 'T4', 'TANK'),
   (303, 'P001', 'PACKING'), (303, 'IBC02', 'IBC'), (303, 'T7', 'TANK');
 
--- The IATA packing instructions the materials name, for every UN number.
-INSERT INTO IATARegs (CodeID, UNID, NoInner, NoSingle, OperatorVar, StateVar, OuterPackagings) VALUES
-  ('353', 'ALL', 0, 0, '', '', '4G 1A2'), ('364', 'ALL', 0, 0, '', '', '4G 1A2'),
-  ('355', 'ALL', 0, 0, '', '', '4G 1A2'), ('366', 'ALL', 0, 0, '', '', '4G 1A2'),
-  ('851', 'ALL', 0, 0, '', '', '4G 1A2'), ('855', 'ALL', 0, 0, '', '', '4G 1A2');
+-- The IATA packing instructions the materials name, for every UN number, with their glass (IP1) and plastic (IP2)
+-- inner packaging limits.
+INSERT INTO IATARegs (CodeID, UNID, NoInner, NoSingle, OperatorVar, StateVar, OuterPackagings, IP1, IP2) VALUES
+  ('353', 'ALL', 0, 0, '', '', '4G 1A2', 5, 5), ('364', 'ALL', 0, 0, '', '', '4G 1A2', 60, 60),
+  ('355', 'ALL', 0, 0, '', '', '4G 1A2', 60, 60), ('366', 'ALL', 0, 0, '', '', '4G 1A2', 220, 220),
+  ('851', 'ALL', 0, 0, '', '', '4G 1A2', 1, 1), ('855', 'ALL', 0, 0, '', '', '4G 1A2', 30, 30);
 
 -- The IATA materials' default inner packaging: the wizard's package step reads its quantity limit (CheckQuantityIATA)
 -- by the chosen inner packaging's ID before the user picks one.
-UPDATE Hazmat SET DefaultInner = 'GL' WHERE RegType = 2;
+UPDATE Hazmat SET DefaultInner = 'IP1' WHERE RegType = 2;
 
 -- Sulfuric acid may not go by the 49-CFR Air mode: clsValidShip refuses it there with its FORBIDDEN message.
 INSERT INTO HazmatMode (RegType, ModeID, HazmatID) VALUES (1, 7, 3);

@@ -725,7 +725,7 @@ CREATE TABLE ShipChemical (
   IMOLTDQTY DOUBLE NULL,
   InhalationToxicity INT NULL,
   InnerPackaging_RowID INT NULL,
-  InnerPackID INT NULL,
+  InnerPackID VARCHAR(255) NULL,
   InnerQty DOUBLE NULL,
   Labels TEXT NULL,
   Lithium1B INT NULL,

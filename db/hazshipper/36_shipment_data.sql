@@ -62,7 +62,7 @@ INSERT INTO OuterPackaging (CompanyID, OuterPackID, OuterPack, Description, Oute
   ('1', 31, '4G', 'Fibreboard box', 'Fibreboard box', 4, '4G', 1, 0.5, 'BOX'),
   ('1', 32, '1A1', 'Steel drum, non-removable head', 'Steel drum, non-removable head', 4, '1A1', 1, 10, 'DRUM');
 INSERT INTO InnerPackaging (CompanyID, InnerPackID, InnerPack, InnerPackaging, RegType, ListOrder, Inactive) VALUES
-  ('1', 'GL', 'Glass', 'Glass bottle', 2, 1, 0), ('1', 'PL', 'Plastic', 'Plastic bottle', 2, 2, 0),
+  ('1', 'IP1', 'Glass', 'Glass bottle', 2, 1, 0), ('1', 'IP2', 'Plastic', 'Plastic bottle', 2, 2, 0),
   ('1', 'GL', 'Glass', 'Glass bottle', 3, 1, 0), ('1', 'PL', 'Plastic', 'Plastic bottle', 3, 2, 0),
   ('1', 'GL', 'Glass', 'Glass bottle', 4, 1, 0), ('1', 'PL', 'Plastic', 'Plastic bottle', 4, 2, 0);
 
@@ -95,7 +95,7 @@ INSERT INTO ShipChemical (ChemicalID, CompanyID, ShipmentID, PackageID, RegType,
   (11, '1', 11, 11, 1, 1, 'UN1090', 'UN1090, Acetone, 3, PG II', '3', '3', 'II', '3',
    (SELECT RowID FROM InnerPackaging WHERE CompanyID = '1' AND RegType = 1 AND InnerPackID = '1'), '1', 1, 1, 'L', 2, 1, 1, '', '', '', '', '', '', '', '', '', '', 1, 1),
   (12, '1', 12, 12, 2, 101, 'UN1090', 'UN1090, Acetone, 3, PG II', '3', '3', 'II', '3',
-   (SELECT RowID FROM InnerPackaging WHERE CompanyID = '1' AND RegType = 2 AND InnerPackID = 'GL'), 'GL', 1, 1, 'L', 2, 1, 1, '', '', '', '', '', '', '', '', '', '', 1, 1),
+   (SELECT RowID FROM InnerPackaging WHERE CompanyID = '1' AND RegType = 2 AND InnerPackID = 'IP1'), 'IP1', 1, 1, 'L', 2, 1, 1, '', '', '', '', '', '', '', '', '', '', 1, 1),
   (13, '1', 13, 13, 3, 201, 'UN1090', 'UN1090, Acetone, 3, PG II', '3', '3', 'II', '3',
    (SELECT RowID FROM InnerPackaging WHERE CompanyID = '1' AND RegType = 3 AND InnerPackID = 'GL'), 'GL', 1, 1, 'L', 2, 1, 1, '', '', '', '', '', '', '', '', '', 'P001', 1, 1),
   (14, '1', 14, 14, 4, 301, 'UN1090', 'UN1090, Acetone, 3, PG II', '3', '3', 'II', '3',

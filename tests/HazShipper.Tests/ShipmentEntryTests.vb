@@ -60,6 +60,66 @@ Public Class ShipmentEntryTests
         frm.Dispose()
     End Sub
 
+    ''' <summary>
+    ''' IATA acetone in glass on Passenger (353, 5 L a package): the package step refuses 2 x 4 L, as the Inner Limits
+    ''' check does by the glass's IATARegs column, and takes 1 x 4 L with its glass saved.
+    ''' </summary>
+    <Fact>
+    Public Sub TheWizardsPackageStepHoldsIATAAcetoneToItsPassengerLimitAndSavesItsInnerPackaging()
+        Dim Sys As clsSystem = NewSys("1", "SHIPPER")
+        Dim ValidShip As New clsValidShip With {.Sys = Sys}
+        Dim strError As String = ""
+        ValidShip.Shipment.RegType = 2 : ValidShip.Shipment.ModeID = 201
+        ValidShip.Chemical.HazmatID = 101
+        Dim frm As New frmShipWizPackage With {.Sys = Sys, .ValidShip = ValidShip}
+        frm.Show()
+        Dim Find As Func(Of String, Object) = Function(v_strName) frm.Controls.Find(v_strName, True)(0)
+        Find("txtInnerQty").Value = 2 : Find("txtQty").Value = 4 : Find("txtWeight").Value = 10 : Find("txtChemicalWeight").Value = 7
+        Find("optShipNonBulk").Checked = True
+        Find("cmdNext").PerformClick()
+        frm.Dispose()
+        Assert.False(ValidShip.ValidPackage(strError))
+        Assert.Contains("Greater Than Allowed of 5 L", strError)
+        Assert.False(HazShipperCommonAll.CheckQuantityIATA(Sys, ValidShip.Shipment, ValidShip.Package, ValidShip.Chemical, ValidShip.Chemical.InnerPackID, strError))
+        ValidShip.Chemical.InnerQty = 1
+        Assert.True(ValidShip.ValidPackage(strError), strError)
+        Try
+            ValidShip.Chemical.SaveChemical()
+            Assert.Equal("IP1", ReadValue(Sys.objCommonDB, "SELECT InnerPackID FROM ShipChemical WHERE ChemicalID = " & ValidShip.Chemical.ChemicalID))
+        Finally
+            Sys.objCommonDB.ExecuteSQL("DELETE FROM ShipChemical WHERE ChemicalID = ?", ValidShip.Chemical.ChemicalID)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ATemplatesMaterialFromThePackageStepPrintsItsVolumeOnTheBarCodeList()
+        Dim Sys As clsSystem = NewSys("T019", "T019")
+        Cleanup(Sys)
+        Try
+            Dim ValidShip As New clsValidShip With {.Sys = Sys}
+            With ValidShip
+                .Shipment.RegType = 1 : .Shipment.Template = True : .Shipment.TemplateName = "T019 ACETONE"
+                .Shipment.SaveShipment()
+                .Package.ShipmentID = .Shipment.ShipmentID : .Package.OuterQty = 1
+                .Package.SavePackage()
+                .Chemical.ShipmentID = .Shipment.ShipmentID : .Chemical.PackageID = .Package.PackageID : .Chemical.HazmatID = 1
+            End With
+            Dim frm As New frmShipWizPackage With {.Sys = Sys, .ValidShip = ValidShip}
+            frm.Show()
+            Dim Find As Func(Of String, Object) = Function(v_strName) frm.Controls.Find(v_strName, True)(0)
+            Find("txtQty").Value = 4
+            Find("cboUnitsAbbr").Value(True) = "L"
+            Find("cmdNext").PerformClick()
+            frm.Dispose()
+            ValidShip.Chemical.SaveChemical()
+            Dim frmReport As New CyraFen.frmReports With {.Sys = Sys, .M_strReportName = "TemplateBarCodes", .M_strReportFilter = "TemplateBarCodes.CompanyID = 'T019'", .PrinterName = ""}
+            frmReport.LoadReport()
+            Assert.Contains("1 X 4 L", System.Text.Encoding.UTF8.GetString(Convert.FromBase64String(frmReport.Base64Report())))
+        Finally
+            Cleanup(Sys)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub AShipmentSavedAsTheWizardSavesItHasItsCustomersNameAndItsMaterialTheProperShippingName()
         Dim Sys As clsSystem = NewSys("T019", "T019")

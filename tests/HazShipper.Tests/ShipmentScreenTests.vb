@@ -64,7 +64,7 @@ Public Class ShipmentScreenTests
     ''' </summary>
     <Theory>
     <InlineData(1, 5, 1, "1", 1, "1")>
-    <InlineData(2, 201, 11, "GL", 101, "1")>
+    <InlineData(2, 201, 11, "IP1", 101, "1")>
     <InlineData(3, 302, 21, "GL", 201, "2")>
     <InlineData(4, 401, 31, "GL", 301, "2")>
     Public Sub AShipmentOfEachRegulationSavesValid(ByVal v_intRegType As Integer, ByVal v_lngModeID As Long, ByVal v_lngOuterPackID As Long,
