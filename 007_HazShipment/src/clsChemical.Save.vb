@@ -9,6 +9,9 @@ Partial Public Class clsChemical
         Dim blnPlackard1, blnPlackard2, blnPlackard3, blnPlackard4, blnShowSpecBox, blnShowUN As Boolean
         ShowSpecBox(blnShowSpecBox, blnShowUN)
         SetPlackards(blnPlackard1, blnPlackard2, blnPlackard3, blnPlackard4, Shipment.CompanyLTDQTY)
+        ' What the papers print: the quantity with its units, and an n.o.s. material's technical name after its name.
+        QtyAndUnits = Qty & " " & UnitsAbbr
+        If NOS And Len(Trim(ProperName)) > 0 Then ShippingName = Replace(ShippingName, ", " & Material & ",", ", " & Material & " (" & ProperName & "),")
         SaveRow(Sys, "ShipChemical", "ChemicalID", ChemicalID, "ShipmentID", ShipmentID, "PackageID", PackageID, "RegType", Shipment.RegType,
             "HazMatID", HazmatID, "UNNum", UNNum, "Material", Material, "Class", ClassDOT, "Exceptions", Exceptions,
             "NoShippingPapers", NoShippingPapers(), "AddBasic", AddBasic, "ActivatorType", ActivatorType, "ActivatorWeight", ActivatorWeight,

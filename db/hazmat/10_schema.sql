@@ -278,6 +278,10 @@ CREATE TABLE LTDQTY (
   UnitsAbbr VARCHAR(255) NULL
 );
 
+CREATE TABLE MarinePollutants (
+  Pollutant VARCHAR(255) NULL
+);
+
 CREATE TABLE Modes (
   ModeId INT NULL,
   ModeNum INT NULL,

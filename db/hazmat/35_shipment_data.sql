@@ -41,6 +41,9 @@ INSERT INTO Hazmat (RegType, HazmatID, UNNum, ProperName, Material, MaterialFull
   (4, 302, 'UN1170', 'E2', 'Ethanol', 'Ethanol', '3', '3', 'II', '3', 3, '', '', 401, 31, 'L', 127, 0, '', 1, '', '', 0, 0, 1, ''),
   (4, 303, 'UN1824', 'E2', 'Sodium hydroxide solution', 'Sodium hydroxide solution', '8', '8', 'II', '8', 8, '', '', 401, 32, 'L', 154, 0, '', 1, '', '', 0, 0, 1, '');
 
+-- The n.o.s. materials: the wizard asks for their technical name, which the papers print after the name.
+UPDATE Hazmat SET NOS = 1 WHERE Material LIKE '%n.o.s.%';
+
 INSERT INTO Hazmat_IMO_Packing (HazmatID, Instruction, InstructionType) VALUES
   (201, 'P001', 'PACKING'), (201, 'IBC02', 'IBC'), (201, 'T4', 'TANK'),
   (202, 'P001', 'PACKING'), (202, 'IBC03', 'IBC'), (202, 'T2', 'TANK'),

@@ -215,6 +215,18 @@ Public Class HazShipmentTests
     End Sub
 
     <Fact>
+    Public Sub ValidShipmentsQuantityChangeIsTheQuantityAndUnitsThePapersPrint()
+        Dim Sys As clsSystem = NewSys("T007", "T007")
+        Try
+            Dim lngShipmentID As Long = MakeShipment(Sys)
+            HazShipperCommon.ValidShipment(Sys, lngShipmentID, "", Nothing, False, 0, "", "", "", "", 2, "T7L")
+            Assert.Equal("2 T7L", ReadValue(Sys.objCommonDB, "SELECT QtyAndUnits FROM ShipChemical WHERE ShipmentID = " & lngShipmentID))
+        Finally
+            Cleanup(Sys)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub AStandaloneUPSSystemListsOnlyTheUPSModes()
         Dim Sys As clsSystem = NewSys("T007", "T007")
         Dim cboModes As New CyleNix.ctlComboBox

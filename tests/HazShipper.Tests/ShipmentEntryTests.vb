@@ -78,6 +78,23 @@ Public Class ShipmentEntryTests
     End Sub
 
     <Fact>
+    Public Sub AnNOSMaterialSavedWithItsTechnicalNameHasItInTheShippingNameThePapersPrint()
+        Dim Sys As clsSystem = NewSys("T019", "T019")
+        Cleanup(Sys)
+        Try
+            Dim ValidShip As New clsValidShip With {.Sys = Sys}
+            ValidShip.Shipment.RegType = 1
+            ValidShip.Shipment.SaveShipment()
+            ValidShip.Chemical.ShipmentID = ValidShip.Shipment.ShipmentID
+            ValidShip.Chemical.HazmatID = 2 : ValidShip.Chemical.ProperName = "ethanol"
+            ValidShip.Chemical.SaveChemical()
+            Assert.Equal("UN1993, Flammable liquids, n.o.s. (ethanol), 3, PG III", ReadValue(Sys.objCommonDB, "SELECT ShippingName FROM ShipChemical WHERE ChemicalID = " & ValidShip.Chemical.ChemicalID))
+        Finally
+            Cleanup(Sys)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ASavedShipmentPrintsIts3DBoxAndGroundBillWithTheMaterialsShippingName()
         Dim Sys As clsSystem = NewSys("T019", "T019")
         Cleanup(Sys)
