@@ -63,6 +63,8 @@ Partial Public Class clsValidShip
         'So, we can get value from the level set in the screen
         Chemical.InnerVolume = Chemical.Qty
 
+        ' GetInnerLimit reads Allowed (the non-bulk limit of the mode), which CalcVariables sets.
+        CalcVariables(Shipment, Chemical)
         l_dblLimit = GetInnerLimit(Sys, Shipment, Package, Chemical, Chemical.InnerPackID, Chemical.InnerPackaging, Chemical.InnerColumn, l_strError)
         l_dblNetWeight = Chemical.Qty * Chemical.Multiplier
         If l_dblNetWeight > l_dblLimit Then

@@ -86,7 +86,7 @@ Public Class FedExGround
             ' We only select the ones for the Chem we're on
             If row("ChemicalID") = Utility.NC(txtChemicalID.Value) Then
 
-                If CyraFen.IsMaterialHidden(Sys, row("ShipmentID"), row("ChemicalID")) Then
+                If Not CyraFen.IsMaterialHidden(Sys, row("ShipmentID"), row("ChemicalID")) Then
 
                     bAtLeastOneVisible = True
                     txtUPSName.Text += Utility.CC(row("DOTName"))

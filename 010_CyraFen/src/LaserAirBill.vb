@@ -2,7 +2,7 @@
 ''' The Shipper's Declaration for Dangerous Goods that WebPrinting runs for LASERAIRBILL and its variants. No file
 ''' held these classes: each is its sibling dangerous goods declaration (LaserMultiModal, or LaserMultiModalPF where
 ''' the footer prints on every page), which reads the shipment's PrintPaperWork rows, with the ReportType that
-''' WebPrinting sets.
+''' WebPrinting sets, and prints the air waybill and airports where that form prints its own entries.
 ''' </summary>
 Public Class LaserAirBill
     Inherits LaserMultiModal
@@ -11,11 +11,28 @@ Public Class LaserAirBill
         NewBasic
     End Enum
     Public ReportType As ReportTypeType
+
+    Private Sub LaserAirBill_ReportStart(ByVal sender As Object, ByVal e As EventArgs) Handles Me.ReportStart
+        AirEntries(Sys, ShipmentID, DataSource)
+    End Sub
+
+    ''' <summary>The air waybill and airports that frmPapers saves fill boxes 2, 11 and 12 (MULTI2, MULTI11, MULTI12).</summary>
+    Friend Shared Sub AirEntries(ByVal Sys As CommonSystem.clsSystem, ByVal lngShipmentID As Long, ByVal objData As Object)
+        Dim rs As CommonDBLayer.Arrayset = Nothing
+        If Not TypeOf objData Is DataSet OrElse Not Sys.objCommonDB.OpenArraySet("SELECT WayBill, AirportDep, AirportArr FROM Shipments WHERE ShipmentID = ?", rs, lngShipmentID) OrElse rs.IsEmptySet Then Exit Sub
+        For Each row As DataRow In CType(objData, DataSet).Tables(0).Rows
+            row("MULTI2") = rs.DefField("WayBill").Value(-1) : row("MULTI11") = rs.DefField("AirportDep").Value(-1) : row("MULTI12") = rs.DefField("AirportArr").Value(-1)
+        Next
+    End Sub
 End Class
 
 Public Class LaserAirBillPF
     Inherits LaserMultiModalPF
     Public ReportType As LaserAirBill.ReportTypeType
+
+    Private Sub LaserAirBillPF_ReportStart(ByVal sender As Object, ByVal e As EventArgs) Handles Me.ReportStart
+        LaserAirBill.AirEntries(Sys, ShipmentID, DataSource)
+    End Sub
 End Class
 
 Public Class LaserAirBillGarlavia

@@ -14,6 +14,12 @@ INSERT INTO Hazmat (RegType, HazmatID, UNNum, ProperName, Material, MaterialFull
          (1, 3, 'UN1830', 'Sulfuric acid', 'Sulfuric acid', 'Sulfuric acid', '8', '8', 'II', '8', 8, '', '', 5, 2, 'L', 137, 0, '');
 
 -- HazmatMode rows forbid a material for a mode (clsValidShip): none of these is forbidden by ground or air.
+-- The limits the rules read (GetInnerLimit, CalcVariables): the inner receptacle by ground (InnerMax) and by UPS Ground
+-- (UPSInnerMax), the package by passenger aircraft or motor (PassLimits), by cargo aircraft (CargoLimits) and by UPS
+-- Ground (UPSTruckTotal), in litres.
+UPDATE Hazmat SET InnerMax = 450, UPSInnerMax = 4, PassLimits = 5, CargoLimits = 60, UPSTruckTotal = 30 WHERE RegType = 1 AND HazmatID = 1;
+UPDATE Hazmat SET InnerMax = 450, UPSInnerMax = 4, PassLimits = 60, CargoLimits = 220, UPSTruckTotal = 30 WHERE RegType = 1 AND HazmatID = 2;
+UPDATE Hazmat SET InnerMax = 450, UPSInnerMax = 1, PassLimits = 1, CargoLimits = 30, UPSTruckTotal = 30 WHERE RegType = 1 AND HazmatID = 3;
 
 -- Litres given in litres (clsChemical.UnitsAbbr reads the regulated unit of Units' abbreviation and unit here).
 INSERT INTO Conversions (UnitUnit, Factor, RegUnits) VALUES ('LL', 1, 'L');

@@ -7,10 +7,16 @@
 -- customer, so a 49-CFR shipment from the department is domestic (clsShipment reads the department's Country/State).
 -- FedExShipperName names the emergency response registrant, which mdiMain.CheckERR asks for after each login.
 -- DefaultMode (the 49-CFR mode a new shipment starts with, frmShipWizMain) is Ground, as the seeded template.
-INSERT INTO Company (CompanyID, Name, Address, City, State, Zip, Country, Flags, Registration, FedExShipperName, DefaultMode)
-  VALUES ('1', 'Your Company Name', 'Your Company Address', 'Mechanicsburg', 'PA', '17055', 'USA', '', '', 'Your Company Name', 5);
-INSERT INTO Departments (CompanyID, Department, Name, Inactive, Address, City, State, Zip, Country)
-  VALUES ('1', 'SHIPPING', 'Shipping', 0, 'Your Company Address', 'Mechanicsburg', 'PA', '17055', 'USA');
+-- The UPS book numbers (clsValidShip asks for them on a UPS shipment) are the company's: the demo licence allows no
+-- department, so the login sets the departments inactive and a user has none. A range of 100, as the startup wizard's
+-- UPS page sets it (EODEnd = EODStart + 99, EODNumber = EODStart). The department SHIPPING holds its own, which the UPS
+-- end of day prints for the shipments of that department (the seeded ones).
+INSERT INTO Company (CompanyID, Name, Address, City, State, Zip, Country, Flags, Registration, FedExShipperName, DefaultMode,
+                     EODStart, EODEnd, EODNumber)
+  VALUES ('1', 'Your Company Name', 'Your Company Address', 'Mechanicsburg', 'PA', '17055', 'USA', '', '', 'Your Company Name', 5,
+          1000, 1099, 1000);
+INSERT INTO Departments (CompanyID, Department, Name, Inactive, Address, City, State, Zip, Country, EODStart, EODEnd, EODNumber)
+  VALUES ('1', 'SHIPPING', 'Shipping', 0, 'Your Company Address', 'Mechanicsburg', 'PA', '17055', 'USA', 2000, 2099, 2000);
 -- The label layout that a shipment's Print Label prints (ctlHaz_Shipment): 0, the paper label.
 UPDATE Company SET LaserLabel = '0' WHERE CompanyID = '1';
 

@@ -37,6 +37,7 @@ INSERT INTO HazShipper_Import_Errors_Table (ErrorCode, ErrorDescription) VALUES
   (30, 'You have not specified a weight for that overpack!'),
   (31, 'You do not have a weight associated with that material in that package!'),
   (32, 'FedEx Ground will not accept this material for shipment by Ground.'),
+  (167, 'The Reference ID is required!'),
   (70, 'Only 3 materials per package allowed!'),
   (75, 'Instructions on Packing/IBC/Tank/LTD QTY are required when shipping by sea!'),
   (80, 'Hazardous Waste is not allowed for passenger aircraft by FedEx!'),
@@ -120,7 +121,9 @@ UPDATE Shipments s INNER JOIN Customers cu ON cu.CompanyID = s.CompanyID AND cu.
 UPDATE ShipPackage p INNER JOIN OuterPackaging o ON o.OuterPackID = p.OuterPackID
   SET p.Boxtype = o.Description, p.OverPackType = CONCAT('All packed in One ', o.Description), p.GrossWeight = 3, p.ShowGrossWeight = 0,
       p.NumOverPacks = 1, p.OverPackedID = 0, p.Expected = 0, p.Ship1732 = 0, p.Ship17313 = 0, p.QRequired = 0, p.NetWeight = 0,
-      p.Label2 = 0, p.Label3 = 0, p.Label4 = 0, p.Class2 = '', p.Class3 = '', p.Class4 = ''
+      p.Label2 = 0, p.Label3 = 0, p.Label4 = 0, p.Label5 = 0, p.Label6 = 0, p.Label7 = 0, p.Label8 = 0, p.Label9 = 0,
+      p.Class2 = '', p.Class3 = '', p.Class4 = '', p.Class5 = '', p.Class6 = '', p.Class7 = '', p.Class8 = '', p.Class9 = '',
+      p.RadioLabelType1 = '', p.RadioLabelType2 = '', p.RadioLabelType3 = '', p.RadioLabelType4 = '', p.RadioLabelType5 = ''
   WHERE p.ShipmentID BETWEEN 11 AND 14;
 UPDATE ShipChemical c INNER JOIN ShipPackage p ON p.PackageID = c.PackageID
   SET c.OuterPackID = p.OuterPackID, c.Material = 'Acetone', c.DOTName = 'Acetone', c.UPSName = 'Acetone', c.QtyAndUnits = '1 L',

@@ -138,8 +138,8 @@ Public Class SectionReport
             Dim dicRow = Fields.Values()
             blnMore = fnFetch()
             Dim dicNext = Fields.Values()
-            Fields.SetValues(dicRow)
             Dim lstNextKeys = lstHeaders.Select(Function(h) FieldValue(h.DataField)).ToList()
+            Fields.SetValues(dicRow)
             For i = lstHeaders.Count - 1 To 0 Step -1
                 If Not blnMore OrElse Enumerable.Range(0, i + 1).Any(Function(k) Not Equals(lstNextKeys(k), lstLast(k))) Then
                     If i < lstFooters.Count Then FormatSection(lstFooters(i))

@@ -73,13 +73,16 @@ Public Class CyraFenTests
         MakeShipment(Sys.objCommonDB)
         Try
             ' FOOTERONLASTPAGE blank runs LaserMultiModalPF, "Y" LaserMultiModal; the air bill is the same declaration.
-            For Each strName In {"LaserMultiModal", "LaserMultiModal/Y", "LaserAirBill"}
+            Sys.objCommonDB.ExecuteSQL("UPDATE Shipments SET WayBill = '12345675', AirportDep = 'PHL', AirportArr = 'YYZ' WHERE ShipmentID = 810001")
+            For Each strName In {"LaserMultiModal", "LaserMultiModal/Y", "LaserAirBill", "LaserAirBill/Y"}
                 Sys("FOOTERONLASTPAGE") = If(strName.EndsWith("/Y"), "Y", "")
                 Dim strText As String = RunReport(Sys, Split(strName, "/")(0))
                 Assert.Contains("MULTIMODAL DANGEROUS GOODS FORM", strText)
                 Assert.Contains("UN1090" & vbCrLf & "Acetone", strText)
                 Assert.Contains("UN1263" & vbCrLf & "Paint", strText)
                 Assert.Contains("1 Fiberboard box x 4", strText)
+                ' The air declaration prints the waybill and airports that frmPapers saves.
+                Assert.Equal(strName.StartsWith("LaserAirBill"), strText.Contains("PHL" & vbCrLf & "YYZ") And strText.Contains("12345675"))
             Next
             ' The label is the one chemical's: its UN number and the template barcode, not the other line.
             Dim strLabel As String = RunReport(Sys, "LaserLabel", "", 810001)
@@ -104,6 +107,27 @@ Public Class CyraFenTests
         Finally
             DeleteShipment(Sys.objCommonDB)
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub UPSEndOfDayCountsTheGroundLinesAndTheFedExGroundFormNamesEachMaterial()
+        Dim Sys As clsSystem = NewSys("T010", "T010")
+        MakeShipment(Sys.objCommonDB)
+        Try
+            Sys.objCommonDB.ExecuteSQL("UPDATE ShipChemical SET RadioPack = '' WHERE ShipmentID = 810001")
+            Assert.Contains("Ground =" & vbCrLf & "2", RunReport(Sys, "UPSEndOfDay", "PrintPaperWork.ShipmentID = 810001"))
+            Assert.Contains("Acetone", RunReport(Sys, "FedExGround", "PRINTPAPERWORK.SHIPMENTID = 810001"))
+        Finally
+            DeleteShipment(Sys.objCommonDB)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ThreeDBoxOfTheSeededShipments()
+        Dim Sys As clsSystem = NewSys("1", "SHIPPER")
+        For Each lngID As Long In {11, 12}
+            Assert.Contains("UN1090", RunReport(Sys, "3DBox", "", 0, lngID, lngID))
+        Next
     End Sub
 
     <Fact>
@@ -146,7 +170,7 @@ Public Class CyraFenTests
                 Assert.Contains("1" & vbCrLf & "1" & vbCrLf & "Of", strText)
                 Assert.Contains("Fiberboard box" & vbCrLf & "X" & vbCrLf & "1 L" & vbCrLf & "5 lbs" & vbCrLf & "Acetone", strText)
                 Assert.Contains("Fiberboard box" & vbCrLf & "X" & vbCrLf & "4 L" & vbCrLf & "6 lbs" & vbCrLf & "Paint", strText)
-                Assert.Contains("Total Weight" & vbCrLf & "6 lbs", strText)
+                Assert.Contains("Total Weight" & vbCrLf & "11 lbs", strText)
                 Assert.Contains("12.50", strText)
             Next
         Finally

@@ -82,6 +82,22 @@ Public Class HazShipmentTests
     End Sub
 
     <Fact>
+    Public Sub SeededShipment11GoesByUPSGroundAndRail()
+        ' SHIPPER under the demo has no department, so the company's UPS book numbers are read.
+        Dim ValidShip As New clsValidShip With {.Sys = NewSys("1", "SHIPPER")}
+        Dim strErrors As String = ""
+        With ValidShip
+            .Shipment.ShipmentID = 11 : .Shipment.LoadShipment()
+            .Package.PackageID = 11 : .Package.LoadPackage()
+            .Chemical.ShipmentID = 11 : .Chemical.PackageID = 11 : .Chemical.ChemicalID = 11 : .Chemical.LoadChemical()
+            For Each intModeID As Integer In {6, 4}
+                .Shipment.ModeID = intModeID
+                Assert.True(.ValidShipment(strErrors) AndAlso .ShipmentValidate(strErrors), strErrors)
+            Next
+        End With
+    End Sub
+
+    <Fact>
     Public Sub TheShipmentScreenOpensAShipmentWithItsPackageAndMaterial()
         Dim Sys As clsSystem = NewSys("T007", "T007")
         Try
