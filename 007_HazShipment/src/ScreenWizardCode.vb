@@ -694,7 +694,7 @@ Public Module ScreenWizardCode
         Return l_blnValid
     End Function
 
-    Public Sub SWJustBeforeImportOfEachRecord(ByVal Sys As clsSystem, ByVal lngTableNumber As Long, ByVal r_objSW As clsSW, ByVal r_blnContinueWithImportOfThisRecord As Boolean)
+    Public Sub SWJustBeforeImportOfEachRecord(ByVal Sys As clsSystem, ByVal lngTableNumber As Long, ByVal r_objSW As clsSW, ByRef r_blnContinueWithImportOfThisRecord As Boolean)
         Select Case lngTableNumber
             Case 5
                 r_objSW.DefField("CompanyID").Value = Sys.objSecurity.CompanyID
@@ -949,7 +949,7 @@ Public Module ScreenWizardCode
         Sys.objHazCommonDB.ExecuteSQL(l_strSQL)
     End Sub
 
-    Public Sub SWJustBeforeDelete(ByVal Sys As clsSystem, ByVal lngTableNumber As Long, ByVal strFieldKey As Object, ByVal strKey As String, ByVal bolOK2Delete As Boolean)
+    Public Sub SWJustBeforeDelete(ByVal Sys As clsSystem, ByVal lngTableNumber As Long, ByVal strFieldKey As Object, ByVal strKey As String, ByRef bolOK2Delete As Boolean)
         Dim l_rsUser As Arrayset, l_rsCount As Arrayset
         Dim l_rsShip As Arrayset
         Dim l_strSQL As String

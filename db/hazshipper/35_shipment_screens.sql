@@ -139,6 +139,10 @@ INSERT INTO RefColumn (Tab_LinkID, Col_ID, SLabel, CName, Description, CType, CR
 -- dialogs the fields start a row lower than on those in the main window).
 UPDATE RefColumn SET CTop = 3585, CSize = 3000 WHERE Tab_LinkID = 22 AND Col_ID = 12;
 UPDATE RefColumn SET CTop = 3105, CSize = 3000 WHERE Tab_LinkID = 28 AND Col_ID = 8;
+-- The other regulations' lists (35, 77, 120) and templates (36, 79), copied from 28 and 22 in 30_screens.sql, get the same.
+INSERT INTO RefColumn (Tab_LinkID, Col_ID, SLabel, CName, Description, CType, CReq, CCombo, Encrypt, Visible, Enabled, CProp, CheckType, TabIndex, LabelText, CTop, CSize)
+  SELECT c.n, Col_ID, SLabel, CName, Description, CType, CReq, CCombo, Encrypt, Visible, Enabled, CProp, CheckType, TabIndex, LabelText, CTop, CSize FROM RefColumn,
+    (SELECT 35 n, 28 f, 8 k UNION SELECT 77, 28, 8 UNION SELECT 120, 28, 8 UNION SELECT 36, 22, 9 UNION SELECT 79, 22, 9) c WHERE Tab_LinkID = c.f AND Col_ID >= c.k;
 UPDATE RefColumn SET CTop = 3105, CSize = 3000 WHERE Tab_LinkID IN (23, 51) AND Col_ID = 7;
 UPDATE RefColumn SET CTop = 2625, CSize = 3000 WHERE Tab_LinkID = 87 AND Col_ID = 6;
 UPDATE RefColumn SET CTop = 2145, CSize = 3000 WHERE Tab_LinkID = 92 AND Col_ID = 4;

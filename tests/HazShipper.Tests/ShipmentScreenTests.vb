@@ -58,6 +58,48 @@ Public Class ShipmentScreenTests
         ScreenWizardCode.g_lngShipmentID = 0
     End Sub
 
+    ''' <summary>View All Shipments (49-CFR), screen 28, lists the 49-CFR shipments and not the seeded IATA, IMO and TDG ones (12-14).</summary>
+    <Fact>
+    Public Sub ViewAllShipmentsListsOnlyItsRegulation()
+        Dim frm As frmSW = OpenScreen(NewSys("1", "SHIPPER"), 28, "Shipments.CompanyID = '1'")
+        Try
+            Dim lstIDs = CType(frm.Controls.Find("grdReference", True)(0), ListView).Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToList()
+            Assert.Contains("11", lstIDs)
+            Assert.Empty(lstIDs.Intersect({"12", "13", "14"}))
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' A shipment logged to the manifest is refused by the list's delete (the refusal reaches the screen through the
+    ''' handlers' ByRef flag) and keeps its package row. Its own IDs, deleted again.
+    ''' </summary>
+    <Fact>
+    Public Sub AShippedShipmentIsNotDeleted()
+        Dim Sys As clsSystem = NewSys("1", "SHIPPER")
+        Dim blnOK As Boolean = True
+        Dim objIdle As EventHandler = Sub()
+                                          For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                              If f.GetType.Name = "MessageBoxForm" Then f.Close()
+                                          Next
+                                      End Sub
+        Sys.objCommonDB.ExecuteSQL("INSERT INTO Shipments (ShipmentID, CompanyID, RegType, Template, Log2Manifest) VALUES (?, '1', 1, 0, 1)", 90071)
+        Sys.objCommonDB.ExecuteSQL("INSERT INTO ShipPackage (PackageID, ShipmentID) VALUES (?, ?)", 90071, 90071)
+        Dim frm As frmSW = OpenScreen(Sys, 28, "Shipments.CompanyID = '1'")
+        AddHandler Application.Idle, objIdle
+        Try
+            CType(frm.Controls.Find("CtlReference1", True)(0), TorviLin.ctlReference).WrapJustBeforeDelete(28, "ShipmentID", "90071", blnOK, 0)
+            Assert.False(blnOK)
+            Assert.Equal(1, NC(ReadValue(Sys.objCommonDB, "SELECT Count(*) FROM ShipPackage WHERE ShipmentID = 90071")))
+        Finally
+            RemoveHandler Application.Idle, objIdle
+            frm.Close()
+            Sys.objCommonDB.ExecuteSQL("DELETE FROM ShipPackage WHERE ShipmentID = ?", 90071)
+            Sys.objCommonDB.ExecuteSQL("DELETE FROM Shipments WHERE ShipmentID = ?", 90071)
+        End Try
+    End Sub
+
     ''' <summary>
     ''' A shipment of each regulation, with its seeded mode, packaging and material, saved as the wizard's last step
     ''' saves it (shipment, package, material, then the whole shipment's validation) is valid.
