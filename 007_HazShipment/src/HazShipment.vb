@@ -322,16 +322,19 @@ Public Module HazShipment
 
     ''' <summary>
     ''' Opens the shipping papers of the shipment: the UPS or FedEx form its carrier and the company's
-    ''' settings call for, else the papers dialog. Returns whether a paper was printed.
+    ''' settings call for, else the papers dialog. Returns whether a paper was printed; a printed shipment
+    ''' is logged to the manifest (by itself, or on the user's word where ShowLog2Manifest asks) with its
+    ''' certification.
     ''' </summary>
     Public Function ShowShippingPapers(ByVal Sys As clsSystem, ByVal v_lngShipmentID As Long, ByVal v_lngPackageID As Long, ByVal v_lngChemicalID As Long,
                                        ByRef r_lngNewShipmentID As Long, ByVal v_blnSilent As Boolean, ByVal v_objParent As Form) As Boolean
-        Dim objShipment As New clsShipment
+        Dim objValidShip As New clsValidShip
+        Dim objShipment As clsShipment = objValidShip.Shipment
         Dim rs As Arrayset = Nothing
         Dim frmPaper As Object
 
         r_lngNewShipmentID = 0
-        objShipment.Sys = Sys
+        objValidShip.Sys = Sys
         objShipment.ShipmentID = v_lngShipmentID
         objShipment.LoadShipment()
         Sys.objCommonDB.OpenArraySet("SELECT UPSLaserForm, UseFedExForm, UseFedExLarge FROM Company WHERE CompanyID = ?", rs, Sys.objSecurity.CompanyID)
@@ -366,6 +369,16 @@ Public Module HazShipment
         frmPaper.Sys = Sys
         frmPaper.ShipmentID = v_lngShipmentID
         frmPaper.ShowDialog(v_objParent)
+        If frmPaper.RanReport And Not objShipment.Template Then
+            objShipment.LoadShipment()
+            objValidShip.Package.PackageID = v_lngPackageID
+            objValidShip.Package.LoadPackage()
+            If objValidShip.AutoLog2Manifest() OrElse (objValidShip.ShowLog2Manifest() AndAlso MsgBox("Accept this shipment and log it to the Manifest?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Haz-Shipper") = MsgBoxResult.Yes) Then
+                objShipment.Log2Manifest = True
+                HazShipperCommon.SetCertType(Sys, objShipment)
+                objShipment.SaveShipment()
+            End If
+        End If
         Return frmPaper.RanReport
     End Function
 

@@ -13,10 +13,10 @@ Public Class clsShipment
     Public Const IMO As Integer = 3
     Public Const TDG As Integer = 4
     'ModeNum values
-    Public Const Motor As Integer = 1
+    Public Const Motor As Integer = 5
     Public Const Aircraft As Integer = 2
     Public Const Rail As Integer = 4
-    Public Const Vessel As Integer = 5
+    Public Const Vessel As Integer = 9
 
     Public Enum PackageServiceType
         PriorityOvernight = 1

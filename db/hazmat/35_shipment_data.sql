@@ -1,11 +1,10 @@
 -- Regulatory data for a shipment of each regulation the demo turns on (RegType 1 49-CFR, 2 IATA, 3 IMO, 4 TDG):
--- the transport modes the code branches on (clsShipment's ModeNum: 1 motor, 2 aircraft, 3 cargo aircraft only,
--- 4 rail, 5 vessel, 6 UPS ground, 7 UPS air, 8 FedEx ground; ModeID 10 is the FedEx certification's mode and 12
--- FedEx air), a few materials of each regulation with their packing rows, and a material a mode forbids.
+-- the transport modes the code branches on (clsShipment's ModeNum: 1 and 4 rail, 2 aircraft, 3 cargo aircraft only,
+-- 5 motor, 6 UPS ground, 7 UPS air, 8 FedEx ground, 9 vessel; ModeID 10 is the FedEx certification's mode, 12
+-- FedEx air; the toolbar's IATA UPS, FedEx and DHL buttons open modes 7, 12 and 207), a few materials of each
+-- regulation with their packing rows, and a material a mode forbids.
 -- The demo lists only materials with ShowForDemo set (frmShipWizChemical).
 
--- ModeID 5 is the truck mode (clsValidShip's US-Canada border rule asks for it): a motor mode (ModeNum 1).
-UPDATE Modes SET ModeNum = 1 WHERE RegType = 1 AND ModeId = 5;
 INSERT INTO Modes (RegType, ModeId, ModeNum, ModeDesc, Notes, NOLTDQTY, NOEXCEPTEDQTY, NOHAZARDOUSWASTE, NORADIOACTIVE) VALUES
   (1, 2, 2, 'Passenger Aircraft', 'Passenger Aircraft', 0, 0, 0, 0),
   (1, 3, 3, 'Cargo Aircraft Only', 'Cargo Aircraft Only', 0, 0, 0, 0),
@@ -15,8 +14,11 @@ INSERT INTO Modes (RegType, ModeId, ModeNum, ModeDesc, Notes, NOLTDQTY, NOEXCEPT
   (1, 12, 2, 'FedEx Air', 'FedEx Air', 0, 0, 0, 0),
   (2, 201, 2, 'Passenger and Cargo Aircraft', 'Passenger and Cargo Aircraft', 0, 0, 0, 0),
   (2, 202, 3, 'Cargo Aircraft Only', 'Cargo Aircraft Only', 0, 0, 0, 0),
-  (3, 302, 5, 'Vessel', 'Vessel', 0, 0, 0, 0),
-  (4, 401, 1, 'Road', 'Road', 0, 0, 0, 0),
+  (2, 7, 7, 'UPS Air', 'UPS Air', 0, 0, 0, 0),
+  (2, 12, 2, 'FedEx Air', 'FedEx Air', 0, 0, 0, 0),
+  (2, 207, 2, 'DHL Air', 'DHL Air', 0, 0, 0, 0),
+  (3, 302, 9, 'Vessel', 'Vessel', 0, 0, 0, 0),
+  (4, 401, 5, 'Road', 'Road', 0, 0, 0, 0),
   (4, 402, 4, 'Rail', 'Rail', 0, 0, 0, 0);
 
 UPDATE Hazmat SET ShowForDemo = 1 WHERE RegType = 1 AND HazmatID IN (1, 2, 3);

@@ -5,8 +5,6 @@
 -- with a package and a material, so that View All Shipments, Search and the material, overpack and
 -- certification screens have a row to show.
 
--- ModeID 5 is the truck mode (clsValidShip's US-Canada border rule asks for it): a motor mode (ModeNum 1).
-UPDATE Modes SET ModeNum = 1 WHERE RegType = 1 AND ModeId = 5;
 INSERT INTO Modes (RegType, ModeId, ModeNum, ModeDesc, Notes, NOLTDQTY, NOEXCEPTEDQTY, NOHAZARDOUSWASTE, NORADIOACTIVE) VALUES
   (1, 2, 2, 'Passenger Aircraft', 'Passenger Aircraft', 0, 0, 0, 0),
   (1, 3, 3, 'Cargo Aircraft Only', 'Cargo Aircraft Only', 0, 0, 0, 0),
@@ -16,8 +14,11 @@ INSERT INTO Modes (RegType, ModeId, ModeNum, ModeDesc, Notes, NOLTDQTY, NOEXCEPT
   (1, 12, 2, 'FedEx Air', 'FedEx Air', 0, 0, 0, 0),
   (2, 201, 2, 'Passenger and Cargo Aircraft', 'Passenger and Cargo Aircraft', 0, 0, 0, 0),
   (2, 202, 3, 'Cargo Aircraft Only', 'Cargo Aircraft Only', 0, 0, 0, 0),
-  (3, 302, 5, 'Vessel', 'Vessel', 0, 0, 0, 0),
-  (4, 401, 1, 'Road', 'Road', 0, 0, 0, 0),
+  (2, 7, 7, 'UPS Air', 'UPS Air', 0, 0, 0, 0),
+  (2, 12, 2, 'FedEx Air', 'FedEx Air', 0, 0, 0, 0),
+  (2, 207, 2, 'DHL Air', 'DHL Air', 0, 0, 0, 0),
+  (3, 302, 9, 'Vessel', 'Vessel', 0, 0, 0, 0),
+  (4, 401, 5, 'Road', 'Road', 0, 0, 0, 0),
   (4, 402, 4, 'Rail', 'Rail', 0, 0, 0, 0);
 
 -- The texts of the errors the shipment rules report (GetErrorDesc reads them by code; the code's comments give them).

@@ -24,7 +24,7 @@ Public Class HazShipmentTests
         Cleanup(Sys)
         With Sys.objCommonDB
             .ExecuteSQL("INSERT INTO Company (CompanyID, Name, State, Country, EODStart, EODEnd, EODNumber) VALUES ('T007', 'T007 Chemicals', 'PA', 'USA', 1, 100, 5)")
-            .ExecuteSQL("INSERT INTO Modes (RegType, ModeID, ModeNum, ModeDesc) VALUES (1, 7051, 1, 'T007 Truck')")
+            .ExecuteSQL("INSERT INTO Modes (RegType, ModeID, ModeNum, ModeDesc) VALUES (1, 7051, 5, 'T007 Truck')")
             .ExecuteSQL("INSERT INTO Units (Abbreviation, Units, ToUnit) VALUES ('T7L', 'Litres', 'L')")
             .ExecuteSQL("INSERT INTO Customers (CompanyID, CustomerID, OrganizationName, State, Country, Inactive) VALUES ('T007', 'T007C', 'Acme Labs', 'OH', 'USA', 0)")
             .ExecuteSQL("INSERT INTO OuterPackaging (CompanyID, OuterPackID, OuterPack, OuterPapers, RegType, CFRCode, UNSpecBox, weight) VALUES ('T007', 7001, '4G', 'Fibreboard box', 1, '4G', 1, 30)")
@@ -170,6 +170,39 @@ Public Class HazShipmentTests
             Assert.Equal("5-5", ReadValue(Sys.objCommonDB, "SELECT EODNumber FROM Shipments WHERE ShipmentID = " & lngShipmentID))
             Assert.Equal(6, NC(ReadValue(Sys.objCommonDB, "SELECT EODNumber FROM Company WHERE CompanyID = 'T007'")))
         Finally
+            Cleanup(Sys)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TheSeededGroundModeIsAMotorModeForTheDOTGroundRules()
+        Dim ValidShip As New clsValidShip With {.Sys = NewSys("T007", "T007")}
+        ValidShip.Shipment.RegType = 1
+        ValidShip.Shipment.ModeID = 5
+        ValidShip.Chemical.DOTGround = True
+        Assert.True(ValidShip.Chemical.ShowReverseLogistics())
+        Assert.True(ValidShip.Chemical.ShipDOTESPEC())
+    End Sub
+
+    <Fact>
+    Public Sub PrintingAFedExGroundShipmentsPapersLogsItToTheManifestWithItsCertification()
+        Dim Sys As clsSystem = NewSys("T007", "T007")
+        Dim lngNewID As Long
+        Dim objIdle As EventHandler = Sub()
+                                          For Each frmOpen As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                                              Dim cmd = frmOpen.Controls.OfType(Of Button)().FirstOrDefault(Function(o) o.Name = "cmdPrint" Or o.Text.Replace("&", "") = "Yes")
+                                              If cmd IsNot Nothing AndAlso frmOpen.Visible Then cmd.PerformClick()
+                                          Next
+                                      End Sub
+        Try
+            Dim lngShipmentID As Long = MakeShipment(Sys)
+            Sys.objCommonDB.ExecuteSQL("UPDATE Modes SET ModeNum = 8 WHERE ModeID = 7051")
+            Sys.objCommonDB.ExecuteSQL("INSERT INTO Certification (CertID, CertName, ModeID, RegType, RegAll) VALUES (7007, 'T007 FedEx', 7051, 1, 0)")
+            AddHandler Application.Idle, objIdle
+            Assert.True(HazShipment.ShowShippingPapers(Sys, lngShipmentID, 0, 0, lngNewID, False, Nothing))
+            Assert.Equal("1 7007", ReadValue(Sys.objCommonDB, "SELECT CONCAT(Log2Manifest, ' ', CertID) FROM Shipments WHERE ShipmentID = " & lngShipmentID))
+        Finally
+            RemoveHandler Application.Idle, objIdle
             Cleanup(Sys)
         End Try
     End Sub
