@@ -3,7 +3,8 @@ Imports Microsoft.VisualBasic.FileIO
 ''' <summary>
 ''' Imports a comma-separated file into the screen's table: the first line names the columns, each
 ''' further line is one record. Each record goes to the host's JustBeforeImportOfEachRecord handlers
-''' as the screen's fields, which may change it or skip it, and is then added through an Arrayset.
+''' as the table's fields, filled from the file where it names them, which may change it or skip it, and is
+''' then added through an Arrayset.
 ''' </summary>
 Public Class frmImportData
     Inherits Form
@@ -41,8 +42,11 @@ Public Class frmImportData
             Do While Not prsFile.EndOfData
                 arrValues = prsFile.ReadFields()
                 objSW = New clsSW
+                For Each objTableField As CommonDBLayer.Field In rsTable.Fields
+                    objSW.Fields.Add(New SWField With {.Name = objTableField.Name}, objTableField.Name)
+                Next
                 For i = 0 To Math.Min(UBound(arrNames), UBound(arrValues))
-                    objSW.Fields.Add(New SWField With {.Name = UCase(Trim(arrNames(i))), .Value = arrValues(i)}, UCase(Trim(arrNames(i))))
+                    If objSW.Fields.Contains(Trim(arrNames(i))) Then objSW(Trim(arrNames(i))).Value = arrValues(i)
                 Next
                 blnContinue = True
                 RefParent.WrapJustBeforeImportOfEachRecord(TableNumber, objSW, blnContinue)

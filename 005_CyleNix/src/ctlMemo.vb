@@ -250,10 +250,14 @@ Public Class ctlMemo
             cmdUnderline.Checked = rtfMemo.SelectionFont.Underline
 
             ' CheckOnClick would leave several align buttons checked. Refreshing after each
-            ' alignment click leaves only the current one checked.
-            cmdLeftAlign.Checked = (rtfMemo.SelectionAlignment = HorizontalAlignment.Left)
-            cmdCenterAlign.Checked = (rtfMemo.SelectionAlignment = HorizontalAlignment.Center)
-            cmdRightAlign.Checked = (rtfMemo.SelectionAlignment = HorizontalAlignment.Right)
+            ' alignment click leaves only the current one checked. Mono's RichTextBox throws reading the
+            ' alignment once the text wraps: the align buttons then keep their last state.
+            Try
+                cmdLeftAlign.Checked = (rtfMemo.SelectionAlignment = HorizontalAlignment.Left)
+                cmdCenterAlign.Checked = (rtfMemo.SelectionAlignment = HorizontalAlignment.Center)
+                cmdRightAlign.Checked = (rtfMemo.SelectionAlignment = HorizontalAlignment.Right)
+            Catch ex As NullReferenceException
+            End Try
 
             cboFont.Text = rtfMemo.SelectionFont.Name
             cboFontSize.Text = CStr(rtfMemo.SelectionFont.Size)

@@ -160,7 +160,6 @@ Partial Class frmCompatability
         Me.AcceptButton = Me.cmdSave
         Me.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
-        Me.AutoSize = True
         Me.CancelButton = Me.cmdCancel
         Me.ClientSize = New System.Drawing.Size(609, 404)
         Me.Controls.Add(Me.flxGrid)

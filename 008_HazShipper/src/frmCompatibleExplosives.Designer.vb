@@ -69,7 +69,6 @@ Partial Class frmCompatibleExplosives
         Me.AcceptButton = Me.cmdSave
         Me.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
-        Me.AutoSize = True
         Me.CancelButton = Me.cmdCancel
         Me.ClientSize = New System.Drawing.Size(487, 303)
         Me.ControlBox = False

@@ -154,11 +154,13 @@ INSERT INTO RefColumn (Tab_LinkID, Col_ID, SLabel, CName, Description, CType, CR
   (10, 2, 'UN Number', 'UNNUM', 'UN Number', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 2, NULL),
   (10, 3, 'RQ', 'RQ', 'RQ', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 3, NULL),
   (10, 4, 'Company', 'COMPANYID', 'Company', 'C', 'N', 'N', 'N', 'N', 'Y', 'E', 'N', 4, NULL),
+  (10, 5, 'Tech Names ID', 'TECHNAMESID', 'Tech Names ID', 'S', 'N', 'N', 'N', 'N', 'Y', 'A', 'N', 5, NULL),
   (11, 1, 'Regulation', 'REGULATIONID', 'Regulation', 'C', 'Y', 'N', 'N', 'Y', 'Y', 'A', 'N', 1, NULL),
   (11, 2, 'Description', 'DESCRIPTION', 'Description', 'M', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 2, NULL),
   (11, 3, 'Ship Pop-up', 'SHIPPOP', 'Ship Pop-up', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 3, NULL),
   (11, 4, 'Regulation Type', 'REGTYPE', 'Regulation Type', 'N', 'N', 'N', 'N', 'N', 'Y', 'E', 'N', 4, NULL),
   (11, 5, 'Description (HTML)', 'DESCRIPTIONHTML', 'Description (HTML)', 'M', 'N', 'N', 'N', 'N', 'Y', 'E', 'N', 5, NULL),
+  (11, 6, 'Search', 'TXTSEARCH', 'Search', 'Z', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 6, 'Search'),
   (14, 1, 'Label', 'LABELID', 'Label', 'N', 'Y', 'N', 'N', 'Y', 'Y', 'A', 'N', 1, NULL),
   (14, 2, 'Class', 'CLASS', 'Class', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 2, NULL),
   (14, 3, 'Description', 'DESCRIPTION', 'Description', 'M', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 3, NULL),
@@ -234,8 +236,9 @@ INSERT INTO RefColumn (Tab_LinkID, Col_ID, SLabel, CName, Description, CType, CR
 -- fields with captions.
 UPDATE RefColumn SET CTop = 2625, CSize = 3000 WHERE Tab_LinkID = 4 AND Col_ID = 6;
 -- A user's password is kept through xx_crypt as LogUserIn reads it; a new material takes the next HazmatID from
--- HAZMAT's SeqNumbers and the 49-CFR regulation.
+-- HAZMAT's SeqNumbers and the 49-CFR regulation; a new technical name the next TechNamesID from the company's.
 UPDATE RefColumn SET SeqName = 'SeqNumbers', SeqFieldName = 'HazmatID' WHERE Tab_LinkID = 15 AND Col_ID = 8;
+UPDATE RefColumn SET SeqName = 'SeqNumbers', SeqFieldName = 'TechNamesID' WHERE Tab_LinkID = 10 AND Col_ID = 5;
 UPDATE RefColumn SET CDefVal = '1' WHERE Tab_LinkID = 15 AND Col_ID = 6;
 UPDATE RefColumn SET CTop = 5025, CSize = 3000 WHERE Tab_LinkID = 5 AND Col_ID = 11;
 UPDATE RefColumn SET CTop = 6945, CSize = 3000 WHERE Tab_LinkID = 7 AND Col_ID = 12;

@@ -111,7 +111,8 @@ Public Class ReferenceScreenTests
     Public Sub ImportOnCustomersAddsTheFilesRowsForTheCompany()
         Dim Sys = NewSys("1", "SHIPPER"), ref As TorviLin.ctlReference = Nothing
         Dim strFile As String = IO.Path.Combine(IO.Path.GetTempPath(), "TRef17-customers.csv")
-        IO.File.WriteAllText(strFile, "CUSTOMERID,FIRSTNAME,COMPANYID" & vbLf & "T17E,Erin,X" & vbLf & "T17F,Fred,X" & vbLf)
+        ' The file names no CompanyID: the record handed to the handler carries the table's fields all the same.
+        IO.File.WriteAllText(strFile, "CUSTOMERID,FIRSTNAME" & vbLf & "T17E,Erin" & vbLf & "T17F,Fred" & vbLf)
         Dim frm = OpenScreen(Sys, 5, ref)
         Try
             Assert.True(CType(ref.Controls.Find("SWToolBar", True)(0), ToolStrip).Items("cmdImport").Available)
@@ -126,6 +127,24 @@ Public Class ReferenceScreenTests
             frm.Close()
             IO.File.Delete(strFile)
             Sys.objCommonDB.ExecuteSQL("DELETE FROM Customers WHERE CustomerID IN ('T17E', 'T17F')")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub NewTechnicalNameTakesTheNextKeyAndIsListed()
+        Dim Sys = NewSys("1", "SHIPPER"), ref As TorviLin.ctlReference = Nothing
+        Dim frm = OpenScreen(Sys, 10, ref)
+        Try
+            ref.HotKeys(Keys.A, New KeyEventArgs(Keys.A Or Keys.Control))
+            Field(ref, "TECHNICALNAME").Text = "T25 Methanol"
+            Assert.True(ref.SaveReference())
+            ' The key (TechNamesID) comes from SeqNumbers, so the list finds the row again by it.
+            Dim intID As Integer = ReadValue(Sys.objCommonDB, "SELECT TechNamesID FROM TechnicalNames WHERE TechnicalName = 'T25 Methanol'")
+            Assert.True(intID > 0)
+            Assert.Contains(CType(ref.Controls.Find("grdReference", True)(0), ListView).Items.Cast(Of ListViewItem), Function(i) Trim(i.Text) = CStr(intID))
+        Finally
+            frm.Close()
+            Sys.objCommonDB.ExecuteSQL("DELETE FROM TechnicalNames WHERE TechnicalName = 'T25 Methanol'")
         End Try
     End Sub
 
@@ -227,6 +246,46 @@ Public Class ReferenceScreenTests
             frm.Close()
             tmr.Stop()
             Sys.objHazCommonDB.ExecuteSQL("DELETE FROM CFRRegsDetail WHERE PGI = 'T17'")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CFRInstructionReplicatedToAUNNumberTakesNewIDs()
+        Dim Sys = NewSys("1", "SHIPPER"), ref As TorviLin.ctlReference = Nothing
+        Dim lngMaxDetail As Long = ReadValue(Sys.objHazCommonDB, "SELECT MAX(CFRRegsDetailID) FROM CFRRegsDetail")
+        Dim frm = OpenScreen(Sys, 114, ref)
+        Dim tmr = Answer(GetType(Form), Sub(f)
+                                             f.Controls.OfType(Of TextBox)().First().Text = "9925"
+                                             f.Controls.OfType(Of Button)().First(Function(b) b.Text = "OK").PerformClick()
+                                         End Sub)
+        Try
+            SelectRow(ref, "1")
+            CType(Field(ref, "CMDREPLICATE"), Button).PerformClick()
+            ' The copy and its details are numbered past every row HAZMAT holds (the company database's SeqNumbers).
+            Dim lngID As Long = ReadValue(Sys.objHazCommonDB, "SELECT CFRRegsID FROM CFRRegs WHERE UNID = 9925")
+            Assert.Equal(1, CInt(ReadValue(Sys.objHazCommonDB, "SELECT COUNT(*) FROM CFRRegs WHERE CFRRegsID = " & lngID)))
+            Assert.Equal(CInt(ReadValue(Sys.objHazCommonDB, "SELECT COUNT(*) FROM CFRRegsDetail WHERE CFRRegsID = 1")),
+                         CInt(ReadValue(Sys.objHazCommonDB, "SELECT COUNT(*) FROM CFRRegsDetail WHERE CFRRegsID = " & lngID & " AND CFRRegsDetailID > " & lngMaxDetail)))
+        Finally
+            m_dlgAnswer = DialogResult.No
+            frm.Close()
+            tmr.Stop()
+            Sys.objHazCommonDB.ExecuteSQL("DELETE FROM CFRRegsDetail WHERE CFRRegsDetailID > " & lngMaxDetail)
+            Sys.objHazCommonDB.ExecuteSQL("DELETE FROM CFRRegs WHERE UNID = 9925")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub FastIATAShowOpensTheRegulationsOnItsInstruction()
+        Dim Sys = NewSys("1", "SHIPPER"), ref As TorviLin.ctlReference = Nothing
+        ' As frmPIFast's Show opens View Regulations (HazShipment.ShowRegulation): its load handler fills the search field.
+        Haz_Shipment.ScreenWizardCode.g_strSpecialProvisions = "353"
+        Dim frm = OpenScreen(Sys, 11, ref)
+        Try
+            Assert.Equal("353", Field(ref, "TXTSEARCH").Text)
+        Finally
+            frm.Close()
+            Haz_Shipment.ScreenWizardCode.g_strSpecialProvisions = ""
         End Try
     End Sub
 
