@@ -32,16 +32,16 @@ INSERT INTO Labels_Classes (RegType, LabelID, ClassID, Class, Description) VALUE
 INSERT INTO Hazmat (RegType, HazmatID, UNNum, ProperName, Material, MaterialFullName, Class, ClassDOT, PKGroup, Labels, Label1,
                     Subsidiary, Subsidiary2, ModeID, OuterPackID, ShippingUnits, ERGNum, Forbidden, Flags, ShowForDemo,
                     NonBulk, BulkShip, PassLimits, CargoLimits, LTDLimit, Exceptions) VALUES
-  (2, 101, 'UN1090', 'Acetone', 'Acetone', 'Acetone', '3', '3', 'II', '3', 3, '', '', 201, 11, 'L', 127, 0, '', 1, '353', '364', 5, 60, 1, 'Y341'),
-  (2, 102, 'UN1993', 'Flammable liquid, n.o.s.', 'Flammable liquid, n.o.s.', 'Flammable liquid, n.o.s.', '3', '3', 'III', '3', 3, '', '', 201, 11, 'L', 128, 0, '', 1, '355', '366', 60, 220, 10, 'Y344'),
-  (2, 103, 'UN1830', 'Sulphuric acid', 'Sulphuric acid', 'Sulphuric acid', '8', '8', 'II', '8', 8, '', '', 201, 12, 'L', 137, 0, '', 1, '851', '855', 1, 30, 0.5, 'Y840'),
+  (2, 101, 'UN1090', 'E2', 'Acetone', 'Acetone', '3', '3', 'II', '3', 3, '', '', 201, 11, 'L', 127, 0, '', 1, '353', '364', 5, 60, 1, 'Y341'),
+  (2, 102, 'UN1993', 'E1', 'Flammable liquid, n.o.s.', 'Flammable liquid, n.o.s.', '3', '3', 'III', '3', 3, '', '', 201, 11, 'L', 128, 0, '', 1, '355', '366', 60, 220, 10, 'Y344'),
+  (2, 103, 'UN1830', 'E2', 'Sulphuric acid', 'Sulphuric acid', '8', '8', 'II', '8', 8, '', '', 201, 12, 'L', 137, 0, '', 1, '851', '855', 1, 30, 0.5, 'Y840'),
 -- IMO and TDG: the packing instructions are in Hazmat_IMO_Packing / Hazmat_TDG_Packing.
-  (3, 201, 'UN1090', 'Acetone', 'Acetone', 'Acetone', '3', '3', 'II', '3', 3, '', '', 302, 21, 'L', 127, 0, '', 1, '', '', 0, 0, 1, ''),
-  (3, 202, 'UN1263', 'Paint', 'Paint', 'Paint', '3', '3', 'III', '3', 3, '', '', 302, 21, 'L', 128, 0, '', 1, '', '', 0, 0, 5, ''),
-  (3, 203, 'UN1830', 'Sulphuric acid', 'Sulphuric acid', 'Sulphuric acid', '8', '8', 'II', '8', 8, '', '', 302, 22, 'L', 137, 0, '', 1, '', '', 0, 0, 1, ''),
-  (4, 301, 'UN1090', 'Acetone', 'Acetone', 'Acetone', '3', '3', 'II', '3', 3, '', '', 401, 31, 'L', 127, 0, '', 1, '', '', 0, 0, 1, ''),
-  (4, 302, 'UN1170', 'Ethanol', 'Ethanol', 'Ethanol', '3', '3', 'II', '3', 3, '', '', 401, 31, 'L', 127, 0, '', 1, '', '', 0, 0, 1, ''),
-  (4, 303, 'UN1824', 'Sodium hydroxide solution', 'Sodium hydroxide solution', 'Sodium hydroxide solution', '8', '8', 'II', '8', 8, '', '', 401, 32, 'L', 154, 0, '', 1, '', '', 0, 0, 1, '');
+  (3, 201, 'UN1090', 'E2', 'Acetone', 'Acetone', '3', '3', 'II', '3', 3, '', '', 302, 21, 'L', 127, 0, '', 1, '', '', 0, 0, 1, ''),
+  (3, 202, 'UN1263', 'E1', 'Paint', 'Paint', '3', '3', 'III', '3', 3, '', '', 302, 21, 'L', 128, 0, '', 1, '', '', 0, 0, 5, ''),
+  (3, 203, 'UN1830', 'E2', 'Sulphuric acid', 'Sulphuric acid', '8', '8', 'II', '8', 8, '', '', 302, 22, 'L', 137, 0, '', 1, '', '', 0, 0, 1, ''),
+  (4, 301, 'UN1090', 'E2', 'Acetone', 'Acetone', '3', '3', 'II', '3', 3, '', '', 401, 31, 'L', 127, 0, '', 1, '', '', 0, 0, 1, ''),
+  (4, 302, 'UN1170', 'E2', 'Ethanol', 'Ethanol', '3', '3', 'II', '3', 3, '', '', 401, 31, 'L', 127, 0, '', 1, '', '', 0, 0, 1, ''),
+  (4, 303, 'UN1824', 'E2', 'Sodium hydroxide solution', 'Sodium hydroxide solution', '8', '8', 'II', '8', 8, '', '', 401, 32, 'L', 154, 0, '', 1, '', '', 0, 0, 1, '');
 
 -- The n.o.s. materials: the wizard asks for their technical name, which the papers print after the name.
 UPDATE Hazmat SET NOS = 1 WHERE Material LIKE '%n.o.s.%';
