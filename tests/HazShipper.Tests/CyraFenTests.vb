@@ -9,10 +9,7 @@ Public Class CyraFenTests
     Private Shared Function RunReport(ByVal Sys As clsSystem, ByVal v_strName As String, Optional ByVal v_strFilter As String = "",
                                       Optional ByVal v_lngChemicalID As Long = 0, Optional ByVal v_lngPackageID As Long = 0,
                                       Optional ByVal v_lngShipmentID As Long = 810001) As String
-        Dim FORM As New frmReports With {.Sys = Sys, .M_strReportName = v_strName, .M_strReportFilter = v_strFilter, .ShipmentID = v_lngShipmentID,
-                                         .ChemicalID = v_lngChemicalID, .PackageID = v_lngPackageID, .PrinterName = ""}
-        FORM.LoadReport()
-        Return System.Text.Encoding.UTF8.GetString(Convert.FromBase64String(FORM.Base64Report()))
+        Return TestDB.RunReport(Sys, v_strName, v_strFilter, v_lngShipmentID, v_lngPackageID, v_lngChemicalID)
     End Function
 
     Private Shared Sub MakeShipment(ByVal objDB As clsCommonDBLayer)

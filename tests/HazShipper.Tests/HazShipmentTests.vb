@@ -204,21 +204,19 @@ Public Class HazShipmentTests
     Public Sub PrintingAFedExGroundShipmentsPapersLogsItToTheManifestWithItsCertification()
         Dim Sys As clsSystem = NewSys("T007", "T007")
         Dim lngNewID As Long
-        Dim objIdle As EventHandler = Sub()
-                                          For Each frmOpen As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-                                              Dim cmd = frmOpen.Controls.OfType(Of Button)().FirstOrDefault(Function(o) o.Name = "cmdPrint" Or o.Text.Replace("&", "") = "Yes")
-                                              If cmd IsNot Nothing AndAlso frmOpen.Visible Then cmd.PerformClick()
-                                          Next
-                                      End Sub
         Try
             Dim lngShipmentID As Long = MakeShipment(Sys)
             Sys.objCommonDB.ExecuteSQL("UPDATE Modes SET ModeNum = 8 WHERE ModeID = 7051")
             Sys.objCommonDB.ExecuteSQL("INSERT INTO Certification (CertID, CertName, ModeID, RegType, RegAll) VALUES (7007, 'T007 FedEx', 7051, 1, 0)")
-            AddHandler Application.Idle, objIdle
-            Assert.True(HazShipment.ShowShippingPapers(Sys, lngShipmentID, 0, 0, lngNewID, False, Nothing))
+            SecurityAdminTests.WhileAnswering(Sub()
+                                                  For Each frmOpen As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                                                      Dim cmd = frmOpen.Controls.OfType(Of Button)().FirstOrDefault(Function(o) o.Name = "cmdPrint" Or o.Text.Replace("&", "") = "Yes")
+                                                      If cmd IsNot Nothing AndAlso frmOpen.Visible Then cmd.PerformClick()
+                                                  Next
+                                              End Sub,
+                                              Sub() Assert.True(HazShipment.ShowShippingPapers(Sys, lngShipmentID, 0, 0, lngNewID, False, Nothing)))
             Assert.Equal("1 7007", ReadValue(Sys.objCommonDB, "SELECT CONCAT(Log2Manifest, ' ', CertID) FROM Shipments WHERE ShipmentID = " & lngShipmentID))
         Finally
-            RemoveHandler Application.Idle, objIdle
             Cleanup(Sys)
         End Try
     End Sub

@@ -9,10 +9,7 @@ Public Class PrintingTests
 
     Private Shared Function RunReport(ByVal Sys As clsSystem, ByVal v_strName As String, Optional ByVal v_strFilter As String = "",
                                       Optional ByVal v_strCheckListType As String = "", Optional ByVal v_lngShipmentID As Long = 820001) As String
-        Dim FORM As New frmReports With {.Sys = Sys, .M_strReportName = v_strName, .M_strReportFilter = v_strFilter, .ShipmentID = v_lngShipmentID,
-                                         .CheckListType = v_strCheckListType, .PrinterName = ""}
-        FORM.LoadReport()
-        Return System.Text.Encoding.UTF8.GetString(Convert.FromBase64String(FORM.Base64Report()))
+        Return TestDB.RunReport(Sys, v_strName, v_strFilter, v_lngShipmentID, v_strCheckListType:=v_strCheckListType)
     End Function
 
     ''' <summary>An air (RegType 2) shipment of acetone, logged to the manifest and not yet posted, as the NOTOC reads it.</summary>

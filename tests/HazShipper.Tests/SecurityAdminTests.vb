@@ -5,7 +5,7 @@
 Public Class SecurityAdminTests
 
     ''' <summary>Runs v_objAnswer on each idle turn of the message loop while v_objAct runs (modal forms included).</summary>
-    Private Shared Sub WhileAnswering(ByVal v_objAnswer As Action, ByVal v_objAct As Action)
+    Friend Shared Sub WhileAnswering(ByVal v_objAnswer As Action, ByVal v_objAct As Action)
         Dim objIdle As EventHandler = Sub() v_objAnswer()
         AddHandler Application.Idle, objIdle
         Try

@@ -17,6 +17,23 @@ Public Class ShipmentEntryTests
         End With
     End Sub
 
+    ''' <summary>
+    ''' The wizard's package step on ValidShip: v_objFill fills its controls (found by name), then Next is clicked.
+    ''' Returns whether the step lets the wizard go on.
+    ''' </summary>
+    Private Shared Function PackageStep(ByVal ValidShip As clsValidShip, ByVal v_objFill As Action(Of Func(Of String, Object))) As Boolean
+        Dim frm As New frmShipWizPackage With {.Sys = ValidShip.Sys, .ValidShip = ValidShip}
+        frm.Show()
+        Try
+            Dim Find As Func(Of String, Object) = Function(v_strName) frm.Controls.Find(v_strName, True)(0)
+            v_objFill(Find)
+            Find("cmdNext").PerformClick()
+            Return frm.OK2Continue
+        Finally
+            frm.Dispose()
+        End Try
+    End Function
+
     <Fact>
     Public Sub TheWizardsMaterialStepListsTheDemoMaterialsAndReturnsThePickedOne()
         Dim Sys As clsSystem = NewSys("T019", "T019")
@@ -49,15 +66,11 @@ Public Class ShipmentEntryTests
         Dim ValidShip As New clsValidShip With {.Sys = Sys}
         ValidShip.Shipment.RegType = 1
         ValidShip.Chemical.HazmatID = 1
-        Dim frm As New frmShipWizPackage With {.Sys = Sys, .ValidShip = ValidShip}
-        frm.Show()
-        Dim Find As Func(Of String, Object) = Function(v_strName) frm.Controls.Find(v_strName, True)(0)
-        Find("txtQty").Value = 2
-        Find("cboUnitsAbbr").Value(True) = "L"
-        Find("cmdNext").PerformClick()
-        Assert.True(frm.OK2Continue)
+        Assert.True(PackageStep(ValidShip, Sub(Find)
+                                               Find("txtQty").Value = 2
+                                               Find("cboUnitsAbbr").Value(True) = "L"
+                                           End Sub))
         Assert.Equal("2 L", ValidShip.Chemical.QtyAndUnits)
-        frm.Dispose()
     End Sub
 
     ''' <summary>
@@ -71,13 +84,10 @@ Public Class ShipmentEntryTests
         Dim strError As String = ""
         ValidShip.Shipment.RegType = 2 : ValidShip.Shipment.ModeID = 201
         ValidShip.Chemical.HazmatID = 101
-        Dim frm As New frmShipWizPackage With {.Sys = Sys, .ValidShip = ValidShip}
-        frm.Show()
-        Dim Find As Func(Of String, Object) = Function(v_strName) frm.Controls.Find(v_strName, True)(0)
-        Find("txtInnerQty").Value = 2 : Find("txtQty").Value = 4 : Find("txtWeight").Value = 10 : Find("txtChemicalWeight").Value = 7
-        Find("optShipNonBulk").Checked = True
-        Find("cmdNext").PerformClick()
-        frm.Dispose()
+        PackageStep(ValidShip, Sub(Find)
+                                   Find("txtInnerQty").Value = 2 : Find("txtQty").Value = 4 : Find("txtWeight").Value = 10 : Find("txtChemicalWeight").Value = 7
+                                   Find("optShipNonBulk").Checked = True
+                               End Sub)
         Assert.False(ValidShip.ValidPackage(strError))
         Assert.Contains("Greater Than Allowed of 5 L", strError)
         Assert.False(HazShipperCommonAll.CheckQuantityIATA(Sys, ValidShip.Shipment, ValidShip.Package, ValidShip.Chemical, ValidShip.Chemical.InnerPackID, strError))
@@ -104,17 +114,12 @@ Public Class ShipmentEntryTests
                 .Package.SavePackage()
                 .Chemical.ShipmentID = .Shipment.ShipmentID : .Chemical.PackageID = .Package.PackageID : .Chemical.HazmatID = 1
             End With
-            Dim frm As New frmShipWizPackage With {.Sys = Sys, .ValidShip = ValidShip}
-            frm.Show()
-            Dim Find As Func(Of String, Object) = Function(v_strName) frm.Controls.Find(v_strName, True)(0)
-            Find("txtQty").Value = 4
-            Find("cboUnitsAbbr").Value(True) = "L"
-            Find("cmdNext").PerformClick()
-            frm.Dispose()
+            PackageStep(ValidShip, Sub(Find)
+                                       Find("txtQty").Value = 4
+                                       Find("cboUnitsAbbr").Value(True) = "L"
+                                   End Sub)
             ValidShip.Chemical.SaveChemical()
-            Dim frmReport As New CyraFen.frmReports With {.Sys = Sys, .M_strReportName = "TemplateBarCodes", .M_strReportFilter = "TemplateBarCodes.CompanyID = 'T019'", .PrinterName = ""}
-            frmReport.LoadReport()
-            Assert.Contains("1 X 4 L", System.Text.Encoding.UTF8.GetString(Convert.FromBase64String(frmReport.Base64Report())))
+            Assert.Contains("1 X 4 L", RunReport(Sys, "TemplateBarCodes", "TemplateBarCodes.CompanyID = 'T019'", 0))
         Finally
             Cleanup(Sys)
         End Try
@@ -174,15 +179,8 @@ Public Class ShipmentEntryTests
                 .Chemical.SaveChemical()
             End With
             Assert.Equal("UN1090, Acetone, 3, PG II", ReadValue(Sys.objCommonDB, "SELECT ShippingName FROM ShipChemical WHERE ChemicalID = " & ValidShip.Chemical.ChemicalID))
-            Dim RunReport As Func(Of String, String) =
-                Function(v_strName)
-                    Dim frm As New CyraFen.frmReports With {.Sys = Sys, .M_strReportName = v_strName, .M_strReportFilter = "", .ShipmentID = ValidShip.Shipment.ShipmentID,
-                                                            .ChemicalID = 0, .PackageID = ValidShip.Package.PackageID, .PrinterName = ""}
-                    frm.LoadReport()
-                    Return System.Text.Encoding.UTF8.GetString(Convert.FromBase64String(frm.Base64Report()))
-                End Function
-            Assert.Contains("Acetone", RunReport("3DBox"))
-            Assert.Contains("UN1090, Acetone, 3, PG II", RunReport("LaserGroundBill"))
+            Assert.Contains("Acetone", RunReport(Sys, "3DBox", "", ValidShip.Shipment.ShipmentID, ValidShip.Package.PackageID))
+            Assert.Contains("UN1090, Acetone, 3, PG II", RunReport(Sys, "LaserGroundBill", "", ValidShip.Shipment.ShipmentID, ValidShip.Package.PackageID))
         Finally
             Cleanup(Sys)
         End Try

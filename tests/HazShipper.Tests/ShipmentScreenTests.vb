@@ -79,21 +79,19 @@ Public Class ShipmentScreenTests
     Public Sub AShippedShipmentIsNotDeleted()
         Dim Sys As clsSystem = NewSys("1", "SHIPPER")
         Dim blnOK As Boolean = True
-        Dim objIdle As EventHandler = Sub()
-                                          For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                              If f.GetType.Name = "MessageBoxForm" Then f.Close()
-                                          Next
-                                      End Sub
         Sys.objCommonDB.ExecuteSQL("INSERT INTO Shipments (ShipmentID, CompanyID, RegType, Template, Log2Manifest) VALUES (?, '1', 1, 0, 1)", 90071)
         Sys.objCommonDB.ExecuteSQL("INSERT INTO ShipPackage (PackageID, ShipmentID) VALUES (?, ?)", 90071, 90071)
         Dim frm As frmSW = OpenScreen(Sys, 28, "Shipments.CompanyID = '1'")
-        AddHandler Application.Idle, objIdle
         Try
-            CType(frm.Controls.Find("CtlReference1", True)(0), TorviLin.ctlReference).WrapJustBeforeDelete(28, "ShipmentID", "90071", blnOK, 0)
+            SecurityAdminTests.WhileAnswering(Sub()
+                                                  For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                                      If f.GetType.Name = "MessageBoxForm" Then f.Close()
+                                                  Next
+                                              End Sub,
+                                              Sub() CType(frm.Controls.Find("CtlReference1", True)(0), TorviLin.ctlReference).WrapJustBeforeDelete(28, "ShipmentID", "90071", blnOK, 0))
             Assert.False(blnOK)
             Assert.Equal(1, NC(ReadValue(Sys.objCommonDB, "SELECT Count(*) FROM ShipPackage WHERE ShipmentID = 90071")))
         Finally
-            RemoveHandler Application.Idle, objIdle
             frm.Close()
             Sys.objCommonDB.ExecuteSQL("DELETE FROM ShipPackage WHERE ShipmentID = ?", 90071)
             Sys.objCommonDB.ExecuteSQL("DELETE FROM Shipments WHERE ShipmentID = ?", 90071)

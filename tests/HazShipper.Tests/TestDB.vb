@@ -1,6 +1,7 @@
 ''' <summary>
 ''' What the database tests share: the program's clsSystem, a connection to an ODBC data source (HazShipper or
-''' HAZMAT) that reads database nulls as 0 and "", and the first column of a query's first row (Nothing where it returns none).
+''' HAZMAT) that reads database nulls as 0 and "", the first column of a query's first row (Nothing where it returns none)
+''' and the text of a report run through frmReports.
 ''' </summary>
 Friend Module TestDB
 
@@ -12,6 +13,19 @@ Friend Module TestDB
         Dim rs As Arrayset = Nothing
         If objDB.OpenArraySet(v_strSQL, rs) AndAlso Not rs.IsEmptySet Then Return rs.DefField(1).Value(-1)
         Return Nothing
+    End Function
+
+    ''' <summary>
+    ''' Runs report v_strName through frmReports (the form the program's Print opens) and returns the text its own code
+    ''' put into its controls, read back from the exported document.
+    ''' </summary>
+    Friend Function RunReport(ByVal Sys As clsSystem, ByVal v_strName As String, ByVal v_strFilter As String, ByVal v_lngShipmentID As Long,
+                              Optional ByVal v_lngPackageID As Long = 0, Optional ByVal v_lngChemicalID As Long = 0,
+                              Optional ByVal v_strCheckListType As String = "") As String
+        Dim FORM As New CyraFen.frmReports With {.Sys = Sys, .M_strReportName = v_strName, .M_strReportFilter = v_strFilter, .ShipmentID = v_lngShipmentID,
+                                                 .PackageID = v_lngPackageID, .ChemicalID = v_lngChemicalID, .CheckListType = v_strCheckListType, .PrinterName = ""}
+        FORM.LoadReport()
+        Return System.Text.Encoding.UTF8.GetString(Convert.FromBase64String(FORM.Base64Report()))
     End Function
 
     ''' <summary>
