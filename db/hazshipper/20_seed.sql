@@ -20,12 +20,13 @@ INSERT INTO Departments (CompanyID, Department, Name, Inactive, Address, City, S
 -- The label layout that a shipment's Print Label prints (ctlHaz_Shipment): 0, the paper label.
 UPDATE Company SET LaserLabel = '0' WHERE CompanyID = '1';
 
--- Users: ADMIN (password ADMIN) and SHIPPER (password SHIPPER, group 1, certified for 49-CFR).
+-- Users: ADMIN (password ADMIN) and SHIPPER (password SHIPPER, group 1, certified for 49-CFR on the day this seed is
+-- loaded, for two years).
 -- Field1 = xx_crypt(user number), Field4 = xx_crypt(user id), Field6 = xx_crypt(password), Field5/7/8 = xx_crypt("Y"|"N").
 INSERT INTO SecUsers (UserNbr, CompanyID, Field1, Field2, Field3, Field4, Field5, Field6, Field7, Field8, GroupNbr) VALUES
   (1, '1', '26', 'Administrator', 'Administrator', '4245545055', '66', '4245545055', '66', '66', 0),
   (2, '1', '27', 'Shipping', 'Clerk', '60495057574659', '55', '60495057574659', '55', '55', 1);
-UPDATE SecUsers SET FirstName = Field2, LastName = Field3, Department = 'SHIPPING', DateCertified = '2025-01-02', Expiration = '2027-01-02' WHERE UserNbr = 2;
+UPDATE SecUsers SET FirstName = Field2, LastName = Field3, Department = 'SHIPPING', DateCertified = CURDATE(), Expiration = CURDATE() + INTERVAL 2 YEAR WHERE UserNbr = 2;
 INSERT INTO SeqNumbers (UserNbr) VALUES (2);
 
 -- Group 1 (Shipping) with SHIPPER in it. SecGroups Field1 = xx_crypt("1"), Field2 = xx_crypt(name): the menu and
