@@ -1018,6 +1018,7 @@ Module ProjectMain
 
             With m_frmRegistration
                 .NumDaysLeft = m_intDaysLeftToReg
+                .Valid = m_blnRegValid
                 If m_strRegString = "DEMO" Then .Registration = m_strRegString Else .Registration = l_strRegistration
                 If blnShowSiteReg = True Then
                     .Enabled_AddSiteLic = blnShowSiteReg

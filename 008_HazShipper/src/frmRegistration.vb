@@ -10,6 +10,8 @@ Public Class frmRegistration
     Public NumDaysLeft As Integer
     Public Enabled_AddSiteLic As Boolean
     Public Changed As Boolean
+    Public Valid As Boolean
+    Private Refused As Boolean
 
     Public WithEvents lblDaysLeft As New Label With {.Location = New Point(12, 12), .Size = New Size(360, 36)}
     Public WithEvents lblSiteReg As New Label With {.Location = New Point(12, 50), .Size = New Size(360, 18), .Text = "Site License Registration", .Visible = False}
@@ -63,6 +65,7 @@ Public Class frmRegistration
 
         If Len(strRegistration) = 0 OrElse Not ValidRegistration(ProjectMain.Sys, strRegistration, intDays, strName, blnWrite, strErrors, ProjectMain.objSecurity.CompanyID) Then
             MsgBox(IIf(Len(strErrors) > 0, strErrors, "Invalid Registration #!"), MsgBoxStyle.Exclamation, "Haz-Shipper")
+            Refused = True
             Exit Sub
         End If
         ProjectMain.Sys.objCommonDB.ExecuteSQL("UPDATE Company SET Registration = ? WHERE CompanyID = ?", strRegistration, ProjectMain.objSecurity.CompanyID)
@@ -77,11 +80,11 @@ Public Class frmRegistration
     End Sub
 
     ''' <summary>
-    ''' Without a new registration the stored one is checked again, which also undoes the flags of a number that
-    ''' was refused; the program ends when it does not pass.
+    ''' Without a new registration, where the login found the stored one invalid or a number was refused, the stored
+    ''' one is checked again, which also undoes the flags of the refused number; the program ends when it does not pass.
     ''' </summary>
     Private Sub frmRegistration_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
-        If Not Changed AndAlso Not StoredRegistrationValid("") Then
+        If Not Changed AndAlso (Refused OrElse Not Valid) AndAlso Not StoredRegistrationValid("") Then
             g_blnKillApplication = True
             VBP_ExitSystem()
         End If
