@@ -43,6 +43,12 @@ INSERT INTO Hazmat (RegType, HazmatID, UNNum, ProperName, Material, MaterialFull
   (4, 302, 'UN1170', 'E2', 'Ethanol', 'Ethanol', '3', '3', 'II', '3', 3, '', '', 401, 31, 'L', 127, 0, '', 1, '', '', 0, 0, 1, ''),
   (4, 303, 'UN1824', 'E2', 'Sodium hydroxide solution', 'Sodium hydroxide solution', '8', '8', 'II', '8', 8, '', '', 401, 32, 'L', 154, 0, '', 1, '', '', 0, 0, 1, '');
 
+-- The limits GetInnerLimit starts from, in litres: IMO and TDG read InnerMax for a packing instruction (P001: a
+-- packaging holds at most 450 L) and PassLimits for an IBC (IBC02/IBC03: 3000 L; the code keeps it to 450); IATA
+-- reads InnerMax for LTD QTY, where an inner receptacle holds no more than the package's Y limit (LTDLimit).
+UPDATE Hazmat SET InnerMax = 450, PassLimits = 3000 WHERE RegType IN (3, 4);
+UPDATE Hazmat SET InnerMax = LTDLimit WHERE RegType = 2;
+
 -- The n.o.s. materials: the wizard asks for their technical name, which the papers print after the name.
 UPDATE Hazmat SET NOS = 1 WHERE Material LIKE '%n.o.s.%';
 

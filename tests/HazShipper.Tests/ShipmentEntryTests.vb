@@ -101,6 +101,27 @@ Public Class ShipmentEntryTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' IMO acetone by vessel under its packing instruction (P001): the package step refuses a 500 L receptacle by the
+    ''' material's inner limit (450 L) and takes 1 x 4 L.
+    ''' </summary>
+    <Fact>
+    Public Sub TheWizardsPackageStepHoldsIMOAcetoneToItsInnerLimit()
+        Dim Sys As clsSystem = NewSys("1", "SHIPPER")
+        Dim ValidShip As New clsValidShip With {.Sys = Sys}
+        Dim strError As String = ""
+        ValidShip.Shipment.RegType = 3 : ValidShip.Shipment.ModeID = 302
+        ValidShip.Chemical.HazmatID = 201
+        Assert.True(PackageStep(ValidShip, Sub(Find)
+                                               Find("cboInnerPackID").ListIndex = 0 : Find("txtQty").Value = 500 : Find("cboUnitsAbbr").Value(True) = "L"
+                                               Find("txtChemicalWeight").Value = 9 : Find("cboOuterPackID").Value(True) = "4G" : Find("txtWeight").Value = 12
+                                           End Sub))
+        Assert.False(ValidShip.ValidPackage(strError))
+        Assert.Contains("Limit for This Mode is  450 L!", strError)
+        ValidShip.Chemical.Qty = 4
+        Assert.True(ValidShip.ValidPackage(strError), strError)
+    End Sub
+
     <Fact>
     Public Sub ATemplatesMaterialFromThePackageStepPrintsItsVolumeOnTheBarCodeList()
         Dim Sys As clsSystem = NewSys("T019", "T019")
