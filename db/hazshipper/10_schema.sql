@@ -1333,7 +1333,7 @@ CREATE VIEW PrintPaperWork AS SELECT
   co.UseNewSubRisk AS UseNewSubRisk,
   s.UserField AS UserField,
   s.ValuePer AS ValuePer,
-  c.Weight AS Weight,
+  p.Weight AS Weight,
   p.WeightType AS WeightType
 FROM Shipments s
   INNER JOIN ShipPackage p ON p.ShipmentID = s.ShipmentID

@@ -193,7 +193,8 @@ Public Class SectionReport
         Next
         sec.RaiseFormat()
         If Not sec.Visible Then Exit Sub
-        For Each ctl In sec.Controls.Where(Function(c) c.Visible)
+        ' A section with no height that may not grow prints nothing.
+        For Each ctl In sec.Controls.Where(Function(c) c.Visible AndAlso (sec.CanGrow OrElse sec.Height > 0))
             Dim strText As String = If(TypeOf ctl Is TextBox, DirectCast(ctl, TextBox).Text, If(TypeOf ctl Is Barcode, DirectCast(ctl, Barcode).Text, Nothing))
             If String.IsNullOrEmpty(strText) Then Continue For
             Dim entry As New Document.Page.Entry With {.Text = strText}

@@ -18,14 +18,14 @@ Public Class CyraFenTests
         objDB.ExecuteSQL("INSERT INTO Shipments (ShipmentID, CompanyID, RegType, ModeID, CustomerID, CustName, CompanyName, EmergencyNum, EmployeeName, ShipDate, Tendered, TotalCharge) " &
                          "VALUES (810001, 'T010', 1, 8106, 810001, 'Acme Labs', 'T010 Chemicals', '800-555-0101', 'Pat Shipper', '2025-03-04', 1, 12.5)")
         objDB.ExecuteSQL("INSERT INTO Customers (CustomerID, CompanyID, OrganizationName, Address, Address2, City, State, PostalCode, Country) VALUES (810001, 'T010', 'Acme Labs', '1 Main St', '', 'Springfield', 'IL', '62701', 'USA')")
-        objDB.ExecuteSQL("INSERT INTO ShipPackage (PackageID, ShipmentID, Boxtype, OuterQty, OverPackID, Expected, Ship1732, Ship17313, OverPacked, NumOverPacks, WeightType, Label1, Label2, Label3, Label4, Label5, Label6, Label7, Label8, Label9) " &
-                         "VALUES (810001, 810001, 'Fiberboard box', 1, 0, 0, 0, 0, 0, 1, 'lbs', 0, 0, 0, 0, 0, 0, 0, 0, 0), (810002, 810001, 'Fiberboard box', 1, 0, 0, 0, 0, 0, 1, 'lbs', 0, 0, 0, 0, 0, 0, 0, 0, 0)")
+        objDB.ExecuteSQL("INSERT INTO ShipPackage (PackageID, ShipmentID, Boxtype, OuterQty, OverPackID, Expected, Ship1732, Ship17313, OverPacked, NumOverPacks, Weight, WeightType, Label1, Label2, Label3, Label4, Label5, Label6, Label7, Label8, Label9) " &
+                         "VALUES (810001, 810001, 'Fiberboard box', 1, 0, 0, 0, 0, 0, 1, 5, 'lbs', 0, 0, 0, 0, 0, 0, 0, 0, 0), (810002, 810001, 'Fiberboard box', 1, 0, 0, 0, 0, 0, 1, 6, 'lbs', 0, 0, 0, 0, 0, 0, 0, 0, 0)")
         objDB.ExecuteSQL("INSERT INTO ShipChemical (ChemicalID, PackageID, ShipmentID, CompanyID, UNNum, DOTName, ShippingName, Class, ClassDOT, PkGroup, QtyAndUnits, Qty, RegType, LTDQTY, ShowSpecBox, UseBoxNetQty, UseGrossWeight, ShipMarine, HazardousWaste, ShipExc, ShipNonBulk, AirCargo, NoShippingPapers, ExtendedDesc, AddBasic, Labels) " &
                          "VALUES (810001, 810001, 810001, 'T010', 'UN1090', 'Acetone', 'Acetone', '3', '3', 'II', '1 L', 1, 1, '', 0, 0, 0, 0, 0, 0, 0, 0, 0, '', '', '3'), " &
                          "(810002, 810002, 810001, 'T010', 'UN1263', 'Paint', 'Paint', '3', '3', 'III', '4 L', 4, 1, '', 0, 0, 0, 0, 0, 0, 0, 0, 0, '', '', '3')")
-        ' What the 3D box reads: material, name add-ons and the UPS package limit; and each line's weight.
+        ' What the 3D box reads: material, name add-ons and the UPS package limit.
         objDB.ExecuteSQL("UPDATE ShipChemical SET UnitsAbbr = 'L', Exceptions = '', HazardZone = '', RQ = '', RadioLabelType = '', HazmatDeclared = 0, PkgRevID = 0, ShowUN = 0, UseAirEligibility = 0, " &
-                         "Material = ShippingName, PSNAddOn = IF(ChemicalID = 810001, 'solution', ''), TechnicalName2 = IF(ChemicalID = 810001, '(ketone)', ''), UPSPackLimit = 30, TotalVolume = 1, ShipNonBulk = 1, Weight = ChemicalID - 810001 + 5 WHERE ShipmentID = 810001")
+                         "Material = ShippingName, PSNAddOn = IF(ChemicalID = 810001, 'solution', ''), TechnicalName2 = IF(ChemicalID = 810001, '(ketone)', ''), UPSPackLimit = 30, TotalVolume = 1, ShipNonBulk = 1 WHERE ShipmentID = 810001")
     End Sub
 
     ''' <summary>
@@ -170,6 +170,20 @@ Public Class CyraFenTests
                 Assert.Contains("Total Weight" & vbCrLf & "11 lbs", strText)
                 Assert.Contains("12.50", strText)
             Next
+        Finally
+            DeleteShipment(Sys.objCommonDB)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub GroundBillTotalsThePackagesWeightNotItsMaterials()
+        Dim Sys As clsSystem = NewSys("T010", "T010")
+        MakeShipment(Sys.objCommonDB)
+        Try
+            ' One 12 lbs box of both materials, of 1 and 2 lbs.
+            Sys.objCommonDB.ExecuteSQL("UPDATE ShipChemical SET PackageID = 810001, Weight = ChemicalID - 810000 WHERE ShipmentID = 810001")
+            Sys.objCommonDB.ExecuteSQL("UPDATE ShipPackage SET Weight = 12 WHERE PackageID = 810001")
+            Assert.Contains("Total Weight" & vbCrLf & "12 lbs", RunReport(Sys, "LaserGroundBill"))
         Finally
             DeleteShipment(Sys.objCommonDB)
         End Try
