@@ -104,8 +104,8 @@ Public Class frmCompatability
         l2 = flxGrid.Rows.Count - 1
         u = flxGrid.Columns.Count - 1
 
-        l = 1
-        Dim intStart As Integer = 1
+        l = 0
+        Dim intStart As Integer = 0
         Do Until l > l2 'Rows
             ' The column index never falls below the row index, so each pair is stored once, as
             ' Class1 = row header and Class2 = column header.
@@ -165,6 +165,8 @@ Public Class frmCompatability
         frmTemp.Text = "Set Compatability for " & flxGrid.Rows.Item(e.RowIndex).Cells(0).Value & " and " & flxGrid.Columns.Item(e.ColumnIndex).HeaderText
         frmTemp.Explosive = False
         frmTemp.ShowDialog()
+        ' Mono starts an edit on the double-click; ended here, it can't write its old text over the value.
+        flxGrid.EndEdit()
         flxGrid.Rows.Item(e.RowIndex).Cells(e.ColumnIndex).Value = frmTemp.CompType
         ' The mirrored cell is set too, which keeps the grid symmetric.
         flxGrid.Rows.Item(e.ColumnIndex).Cells(e.RowIndex).Value = frmTemp.CompType

@@ -99,8 +99,10 @@ Public Class frmCompatibleExplosives
         ListItem = Nothing
         objSetComp.CompType = CStr(flxGrid.Rows(e.RowIndex).Cells(e.ColumnIndex).Value)
         objSetComp.Text = "Set Compatability for " & flxGrid.Rows(e.RowIndex).HeaderCell.Value & " and " & flxGrid.Columns(e.ColumnIndex).HeaderText
-        objSetComp.Explosive = False
+        objSetComp.Explosive = True
         objSetComp.ShowDialog()
+        ' Mono starts an edit on the double-click; ended here, it can't write its old text over the value.
+        flxGrid.EndEdit()
         ' Both the cell and its mirror are written, so the grid stays symmetric.
         flxGrid.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = objSetComp.CompType
         flxGrid.Rows(e.ColumnIndex).Cells(e.RowIndex).Value = objSetComp.CompType

@@ -5,7 +5,7 @@ Imports System.Reflection
 ''' TableNumber): a new customer is found again by its key after the save, and the jobs that the screens' RefParent
 ''' and RefGrids rows turn on: Replace on Customers, Import on Customers, the tree of the Department lookup on Report
 ''' Defaults (whose pick starts the edit), add-on-the-fly of a department typed there, and the details of a CFR
-''' packaging instruction as a child grid (added, opened, deleted).
+''' packaging instruction as a child grid (added, opened, deleted); and a pair set on the compatibility chart.
 ''' </summary>
 Public Class ReferenceScreenTests
 
@@ -286,6 +286,27 @@ Public Class ReferenceScreenTests
         Finally
             frm.Close()
             Haz_Shipment.ScreenWizardCode.g_strSpecialProvisions = ""
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CompatibilityOfTheFirstClassIsSavedAndKeptByASaveWithoutChange()
+        Dim objOld = ProjectMain.Sys
+        ProjectMain.Sys = NewSys("1", "ADMIN")
+        Try
+            ' The chart's row and column 0 are the first class, 3 (the seed's classes are 3 and 8).
+            Dim frm As New frmCompatability
+            frm.Show()
+            CType(frm.Controls.Find("flxGrid", True)(0), DataGridView).Rows(0).Cells(1).Value = "X"
+            frm.cmdSave.PerformClick()
+            Assert.Equal("X", ReadValue(ProjectMain.Sys.objHazCommonDB, "SELECT Ground FROM Compatible WHERE Class1 = '3' AND Class2 = '8'"))
+            frm = New frmCompatability
+            frm.Show()
+            frm.cmdSave.PerformClick()
+            Assert.Equal("X", ReadValue(ProjectMain.Sys.objHazCommonDB, "SELECT Ground FROM Compatible WHERE Class1 = '3' AND Class2 = '8'"))
+        Finally
+            ProjectMain.Sys.objHazCommonDB.ExecuteSQL("DELETE FROM Compatible")
+            ProjectMain.Sys = objOld
         End Try
     End Sub
 
