@@ -162,7 +162,7 @@ Public Class frmCompatability
     Private Sub flxGrid_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles flxGrid.CellDoubleClick
         Dim frmTemp As New frmSetComp
         frmTemp.CompType = flxGrid.Rows.Item(e.RowIndex).Cells(e.ColumnIndex).Value
-        frmTemp.Text = "Set Compatability for " & flxGrid.Rows.Item(e.RowIndex).Cells(0).Value & " and " & flxGrid.Columns.Item(e.ColumnIndex).HeaderText
+        frmTemp.Text = "Set Compatability for " & flxGrid.Rows.Item(e.RowIndex).HeaderCell.Value & " and " & flxGrid.Columns.Item(e.ColumnIndex).HeaderText
         frmTemp.Explosive = False
         frmTemp.ShowDialog()
         ' Mono starts an edit on the double-click; ended here, it can't write its old text over the value.
