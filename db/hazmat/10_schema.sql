@@ -78,8 +78,10 @@ CREATE TABLE Countries (
 
 CREATE TABLE Excepted (
   RowID INT NOT NULL AUTO_INCREMENT PRIMARY KEY, -- the row's key on its reference screen
-  EInner VARCHAR(255) NULL,
-  EOuter VARCHAR(255) NULL
+  RegType INT NULL,
+  EQValue VARCHAR(10) NULL,
+  EInner DOUBLE NULL,
+  EOuter DOUBLE NULL
 );
 
 CREATE TABLE Explosive (

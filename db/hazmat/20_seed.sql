@@ -57,7 +57,11 @@ INSERT INTO Operators (CarrierVar, Variations) VALUES ('FX-02', 'FedEx: dangerou
 INSERT INTO StateVars (StateVar, Variations) VALUES ('USG-04', 'USA: hazardous materials registration'), ('CAG-01', 'Canada: TDG');
 INSERT INTO RQTable (RQID, TechnicalName, RQValue) VALUES (1, 'Acetone', '5000'), (2, 'Sulfuric acid', '1000');
 INSERT INTO Countries (CompanyID, Country) VALUES ('1', 'USA'), ('1', 'CANADA');
-INSERT INTO Excepted (EInner, EOuter) VALUES ('30 g', '1 kg'), ('1 g', '300 g');
+-- The excepted quantity codes the IATA, IMO and TDG materials carry (Hazmat.ProperName, read as EQValue), with each
+-- code's inner and outer limits (E1 30 and 1000 g or mL, E2 30 and 500) in the material's units, L or kg, which the
+-- checks compare Qty x Multiplier with.
+INSERT INTO Excepted (RegType, EQValue, EInner, EOuter) VALUES
+  (2, 'E1', 0.03, 1), (2, 'E2', 0.03, 0.5), (3, 'E1', 0.03, 1), (3, 'E2', 0.03, 0.5), (4, 'E1', 0.03, 1), (4, 'E2', 0.03, 0.5);
 INSERT INTO CFRRegs (CFRRegsID, UNID, MetalLimit, GlassLimit, PlasticsLimit) VALUES (1, 1090, '5 L', '1 L', '4 L'), (2, 1830, '1 L', '1 L', '1 L');
 INSERT INTO CFRRegsDetail (CFRRegsDetailID, CFRRegsID, PGI, PGII, PGIII, MetalLimit) VALUES (1, 1, '', 'Y', '', '5 L'), (2, 2, '', 'Y', '', '1 L');
 INSERT INTO IMORegs (IMORegsID, UNID, MetalLimit, GlassLimit, PlasticsLimit) VALUES (1, 1090, '5 L', '1 L', '5 L');

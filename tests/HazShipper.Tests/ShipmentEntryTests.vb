@@ -101,6 +101,27 @@ Public Class ShipmentEntryTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' IATA acetone (E2) marked Excepted on the package step, its inner limit (InnerMax, read as TruckMax) 1 L: the
+    ''' Excepted row of its code holds an inner receptacle to 0.03 L, so the step takes 1 x 0.02 L and refuses 0.04 L.
+    ''' </summary>
+    <Fact>
+    Public Sub TheWizardsPackageStepHoldsAnExceptedPackageToItsCodesInnerLimit()
+        Dim Sys As clsSystem = NewSys("1", "SHIPPER")
+        Dim ValidShip As New clsValidShip With {.Sys = Sys}
+        Dim strError As String = ""
+        ValidShip.Shipment.RegType = 2 : ValidShip.Shipment.ModeID = 201
+        ValidShip.Chemical.HazmatID = 101 : ValidShip.Chemical.TruckMax = 1
+        PackageStep(ValidShip, Sub(Find)
+                                   Find("optExcepted").Checked = True
+                                   Find("txtInnerQty").Value = 1 : Find("txtQty").Value = 0.02 : Find("txtWeight").Value = 1 : Find("txtChemicalWeight").Value = 0.1
+                               End Sub)
+        Assert.True(ValidShip.ValidPackage(strError), strError)
+        ValidShip.Chemical.Qty = 0.04
+        Assert.False(ValidShip.ValidPackage(strError))
+        Assert.Contains(".03 L!", strError)
+    End Sub
+
     <Fact>
     Public Sub ATemplatesMaterialFromThePackageStepPrintsItsVolumeOnTheBarCodeList()
         Dim Sys As clsSystem = NewSys("T019", "T019")
