@@ -13,6 +13,12 @@ INSERT INTO Hazmat (RegType, HazmatID, UNNum, ProperName, Material, MaterialFull
          (1, 2, 'UN1993', 'Flammable liquids, n.o.s.', 'Flammable liquids, n.o.s.', 'Flammable liquids, n.o.s.', '3', '3', 'III', '3', 3, '', '', 5, 1, 'L', 128, 0, ''),
          (1, 3, 'UN1830', 'Sulfuric acid', 'Sulfuric acid', 'Sulfuric acid', '8', '8', 'II', '8', 8, '', '', 5, 2, 'L', 137, 0, '');
 
+-- Two explosives (Explosive = 1): the Compatibility for Explosives chart lists their groups, D and S.
+INSERT INTO Hazmat (RegType, HazmatID, UNNum, ProperName, Material, MaterialFullName, Class, ClassDOT, PKGroup, Labels,
+                    Label1, Subsidiary, Subsidiary2, ModeID, OuterPackID, ShippingUnits, ERGNum, Forbidden, Flags, Explosive)
+  VALUES (1, 4, 'UN0081', 'Explosive, blasting, type A', 'Explosive, blasting, type A', 'Explosive, blasting, type A', '1.1D', '1.1D', '', '1.1D', 1, '', '', 5, 1, 'KG', 112, 0, '', 1),
+         (1, 5, 'UN0323', 'Cartridges, power device', 'Cartridges, power device', 'Cartridges, power device', '1.4S', '1.4S', '', '1.4S', 1, '', '', 5, 1, 'KG', 114, 0, '', 1);
+
 -- HazmatMode rows forbid a material for a mode (clsValidShip): none of these is forbidden by ground or air.
 -- The limits the rules read (GetInnerLimit, CalcVariables): the inner receptacle by ground (InnerMax) and by UPS Ground
 -- (UPSInnerMax), the package by passenger aircraft or motor (PassLimits), by cargo aircraft (CargoLimits) and by UPS

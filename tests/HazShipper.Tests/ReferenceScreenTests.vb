@@ -294,16 +294,16 @@ Public Class ReferenceScreenTests
         Dim objOld = ProjectMain.Sys
         ProjectMain.Sys = NewSys("1", "ADMIN")
         Try
-            ' The chart's row and column 0 are the first class, 3 (the seed's classes are 3 and 8).
+            ' The chart's row and column 0 are the first class, 1.1 (the seed's classes are 1.1, 1.4, 3 and 8).
             Dim frm As New frmCompatability
             frm.Show()
             CType(frm.Controls.Find("flxGrid", True)(0), DataGridView).Rows(0).Cells(1).Value = "X"
             frm.cmdSave.PerformClick()
-            Assert.Equal("X", ReadValue(ProjectMain.Sys.objHazCommonDB, "SELECT Ground FROM Compatible WHERE Class1 = '3' AND Class2 = '8'"))
+            Assert.Equal("X", ReadValue(ProjectMain.Sys.objHazCommonDB, "SELECT Ground FROM Compatible WHERE Class1 = '1.1' AND Class2 = '1.4'"))
             frm = New frmCompatability
             frm.Show()
             frm.cmdSave.PerformClick()
-            Assert.Equal("X", ReadValue(ProjectMain.Sys.objHazCommonDB, "SELECT Ground FROM Compatible WHERE Class1 = '3' AND Class2 = '8'"))
+            Assert.Equal("X", ReadValue(ProjectMain.Sys.objHazCommonDB, "SELECT Ground FROM Compatible WHERE Class1 = '1.1' AND Class2 = '1.4'"))
         Finally
             ProjectMain.Sys.objHazCommonDB.ExecuteSQL("DELETE FROM Compatible")
             ProjectMain.Sys = objOld
