@@ -241,39 +241,45 @@ CREATE TABLE IATARegs (
   UNID VARCHAR(255) NULL
 );
 
+-- The packing instructions' limits (CheckQuantityIMO, CheckQuantityTDG): a row by PackID and UNID (the UN number as
+-- 'UN1090', or 'ALL'), its inner limits in the material's units; the detail rows by outer PackType and TypeOfPacking
+-- (S single, C combination, B both), the packing groups allowed and their outer limits in kg.
 CREATE TABLE IMORegs (
-  FiberLimit VARCHAR(255) NULL,
-  GlassLimit VARCHAR(255) NULL,
+  FiberLimit DOUBLE NULL,
+  GlassLimit DOUBLE NULL,
   IMORegsID INT NULL,
-  MetalLimit VARCHAR(255) NULL,
-  NoInnerLimit VARCHAR(255) NULL,
-  PaperLimit VARCHAR(255) NULL,
-  PlasticsLimit VARCHAR(255) NULL,
-  RubberLimit VARCHAR(255) NULL,
-  TextileLimit VARCHAR(255) NULL,
-  UNID INT NULL,
-  WoodLimit VARCHAR(255) NULL
+  MetalLimit DOUBLE NULL,
+  NoInnerLimit INT NULL,
+  PackID VARCHAR(255) NULL,
+  PaperLimit DOUBLE NULL,
+  PlasticsLimit DOUBLE NULL,
+  RubberLimit DOUBLE NULL,
+  TextileLimit DOUBLE NULL,
+  UNID VARCHAR(255) NULL,
+  WoodLimit DOUBLE NULL
 );
 
 CREATE TABLE IMORegsDetail (
-  FiberLimit VARCHAR(255) NULL,
-  GlassLimit VARCHAR(255) NULL,
+  FiberLimit DOUBLE NULL,
+  GlassLimit DOUBLE NULL,
   IMORegsDetailID INT NULL,
   IMORegsID INT NULL,
-  MetalLimit VARCHAR(255) NULL,
-  NoOuterLimit VARCHAR(255) NULL,
-  OverRideInnerLimit VARCHAR(255) NULL,
-  PaperLimit VARCHAR(255) NULL,
-  PGI VARCHAR(255) NULL,
-  PGII VARCHAR(255) NULL,
-  PGIII VARCHAR(255) NULL,
-  PGIIIOuterLimits VARCHAR(255) NULL,
-  PGIIOuterLimits VARCHAR(255) NULL,
-  PGIOuterLimits VARCHAR(255) NULL,
-  PlasticsLimit VARCHAR(255) NULL,
-  RubberLimit VARCHAR(255) NULL,
-  TextileLimit VARCHAR(255) NULL,
-  WoodLimit VARCHAR(255) NULL
+  MetalLimit DOUBLE NULL,
+  NoOuterLimit INT NULL,
+  OverRideInnerLimit INT NULL,
+  PackType VARCHAR(255) NULL,
+  PaperLimit DOUBLE NULL,
+  PGI INT NULL,
+  PGII INT NULL,
+  PGIII INT NULL,
+  PGIIIOuterLimits DOUBLE NULL,
+  PGIIOuterLimits DOUBLE NULL,
+  PGIOuterLimits DOUBLE NULL,
+  PlasticsLimit DOUBLE NULL,
+  RubberLimit DOUBLE NULL,
+  TextileLimit DOUBLE NULL,
+  TypeOfPacking VARCHAR(255) NULL,
+  WoodLimit DOUBLE NULL
 );
 
 CREATE TABLE Labels_Classes (
@@ -388,35 +394,40 @@ CREATE TABLE RQTable (
 );
 
 CREATE TABLE TDGRegs (
-  FiberLimit VARCHAR(255) NULL,
-  GlassLimit VARCHAR(255) NULL,
-  MetalLimit VARCHAR(255) NULL,
+  FiberLimit DOUBLE NULL,
+  GlassLimit DOUBLE NULL,
+  MetalLimit DOUBLE NULL,
   NoInnerLimit DOUBLE NULL,
-  PaperLimit VARCHAR(255) NULL,
-  PlasticsLimit VARCHAR(255) NULL,
-  RubberLimit VARCHAR(255) NULL,
+  PackID VARCHAR(255) NULL,
+  PaperLimit DOUBLE NULL,
+  PlasticsLimit DOUBLE NULL,
+  RubberLimit DOUBLE NULL,
   TDGRegsID INT NULL,
-  TextileLimit VARCHAR(255) NULL,
-  WoodLimit VARCHAR(255) NULL
+  TextileLimit DOUBLE NULL,
+  UNID VARCHAR(255) NULL,
+  WoodLimit DOUBLE NULL
 );
 
 CREATE TABLE TDGRegsDetail (
-  FiberLimit VARCHAR(255) NULL,
-  GlassLimit VARCHAR(255) NULL,
-  MetalLimit VARCHAR(255) NULL,
+  FiberLimit DOUBLE NULL,
+  GlassLimit DOUBLE NULL,
+  MetalLimit DOUBLE NULL,
   NoOuterLimit DOUBLE NULL,
-  OverRideInnerLimit VARCHAR(255) NULL,
-  PaperLimit VARCHAR(255) NULL,
+  OverRideInnerLimit INT NULL,
+  PackType VARCHAR(255) NULL,
+  PaperLimit DOUBLE NULL,
   PGI INT NULL,
   PGII INT NULL,
   PGIII INT NULL,
-  PGIIIOuterLimits VARCHAR(255) NULL,
-  PGIIOuterLimits VARCHAR(255) NULL,
-  PGIOuterLimits VARCHAR(255) NULL,
-  PlasticsLimit VARCHAR(255) NULL,
-  RubberLimit VARCHAR(255) NULL,
-  TextileLimit VARCHAR(255) NULL,
-  WoodLimit VARCHAR(255) NULL
+  PGIIIOuterLimits DOUBLE NULL,
+  PGIIOuterLimits DOUBLE NULL,
+  PGIOuterLimits DOUBLE NULL,
+  PlasticsLimit DOUBLE NULL,
+  RubberLimit DOUBLE NULL,
+  TDGRegsID INT NULL,
+  TextileLimit DOUBLE NULL,
+  TypeOfPacking VARCHAR(255) NULL,
+  WoodLimit DOUBLE NULL
 );
 
 CREATE TABLE VersionHazShipper (

@@ -40,7 +40,7 @@ INSERT INTO CheckLists (CheckListType, Section1, ListOrder, SubOrder, Descriptio
 -- A few rows for each regulatory list the Reference menu opens (screens 16-20, 27, 34, 37-39, 74, 83, 88, 101, 107,
 -- 114, 126, 132), so each shows a list to work on.
 -- (The IATA, IMO and TDG materials, HazmatID 101-303, stand in 35_shipment_data.sql.)
-UPDATE SeqNumbers SET HazmatID = 303, CFRRegsID = 2, CFRRegsDetailID = 2, IMORegsID = 1, ADRRegsID = 1;
+UPDATE SeqNumbers SET HazmatID = 303, CFRRegsID = 2, CFRRegsDetailID = 2, IMORegsID = 1, IMORegsDetailID = 2, ADRRegsID = 1;
 INSERT INTO RadioActive (RadioActiveID, Nuclide, Element, A1Value, A2Value, RQLimit)
   VALUES (1, 'Co-60', 'Cobalt', '0.4', '0.4', '0.01'), (2, 'Cs-137', 'Caesium', '2', '0.6', '1');
 INSERT INTO Conversions (UnitUnit, Factor, RegUnits) VALUES ('ML', 0.001, 'L');
@@ -64,5 +64,10 @@ INSERT INTO Excepted (RegType, EQValue, EInner, EOuter) VALUES
   (2, 'E1', 0.03, 1), (2, 'E2', 0.03, 0.5), (3, 'E1', 0.03, 1), (3, 'E2', 0.03, 0.5), (4, 'E1', 0.03, 1), (4, 'E2', 0.03, 0.5);
 INSERT INTO CFRRegs (CFRRegsID, UNID, MetalLimit, GlassLimit, PlasticsLimit) VALUES (1, 1090, '5 L', '1 L', '4 L'), (2, 1830, '1 L', '1 L', '1 L');
 INSERT INTO CFRRegsDetail (CFRRegsDetailID, CFRRegsID, PGI, PGII, PGIII, MetalLimit) VALUES (1, 1, '', 'Y', '', '5 L'), (2, 2, '', 'Y', '', '1 L');
-INSERT INTO IMORegs (IMORegsID, UNID, MetalLimit, GlassLimit, PlasticsLimit) VALUES (1, 1090, '5 L', '1 L', '5 L');
+-- IMDG P001 for every UN number that names it (the IMO materials): inner glass 10 L, plastics 30 L, metal 40 L; a
+-- fibreboard box (4G) or steel drum (1A) of a combination packaging holds 75 kg in PG I, 400 kg in PG II and III.
+INSERT INTO IMORegs (IMORegsID, PackID, UNID, MetalLimit, GlassLimit, PlasticsLimit, NoInnerLimit) VALUES (1, 'P001', 'ALL', 40, 10, 30, 0);
+INSERT INTO IMORegsDetail (IMORegsDetailID, IMORegsID, PackType, TypeOfPacking, PGI, PGII, PGIII, PGIOuterLimits, PGIIOuterLimits,
+                           PGIIIOuterLimits, NoOuterLimit, OverRideInnerLimit)
+  VALUES (1, 1, '4G', 'C', 1, 1, 1, 75, 400, 400, 0, 0), (2, 1, '1A', 'C', 1, 1, 1, 75, 400, 400, 0, 0);
 INSERT INTO ADRRegs (ADRRegsID, UNID) VALUES (1, 1090);

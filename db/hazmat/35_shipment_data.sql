@@ -68,6 +68,12 @@ INSERT INTO IATARegs (CodeID, UNID, NoInner, NoSingle, OperatorVar, StateVar, Ou
   ('355', 'ALL', 0, 0, '', '', '4G 1A2', 60, 60), ('366', 'ALL', 0, 0, '', '', '4G 1A2', 220, 220),
   ('851', 'ALL', 0, 0, '', '', '4G 1A2', 1, 1), ('855', 'ALL', 0, 0, '', '', '4G 1A2', 30, 30);
 
+-- TDG P001 for every UN number that names it (the TDG materials), as IMDG P001 (IMORegs in 20_seed.sql).
+INSERT INTO TDGRegs (TDGRegsID, PackID, UNID, MetalLimit, GlassLimit, PlasticsLimit, NoInnerLimit) VALUES (1, 'P001', 'ALL', 40, 10, 30, 0);
+INSERT INTO TDGRegsDetail (TDGRegsID, PackType, TypeOfPacking, PGI, PGII, PGIII, PGIOuterLimits, PGIIOuterLimits, PGIIIOuterLimits,
+                           NoOuterLimit, OverRideInnerLimit)
+  VALUES (1, '4G', 'C', 1, 1, 1, 75, 400, 400, 0, 0), (1, '1A', 'C', 1, 1, 1, 75, 400, 400, 0, 0);
+
 -- The IATA materials' default inner packaging: the wizard's package step reads its quantity limit (CheckQuantityIATA)
 -- by the chosen inner packaging's ID before the user picks one.
 UPDATE Hazmat SET DefaultInner = 'IP1' WHERE RegType = 2;

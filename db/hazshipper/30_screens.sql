@@ -473,12 +473,13 @@ INSERT INTO RefColumn (Tab_LinkID, Col_ID, SLabel, CName, Description, CType, CR
   (73, 5, 'Hazmat ID', 'HAZMATID', 'Hazmat ID', 'S', 'N', 'N', 'N', 'N', 'Y', 'A', 'N', 5, NULL),
   (73, 6, 'Regulation', 'REGTYPE', 'Regulation', 'N', 'N', 'N', 'N', 'N', 'Y', 'E', 'N', 6, NULL),
   (83, 1, 'IMO Regs ID', 'IMOREGSID', 'IMO Regs ID', 'S', 'N', 'N', 'N', 'Y', 'Y', 'A', 'N', 1, NULL),
-  (83, 2, 'UN Number', 'UNID', 'UN Number', 'N', 'Y', 'N', 'N', 'Y', 'Y', 'E', 'N', 2, NULL),
+  (83, 2, 'UN Number', 'UNID', 'UN Number', 'C', 'Y', 'N', 'N', 'Y', 'Y', 'E', 'N', 2, NULL),
   (83, 3, 'Metal Limit', 'METALLIMIT', 'Metal Limit', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 3, NULL),
   (83, 4, 'Glass Limit', 'GLASSLIMIT', 'Glass Limit', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 4, NULL),
   (83, 5, 'Plastics Limit', 'PLASTICSLIMIT', 'Plastics Limit', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 5, NULL),
   (83, 6, 'No Inner Limit', 'NOINNERLIMIT', 'No Inner Limit', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 6, NULL),
   (83, 7, 'Replicate to UN Number', 'CMDREPLICATE', 'Replicate to UN Number', 'U', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 7, 'Replicate to UN Number'),
+  (83, 8, 'Packing Instruction', 'PACKID', 'Packing Instruction', 'C', 'Y', 'N', 'N', 'Y', 'Y', 'E', 'N', 7, NULL),
   (88, 1, 'RQ ID', 'RQID', 'RQ ID', 'N', 'Y', 'N', 'N', 'Y', 'Y', 'A', 'N', 1, NULL),
   (88, 2, 'Technical Name', 'TECHNICALNAME', 'Technical Name', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 2, NULL),
   (88, 3, 'RQ Value', 'RQVALUE', 'RQ Value', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 3, NULL),
@@ -519,7 +520,7 @@ UPDATE RefColumn SET CTop = 4065, CSize = 3000 WHERE Tab_LinkID = 52 AND Col_ID 
 UPDATE RefColumn SET SeqName = 'SeqNumbers', SeqFieldName = 'HazmatID' WHERE Tab_LinkID = 73 AND Col_ID = 5;
 UPDATE RefColumn SET CTop = 1665, CSize = 3000 WHERE Tab_LinkID = 73 AND Col_ID = 4;
 UPDATE RefColumn SET SeqName = 'SeqNumbers', SeqFieldName = 'IMORegsID' WHERE Tab_LinkID = 83 AND Col_ID = 1;
-UPDATE RefColumn SET CTop = 3105, CSize = 3000 WHERE Tab_LinkID = 83 AND Col_ID = 7;
+UPDATE RefColumn SET CTop = 3585, CSize = 3000 WHERE Tab_LinkID = 83 AND Col_ID = 7;
 UPDATE RefColumn SET SeqName = 'SeqNumbers', SeqFieldName = 'CFRRegsID' WHERE Tab_LinkID = 114 AND Col_ID = 1;
 UPDATE RefColumn SET CTop = 3105, CSize = 3000 WHERE Tab_LinkID = 114 AND Col_ID = 7;
 UPDATE RefColumn SET SeqName = 'SeqNumbers', SeqFieldName = 'CFRRegsDetailID' WHERE Tab_LinkID = 113 AND Col_ID = 1;
@@ -562,6 +563,7 @@ INSERT INTO RefGrid (Tab_LinkID, Col_ID, SLabel, Sort, CSize, Link, Grid_Ref, Di
   (83, 1, 'IMO Regs ID', 'A', 1500, 'N', 1, 'Y', 'Y', 0),
   (83, 2, 'UN Number', '', 1500, 'N', 2, 'Y', 'Y', 0),
   (83, 3, 'Metal Limit', '', 1500, 'N', 3, 'Y', 'Y', 0),
+  (83, 8, 'Packing Instruction', '', 1500, 'N', 4, 'Y', 'Y', 0),
   (88, 1, 'RQ ID', 'A', 1500, 'N', 1, 'Y', 'Y', 0),
   (88, 2, 'Technical Name', '', 1500, 'N', 2, 'Y', 'Y', 0),
   (88, 3, 'RQ Value', '', 1500, 'N', 3, 'Y', 'Y', 0),

@@ -67,6 +67,8 @@ INSERT INTO InnerPackaging (CompanyID, InnerPackID, InnerPack, InnerPackaging, R
   ('1', 'IP1', 'Glass', 'Glass bottle', 2, 1, 0), ('1', 'IP2', 'Plastic', 'Plastic bottle', 2, 2, 0),
   ('1', 'GL', 'Glass', 'Glass bottle', 3, 1, 0), ('1', 'PL', 'Plastic', 'Plastic bottle', 3, 2, 0),
   ('1', 'GL', 'Glass', 'Glass bottle', 4, 1, 0), ('1', 'PL', 'Plastic', 'Plastic bottle', 4, 2, 0);
+-- The IMO and TDG inner limits (CheckQuantityIMO/TDG) take the packing instruction's column by LimitType: 1 glass, 2 plastics.
+UPDATE InnerPackaging SET LimitType = IF(InnerPackID = 'GL', 1, 2) WHERE CompanyID = '1' AND RegType IN (3, 4);
 
 -- The regulation's title that the wizard pages show after their title (GetRegTitle).
 INSERT INTO RegulationType (RegType, RegDescript) VALUES (1, '49-CFR'), (2, 'IATA'), (3, 'IMDG'), (4, 'TDG');

@@ -123,6 +123,33 @@ Public Class ShipmentEntryTests
     End Sub
 
     ''' <summary>
+    ''' The package step's Inner Limits screen for IMO acetone in a box (P001): the glass bottle's row shows 10 L and the
+    ''' plastic one's 30 L; the check the screen runs refuses 11 L in glass and takes 10 L.
+    ''' </summary>
+    <Fact>
+    Public Sub TheInnerLimitsScreenShowsIMOAcetonesP001LimitsAndItsCheckHoldsGlassToThem()
+        Dim Sys As clsSystem = NewSys("1", "SHIPPER")
+        Dim ValidShip As New clsValidShip With {.Sys = Sys}
+        Dim strError As String = ""
+        ValidShip.Shipment.RegType = 3 : ValidShip.Shipment.ModeID = 302
+        ValidShip.Chemical.HazmatID = 201
+        PackageStep(ValidShip, Sub(Find)
+                                   Find("cboInnerPackID").ListIndex = 0 : Find("txtQty").Value = 11 : Find("cboOuterPackID").Value(True) = "4G"
+                               End Sub)
+        Dim frm As New frmInnerLimits With {.Sys = Sys, .ValidShip = ValidShip}
+        frm.Show()
+        Dim flxLimits As DataGridView = frm.Controls.Find("flxLimits", True)(0)
+        Assert.Equal("10 L", flxLimits.Rows(0).Cells(2).Value)
+        Assert.Equal("30 L", flxLimits.Rows(1).Cells(2).Value)
+        frm.Dispose()
+        ValidShip.Chemical.Qty = 11
+        Assert.False(HazShipperCommonAll.CheckQuantityIMO(Sys, ValidShip.Shipment, ValidShip.Package, ValidShip.Chemical, "GL", strError, 1))
+        Assert.Contains("allowed amount of  10 L!", strError)
+        ValidShip.Chemical.Qty = 10
+        Assert.True(HazShipperCommonAll.CheckQuantityIMO(Sys, ValidShip.Shipment, ValidShip.Package, ValidShip.Chemical, "GL", strError, 1), strError)
+    End Sub
+
+    ''' <summary>
     ''' IATA acetone (E2) marked Excepted on the package step: the Excepted row of its code holds an inner receptacle
     ''' to 0.03 L, so the step takes 1 x 0.02 L and refuses 0.04 L.
     ''' </summary>
