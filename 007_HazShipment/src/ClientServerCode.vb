@@ -135,7 +135,7 @@ Public Module ClientServerCode
                 If Not adoRegs.IsEmptySet() Then
                     ' The header gets its new ID and is added before the details. Each detail row
                     ' below then reads that new ID from adoRegs.
-                    adoRegs("IMORegsID").Value = Utility.NewSeqID(Sys.objCommonDB, "IMORegs", "IMORegsID", "SeqNumbers", "IMORegsID", True)
+                    adoRegs("IMORegsID").Value = Utility.NewSeqID(Sys.objHazCommonDB, "IMORegs", "IMORegsID", "SeqNumbers", "IMORegsID", True)
                     adoRegs("UNID").Value = v_strUNID
                     adoRegs.AddToDB("")
 
@@ -148,7 +148,7 @@ Public Module ClientServerCode
                                 Do While Not .EOF
                                     .DefField("IMORegsID").Value = adoRegs("IMORegsID").Value
                                     ' Every copied detail row gets its own new sequence number.
-                                    .DefField("IMORegsDetailID").Value = Utility.NewSeqID(Sys.objCommonDB, "IMORegsDetail", "IMORegsDetailID", "SeqNumbers", "IMORegsDetailID", True)
+                                    .DefField("IMORegsDetailID").Value = Utility.NewSeqID(Sys.objHazCommonDB, "IMORegsDetail", "IMORegsDetailID", "SeqNumbers", "IMORegsDetailID", True)
                                     .AddToDB("")
                                     .MoveNext()
                                 Loop
@@ -213,7 +213,7 @@ Public Module ClientServerCode
                 If Not adoRegs.IsEmptySet() Then
                     ' The header gets its new ID and is added before the details, which take that
                     ' ID from adoRegs.
-                    adoRegs("CFRRegsID").Value = Utility.NewSeqID(Sys.objCommonDB, "CFRRegs", "CFRRegsID", "SeqNumbers", "CFRRegsID", True)
+                    adoRegs("CFRRegsID").Value = Utility.NewSeqID(Sys.objHazCommonDB, "CFRRegs", "CFRRegsID", "SeqNumbers", "CFRRegsID", True)
                     adoRegs("UNID").Value = v_strUNID
                     adoRegs.AddToDB("")
 
@@ -224,7 +224,7 @@ Public Module ClientServerCode
                                 Do While Not .EOF
                                     .DefField("CFRRegsID").Value = adoRegs("CFRRegsID").Value
                                     ' Every copied detail row gets its own new sequence number.
-                                    .DefField("CFRRegsDetailID").Value = Utility.NewSeqID(Sys.objCommonDB, "CFRRegsDetail", "CFRRegsDetailID", "SeqNumbers", "CFRRegsDetailID", True)
+                                    .DefField("CFRRegsDetailID").Value = Utility.NewSeqID(Sys.objHazCommonDB, "CFRRegsDetail", "CFRRegsDetailID", "SeqNumbers", "CFRRegsDetailID", True)
                                     .AddToDB("")
                                     .MoveNext()
                                 Loop

@@ -272,11 +272,12 @@ Public Module HazShipment
         Return Len(Trim(v_strInstruction)) > 0 And InStr("|NONE|FORBIDDEN|", "|" & UCase(Trim(v_strInstruction)) & "|") = 0
     End Function
 
-    ''' <summary>Opens the regulations screen (table 11) searching for the regulation.</summary>
+    ''' <summary>Opens the regulations screen (table 11) on the regulation.</summary>
     Public Sub ShowRegulation(ByVal Sys As clsSystem, ByVal v_strRegulation As String, ByVal v_strSpecial As String)
         g_strSpecialProvisions = Trim(v_strRegulation)
         With New frmSW(Sys)
             .TableNumber = 11
+            .WhereClauseInitial = "Regulations.RegulationID = '" & ApConv(Trim(v_strRegulation)) & "'"
             .ShowDialog()
         End With
         g_strSpecialProvisions = ""

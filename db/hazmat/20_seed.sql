@@ -28,6 +28,22 @@ INSERT INTO SeqNumbers (HazmatID) VALUES (3);
 
 INSERT INTO Regulations (RegType, RegulationID, Description, ShipPop)
   VALUES (1, '173.150', 'Exceptions for Class 3 (flammable and combustible liquids).', '');
+-- The regulations the shipment screen, its wizard and Packaging Instructions (IATA) - Fast open (HazShipment.ShowRegulation):
+-- 173.13, 173.25 (overpacks) and 173.308, and the IATA packing instructions the seeded materials name (35_shipment_data.sql).
+-- ShipPop '0': the wizard's package step shows none of them by itself.
+INSERT INTO Regulations (RegType, RegulationID, Description, ShipPop) VALUES
+  (1, '173.13', 'Exceptions for small inner receptacles of some hazard classes, cushioned in a strong outer packaging.', '0'),
+  (1, '173.25', 'Overpacks: marked OVERPACK, with the markings and labels of the packages inside unless they show.', '0'),
+  (1, '173.308', 'Lighters and lighter refills: how they are packaged and shipped.', '0'),
+  (2, '353', 'Class 3 liquids, packing group II, on passenger and cargo aircraft: combination packagings.', '0'),
+  (2, '364', 'Class 3 liquids, packing group II, on cargo aircraft only: combination packagings.', '0'),
+  (2, '355', 'Class 3 liquids, packing group III, on passenger and cargo aircraft: combination packagings.', '0'),
+  (2, '366', 'Class 3 liquids, packing group III, on cargo aircraft only: combination packagings.', '0'),
+  (2, '851', 'Class 8 liquids, packing group II, on passenger and cargo aircraft: combination packagings.', '0'),
+  (2, '855', 'Class 8 liquids, packing group II, on cargo aircraft only: combination packagings.', '0'),
+  (2, 'Y341', 'Class 3 liquids, packing group II, in limited quantities.', '0'),
+  (2, 'Y344', 'Class 3 liquids, packing group III, in limited quantities.', '0'),
+  (2, 'Y840', 'Class 8 liquids, packing group II, in limited quantities.', '0');
 
 -- The acceptance check lists the Checklists report prints (types NON-RADIOACTIVE and NON-RADIOACTIVE CFR).
 INSERT INTO CheckLists (CheckListType, Section1, ListOrder, SubOrder, Description, chkYes, chkNo, chkNA, PageBreakAfter)

@@ -203,8 +203,6 @@ INSERT INTO HazShipper_Import_Errors_Table (ErrorCode, ErrorDescription) VALUES
 INSERT INTO Countries (CompanyID, Country) VALUES ('1', 'USA');
 INSERT INTO TechnicalNames (CompanyID, TechNamesID, TechnicalName, UNNum, RQ) VALUES ('1', 1, 'Acetone', 'UN1993', '');
 UPDATE SeqNumbers SET TechNamesID = 1;
--- Replicate on the CFR packaging instructions numbers its copies from these counters (the HAZMAT rows go to 2).
-UPDATE SeqNumbers SET CFRRegsID = 2, CFRRegsDetailID = 2;
 INSERT INTO Reports (CompanyID, Department, ReportName, PrinterName, TopMargin, LeftMargin, RightMargin, BottomMargin, Copies)
   VALUES ('1', 'SHIPPING', 'Shipping Papers', '', '0', '0', '0', '0', '1');
 INSERT INTO Shipments (CompanyID, Template, TemplateName, RegType, ModeID, CustomerID, CustName, Department, ShipDate, Posted,

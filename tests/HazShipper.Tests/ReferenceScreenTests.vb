@@ -259,11 +259,16 @@ Public Class ReferenceScreenTests
                                              f.Controls.OfType(Of Button)().First(Function(b) b.Text = "OK").PerformClick()
                                          End Sub)
         Try
+            ' The screen's own Add takes a key first; the copy takes the next one from the same counter.
+            ref.HotKeys(Keys.A, New KeyEventArgs(Keys.A Or Keys.Control))
+            Dim lngAdded As Long = Field(ref, "CFRREGSID").Value
+            Field(ref, "UNID").Value = 9924
+            Assert.True(ref.SaveReference())
             SelectRow(ref, "1")
             CType(Field(ref, "CMDREPLICATE"), Button).PerformClick()
-            ' The copy and its details are numbered past every row HAZMAT holds (the company database's SeqNumbers).
+            ' The copy and its details are numbered past every row HAZMAT holds.
             Dim lngID As Long = ReadValue(Sys.objHazCommonDB, "SELECT CFRRegsID FROM CFRRegs WHERE UNID = 9925")
-            Assert.Equal(1, CInt(ReadValue(Sys.objHazCommonDB, "SELECT COUNT(*) FROM CFRRegs WHERE CFRRegsID = " & lngID)))
+            Assert.Equal(lngAdded + 1, lngID)
             Assert.Equal(CInt(ReadValue(Sys.objHazCommonDB, "SELECT COUNT(*) FROM CFRRegsDetail WHERE CFRRegsID = 1")),
                          CInt(ReadValue(Sys.objHazCommonDB, "SELECT COUNT(*) FROM CFRRegsDetail WHERE CFRRegsID = " & lngID & " AND CFRRegsDetailID > " & lngMaxDetail)))
         Finally
@@ -271,22 +276,21 @@ Public Class ReferenceScreenTests
             frm.Close()
             tmr.Stop()
             Sys.objHazCommonDB.ExecuteSQL("DELETE FROM CFRRegsDetail WHERE CFRRegsDetailID > " & lngMaxDetail)
-            Sys.objHazCommonDB.ExecuteSQL("DELETE FROM CFRRegs WHERE UNID = 9925")
+            Sys.objHazCommonDB.ExecuteSQL("DELETE FROM CFRRegs WHERE UNID IN (9924, 9925)")
         End Try
     End Sub
 
     <Fact>
     Public Sub FastIATAShowOpensTheRegulationsOnItsInstruction()
-        Dim Sys = NewSys("1", "SHIPPER"), ref As TorviLin.ctlReference = Nothing
-        ' As frmPIFast's Show opens View Regulations (HazShipment.ShowRegulation): its load handler fills the search field.
-        Haz_Shipment.ScreenWizardCode.g_strSpecialProvisions = "353"
-        Dim frm = OpenScreen(Sys, 11, ref)
-        Try
-            Assert.Equal("353", Field(ref, "TXTSEARCH").Text)
-        Finally
-            frm.Close()
-            Haz_Shipment.ScreenWizardCode.g_strSpecialProvisions = ""
-        End Try
+        Dim Sys = NewSys("1", "SHIPPER"), strShown As String = Nothing
+        ' As frmPIFast's Show: View Regulations opens on the instruction asked for, not on the first row.
+        SecurityAdminTests.WhileAnswering(Sub()
+                                              Dim frm = Application.OpenForms.OfType(Of Haz_Shipment.frmSW)().FirstOrDefault()
+                                              If frm Is Nothing OrElse strShown IsNot Nothing Then Exit Sub
+                                              strShown = Field(CType(frm.Controls.Find("CtlReference1", True)(0), TorviLin.ctlReference), "REGULATIONID").Text
+                                              frm.Close()
+                                          End Sub, Sub() Haz_Shipment.HazShipment.ShowIATARegs(Sys, "353"))
+        Assert.Equal("353", strShown)
     End Sub
 
 End Class
