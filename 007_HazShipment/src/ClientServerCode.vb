@@ -175,7 +175,7 @@ Public Module ClientServerCode
                 If Not adoRegs.IsEmptySet() Then
                     ' The header gets its new ID and is added before the details, which take that
                     ' ID from adoRegs.
-                    adoRegs("ADRRegsID").Value = Utility.NewSeqID(Sys.objCommonDB, "ADRRegs", "ADRRegsID", "SeqNumbers", "ADRRegsID", True)
+                    adoRegs("ADRRegsID").Value = Utility.NewSeqID(Sys.objHazCommonDB, "ADRRegs", "ADRRegsID", "SeqNumbers", "ADRRegsID", True)
                     adoRegs("UNID").Value = v_strUNID
                     adoRegs.AddToDB("")
 
@@ -186,7 +186,7 @@ Public Module ClientServerCode
                                 Do While Not .EOF
                                     .DefField("ADRRegsID").Value = adoRegs("ADRRegsID").Value
                                     ' Every copied detail row gets its own new sequence number.
-                                    .DefField("ADRRegsDetailID").Value = Utility.NewSeqID(Sys.objCommonDB, "ADRRegsDetail", "ADRRegsDetailID", "SeqNumbers", "ADRRegsDetailID", True)
+                                    .DefField("ADRRegsDetailID").Value = Utility.NewSeqID(Sys.objHazCommonDB, "ADRRegsDetail", "ADRRegsDetailID", "SeqNumbers", "ADRRegsDetailID", True)
                                     .AddToDB("")
                                     .MoveNext()
                                 Loop
