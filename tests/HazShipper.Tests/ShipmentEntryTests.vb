@@ -34,6 +34,16 @@ Public Class ShipmentEntryTests
         End Try
     End Function
 
+    ''' <summary>
+    ''' SHIPPER's shipment of one material of a regulation by a mode, as the wizard holds it before the package step.
+    ''' </summary>
+    Private Shared Function ShippersMaterial(ByVal v_intRegType As Integer, ByVal v_lngModeID As Long, ByVal v_lngHazmatID As Long) As clsValidShip
+        Dim ValidShip As New clsValidShip With {.Sys = NewSys("1", "SHIPPER")}
+        ValidShip.Shipment.RegType = v_intRegType : ValidShip.Shipment.ModeID = v_lngModeID
+        ValidShip.Chemical.HazmatID = v_lngHazmatID
+        Return ValidShip
+    End Function
+
     <Fact>
     Public Sub TheWizardsMaterialStepListsTheDemoMaterialsAndReturnsThePickedOne()
         Dim Sys As clsSystem = NewSys("T019", "T019")
@@ -79,11 +89,8 @@ Public Class ShipmentEntryTests
     ''' </summary>
     <Fact>
     Public Sub TheWizardsPackageStepHoldsIATAAcetoneToItsPassengerLimitAndSavesItsInnerPackaging()
-        Dim Sys As clsSystem = NewSys("1", "SHIPPER")
-        Dim ValidShip As New clsValidShip With {.Sys = Sys}
+        Dim ValidShip As clsValidShip = ShippersMaterial(2, 201, 101), Sys As clsSystem = ValidShip.Sys
         Dim strError As String = ""
-        ValidShip.Shipment.RegType = 2 : ValidShip.Shipment.ModeID = 201
-        ValidShip.Chemical.HazmatID = 101
         PackageStep(ValidShip, Sub(Find)
                                    Find("txtInnerQty").Value = 2 : Find("txtQty").Value = 4 : Find("txtWeight").Value = 10 : Find("txtChemicalWeight").Value = 7
                                    Find("optShipNonBulk").Checked = True
@@ -107,11 +114,8 @@ Public Class ShipmentEntryTests
     ''' </summary>
     <Fact>
     Public Sub TheWizardsPackageStepHoldsIMOAcetoneToItsInnerLimit()
-        Dim Sys As clsSystem = NewSys("1", "SHIPPER")
-        Dim ValidShip As New clsValidShip With {.Sys = Sys}
+        Dim ValidShip As clsValidShip = ShippersMaterial(3, 302, 201)
         Dim strError As String = ""
-        ValidShip.Shipment.RegType = 3 : ValidShip.Shipment.ModeID = 302
-        ValidShip.Chemical.HazmatID = 201
         Assert.True(PackageStep(ValidShip, Sub(Find)
                                                Find("cboInnerPackID").ListIndex = 0 : Find("txtQty").Value = 500 : Find("cboUnitsAbbr").Value(True) = "L"
                                                Find("txtChemicalWeight").Value = 9 : Find("cboOuterPackID").Value(True) = "4G" : Find("txtWeight").Value = 12
@@ -128,11 +132,8 @@ Public Class ShipmentEntryTests
     ''' </summary>
     <Fact>
     Public Sub TheInnerLimitsScreenShowsIMOAcetonesP001LimitsAndItsCheckHoldsGlassToThem()
-        Dim Sys As clsSystem = NewSys("1", "SHIPPER")
-        Dim ValidShip As New clsValidShip With {.Sys = Sys}
+        Dim ValidShip As clsValidShip = ShippersMaterial(3, 302, 201), Sys As clsSystem = ValidShip.Sys
         Dim strError As String = ""
-        ValidShip.Shipment.RegType = 3 : ValidShip.Shipment.ModeID = 302
-        ValidShip.Chemical.HazmatID = 201
         PackageStep(ValidShip, Sub(Find)
                                    Find("cboInnerPackID").ListIndex = 0 : Find("txtQty").Value = 11 : Find("cboOuterPackID").Value(True) = "4G"
                                End Sub)
@@ -155,11 +156,8 @@ Public Class ShipmentEntryTests
     ''' </summary>
     <Fact>
     Public Sub TheWizardsPackageStepHoldsAnExceptedPackageToItsCodesInnerLimit()
-        Dim Sys As clsSystem = NewSys("1", "SHIPPER")
-        Dim ValidShip As New clsValidShip With {.Sys = Sys}
+        Dim ValidShip As clsValidShip = ShippersMaterial(2, 201, 101)
         Dim strError As String = ""
-        ValidShip.Shipment.RegType = 2 : ValidShip.Shipment.ModeID = 201
-        ValidShip.Chemical.HazmatID = 101
         PackageStep(ValidShip, Sub(Find)
                                    Find("optExcepted").Checked = True
                                    Find("txtInnerQty").Value = 1 : Find("txtQty").Value = 0.02 : Find("txtWeight").Value = 1 : Find("txtChemicalWeight").Value = 0.1
