@@ -191,6 +191,9 @@ Public Class SectionReport
                     If Fields.Contains(txt.DataField) Then txt.Value = Fields(txt.DataField).Value
             End Select
         Next
+        For Each bar In sec.Controls.OfType(Of Barcode)().Where(Function(b) Fields.Contains(b.DataField))
+            bar.Text = Convert.ToString(Fields(bar.DataField).Value)
+        Next
         sec.RaiseFormat()
         If Not sec.Visible Then Exit Sub
         ' A section with no height that may not grow prints nothing.

@@ -115,6 +115,20 @@ Public Class PrintingTests
     End Sub
 
     <Fact>
+    Public Sub CustomerListPrintsEachCustomersIDAsItsBarCode()
+        Dim Sys As clsSystem = NewSys("T020", "T020")
+        MakeShipment(Sys.objCommonDB)
+        Try
+            ' The filter of HazShipperOnly.PrintCustomerList: the ID shows in its field and in the bar code bound to it.
+            Dim strText As String = RunReport(Sys, "CustomerList", "Customers.CompanyID = 'T020'")
+            Assert.DoesNotContain("Barcode1", strText)
+            Assert.Equal(2, strText.Split(CChar(vbLf)).Count(Function(l) l.Trim() = "820001"))
+        Finally
+            DeleteRows(Sys.objCommonDB)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub UPSFormOfADepartmentsShipmentPrintsWithoutItsOwnUPSNumber()
         Dim Sys As clsSystem = NewSys("T020", "T020")
         MakeShipment(Sys.objCommonDB)
