@@ -908,6 +908,12 @@ Public Module ScreenWizardCode
                     ClientServerCode.ReplicateCFRRegs(Sys, r_objSW)
                     r_blnRefresh = True
                 End If
+
+            Case 132
+                If strColumnName = "CMDREPLICATE" Then
+                    ClientServerCode.ReplicateADRRegs(Sys, r_objSW)
+                    r_blnRefresh = True
+                End If
         End Select
     End Sub
 

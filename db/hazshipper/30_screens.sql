@@ -503,7 +503,8 @@ INSERT INTO RefColumn (Tab_LinkID, Col_ID, SLabel, CName, Description, CType, CR
   (113, 5, 'PG III', 'PGIII', 'PG III', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 5, NULL),
   (113, 6, 'Metal Limit', 'METALLIMIT', 'Metal Limit', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 6, NULL),
   (132, 1, 'ADR Regs ID', 'ADRREGSID', 'ADR Regs ID', 'S', 'N', 'N', 'N', 'Y', 'Y', 'A', 'N', 1, NULL),
-  (132, 2, 'UN Number', 'UNID', 'UN Number', 'N', 'Y', 'N', 'N', 'Y', 'Y', 'E', 'N', 2, NULL);
+  (132, 2, 'UN Number', 'UNID', 'UN Number', 'N', 'Y', 'N', 'N', 'Y', 'Y', 'E', 'N', 2, NULL),
+  (132, 3, 'Replicate to UN Number', 'CMDREPLICATE', 'Replicate to UN Number', 'U', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 3, 'Replicate to UN Number');
 
 UPDATE RefColumn SET CTop = 2625, CSize = 3000 WHERE Tab_LinkID = 37 AND Col_ID = 6;
 UPDATE RefColumn SET CTop = 3105, CSize = 3000 WHERE Tab_LinkID = 37 AND Col_ID = 7;
@@ -525,6 +526,7 @@ UPDATE RefColumn SET SeqName = 'SeqNumbers', SeqFieldName = 'CFRRegsID' WHERE Ta
 UPDATE RefColumn SET CTop = 3105, CSize = 3000 WHERE Tab_LinkID = 114 AND Col_ID = 7;
 UPDATE RefColumn SET SeqName = 'SeqNumbers', SeqFieldName = 'CFRRegsDetailID' WHERE Tab_LinkID = 113 AND Col_ID = 1;
 UPDATE RefColumn SET SeqName = 'SeqNumbers', SeqFieldName = 'ADRRegsID' WHERE Tab_LinkID = 132 AND Col_ID = 1;
+UPDATE RefColumn SET CTop = 1185, CSize = 3000 WHERE Tab_LinkID = 132 AND Col_ID = 3;
 
 INSERT INTO RefGrid (Tab_LinkID, Col_ID, SLabel, Sort, CSize, Link, Grid_Ref, Display, SortSearch, Link_Tab_LinkID) VALUES
   (16, 1, 'Radioactive ID', 'A', 1500, 'N', 1, 'Y', 'Y', 0),

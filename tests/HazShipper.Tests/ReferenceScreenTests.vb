@@ -281,6 +281,28 @@ Public Class ReferenceScreenTests
     End Sub
 
     <Fact>
+    Public Sub ADRInstructionReplicatedToAUNNumberTakesANewID()
+        Dim Sys = NewSys("1", "SHIPPER"), ref As TorviLin.ctlReference = Nothing
+        Dim lngMax As Long = ReadValue(Sys.objHazCommonDB, "SELECT MAX(ADRRegsID) FROM ADRRegs")
+        Dim frm = OpenScreen(Sys, 132, ref)
+        Dim tmr = Answer(GetType(Form), Sub(f)
+                                             f.Controls.OfType(Of TextBox)().First().Text = "9926"
+                                             f.Controls.OfType(Of Button)().First(Function(b) b.Text = "OK").PerformClick()
+                                         End Sub)
+        Try
+            ' The ADR screen's button copies the selected instruction under a key past every row HAZMAT holds.
+            SelectRow(ref, "1")
+            CType(Field(ref, "CMDREPLICATE"), Button).PerformClick()
+            Assert.True(ReadValue(Sys.objHazCommonDB, "SELECT ADRRegsID FROM ADRRegs WHERE UNID = 9926") > lngMax)
+        Finally
+            m_dlgAnswer = DialogResult.No
+            frm.Close()
+            tmr.Stop()
+            Sys.objHazCommonDB.ExecuteSQL("DELETE FROM ADRRegs WHERE UNID = 9926")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub FastIATAShowOpensTheRegulationsOnItsInstruction()
         Dim Sys = NewSys("1", "SHIPPER"), strShown As String = Nothing
         ' As frmPIFast's Show: View Regulations opens on the instruction asked for, not on the first row.
