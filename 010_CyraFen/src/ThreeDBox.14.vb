@@ -14,7 +14,7 @@ Partial Public Class ThreeDBox
                 " lblAddressPlacement txtRegType7=RegType txtUPSLabelVisible=UPSLabelVisible" &
                 " txtBurstStrengthVisible=BurstStrengthVisible txtBurstStrength2Visible=BurstStrength2Visible" &
                 " txtNonBulkVisible=NonBulkVisible txtTotalGrossWeightVisible=TotalGrossWeightVisible" &
-                " txtOverPackVisible=OverPackVisible txtExceptionVisible=ExceptionVisible txtCustomerInfo" &
+                " txtOverPackVisible=OverPackVisible txtExceptionVisible=ExceptionVisible txtCustomerInfo=NewCustomer" &
                 " txtOverPack txtException=Exception txtNonBulk=NonBulk lblBurstStrength lblUPSLabel lblTo1" &
                 " lblBurstStrength2 txtTotalGrossWeight=TotalGrossWeight lblFrom1 Line3 Line4 Line6 Line1 Line2" &
                 " Line13 Line14 txtCustomerInfoVisible=CustomerInfoVisible Line4Section13Section11 Line18 Line34" &

@@ -1172,7 +1172,7 @@ CREATE VIEW PrintPaperWork AS SELECT
   c.Rate AS ChemicalRate,
   c.ChemicalWeight AS ChemicalWeight,
   cu.City AS City,
-  c.CityStateZip AS CityStateZip,
+  CONCAT(IFNULL(cu.City, ''), ', ', IFNULL(cu.State, ''), '  ', IFNULL(cu.PostalCode, '')) AS CityStateZip,
   c.Class AS Class,
   c.ClassDOT AS ClassDOT,
   s.COD AS COD,
