@@ -57,7 +57,7 @@ Partial Public Class ThreeDBox
                 " txtNoShippingPapers2=NoShippingPapers txtLithiumType=LithiumType txtLithiumType2=LithiumType" &
                 " Picture2 Text37 Text41 Text46 Text47 Text48 Text49 Picture3 Text51" &
                 " txtUSEIDLABELLTDQTY=USEIDLABELLTDQTY txtBulkShip3=BulkShip txtLithiumType3=LithiumType Picture12" &
-                " txtCompanyInfo Line6Section13Section11 Line2Section13Section11 Line5" &
+                " txtCompanyInfo=NewCompany Line6Section13Section11 Line2Section13Section11 Line5" &
                 " txtExtendedDesc=ExtendedDesc txtModeNum=ModeNum txtUPSPackLimit=UPSPackLimit Label26" &
                 " txtRadioActive173=RadioActive173 Line35 Line36 EXPECTED2=Expected ShipmentCount2=ShipmentCount" &
                 " Line32 Line33 Line27 txtModeNum3=ModeNum",

@@ -128,10 +128,12 @@ Public Class CyraFenTests
     End Sub
 
     <Fact>
-    Public Sub LabelThreeDBoxAndFedExFormShowTheConsigneesCityStateAndZip()
+    Public Sub PapersShowTheConsigneesCityStateAndZipAndTheBoxTheShippersAddress()
         Dim Sys As clsSystem = NewSys("1", "SHIPPER")
         Assert.Contains("1 Main Street" & vbCrLf & "Harrisburg, PA  17101 USA", RunReport(Sys, "LaserLabel", "", 11, 0, 11))
-        Assert.Contains("1 Main Street" & vbCrLf & "Harrisburg, PA  17101 USA", RunReport(Sys, "3DBox", "", 0, 11, 11))
+        Dim strBox As String = RunReport(Sys, "3DBox", "", 0, 11, 11)
+        Assert.Contains("1 Main Street" & vbCrLf & "Harrisburg, PA  17101 USA", strBox)
+        Assert.Contains("Mechanicsburg, PA  17055", strBox)
         Using frm As New Haz_Shipment.frmFedExFormLarge With {.Sys = Sys, .ShipmentID = 11}
             frm.Show()
             Assert.Equal("Keystone Supply, Harrisburg, PA  17101", frm.lblCustomer.Text)
