@@ -220,10 +220,10 @@ Public Module PrintExtension
         Dim intLine As Integer = 0
         ' A page's lines that do not fit on one sheet go on over the next sheets.
         AddHandler dlg.Document.PrintPage, Sub(sender, e)
-                                               ' Mono draws printed text in points and the page's bounds in hundredths of an inch: both in points, scaled.
+                                               ' Mono draws printed text in points and the page's bounds in hundredths of an inch: both in points, scaled, and a line measured in the same units.
                                                e.Graphics.PageUnit = GraphicsUnit.Point : e.Graphics.ScaleTransform(0.72F, 0.72F)
                                                Dim astrLines As String() = document.Pages(intPage).ToString().Replace(vbCr, "").Split(CChar(vbLf))
-                                               Dim intFit As Integer = Math.Max(1, CInt(Math.Floor(e.MarginBounds.Height / SystemFonts.DefaultFont.GetHeight(e.Graphics))))
+                                               Dim intFit As Integer = Math.Max(1, CInt(Math.Floor(e.MarginBounds.Height / e.Graphics.MeasureString("X", SystemFonts.DefaultFont).Height)))
                                                Dim strText As String = String.Join(vbCrLf, astrLines.Skip(intLine).Take(intFit))
                                                e.Graphics.DrawString(strText, SystemFonts.DefaultFont, Brushes.Black, e.MarginBounds, New StringFormat(StringFormatFlags.NoWrap))
                                                intLine += intFit

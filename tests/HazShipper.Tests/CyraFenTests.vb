@@ -176,6 +176,26 @@ Public Class CyraFenTests
     End Sub
 
     <Fact>
+    Public Sub PrintedGroundBillHoldsEveryLineOfItsPage()
+        Dim Sys As clsSystem = NewSys("T010", "T010")
+        MakeShipment(Sys.objCommonDB)
+        Dim strFile As String = IO.Path.GetTempFileName()
+        Try
+            ' Its 82 lines, more than one sheet holds, printed to the PostScript the PDF printer gets and read back.
+            Dim objReport As New LaserGroundBillPF With {.Sys = Sys, .ShipmentID = 810001}
+            objReport.Run()
+            objReport.Document.Printer.PrinterSettings.PrintToFile = True
+            objReport.Document.Printer.PrinterSettings.PrintFileName = strFile
+            GrapeCity.ActiveReports.PrintExtension.Print(objReport.Document, False, False)
+            Dim strPrinted As String = Process.Start(New ProcessStartInfo("gs", "-q -dBATCH -dNOPAUSE -sDEVICE=txtwrite -sOutputFile=- " & strFile) With {.UseShellExecute = False, .RedirectStandardOutput = True}).StandardOutput.ReadToEnd()
+            Assert.Equal(objReport.Document.Pages(0).Lines.Count, strPrinted.Split({vbCrLf}, StringSplitOptions.RemoveEmptyEntries).Length)
+        Finally
+            IO.File.Delete(strFile)
+            DeleteShipment(Sys.objCommonDB)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub GroundBillTotalsThePackagesWeightNotItsMaterials()
         Dim Sys As clsSystem = NewSys("T010", "T010")
         MakeShipment(Sys.objCommonDB)
