@@ -34,6 +34,14 @@ Public Class ReferenceScreenTests
 
     Private Shared m_dlgAnswer As DialogResult
 
+    ' Answers Replicate's "Enter the UN Number?" with v_strUNID and OK.
+    Private Shared Function AnswerUNNumber(ByVal v_strUNID As String) As Timer
+        Return Answer(GetType(Form), Sub(f)
+                                         f.Controls.OfType(Of TextBox)().First().Text = v_strUNID
+                                         f.Controls.OfType(Of Button)().First(Function(b) b.Text = "OK").PerformClick()
+                                     End Sub)
+    End Function
+
     ' Hands each dialog of the type v_dlgType once to v_dlgAction and answers a message box with m_dlgAnswer (Yes
     ' until the test closes its screen).
     Private Shared Function Answer(ByVal v_dlgType As Type, ByVal v_dlgAction As Action(Of Form)) As Timer
@@ -254,10 +262,7 @@ Public Class ReferenceScreenTests
         Dim Sys = NewSys("1", "SHIPPER"), ref As TorviLin.ctlReference = Nothing
         Dim lngMaxDetail As Long = ReadValue(Sys.objHazCommonDB, "SELECT MAX(CFRRegsDetailID) FROM CFRRegsDetail")
         Dim frm = OpenScreen(Sys, 114, ref)
-        Dim tmr = Answer(GetType(Form), Sub(f)
-                                             f.Controls.OfType(Of TextBox)().First().Text = "9925"
-                                             f.Controls.OfType(Of Button)().First(Function(b) b.Text = "OK").PerformClick()
-                                         End Sub)
+        Dim tmr = AnswerUNNumber("9925")
         Try
             ' The screen's own Add takes a key first; the copy takes the next one from the same counter.
             ref.HotKeys(Keys.A, New KeyEventArgs(Keys.A Or Keys.Control))
@@ -285,10 +290,7 @@ Public Class ReferenceScreenTests
         Dim Sys = NewSys("1", "SHIPPER"), ref As TorviLin.ctlReference = Nothing
         Dim lngMax As Long = ReadValue(Sys.objHazCommonDB, "SELECT MAX(ADRRegsID) FROM ADRRegs")
         Dim frm = OpenScreen(Sys, 132, ref)
-        Dim tmr = Answer(GetType(Form), Sub(f)
-                                             f.Controls.OfType(Of TextBox)().First().Text = "9926"
-                                             f.Controls.OfType(Of Button)().First(Function(b) b.Text = "OK").PerformClick()
-                                         End Sub)
+        Dim tmr = AnswerUNNumber("9926")
         Try
             ' The ADR screen's button copies the selected instruction under a key past every row HAZMAT holds.
             SelectRow(ref, "1")
