@@ -2,7 +2,7 @@
 
 CREATE TABLE ADRRegs (
   ADRRegsID INT NULL,
-  UNID INT NULL
+  UNID VARCHAR(255) NULL
 );
 
 CREATE TABLE ADRRegsDetail (
@@ -10,42 +10,49 @@ CREATE TABLE ADRRegsDetail (
   ADRRegsID INT NULL
 );
 
+-- The 49-CFR packaging sections' limits (CheckQuantityCFR), as IMORegs and IMORegsDetail: a row by PackID (the
+-- material's Exceptions, NonBulk or BulkShip section), UNID ('UN1090' or 'ALL') and byAir (rows tried first by
+-- aircraft; ground takes the rows with 0).
 CREATE TABLE CFRRegs (
+  byAir INT NULL,
   CFRRegsID INT NULL,
-  FiberLimit VARCHAR(255) NULL,
-  GlassAmpLimit VARCHAR(255) NULL,
-  GlassLimit VARCHAR(255) NULL,
-  MetalLimit VARCHAR(255) NULL,
-  NoInnerLimit VARCHAR(255) NULL,
-  PaperLimit VARCHAR(255) NULL,
-  PlasticsLimit VARCHAR(255) NULL,
-  RubberLimit VARCHAR(255) NULL,
-  TextileLimit VARCHAR(255) NULL,
-  UNID INT NULL,
-  WoodLimit VARCHAR(255) NULL
+  FiberLimit DOUBLE NULL,
+  GlassAmpLimit DOUBLE NULL,
+  GlassLimit DOUBLE NULL,
+  MetalLimit DOUBLE NULL,
+  NoInnerLimit INT NULL,
+  PackID VARCHAR(255) NULL,
+  PaperLimit DOUBLE NULL,
+  PlasticsLimit DOUBLE NULL,
+  RubberLimit DOUBLE NULL,
+  TextileLimit DOUBLE NULL,
+  UNID VARCHAR(255) NULL,
+  WoodLimit DOUBLE NULL
 );
 
 CREATE TABLE CFRRegsDetail (
   CFRRegsDetailID INT NULL,
   CFRRegsID INT NULL,
-  FiberLimit VARCHAR(255) NULL,
-  GlassAmpLimit VARCHAR(255) NULL,
-  GlassLimit VARCHAR(255) NULL,
-  MetalLimit VARCHAR(255) NULL,
-  NoInnerLimit VARCHAR(255) NULL,
-  NoOuterLimit VARCHAR(255) NULL,
-  OverRideInnerLimit VARCHAR(255) NULL,
-  PaperLimit VARCHAR(255) NULL,
-  PGI VARCHAR(255) NULL,
-  PGII VARCHAR(255) NULL,
-  PGIII VARCHAR(255) NULL,
-  PGIIIOuterLimits VARCHAR(255) NULL,
-  PGIIOuterLimits VARCHAR(255) NULL,
-  PGIOuterLimits VARCHAR(255) NULL,
-  PlasticsLimit VARCHAR(255) NULL,
-  RubberLimit VARCHAR(255) NULL,
-  TextileLimit VARCHAR(255) NULL,
-  WoodLimit VARCHAR(255) NULL
+  FiberLimit DOUBLE NULL,
+  GlassAmpLimit DOUBLE NULL,
+  GlassLimit DOUBLE NULL,
+  MetalLimit DOUBLE NULL,
+  NoInnerLimit INT NULL,
+  NoOuterLimit INT NULL,
+  OverRideInnerLimit INT NULL,
+  PackType VARCHAR(255) NULL,
+  PaperLimit DOUBLE NULL,
+  PGI INT NULL,
+  PGII INT NULL,
+  PGIII INT NULL,
+  PGIIIOuterLimits DOUBLE NULL,
+  PGIIOuterLimits DOUBLE NULL,
+  PGIOuterLimits DOUBLE NULL,
+  PlasticsLimit DOUBLE NULL,
+  RubberLimit DOUBLE NULL,
+  TextileLimit DOUBLE NULL,
+  TypeOfPacking VARCHAR(255) NULL,
+  WoodLimit DOUBLE NULL
 );
 
 CREATE TABLE Compatible (
@@ -124,7 +131,7 @@ CREATE TABLE Hazmat (
   Label4 INT NULL,
   Labels VARCHAR(100) NULL,
   LTDLimit DOUBLE NULL,
-  LTDQTYRestrict DOUBLE NULL,
+  LTDQTYRestrict VARCHAR(255) NULL,
   Marine INT NULL,
   Material VARCHAR(100) NULL,
   MaterialFullName VARCHAR(100) NULL,
@@ -294,6 +301,7 @@ CREATE TABLE Labels_Classes (
 );
 
 CREATE TABLE LTDQTY (
+  Code VARCHAR(255) NULL,
   ErrorMessage TEXT NULL,
   Glass VARCHAR(255) NULL,
   MaxGrossWeight DOUBLE NULL,

@@ -22,10 +22,10 @@ INSERT INTO Hazmat (RegType, HazmatID, UNNum, ProperName, Material, MaterialFull
 -- HazmatMode rows forbid a material for a mode (clsValidShip): none of these is forbidden by ground or air.
 -- The limits the rules read (GetInnerLimit, CalcVariables): the inner receptacle by ground (InnerMax) and by UPS Ground
 -- (UPSInnerMax), the package by passenger aircraft or motor (PassLimits), by cargo aircraft (CargoLimits) and by UPS
--- Ground (UPSTruckTotal), in litres.
-UPDATE Hazmat SET InnerMax = 450, UPSInnerMax = 4, PassLimits = 5, CargoLimits = 60, UPSTruckTotal = 30 WHERE RegType = 1 AND HazmatID = 1;
-UPDATE Hazmat SET InnerMax = 450, UPSInnerMax = 4, PassLimits = 60, CargoLimits = 220, UPSTruckTotal = 30 WHERE RegType = 1 AND HazmatID = 2;
-UPDATE Hazmat SET InnerMax = 450, UPSInnerMax = 1, PassLimits = 1, CargoLimits = 30, UPSTruckTotal = 30 WHERE RegType = 1 AND HazmatID = 3;
+-- Ground (UPSTruckTotal), in litres; and the 49 CFR 173 sections of their exceptions, non-bulk and bulk packagings.
+UPDATE Hazmat SET InnerMax = 450, UPSInnerMax = 4, PassLimits = 5, CargoLimits = 60, UPSTruckTotal = 30, Exceptions = '173.150', NonBulk = '173.202', BulkShip = '173.242' WHERE RegType = 1 AND HazmatID = 1;
+UPDATE Hazmat SET InnerMax = 450, UPSInnerMax = 4, PassLimits = 60, CargoLimits = 220, UPSTruckTotal = 30, Exceptions = '173.150', NonBulk = '173.203', BulkShip = '173.242' WHERE RegType = 1 AND HazmatID = 2;
+UPDATE Hazmat SET InnerMax = 450, UPSInnerMax = 1, PassLimits = 1, CargoLimits = 30, UPSTruckTotal = 30, Exceptions = '173.154', NonBulk = '173.202', BulkShip = '173.242' WHERE RegType = 1 AND HazmatID = 3;
 
 -- Litres given in litres (clsChemical.UnitsAbbr reads the regulated unit of Units' abbreviation and unit here).
 INSERT INTO Conversions (UnitUnit, Factor, RegUnits) VALUES ('LL', 1, 'L');
@@ -84,12 +84,17 @@ INSERT INTO Countries (CompanyID, Country) VALUES ('1', 'USA'), ('1', 'CANADA');
 -- checks compare Qty x Multiplier with.
 INSERT INTO Excepted (RegType, EQValue, EInner, EOuter) VALUES
   (2, 'E1', 0.03, 1), (2, 'E2', 0.03, 0.5), (3, 'E1', 0.03, 1), (3, 'E2', 0.03, 0.5), (4, 'E1', 0.03, 1), (4, 'E2', 0.03, 0.5);
-INSERT INTO CFRRegs (CFRRegsID, UNID, MetalLimit, GlassLimit, PlasticsLimit) VALUES (1, 1090, '5 L', '1 L', '4 L'), (2, 1830, '1 L', '1 L', '1 L');
-INSERT INTO CFRRegsDetail (CFRRegsDetailID, CFRRegsID, PGI, PGII, PGIII, MetalLimit) VALUES (1, 1, '', 'Y', '', '5 L'), (2, 2, '', 'Y', '', '1 L');
+-- The limited quantities of acetone (173.150) and sulfuric acid (173.154), packing group II: inner packagings of 1 L
+-- each in any strong outer packaging (a combination packaging) of 30 kg gross at most; 173.154 takes no PG I.
+INSERT INTO CFRRegs (CFRRegsID, PackID, UNID, byAir, MetalLimit, GlassLimit, PlasticsLimit, NoInnerLimit)
+  VALUES (1, '173.150', 'UN1090', 0, 1, 1, 1, 0), (2, '173.154', 'UN1830', 0, 1, 1, 1, 0);
+INSERT INTO CFRRegsDetail (CFRRegsDetailID, CFRRegsID, PackType, TypeOfPacking, PGI, PGII, PGIII, PGIOuterLimits, PGIIOuterLimits,
+                           PGIIIOuterLimits, NoOuterLimit, OverRideInnerLimit, NoInnerLimit)
+  VALUES (1, 1, 'ALL', 'C', 1, 1, 1, 30, 30, 30, 0, 0, 0), (2, 2, 'ALL', 'C', 0, 1, 1, 0, 30, 30, 0, 0, 0);
 -- IMDG P001 for every UN number that names it (the IMO materials): inner glass 10 L, plastics 30 L, metal 40 L; a
 -- fibreboard box (4G) or steel drum (1A) of a combination packaging holds 75 kg in PG I, 400 kg in PG II and III.
 INSERT INTO IMORegs (IMORegsID, PackID, UNID, MetalLimit, GlassLimit, PlasticsLimit, NoInnerLimit) VALUES (1, 'P001', 'ALL', 40, 10, 30, 0);
 INSERT INTO IMORegsDetail (IMORegsDetailID, IMORegsID, PackType, TypeOfPacking, PGI, PGII, PGIII, PGIOuterLimits, PGIIOuterLimits,
                            PGIIIOuterLimits, NoOuterLimit, OverRideInnerLimit)
   VALUES (1, 1, '4G', 'C', 1, 1, 1, 75, 400, 400, 0, 0), (2, 1, '1A', 'C', 1, 1, 1, 75, 400, 400, 0, 0);
-INSERT INTO ADRRegs (ADRRegsID, UNID) VALUES (1, 1090);
+INSERT INTO ADRRegs (ADRRegsID, UNID) VALUES (1, 'UN1090');

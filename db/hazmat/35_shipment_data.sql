@@ -66,7 +66,9 @@ INSERT INTO Hazmat_TDG_Packing (HazmatID, Instruction, InstructionType) VALUES
 INSERT INTO IATARegs (CodeID, UNID, NoInner, NoSingle, OperatorVar, StateVar, OuterPackagings, IP1, IP2) VALUES
   ('353', 'ALL', 0, 0, '', '', '4G 1A2', 5, 5), ('364', 'ALL', 0, 0, '', '', '4G 1A2', 60, 60),
   ('355', 'ALL', 0, 0, '', '', '4G 1A2', 60, 60), ('366', 'ALL', 0, 0, '', '', '4G 1A2', 220, 220),
-  ('851', 'ALL', 0, 0, '', '', '4G 1A2', 1, 1), ('855', 'ALL', 0, 0, '', '', '4G 1A2', 30, 30);
+  ('851', 'ALL', 0, 0, '', '', '4G 1A2', 1, 1), ('855', 'ALL', 0, 0, '', '', '4G 1A2', 30, 30),
+  ('Y341', 'ALL', 0, 0, '', '', '4G 1A2', 1, 1), ('Y344', 'ALL', 0, 0, '', '', '4G 1A2', 10, 10),
+  ('Y840', 'ALL', 0, 0, '', '', '4G 1A2', 0.5, 0.5);
 
 -- TDG P001 for every UN number that names it (the TDG materials), as IMDG P001 (IMORegs in 20_seed.sql).
 INSERT INTO TDGRegs (TDGRegsID, PackID, UNID, MetalLimit, GlassLimit, PlasticsLimit, NoInnerLimit) VALUES (1, 'P001', 'ALL', 40, 10, 30, 0);

@@ -160,8 +160,8 @@ INSERT INTO RefProperties (Flags, RedForRequired) VALUES ('', 'Y');
 -- Outer packaging, a customer and a carrier so that a shipment can be made.
 INSERT INTO OuterPackaging (CompanyID, OuterPackID, OuterPack, Description, RegType, CFRCode, UNSpecBox, weight)
   VALUES ('1', 1, '4G', 'Fibreboard box', 1, '4G', 1, 0.5), ('1', 2, '1A1', 'Steel drum, non-removable head', 1, '1A1', 1, 10);
-INSERT INTO InnerPackaging (CompanyID, InnerPackID, InnerPack, InnerPackaging, RegType, ListOrder)
-  VALUES ('1', '1', 'Glass', 'Glass bottle', 1, 1), ('1', '2', 'Plastic', 'Plastic bottle', 1, 2);
+INSERT INTO InnerPackaging (CompanyID, InnerPackID, InnerPack, InnerPackaging, RegType, ListOrder, Inactive, LimitType)
+  VALUES ('1', '1', 'Glass', 'Glass bottle', 1, 1, 0, 1), ('1', '2', 'Plastic', 'Plastic bottle', 1, 2, 0, 2);
 INSERT INTO Customers (CompanyID, CustomerID, FirstName, LastName, Address, City, State, PostalCode, Country, Inactive)
   VALUES ('1', '1', 'Receiving', 'Dock', '1 Main Street', 'Harrisburg', 'PA', '17101', 'USA', 0);
 INSERT INTO Carriers (CompanyID, Carrier) VALUES ('1', 'Ground');

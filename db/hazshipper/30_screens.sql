@@ -490,20 +490,32 @@ INSERT INTO RefColumn (Tab_LinkID, Col_ID, SLabel, CName, Description, CType, CR
   (107, 3, 'Regulation', 'REGTYPE', 'Regulation', 'N', 'Y', 'N', 'N', 'Y', 'Y', 'A', 'N', 1, NULL),
   (107, 4, 'Code', 'EQVALUE', 'Code', 'C', 'Y', 'N', 'N', 'Y', 'Y', 'A', 'N', 2, NULL),
   (114, 1, 'CFR Regs ID', 'CFRREGSID', 'CFR Regs ID', 'S', 'N', 'N', 'N', 'Y', 'Y', 'A', 'N', 1, NULL),
-  (114, 2, 'UN Number', 'UNID', 'UN Number', 'N', 'Y', 'N', 'N', 'Y', 'Y', 'E', 'N', 2, NULL),
+  (114, 2, 'UN Number', 'UNID', 'UN Number', 'C', 'Y', 'N', 'N', 'Y', 'Y', 'E', 'N', 2, NULL),
   (114, 3, 'Metal Limit', 'METALLIMIT', 'Metal Limit', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 3, NULL),
   (114, 4, 'Glass Limit', 'GLASSLIMIT', 'Glass Limit', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 4, NULL),
   (114, 5, 'Plastics Limit', 'PLASTICSLIMIT', 'Plastics Limit', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 5, NULL),
-  (114, 6, 'No Inner Limit', 'NOINNERLIMIT', 'No Inner Limit', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 6, NULL),
-  (114, 7, 'Replicate to UN Number', 'CMDREPLICATE', 'Replicate to UN Number', 'U', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 7, 'Replicate to UN Number'),
+  (114, 6, 'No Inner Limit', 'NOINNERLIMIT', 'No Inner Limit', 'B', 'N', 'N', 'N', 'Y', 'Y', 'E', 'Y', 6, NULL),
+  (114, 7, 'Replicate to UN Number', 'CMDREPLICATE', 'Replicate to UN Number', 'U', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 8, 'Replicate to UN Number'),
+  (114, 8, 'Packing Instruction', 'PACKID', 'Packing Instruction', 'C', 'Y', 'N', 'N', 'Y', 'Y', 'E', 'N', 2, NULL),
+  (114, 9, 'By Air', 'BYAIR', 'By Air', 'B', 'N', 'N', 'N', 'Y', 'Y', 'E', 'Y', 7, NULL),
   (113, 1, 'Detail ID', 'CFRREGSDETAILID', 'Detail ID', 'S', 'N', 'N', 'N', 'Y', 'Y', 'A', 'N', 1, NULL),
   (113, 2, 'CFR Regs ID', 'CFRREGSID', 'CFR Regs ID', 'N', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 2, NULL),
-  (113, 3, 'PG I', 'PGI', 'PG I', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 3, NULL),
-  (113, 4, 'PG II', 'PGII', 'PG II', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 4, NULL),
-  (113, 5, 'PG III', 'PGIII', 'PG III', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 5, NULL),
-  (113, 6, 'Metal Limit', 'METALLIMIT', 'Metal Limit', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 6, NULL),
+  (113, 3, 'PG I', 'PGI', 'PG I', 'B', 'N', 'N', 'N', 'Y', 'Y', 'E', 'Y', 11, NULL),
+  (113, 4, 'PG II', 'PGII', 'PG II', 'B', 'N', 'N', 'N', 'Y', 'Y', 'E', 'Y', 12, NULL),
+  (113, 5, 'PG III', 'PGIII', 'PG III', 'B', 'N', 'N', 'N', 'Y', 'Y', 'E', 'Y', 13, NULL),
+  (113, 6, 'Metal Limit', 'METALLIMIT', 'Metal Limit', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 8, NULL),
+  (113, 7, 'Outer Packaging', 'PACKTYPE', 'Outer Packaging', 'C', 'Y', 'N', 'N', 'Y', 'Y', 'E', 'N', 3, NULL),
+  (113, 8, 'Type of Packing', 'TYPEOFPACKING', 'Type of Packing', 'C', 'Y', 'N', 'N', 'Y', 'Y', 'E', 'N', 4, NULL),
+  (113, 9, 'PG I Outer Limit', 'PGIOUTERLIMITS', 'PG I Outer Limit', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 5, NULL),
+  (113, 10, 'PG II Outer Limit', 'PGIIOUTERLIMITS', 'PG II Outer Limit', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 6, NULL),
+  (113, 11, 'PG III Outer Limit', 'PGIIIOUTERLIMITS', 'PG III Outer Limit', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 7, NULL),
+  (113, 12, 'Glass Limit', 'GLASSLIMIT', 'Glass Limit', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 9, NULL),
+  (113, 13, 'Plastics Limit', 'PLASTICSLIMIT', 'Plastics Limit', 'C', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 10, NULL),
+  (113, 14, 'No Outer Limit', 'NOOUTERLIMIT', 'No Outer Limit', 'B', 'N', 'N', 'N', 'Y', 'Y', 'E', 'Y', 14, NULL),
+  (113, 15, 'Override Inner Limit', 'OVERRIDEINNERLIMIT', 'Override Inner Limit', 'B', 'N', 'N', 'N', 'Y', 'Y', 'E', 'Y', 15, NULL),
+  (113, 16, 'No Inner Limit', 'NOINNERLIMIT', 'No Inner Limit', 'B', 'N', 'N', 'N', 'Y', 'Y', 'E', 'Y', 16, NULL),
   (132, 1, 'ADR Regs ID', 'ADRREGSID', 'ADR Regs ID', 'S', 'N', 'N', 'N', 'Y', 'Y', 'A', 'N', 1, NULL),
-  (132, 2, 'UN Number', 'UNID', 'UN Number', 'N', 'Y', 'N', 'N', 'Y', 'Y', 'E', 'N', 2, NULL),
+  (132, 2, 'UN Number', 'UNID', 'UN Number', 'C', 'Y', 'N', 'N', 'Y', 'Y', 'E', 'N', 2, NULL),
   (132, 3, 'Replicate to UN Number', 'CMDREPLICATE', 'Replicate to UN Number', 'U', 'N', 'N', 'N', 'Y', 'Y', 'E', 'N', 3, 'Replicate to UN Number');
 
 UPDATE RefColumn SET CTop = 2625, CSize = 3000 WHERE Tab_LinkID = 37 AND Col_ID = 6;
@@ -523,7 +535,8 @@ UPDATE RefColumn SET CTop = 1665, CSize = 3000 WHERE Tab_LinkID = 73 AND Col_ID 
 UPDATE RefColumn SET SeqName = 'SeqNumbers', SeqFieldName = 'IMORegsID' WHERE Tab_LinkID = 83 AND Col_ID = 1;
 UPDATE RefColumn SET CTop = 3585, CSize = 3000 WHERE Tab_LinkID = 83 AND Col_ID = 7;
 UPDATE RefColumn SET SeqName = 'SeqNumbers', SeqFieldName = 'CFRRegsID' WHERE Tab_LinkID = 114 AND Col_ID = 1;
-UPDATE RefColumn SET CTop = 3105, CSize = 3000 WHERE Tab_LinkID = 114 AND Col_ID = 7;
+UPDATE RefColumn SET CTop = 225 + 480 * TabIndex, CSize = 3000 WHERE Tab_LinkID = 114 AND Col_ID IN (6, 7, 9);
+UPDATE RefColumn SET CTop = 225 + 480 * (TabIndex - 11), CLeft = 4500, CSize = 2500 WHERE Tab_LinkID = 113 AND CType = 'B';
 UPDATE RefColumn SET SeqName = 'SeqNumbers', SeqFieldName = 'CFRRegsDetailID' WHERE Tab_LinkID = 113 AND Col_ID = 1;
 UPDATE RefColumn SET SeqName = 'SeqNumbers', SeqFieldName = 'ADRRegsID' WHERE Tab_LinkID = 132 AND Col_ID = 1;
 UPDATE RefColumn SET CTop = 1185, CSize = 3000 WHERE Tab_LinkID = 132 AND Col_ID = 3;
@@ -577,6 +590,7 @@ INSERT INTO RefGrid (Tab_LinkID, Col_ID, SLabel, Sort, CSize, Link, Grid_Ref, Di
   (114, 1, 'CFR Regs ID', 'A', 1500, 'N', 1, 'Y', 'Y', 0),
   (114, 2, 'UN Number', '', 1500, 'N', 2, 'Y', 'Y', 0),
   (114, 3, 'Metal Limit', '', 1500, 'N', 3, 'Y', 'Y', 0),
+  (114, 8, 'Packing Instruction', '', 1500, 'N', 4, 'Y', 'Y', 0),
   (113, 1, 'Detail ID', 'A', 1500, 'N', 1, 'Y', 'Y', 0),
   (113, 2, 'CFR Regs ID', '', 1500, 'N', 2, 'Y', 'Y', 0),
   (113, 3, 'PG I', '', 1500, 'N', 3, 'Y', 'Y', 0),
@@ -637,5 +651,6 @@ INSERT INTO RefGridsFields (Tab_LinkID, Grid_ID, Child_Col_ID, CSize, SLabel, So
   (114, 1, 3, 1000, 'PG I', '', 'N', 2),
   (114, 1, 4, 1000, 'PG II', '', 'N', 3),
   (114, 1, 5, 1000, 'PG III', '', 'N', 4),
-  (114, 1, 6, 1500, 'Metal Limit', '', 'N', 5);
+  (114, 1, 7, 1500, 'Outer Packaging', '', 'N', 5),
+  (114, 1, 8, 1500, 'Type of Packing', '', 'N', 6);
 INSERT INTO RefGridsLink (Tab_LinkID, Grid_ID, Col_ID, Child_Col_ID) VALUES (114, 1, 1, 2);

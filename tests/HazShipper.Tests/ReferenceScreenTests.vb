@@ -224,7 +224,7 @@ Public Class ReferenceScreenTests
         Dim frm = OpenScreen(Sys, 114, ref)
         Dim tmr = Answer(GetType(TorviLin.frmRefModal), Sub(f)
                                                             Dim child = CType(f.Controls.Find("ctlReference1", True)(0), TorviLin.ctlReference)
-                                                            Field(child, "PGI").Text = "T17"
+                                                            Field(child, "PACKTYPE").Text = "T17" : Field(child, "TYPEOFPACKING").Text = "C"
                                                             child.SaveReference()
                                                             f.Close()
                                                         End Sub)
@@ -235,25 +235,25 @@ Public Class ReferenceScreenTests
             GetType(TorviLin.ctlReference).GetMethod("tabReference_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(ref, {tabs, EventArgs.Empty})
             Dim grd = tabs.TabPages(1).Controls.OfType(Of DataGridView)().First()
             Assert.Equal(1, grd.Rows.Count)
-            Assert.Equal("5 L", grd.Rows(0).Cells(5).Value)
+            Assert.Equal("ALL", grd.Rows(0).Cells(5).Value)
             ' The tab's Add opens the detail screen on a new row linked to this instruction.
             Dim btn = Function(t As String) tabs.TabPages(1).Controls.OfType(Of Button)().First(Function(b) b.Text = t)
             ' Add, Open and Delete stand side by side below the grid (RefGrids.ResizeField), none under another.
             Assert.False(btn("Add").Bounds.IntersectsWith(btn("Open").Bounds) OrElse btn("Open").Bounds.IntersectsWith(btn("Delete").Bounds))
             btn("Add").PerformClick()
-            Assert.Equal(1, CInt(ReadValue(Sys.objHazCommonDB, "SELECT CFRRegsID FROM CFRRegsDetail WHERE PGI = 'T17'")))
+            Assert.Equal(1, CInt(ReadValue(Sys.objHazCommonDB, "SELECT CFRRegsID FROM CFRRegsDetail WHERE PackType = 'T17'")))
             Assert.Equal(2, grd.Rows.Count)
             ' The tab's Delete removes the selected detail row (the question answered Yes).
             grd.ClearSelection()
             grd.Rows(1).Selected = True
             btn("Delete").PerformClick()
-            Assert.Null(ReadValue(Sys.objHazCommonDB, "SELECT CFRRegsID FROM CFRRegsDetail WHERE PGI = 'T17'"))
+            Assert.Null(ReadValue(Sys.objHazCommonDB, "SELECT CFRRegsID FROM CFRRegsDetail WHERE PackType = 'T17'"))
             Assert.Equal(1, grd.Rows.Count)
         Finally
             m_dlgAnswer = DialogResult.No
             frm.Close()
             tmr.Stop()
-            Sys.objHazCommonDB.ExecuteSQL("DELETE FROM CFRRegsDetail WHERE PGI = 'T17'")
+            Sys.objHazCommonDB.ExecuteSQL("DELETE FROM CFRRegsDetail WHERE PackType = 'T17'")
         End Try
     End Sub
 
@@ -262,17 +262,18 @@ Public Class ReferenceScreenTests
         Dim Sys = NewSys("1", "SHIPPER"), ref As TorviLin.ctlReference = Nothing
         Dim lngMaxDetail As Long = ReadValue(Sys.objHazCommonDB, "SELECT MAX(CFRRegsDetailID) FROM CFRRegsDetail")
         Dim frm = OpenScreen(Sys, 114, ref)
-        Dim tmr = AnswerUNNumber("9925")
+        Dim tmr = AnswerUNNumber("UN9925")
         Try
             ' The screen's own Add takes a key first; the copy takes the next one from the same counter.
             ref.HotKeys(Keys.A, New KeyEventArgs(Keys.A Or Keys.Control))
             Dim lngAdded As Long = Field(ref, "CFRREGSID").Value
-            Field(ref, "UNID").Value = 9924
+            Field(ref, "UNID").Text = "UN9924" : Field(ref, "PACKID").Text = "173.150"
             Assert.True(ref.SaveReference())
             SelectRow(ref, "1")
             CType(Field(ref, "CMDREPLICATE"), Button).PerformClick()
-            ' The copy and its details are numbered past every row HAZMAT holds.
-            Dim lngID As Long = ReadValue(Sys.objHazCommonDB, "SELECT CFRRegsID FROM CFRRegs WHERE UNID = 9925")
+            ' The copy, under the UN number as CheckQuantityCFR looks it up, and its details are numbered past every row
+            ' HAZMAT holds.
+            Dim lngID As Long = ReadValue(Sys.objHazCommonDB, "SELECT CFRRegsID FROM CFRRegs WHERE UNID = 'UN9925' AND PackID = '173.150'")
             Assert.Equal(lngAdded + 1, lngID)
             Assert.Equal(CInt(ReadValue(Sys.objHazCommonDB, "SELECT COUNT(*) FROM CFRRegsDetail WHERE CFRRegsID = 1")),
                          CInt(ReadValue(Sys.objHazCommonDB, "SELECT COUNT(*) FROM CFRRegsDetail WHERE CFRRegsID = " & lngID & " AND CFRRegsDetailID > " & lngMaxDetail)))
@@ -281,7 +282,7 @@ Public Class ReferenceScreenTests
             frm.Close()
             tmr.Stop()
             Sys.objHazCommonDB.ExecuteSQL("DELETE FROM CFRRegsDetail WHERE CFRRegsDetailID > " & lngMaxDetail)
-            Sys.objHazCommonDB.ExecuteSQL("DELETE FROM CFRRegs WHERE UNID IN (9924, 9925)")
+            Sys.objHazCommonDB.ExecuteSQL("DELETE FROM CFRRegs WHERE UNID IN ('UN9924', 'UN9925')")
         End Try
     End Sub
 
@@ -290,17 +291,17 @@ Public Class ReferenceScreenTests
         Dim Sys = NewSys("1", "SHIPPER"), ref As TorviLin.ctlReference = Nothing
         Dim lngMax As Long = ReadValue(Sys.objHazCommonDB, "SELECT MAX(ADRRegsID) FROM ADRRegs")
         Dim frm = OpenScreen(Sys, 132, ref)
-        Dim tmr = AnswerUNNumber("9926")
+        Dim tmr = AnswerUNNumber("NA9926")
         Try
             ' The ADR screen's button copies the selected instruction under a key past every row HAZMAT holds.
             SelectRow(ref, "1")
             CType(Field(ref, "CMDREPLICATE"), Button).PerformClick()
-            Assert.True(ReadValue(Sys.objHazCommonDB, "SELECT ADRRegsID FROM ADRRegs WHERE UNID = 9926") > lngMax)
+            Assert.True(ReadValue(Sys.objHazCommonDB, "SELECT ADRRegsID FROM ADRRegs WHERE UNID = 'NA9926'") > lngMax)
         Finally
             m_dlgAnswer = DialogResult.No
             frm.Close()
             tmr.Stop()
-            Sys.objHazCommonDB.ExecuteSQL("DELETE FROM ADRRegs WHERE UNID = 9926")
+            Sys.objHazCommonDB.ExecuteSQL("DELETE FROM ADRRegs WHERE UNID = 'NA9926'")
         End Try
     End Sub
 

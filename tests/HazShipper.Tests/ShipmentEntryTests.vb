@@ -151,6 +151,41 @@ Public Class ShipmentEntryTests
     End Sub
 
     ''' <summary>
+    ''' The package step's Inner Limits screen for 49-CFR acetone in a box by ground and by FedEx Air: it lists the glass
+    ''' and plastic bottles, and the glass one's Exception column shows its limited-quantity limit (173.150, 1 L) from
+    ''' CFRRegs; by air a plastic bottle holds 5 L non-bulk (the passenger limit). The step offers that exception (which
+    ''' looks up whether its regulation pops up).
+    ''' </summary>
+    <Theory>
+    <InlineData(5, "450 L")>
+    <InlineData(12, "5 L")>
+    Public Sub TheInnerLimitsScreenListsCFRAcetonesBottlesWithTheExceptionLimitOfCFRRegs(ByVal v_lngModeID As Long, ByVal v_strPlasticNonBulk As String)
+        Dim ValidShip As clsValidShip = ShippersMaterial(1, v_lngModeID, 1)
+        PackageStep(ValidShip, Sub(Find)
+                                   Find("cboOuterPackID").Value(True) = "4G"
+                                   Find("optShipExc").PerformClick()
+                               End Sub)
+        Dim frm As New frmInnerLimits With {.Sys = ValidShip.Sys, .ValidShip = ValidShip}
+        frm.Show()
+        Dim flxLimits As DataGridView = frm.Controls.Find("flxLimits", True)(0)
+        Assert.Equal({"Glass", "Plastic"}, flxLimits.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(1).Value)))
+        Assert.Equal("1 L", flxLimits.Rows(0).Cells(2).Value)
+        Assert.Equal(v_strPlasticNonBulk, flxLimits.Rows(1).Cells(3).Value)
+        frm.Dispose()
+    End Sub
+
+    ''' <summary>IATA sulphuric acid's Inner Limits screen: its LTD QTY column shows the Y840 glass limit, 0.5 L.</summary>
+    <Fact>
+    Public Sub TheIATAInnerLimitsScreensLTDQTYColumnShowsTheYInstructionsLimit()
+        Dim ValidShip As clsValidShip = ShippersMaterial(2, 201, 103)
+        PackageStep(ValidShip, Sub(Find) Find("cboOuterPackID").Value(True) = "4G")
+        Dim frm As New frmInnerLimits With {.Sys = ValidShip.Sys, .ValidShip = ValidShip}
+        frm.Show()
+        Assert.Equal("0.5 L", CType(frm.Controls.Find("flxLimits", True)(0), DataGridView).Rows(0).Cells(2).Value)
+        frm.Dispose()
+    End Sub
+
+    ''' <summary>
     ''' IATA acetone (E2) marked Excepted on the package step: the Excepted row of its code holds an inner receptacle
     ''' to 0.03 L, so the step takes 1 x 0.02 L and refuses 0.04 L.
     ''' </summary>
