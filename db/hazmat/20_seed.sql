@@ -33,7 +33,7 @@ INSERT INTO Conversions (UnitUnit, Factor, RegUnits) VALUES ('LL', 1, 'L');
 INSERT INTO SeqNumbers (HazmatID) VALUES (3);
 
 INSERT INTO Regulations (RegType, RegulationID, Description, ShipPop)
-  VALUES (1, '173.150', 'Exceptions for Class 3 (flammable and combustible liquids).', '');
+  VALUES (1, '173.150', 'Exceptions for Class 3 (flammable and combustible liquids).', '0');
 -- The regulations the shipment screen, its wizard and Packaging Instructions (IATA) - Fast open (HazShipment.ShowRegulation):
 -- 173.13, 173.25 (overpacks) and 173.308, and the IATA packing instructions the seeded materials name (35_shipment_data.sql).
 -- ShipPop '0': the wizard's package step shows none of them by itself.
