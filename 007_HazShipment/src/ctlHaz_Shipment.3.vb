@@ -530,7 +530,7 @@ TheExit:
                     .ShowDialog()
                     On Error GoTo 0
 
-                    If InStr(1, .FileName, "\") = 0 Then
+                    If InStr(1, .FileName, "\") = 0 And InStr(1, .FileName, "/") = 0 Then
                         Exit Sub
                     End If
 

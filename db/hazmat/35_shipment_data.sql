@@ -78,6 +78,10 @@ INSERT INTO TDGRegsDetail (TDGRegsID, PackType, TypeOfPacking, PGI, PGII, PGIII,
 -- by the chosen inner packaging's ID before the user picks one.
 UPDATE Hazmat SET DefaultInner = 'IP1' WHERE RegType = 2;
 
+-- Marine pollutants (49 CFR 172.101 Appendix B, IMDG Code): the wizard's technical names step offers them as the
+-- technical name of a material marked a marine pollutant.
+INSERT INTO MarinePollutants (Pollutant) VALUES ('Chlorpyrifos'), ('Dichlorvos'), ('Malathion');
+
 -- Sulfuric acid may not go by the 49-CFR Air mode: clsValidShip refuses it there with its FORBIDDEN message.
 INSERT INTO HazmatMode (RegType, ModeID, HazmatID) VALUES (1, 7, 3);
 

@@ -77,7 +77,8 @@ INSERT INTO Customers (CompanyID, CustomerID, FirstName, LastName, OrganizationN
   VALUES ('1', '2', 'Receiving', 'Dock', 'Maple Labs', '2 King Street', 'Toronto', 'ON', 'M5H 1A1', 'CANADA', 0);
 
 -- One shipment of each regulation (ShipmentID 11-14): one package, one material of 1 L in a glass bottle; shipment
--- 11 also has an overpack.
+-- 11 also has an overpack. The seeded template "Acetone by ground" (ShipmentID 1, 20_seed.sql) holds the same package
+-- and material as 11, without the overpack, as Save Template copies them.
 INSERT INTO Shipments (ShipmentID, CompanyID, Template, TemplateName, RegType, ModeID, CustomerID, CustName, Department, ShipDate,
                        Posted, CertPrinted, CertID, HoldShipment, CancelShipment, Log2Manifest, ValidShip) VALUES
   (11, '1', 0, '', 1, 5, '1', 'Receiving Dock', 'SHIPPING', CURDATE(), 0, 0, 0, 0, 0, 0, 1),
@@ -88,6 +89,7 @@ INSERT INTO ShipOverPack (OverPackID, CompanyID, ShipmentID, RegType, OuterPackI
   VALUES (1, '1', 11, 1, 1, 1, 'OVERPACK', 0);
 INSERT INTO ShipPackage (PackageID, CompanyID, ShipmentID, RegType, OuterPackID, OuterQty, Weight, WeightType, OverPackID, OverPacked,
                          Label1, Class1, NumOverPacks) VALUES
+  (1, '1', 1, 1, 1, 1, 3, 'lbs', 0, 0, 3, '3', 0),
   (11, '1', 11, 1, 1, 1, 3, 'lbs', 1, 1, 3, '3', 1),
   (12, '1', 12, 2, 11, 1, 3, 'lbs', 0, 0, 3, '3', 0),
   (13, '1', 13, 3, 21, 1, 3, 'lbs', 0, 0, 3, '3', 0),
@@ -96,6 +98,8 @@ INSERT INTO ShipChemical (ChemicalID, CompanyID, ShipmentID, PackageID, RegType,
                           Labels, InnerPackaging_RowID, InnerPackID, InnerQty, Qty, UnitsAbbr, Weight, ShipNonBulk, TotalVolume,
                           AddBasic, TechnicalName, RQ, ExplosiveID, HZones, LTDQTY, HazardZone, ExtendedDesc, RadioLabelType, IMOInstruction,
                           ValidChemical, Multiplier) VALUES
+  (1, '1', 1, 1, 1, 1, 'UN1090', 'UN1090, Acetone, 3, PG II', '3', '3', 'II', '3',
+   (SELECT RowID FROM InnerPackaging WHERE CompanyID = '1' AND RegType = 1 AND InnerPackID = '1'), '1', 1, 1, 'L', 2, 1, 1, '', '', '', '', '', '', '', '', '', '', 1, 1),
   (11, '1', 11, 11, 1, 1, 'UN1090', 'UN1090, Acetone, 3, PG II', '3', '3', 'II', '3',
    (SELECT RowID FROM InnerPackaging WHERE CompanyID = '1' AND RegType = 1 AND InnerPackID = '1'), '1', 1, 1, 'L', 2, 1, 1, '', '', '', '', '', '', '', '', '', '', 1, 1),
   (12, '1', 12, 12, 2, 101, 'UN1090', 'UN1090, Acetone, 3, PG II', '3', '3', 'II', '3',
@@ -127,7 +131,7 @@ UPDATE ShipPackage p INNER JOIN OuterPackaging o ON o.OuterPackID = p.OuterPackI
       p.Label2 = 0, p.Label3 = 0, p.Label4 = 0, p.Label5 = 0, p.Label6 = 0, p.Label7 = 0, p.Label8 = 0, p.Label9 = 0,
       p.Class2 = '', p.Class3 = '', p.Class4 = '', p.Class5 = '', p.Class6 = '', p.Class7 = '', p.Class8 = '', p.Class9 = '',
       p.RadioLabelType1 = '', p.RadioLabelType2 = '', p.RadioLabelType3 = '', p.RadioLabelType4 = '', p.RadioLabelType5 = ''
-  WHERE p.ShipmentID BETWEEN 11 AND 14;
+  WHERE p.ShipmentID IN (1, 11, 12, 13, 14);
 UPDATE ShipChemical c INNER JOIN ShipPackage p ON p.PackageID = c.PackageID
   SET c.OuterPackID = p.OuterPackID, c.Material = 'Acetone', c.DOTName = 'Acetone', c.UPSName = 'Acetone', c.QtyAndUnits = '1 L',
       c.RegUnits = 'L', c.NoShippingPapers = 0, c.AirCargo = '', c.NonBulk = '', c.Exceptions = '', c.Subsidiary1 = '', c.Subsidiary2 = '',
@@ -135,6 +139,7 @@ UPDATE ShipChemical c INNER JOIN ShipPackage p ON p.PackageID = c.PackageID
       c.RQValue = 0, c.HazardousWaste = 0, c.HazardousSubstance = 0, c.IMOLTDQTY = 0, c.UseGrossWeight = 0, c.RadioType = 0,
       c.RadioActiveID = 0, c.SubRisk = 0, c.NOS = 0, c.FlashPoint = 0, c.Auth = '', c.UPSDesc = '', c.RadioDesc = '', c.RadioPack = '',
       c.RadioTypeDesc = ''
-  WHERE c.ShipmentID BETWEEN 11 AND 14;
+  WHERE c.ShipmentID IN (1, 11, 12, 13, 14);
+UPDATE ShipChemical SET TemplateName = 'Acetone by ground' WHERE ShipmentID = 1;
 -- The IATA shipment goes as Passenger non-bulk: its material's packing instructions, as the wizard's package step saves them.
 UPDATE ShipChemical SET AirCargo = '364', NonBulk = '353', Exceptions = 'Y341' WHERE ShipmentID = 12;

@@ -290,6 +290,113 @@ Public Class HazShipmentTests
         Assert.Contains(7L, Modes())
     End Sub
 
+    ''' <summary>
+    ''' Runs v_objAct while the message loop answers: a message box's text is noted and Yes (or its one button) pressed;
+    ''' each other window opened meanwhile is handed once to v_objAnswer (the user).
+    ''' </summary>
+    Private Shared Function Answer(ByVal v_objAct As Action, ByVal v_objAnswer As Action(Of Form)) As List(Of String)
+        Dim lstMessages As New List(Of String), lstSeen As List(Of Form) = Application.OpenForms.Cast(Of Form)().ToList()
+        SecurityAdminTests.WhileAnswering(Sub()
+                                              For Each frmOpen As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                                                  If Not frmOpen.Visible OrElse lstSeen.Contains(frmOpen) Then Continue For
+                                                  lstSeen.Add(frmOpen)
+                                                  If frmOpen.GetType().Name = "MessageBoxForm" Then
+                                                      lstMessages.Add(CStr(frmOpen.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frmOpen)))
+                                                      frmOpen.DialogResult = IIf(frmOpen.Controls.OfType(Of Button)().Count > 1, DialogResult.Yes, DialogResult.OK)
+                                                  Else
+                                                      v_objAnswer(frmOpen)
+                                                  End If
+                                              Next
+                                          End Sub, v_objAct)
+        Return lstMessages
+    End Function
+
+    ''' <summary>
+    ''' Add Template (packages) on a new 49-CFR shipment of company 1, with the seeded template "Acetone by ground":
+    ''' its package and material are added. The same rows list it on the 49-CFR Bar-Code List, and Maintain Templates
+    ''' saves it (ScreenWizardCode's ShipmentValidate: ValidShipment refuses a shipment without packages).
+    ''' </summary>
+    <Fact>
+    Public Sub TheSeededTemplateAddsItsPackageAndMaterial()
+        Dim Sys As clsSystem = NewSys("1", "SHIPPER")
+        Dim ValidShip As New clsValidShip With {.Sys = Sys}
+        Dim strErrors As String = ""
+        Dim lngTemplateID As Long = NC(ReadValue(Sys.objCommonDB, "SELECT ShipmentID FROM Shipments WHERE Template <> 0 AND TemplateName = 'Acetone by ground'"))
+        ValidShip.Shipment.RegType = 1 : ValidShip.Shipment.ModeID = 5 : ValidShip.Shipment.CustomerID = "1"
+        ValidShip.Shipment.SaveShipment()
+        Dim frm As New frmShipTemplate With {.Sys = Sys, .ShipmentID = ValidShip.Shipment.ShipmentID}
+        Try
+            frm.Show()
+            CType(frm.Controls.Find("lkpTemplateName", True)(0), IxvaRio.ctlLookup).Value = lngTemplateID
+            CType(frm.Controls.Find("cmdOK", True)(0), Button).PerformClick()
+            Assert.Equal("1 UN1090", ReadValue(Sys.objCommonDB, "SELECT CONCAT(p.OuterQty, ' ', c.UNNum) FROM ShipPackage p INNER JOIN ShipChemical c ON c.PackageID = p.PackageID WHERE p.ShipmentID = " & ValidShip.Shipment.ShipmentID))
+            Assert.Contains("Acetone by ground", RunReport(Sys, "TemplateBarCodes", "TemplateBarCodes.CompanyID = '1' AND TemplateBarCodes.RegType = 1", 0))
+            Assert.True(HazShipperCommon.ValidShipment(Sys, lngTemplateID, strErrors, Nothing, True, 0, "", "", "", "", 0, "", False, "", 0), strErrors)
+        Finally
+            frm.Close()
+            For Each strTable As String In {"ShipChemical", "ShipPackage", "ShipPackage_audit", "Shipments"}
+                Sys.objCommonDB.ExecuteSQL("DELETE FROM " & strTable & " WHERE ShipmentID = ?", ValidShip.Shipment.ShipmentID)
+            Next
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The IMO wizard's technical names step (ShipmentWizard.GetRQInfo) for the seeded paint marked a marine pollutant
+    ''' (the material step then marks it n.o.s.): the Marine Pollutants lookup offers the seeded names, and the one
+    ''' picked and transferred becomes the technical name.
+    ''' </summary>
+    <Fact>
+    Public Sub TheMarinePollutantPickedIsTheTechnicalName()
+        Dim ValidShip As New clsValidShip With {.Sys = NewSys("1", "SHIPPER")}
+        Dim blnBack As Boolean
+        ValidShip.Shipment.RegType = 3 : ValidShip.Shipment.ModeID = 302
+        ValidShip.Chemical.UNNum = "UN1263" : ValidShip.Chemical.NOS = True : ValidShip.Chemical.ShipMarine = True
+        Assert.Empty(Answer(Sub() Assert.True(ShipmentWizard.GetRQInfo(ValidShip.Sys, ValidShip, blnBack)),
+                            Sub(frm)
+                                CType(frm.Controls.Find("txtMarinePollutant", True)(0), IxvaRio.ctlLookup).Value = "Malathion"
+                                CType(frm.Controls.Find("cmdTransfer", True)(0), Button).PerformClick()
+                                CType(frm.Controls.Find("cmdNext", True)(0), Button).PerformClick()
+                            End Sub))
+        Assert.Equal("Malathion", ValidShip.Chemical.ProperName)
+    End Sub
+
+    ''' <summary>
+    ''' The shipment screen's MSDS: with none attached it offers to add one, and the file chosen (a path with "/", as
+    ''' every one here) is stored on the shipment; a second press opens it, where the missing viewer gives a message.
+    ''' </summary>
+    <Fact>
+    Public Sub MSDSAttachesTheChosenFileAndASecondPressOpensIt()
+        Dim Sys As clsSystem = NewSys("T007", "T007")
+        Sys.g_blnMSDS = True    ' The demo's registration carries the MSDS letter (M).
+        Dim strFile As String = IO.Path.Combine(IO.Path.GetTempPath(), "T007-MSDS.txt")
+        Dim ctlShipment As New ctlHaz_Shipment With {.Sys = Sys, .RegType = 1, .ShowTemplate = True}
+        Dim frmHost As New Form
+        IO.File.WriteAllText(strFile, "MSDS")
+        Try
+            ctlShipment.ShipmentID = MakeShipment(Sys)
+            Assert.True(ctlShipment.Init())
+            frmHost.Controls.Add(ctlShipment)
+            frmHost.Show()
+            Dim cmdMSDS As Button = ctlShipment.Controls.Find("cmdMSDS", True)(0)
+            ' The file dialog's own name box and Open button (Mono's FileDialog behind its form).
+            Dim lstMessages As List(Of String) = Answer(Sub() cmdMSDS.PerformClick(),
+                                                        Sub(frm)
+                                                            Dim dlg As Object = frm.GetType().GetField("owner", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frm)
+                                                            Dim Field As Func(Of String, Object) = Function(v_strName) GetType(FileDialog).GetField(v_strName, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(dlg)
+                                                            Field("fileNameComboBox").Text = strFile
+                                                            Field("openSaveButton").PerformClick()
+                                                        End Sub)
+            Assert.Equal({"MSDS Does not Exist!  Would you like to add one now?", "The MSDS has been added to this shipment!"}, lstMessages)
+            Assert.Equal(strFile, ReadValue(Sys.objCommonDB, "SELECT MSDSFileName FROM Shipments WHERE ShipmentID = " & ctlShipment.ShipmentID))
+            lstMessages = Answer(Sub() cmdMSDS.PerformClick(), Sub(frm) frm.Close())
+            Assert.StartsWith("Error: ", Assert.Single(lstMessages))
+        Finally
+            frmHost.Close()
+            IO.File.Delete(strFile)
+            Cleanup(Sys)
+        End Try
+    End Sub
+
     ''' <summary>Stages import line (and number) v_lngLine for customer T007C: 2.5 L of acetone in the given inner packaging.</summary>
     Private Shared Function StageImport(ByVal Sys As clsSystem, ByVal v_lngLine As Long, ByVal v_strInnerPackID As String) As Long
         Sys.objCommonDB.ExecuteSQL("INSERT INTO HazShipper_Import (LineNumber, ImportNum, RegType, HazmatID, ModeID, CustomerID, UserField, OuterQty, OuterPackID, Weight, " &
