@@ -61,7 +61,7 @@ Module PrintSW
         dlgPgSetup.ShowNetwork = False
         dlgPgSetup.PrinterSettings.Copies = 1
         dlgPgSetup.PrinterSettings.DefaultPageSettings.Landscape = False
-        Dim paperSize1 As New PaperSize("Custom Paper size", 0, 0)
+        Dim paperSize1 As New PaperSize("Custom Paper size", 850, 1100)
         ' here is addition custom paper size
         dlgPgSetup.PrinterSettings.DefaultPageSettings.PaperSize = paperSize1
         dlgPgSetup.PrinterSettings.DefaultPageSettings.PaperSize.PaperName = "Letter"

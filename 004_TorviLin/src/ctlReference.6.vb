@@ -6,8 +6,8 @@ Partial Public Class ctlReference
     ''' <summary>
     ''' Saves the record on screen. It builds an INSERT (for an add, or for the audit row) or an
     ''' UPDATE from arrFieldProp, runs it, writes oversized memo and picture data in chunks,
-    ''' refreshes the list and restores the screen. It returns False only when an edit has no
-    ''' selected row.
+    ''' refreshes the list and restores the screen. It returns False when a check refuses the
+    ''' record or an edit has no selected row.
     ''' </summary>
     Public Function SaveReference() As Boolean
         Dim strSQL As String
@@ -39,7 +39,7 @@ Partial Public Class ctlReference
         strUpdateFields = ""
         strSQL2 = ""
         blnMinimum = False
-        blnSaved = True
+        blnSaved = False
 
         ' The tab is restored at the end, because the refresh steps below can change the selected
         ' tab.
@@ -87,6 +87,7 @@ Partial Public Class ctlReference
         UpdateControls(True)
         If ValidRef(objSWCommonDB, objRefCommonDB, intDBType, arrFieldProp, TableNumber, strTableName, strActivity, tabReference) Then
             If ValidCol("", 6, False, 0, Nothing, False) Then
+                blnSaved = True
 
                 ' The INSERT column and value lists are also built on an edit when an audit table
                 ' is kept. The audit row reuses strInsertFields.

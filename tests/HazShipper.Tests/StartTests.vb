@@ -111,4 +111,70 @@ Public Class StartTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Opens the startup wizard from ADMIN's File menu as the program does (ShowDialog) and runs each of v_arrSteps on it
+    ''' on an idle while it still shows, one after the other; message boxes take v_arrAnswers in turn. Returns the steps run.
+    ''' </summary>
+    Private Shared Function RunWizard(ByVal v_arrAnswers As Queue(Of DialogResult), ByVal ParamArray v_arrSteps() As Action(Of VelsaRia.frmStartupWizard)) As Integer
+        Dim frmMain As mdiMain = Start("ADMIN")
+        Dim intStep As Integer, blnBusy As Boolean
+        Dim objIdle As EventHandler = Sub()
+                                          For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                              If f.GetType.Name = "MessageBoxForm" AndAlso f.Visible AndAlso f.DialogResult = DialogResult.None Then f.DialogResult = v_arrAnswers.Dequeue()
+                                              If TypeOf f Is VelsaRia.frmStartupWizard AndAlso f.Visible AndAlso Not blnBusy AndAlso intStep < v_arrSteps.Length Then
+                                                  blnBusy = True
+                                                  intStep += 1
+                                                  f.BeginInvoke(Sub()
+                                                                    v_arrSteps(intStep - 1)(f)
+                                                                    blnBusy = False
+                                                                End Sub)
+                                              End If
+                                          Next
+                                      End Sub
+        AddHandler Application.Idle, objIdle
+        Try
+            MenuItem(frmMain.SOLLETROMenuStrip.Items, "&File", "&Startup Wizard").PerformClick()
+        Finally
+            RemoveHandler Application.Idle, objIdle
+            frmMain.Dispose()
+        End Try
+        Return intStep
+    End Function
+
+    ' As a mouse click does: the button takes the focus (the field it leaves is checked) and is clicked.
+    Private Shared Sub Press(ByVal cmd As Button)
+        cmd.Select()
+        cmd.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub StartupWizardStaysOnTheCompanyPageWhileItsNameIsRefusedAndGoesOnOnceSaved()
+        Dim strTitles As String = ""
+        Try
+            ' Next, Name emptied and Next ("Required Field: Name", OK), then a name and Next.
+            RunWizard(New Queue(Of DialogResult)({DialogResult.OK}),
+                      Sub(w)
+                          Press(w.cmdNext)
+                          TorviLinTests.Field(w.ctlReference1, 0).Text = ""
+                          Press(w.cmdNext)
+                          strTitles = w.lblTitle.Text
+                          TorviLinTests.Field(w.ctlReference1, 0).Text = "Wizard Test Co"
+                          Press(w.cmdNext)
+                          strTitles &= "; " & w.lblTitle.Text
+                          w.Close()
+                      End Sub)
+            Assert.Equal("Enter Company Location; Setup Default Company Information", strTitles)
+            Assert.Equal("Wizard Test Co", ReadValue(ProjectMain.objCommonDB, "SELECT Name FROM Company WHERE CompanyID = '1'"))
+        Finally
+            ProjectMain.objCommonDB.ExecuteSQL("UPDATE Company SET Name = 'Your Company Name', Country = 'USA' WHERE CompanyID = '1'")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub StartupWizardsExitAnsweredNoLeavesItOpen()
+        ' Exit answered No, then (while it still shows) Exit answered Yes.
+        Assert.Equal(2, RunWizard(New Queue(Of DialogResult)({DialogResult.No, DialogResult.Yes}),
+                                  Sub(w) w.cmdExit.PerformClick(), Sub(w) w.cmdExit.PerformClick()))
+    End Sub
+
 End Class

@@ -52,7 +52,7 @@ Public Class TorviLinTests
         Return ref
     End Function
 
-    Private Shared Function Field(ByVal ref As TorviLin.ctlReference, ByVal v_intRow As Integer) As Object
+    Friend Shared Function Field(ByVal ref As TorviLin.ctlReference, ByVal v_intRow As Integer) As Object
         Dim arr = GetType(TorviLin.ctlReference).GetField("arrFieldProp", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(ref)
         Return arr(v_intRow, 44)
     End Function

@@ -62,7 +62,6 @@ Partial Class frmStartupWizard
 		'
 		'cmdExit
 		'
-		Me.cmdExit.DialogResult = System.Windows.Forms.DialogResult.Cancel
 		Me.cmdExit.Location = New System.Drawing.Point(468, 16)
 		Me.cmdExit.Name = "cmdExit"
 		Me.cmdExit.Size = New System.Drawing.Size(73, 25)
@@ -188,6 +187,8 @@ Partial Class frmStartupWizard
 		Me.AutoSize = True
 		Me.BackColor = System.Drawing.SystemColors.Window
 		Me.CancelButton = Me.cmdExit
+		' CancelButton gives Exit DialogResult.Cancel, which would close the wizard whatever Exit's question is answered.
+		Me.cmdExit.DialogResult = System.Windows.Forms.DialogResult.None
 		Me.ClientSize = New System.Drawing.Size(556, 377)
 		Me.ControlBox = False
 		Me.Controls.Add(Me.Picture1)
