@@ -272,12 +272,12 @@ Public Module HazShipment
         Return Len(Trim(v_strInstruction)) > 0 And InStr("|NONE|FORBIDDEN|", "|" & UCase(Trim(v_strInstruction)) & "|") = 0
     End Function
 
-    ''' <summary>Opens the regulations screen (table 11) on the regulation.</summary>
+    ''' <summary>Opens the regulations screen (table 11) on the regulation, or on each of a list of codes ("163, 367").</summary>
     Public Sub ShowRegulation(ByVal Sys As clsSystem, ByVal v_strRegulation As String, ByVal v_strSpecial As String)
         g_strSpecialProvisions = Trim(v_strRegulation)
         With New frmSW(Sys)
             .TableNumber = 11
-            .WhereClauseInitial = "Regulations.RegulationID = '" & ApConv(Trim(v_strRegulation)) & "'"
+            .WhereClauseInitial = "Regulations.RegulationID IN ('" & Replace(Replace(ApConv(Trim(v_strRegulation)), " ", ""), ",", "', '") & "')"
             .ShowDialog()
         End With
         g_strSpecialProvisions = ""
@@ -316,7 +316,8 @@ Public Module HazShipment
         Next
         With New frmSProvisionsExpand
             .SPCode = v_strSpecial
-            .SPDescription = strText
+            ' GetSP breaks its lines with a bare CR, which the text box here (Mono's) runs on one line.
+            .SPDescription = Replace(strText, vbCr, vbCrLf)
             .ShowDialog()
         End With
     End Sub

@@ -52,7 +52,6 @@ Partial Class frmSProvisionsExpand
 		'
 		Me.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
 		Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
-		Me.AutoSize = True
 		Me.ClientSize = New System.Drawing.Size(362, 252)
 		Me.ControlBox = False
 		Me.Controls.Add(Me.txtSpecialProvision)

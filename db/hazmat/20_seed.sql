@@ -9,15 +9,15 @@ INSERT INTO Labels_Classes (RegType, LabelID, ClassID, Class, Description)
 
 INSERT INTO Hazmat (RegType, HazmatID, UNNum, ProperName, Material, MaterialFullName, Class, ClassDOT, PKGroup, Labels,
                     Label1, Subsidiary, Subsidiary2, ModeID, OuterPackID, ShippingUnits, ERGNum, Forbidden, Flags)
-  VALUES (1, 1, 'UN1090', 'Acetone', 'Acetone', 'Acetone', '3', '3', 'II', '3', 3, '', '', 5, 1, 'L', 127, 0, ''),
-         (1, 2, 'UN1993', 'Flammable liquids, n.o.s.', 'Flammable liquids, n.o.s.', 'Flammable liquids, n.o.s.', '3', '3', 'III', '3', 3, '', '', 5, 1, 'L', 128, 0, ''),
-         (1, 3, 'UN1830', 'Sulfuric acid', 'Sulfuric acid', 'Sulfuric acid', '8', '8', 'II', '8', 8, '', '', 5, 2, 'L', 137, 0, '');
+  VALUES (1, 1, 'UN1090', 'E2', 'Acetone', 'Acetone', '3', '3', 'II', '3', 3, '', '', 5, 1, 'L', 127, 0, ''),
+         (1, 2, 'UN1993', 'E1', 'Flammable liquids, n.o.s.', 'Flammable liquids, n.o.s.', '3', '3', 'III', '3', 3, '', '', 5, 1, 'L', 128, 0, ''),
+         (1, 3, 'UN1830', 'E2', 'Sulfuric acid', 'Sulfuric acid', '8', '8', 'II', '8', 8, '', '', 5, 2, 'L', 137, 0, '');
 
 -- Two explosives (Explosive = 1): the Compatibility for Explosives chart lists their groups, D and S.
 INSERT INTO Hazmat (RegType, HazmatID, UNNum, ProperName, Material, MaterialFullName, Class, ClassDOT, PKGroup, Labels,
                     Label1, Subsidiary, Subsidiary2, ModeID, OuterPackID, ShippingUnits, ERGNum, Forbidden, Flags, Explosive)
-  VALUES (1, 4, 'UN0081', 'Explosive, blasting, type A', 'Explosive, blasting, type A', 'Explosive, blasting, type A', '1.1D', '1.1D', '', '1.1D', 1, '', '', 5, 1, 'KG', 112, 0, '', 1),
-         (1, 5, 'UN0323', 'Cartridges, power device', 'Cartridges, power device', 'Cartridges, power device', '1.4S', '1.4S', '', '1.4S', 1, '', '', 5, 1, 'KG', 114, 0, '', 1);
+  VALUES (1, 4, 'UN0081', 'E0', 'Explosive, blasting, type A', 'Explosive, blasting, type A', '1.1D', '1.1D', '', '1.1D', 1, '', '', 5, 1, 'KG', 112, 0, '', 1),
+         (1, 5, 'UN0323', 'E0', 'Cartridges, power device', 'Cartridges, power device', '1.4S', '1.4S', '', '1.4S', 1, '', '', 5, 1, 'KG', 114, 0, '', 1);
 
 -- HazmatMode rows forbid a material for a mode (clsValidShip): none of these is forbidden by ground or air.
 -- The limits the rules read (GetInnerLimit, CalcVariables): the inner receptacle by ground (InnerMax) and by UPS Ground
@@ -51,6 +51,21 @@ INSERT INTO Regulations (RegType, RegulationID, Description, ShipPop) VALUES
   (2, 'Y344', 'Class 3 liquids, packing group III, in limited quantities.', '0'),
   (2, 'Y840', 'Class 8 liquids, packing group II, in limited quantities.', '0');
 
+-- The special provisions of the 49-CFR materials (172.101 column 7; IATA's and IMO's in 35_shipment_data.sql), listed
+-- with commas as the S. Provisions buttons read Hazmat.Special, and their texts: 49-CFR's S. Provisions opens 172.102,
+-- IATA's and IMO's read each code (and IMO's P. Instructions the packing instruction) from Regulations.
+UPDATE Hazmat SET Special = 'IB2, T4, TP1' WHERE RegType = 1 AND HazmatID = 1;
+UPDATE Hazmat SET Special = 'B1, B52, IB3, T4, TP1, TP29' WHERE RegType = 1 AND HazmatID = 2;
+UPDATE Hazmat SET Special = 'A3, A7, B3, B83, B84, IB2, N34, T8, TP2' WHERE RegType = 1 AND HazmatID = 3;
+INSERT INTO Regulations (RegType, RegulationID, Description, ShipPop) VALUES
+  (1, '172.102', 'Special provisions, the codes of column 7 of the 172.101 table. A3: glass inner packagings are packed with absorbent material in tightly closed metal receptacles. A7: steel packagings are corrosion-resistant or protected against corrosion. B1: flash point 38 C to 93 C, bulk packagings of 173.241; below 38 C, of 173.242. B3: MC 300, 301, 302, 303, 305 and 306 and DOT 406 cargo tanks and DOT 57 portable tanks are not authorized. B52: non-reclosing pressure relief devices are authorized on DOT 57 portable tanks. B83: no bottom outlets on tank cars of sulfuric acid over 65.25 percent. B84: packagings are lined against the lading or have a corrosion allowance, for sulfuric acid up to 65.25 percent. IB2: IBCs 31A, 31B, 31N, 31H1, 31H2 and 31HZ1, for liquids of vapor pressure up to 110 kPa at 50 C. IB3: the IBCs of IB2 and composite 31HA2, 31HB2, 31HN2, 31HD2 and 31HH2. N34: no aluminum where the packaging touches the lading. T4, T8: portable tanks of test pressure 2.65 bar (T4), or 4 bar without bottom openings (T8). TP1, TP2: filled to at most 97 (TP1) or 95 (TP2) / (1 + a(tr - tf)) percent. TP29: a portable tank of 1.5 bar test pressure may be used where 1.5 times the MAWP is 1.5 bar or less.', '0'),
+  (2, 'A3', 'A substance of this entry that, when tested, meets the criteria of no class or division is not subject to these Regulations.', '0'),
+  (3, '163', 'A substance listed by name may not go under this entry. It may contain up to 20 percent nitrocellulose of at most 12.6 percent nitrogen (dry mass).', '0'),
+  (3, '223', 'A substance of this entry that, when tested, meets the criteria of no class is not subject to this Code.', '0'),
+  (3, '367', 'On the documents, "Paint related material" may name packages holding both paint and paint related material.', '0'),
+  (3, '955', 'A viscous substance and its packaging that meet 2.3.2.5 are free of the packing, marking and labelling of chapters 4.1, 5.2 and 6.1.', '0'),
+  (3, 'P001', 'Liquids: combination packagings with inner receptacles of glass up to 10 L, plastics up to 30 L, metal up to 40 L (boxes up to 75 kg in packing group I, 400 kg in II and III); single packagings.', '0');
+
 -- The acceptance check lists the Checklists report prints (types NON-RADIOACTIVE and NON-RADIOACTIVE CFR).
 INSERT INTO CheckLists (CheckListType, Section1, ListOrder, SubOrder, Description, chkYes, chkNo, chkNA, PageBreakAfter)
   VALUES ('NON-RADIOACTIVE', 'DOCUMENTATION', 1, 0, 'Two copies of the shipper''s declaration, in English, are given.', 1, 1, 0, 0),
@@ -79,10 +94,11 @@ INSERT INTO Operators (CarrierVar, Variations) VALUES ('FX-02', 'FedEx: dangerou
 INSERT INTO StateVars (StateVar, Variations) VALUES ('USG-04', 'USA: hazardous materials registration'), ('CAG-01', 'Canada: TDG');
 INSERT INTO RQTable (RQID, TechnicalName, RQValue) VALUES (1, 'Acetone', '5000'), (2, 'Sulfuric acid', '1000');
 INSERT INTO Countries (CompanyID, Country) VALUES ('1', 'USA'), ('1', 'CANADA');
--- The excepted quantity codes the IATA, IMO and TDG materials carry (Hazmat.ProperName, read as EQValue), with each
+-- The excepted quantity codes the materials carry (Hazmat.ProperName, read as EQValue), with each
 -- code's inner and outer limits (E1 30 and 1000 g or mL, E2 30 and 500) in the material's units, L or kg, which the
 -- checks compare Qty x Multiplier with.
 INSERT INTO Excepted (RegType, EQValue, EInner, EOuter) VALUES
+  (1, 'E1', 0.03, 1), (1, 'E2', 0.03, 0.5),
   (2, 'E1', 0.03, 1), (2, 'E2', 0.03, 0.5), (3, 'E1', 0.03, 1), (3, 'E2', 0.03, 0.5), (4, 'E1', 0.03, 1), (4, 'E2', 0.03, 0.5);
 INSERT INTO CFRRegs (CFRRegsID, UNID, MetalLimit, GlassLimit, PlasticsLimit) VALUES (1, 1090, '5 L', '1 L', '4 L'), (2, 1830, '1 L', '1 L', '1 L');
 INSERT INTO CFRRegsDetail (CFRRegsDetailID, CFRRegsID, PGI, PGII, PGIII, MetalLimit) VALUES (1, 1, '', 'Y', '', '5 L'), (2, 2, '', 'Y', '', '1 L');

@@ -52,6 +52,10 @@ UPDATE Hazmat SET InnerMax = LTDLimit WHERE RegType = 2;
 -- The n.o.s. materials: the wizard asks for their technical name, which the papers print after the name.
 UPDATE Hazmat SET NOS = 1 WHERE Material LIKE '%n.o.s.%';
 
+-- The special provisions IATA (column M) and IMDG (column 6) set for these materials; their texts are in 20_seed.sql.
+UPDATE Hazmat SET Special = 'A3' WHERE RegType = 2 AND HazmatID = 102;
+UPDATE Hazmat SET Special = '163, 223, 367, 955' WHERE RegType = 3 AND HazmatID = 202;
+
 INSERT INTO Hazmat_IMO_Packing (HazmatID, Instruction, InstructionType) VALUES
   (201, 'P001', 'PACKING'), (201, 'IBC02', 'IBC'), (201, 'T4', 'TANK'),
   (202, 'P001', 'PACKING'), (202, 'IBC03', 'IBC'), (202, 'T2', 'TANK'),

@@ -1083,7 +1083,7 @@ CREATE TABLE ShipPackage_audit (
 CREATE TABLE SpecialProvisions (
   ChemicalID INT NULL,
   PackageID INT NULL,
-  RegulationID INT NULL,
+  RegulationID VARCHAR(255) NULL,
   ShipmentID INT NULL
 );
 

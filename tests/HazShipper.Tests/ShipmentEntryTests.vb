@@ -151,15 +151,17 @@ Public Class ShipmentEntryTests
     End Sub
 
     ''' <summary>
-    ''' IATA acetone (E2) marked Excepted on the package step: the Excepted row of its code holds an inner receptacle
-    ''' to 0.03 L, so the step takes 1 x 0.02 L and refuses 0.04 L.
+    ''' 49-CFR (Ground) and IATA acetone (E2) marked Excepted on the package step: the Excepted row of its code holds an
+    ''' inner receptacle to 0.03 L, so the step takes 1 x 0.02 L and refuses 0.04 L.
     ''' </summary>
-    <Fact>
-    Public Sub TheWizardsPackageStepHoldsAnExceptedPackageToItsCodesInnerLimit()
-        Dim ValidShip As clsValidShip = ShippersMaterial(2, 201, 101)
+    <Theory>
+    <InlineData(1, 5, 1)>
+    <InlineData(2, 201, 101)>
+    Public Sub TheWizardsPackageStepHoldsAnExceptedPackageToItsCodesInnerLimit(ByVal v_intRegType As Integer, ByVal v_lngModeID As Long, ByVal v_lngHazmatID As Long)
+        Dim ValidShip As clsValidShip = ShippersMaterial(v_intRegType, v_lngModeID, v_lngHazmatID)
         Dim strError As String = ""
         PackageStep(ValidShip, Sub(Find)
-                                   Find("optExcepted").Checked = True
+                                   Find("optExcepted").Checked = True : Find("cboInnerPackID").ListIndex = 0 : Find("cboOuterPackID").Value(True) = "4G"
                                    Find("txtInnerQty").Value = 1 : Find("txtQty").Value = 0.02 : Find("txtWeight").Value = 1 : Find("txtChemicalWeight").Value = 0.1
                                End Sub)
         Assert.True(ValidShip.ValidPackage(strError), strError)

@@ -98,6 +98,88 @@ Public Class ShipmentScreenTests
         End Try
     End Sub
 
+    ''' <summary>The text a form shows: its controls' texts, list rows and grid cells.</summary>
+    Private Shared Function ShownText(ByVal c As Control) As String
+        Dim str As String = c.Text & vbLf
+        If TypeOf c Is ListView Then str &= String.Join(vbLf, CType(c, ListView).Items.Cast(Of ListViewItem).SelectMany(Function(i) i.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text)))
+        If TypeOf c Is DataGridView Then str &= String.Join(vbLf, CType(c, DataGridView).Rows.Cast(Of DataGridViewRow).SelectMany(Function(r) r.Cells.Cast(Of DataGridViewCell).Select(Function(x) CStr(x.Value))))
+        For Each child As Control In c.Controls
+            str &= ShownText(child)
+        Next
+        Return str
+    End Function
+
+    ''' <summary>
+    ''' The shipment screen's S. Provisions (49-CFR, IATA), and IMO's S.Provisions (the Regulations button) and P.
+    ''' Instructions, on a shipment of a seeded material: the viewer each opens shows the material's special provisions
+    ''' with their texts (49-CFR in 172.102), IMO's P. Instructions also its packing instruction P001.
+    ''' </summary>
+    <Theory>
+    <InlineData(1, 5, 1, 1, "cmdSProvisions", "172.102", "IB2: IBCs")>
+    <InlineData(2, 201, 11, 102, "cmdSProvisions", "A3", "meets the criteria of no class or division")>
+    <InlineData(3, 302, 21, 202, "cmdRegulations", "955", "2.3.2.5")>
+    <InlineData(3, 302, 21, 202, "cmdSProvisions", "P001", "glass up to 10 L")>
+    Public Sub SProvisionsShowTheMaterialsProvisionsAndTheirTexts(ByVal v_intRegType As Integer, ByVal v_lngModeID As Long, ByVal v_lngOuterPackID As Long, ByVal v_lngHazmatID As Long,
+                                                                  ByVal v_strButton As String, ByVal v_strCode As String, ByVal v_strText As String)
+        Dim Sys As clsSystem = NewSys("1", "SHIPPER")
+        Dim ValidShip As New clsValidShip With {.Sys = Sys}, strShown As String = Nothing
+        Try
+            With ValidShip
+                .Shipment.RegType = v_intRegType : .Shipment.ModeID = v_lngModeID : .Shipment.CustomerID = "1"
+                .Shipment.SaveShipment()
+                .Package.ShipmentID = .Shipment.ShipmentID : .Package.OuterQty = 1 : .Package.OuterPackID = v_lngOuterPackID
+                .Package.SavePackage()
+                .Chemical.ShipmentID = .Shipment.ShipmentID : .Chemical.PackageID = .Package.PackageID
+                .Chemical.HazmatID = v_lngHazmatID : .Chemical.IMOInstruction = "P001"
+                .Chemical.SaveChemical()
+            End With
+            HazShipment.ShowShipment(Sys, v_intRegType, ValidShip.Shipment.ShipmentID)
+            Dim frmShip = Application.OpenForms.OfType(Of frmShipments).First()
+            SecurityAdminTests.WhileAnswering(Sub()
+                                                  For Each frm In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Visible AndAlso f IsNot frmShip).ToList()
+                                                      If strShown Is Nothing Then strShown = ShownText(frm)
+                                                      frm.Close()
+                                                  Next
+                                              End Sub, Sub() CType(frmShip.Controls.Find(v_strButton, True)(0), Button).PerformClick())
+            frmShip.Close()
+            Assert.Contains(v_strCode, strShown)
+            Assert.Contains(v_strText, strShown)
+        Finally
+            For Each strTable As String In {"ShipChemical", "ShipPackage", "ShipPackage_audit", "Shipments"}
+                Sys.objCommonDB.ExecuteSQL("DELETE FROM " & strTable & " WHERE ShipmentID = ?", ValidShip.Shipment.ShipmentID)
+            Next
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The provisions' text window (IMO's P. Instructions, IATA's Expand) keeps the size a window manager gives it, its
+    ''' text filling it, instead of growing past it on each layout (under a window manager that holds the size, for ever).
+    ''' </summary>
+    <Fact>
+    Public Sub TheProvisionsTextWindowKeepsTheSizeItIsGiven()
+        Dim frm As New frmSProvisionsExpand With {.SPCode = "A3", .SPDescription = "A3"}
+        frm.Show()
+        frm.Size = New Drawing.Size(800, 600)
+        Application.DoEvents()
+        Assert.Equal(800, frm.Width)
+        frm.Close()
+    End Sub
+
+    ''' <summary>An IATA provision picked on S. Provisions (double-clicked to YES, then OK) is saved by its code, as the papers look it up.</summary>
+    <Fact>
+    Public Sub AnIATAProvisionPickedOnSProvisionsIsSavedByItsCode()
+        Dim Sys As clsSystem = NewSys("1", "SHIPPER")
+        Dim frm As New frmSProvisions With {.Sys = Sys, .SpecialProvisions = "A3", .ShipmentID = 12, .PackageID = 12, .ChemicalID = 12}
+        frm.Show()
+        Try
+            CType(frm.Controls.Find("grdSProvisions", True)(0), DataGridView).Rows(0).Cells(0).Value = "YES"
+            CType(frm.Controls.Find("cmdOK", True)(0), Button).PerformClick()
+            Assert.Equal("A3", ReadValue(Sys.objCommonDB, "SELECT RegulationID FROM SpecialProvisions WHERE ChemicalID = 12"))
+        Finally
+            Sys.objCommonDB.ExecuteSQL("DELETE FROM SpecialProvisions WHERE ChemicalID = 12")
+        End Try
+    End Sub
+
     ''' <summary>
     ''' A shipment of each regulation, with its seeded mode, packaging and material, saved as the wizard's last step
     ''' saves it (shipment, package, material, then the whole shipment's validation) is valid.
