@@ -81,7 +81,8 @@ Module PrintSW
             ' set margins
             pd.DefaultPageSettings.Margins = New Printing.Margins(40, 40, 40, 40)
 
-            ' clear screen
+            ' clear screen (the pause lets the window system report the area the dialog uncovered)
+            System.Threading.Thread.Sleep(250)
             System.Windows.Forms.Application.DoEvents()
 
             ' The capture copies pixels from the screen, so DoEvents first lets the area under the
