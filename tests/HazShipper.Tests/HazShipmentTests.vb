@@ -334,9 +334,7 @@ Public Class HazShipmentTests
             Assert.True(HazShipperCommon.ValidShipment(Sys, lngTemplateID, strErrors, Nothing, True, 0, "", "", "", "", 0, "", False, "", 0), strErrors)
         Finally
             frm.Close()
-            For Each strTable As String In {"ShipChemical", "ShipPackage", "ShipPackage_audit", "Shipments"}
-                Sys.objCommonDB.ExecuteSQL("DELETE FROM " & strTable & " WHERE ShipmentID = ?", ValidShip.Shipment.ShipmentID)
-            Next
+            ShipmentScreenTests.DeleteShipment(Sys, ValidShip.Shipment.ShipmentID)
         End Try
     End Sub
 

@@ -98,6 +98,13 @@ Public Class ShipmentScreenTests
         End Try
     End Sub
 
+    ''' <summary>Deletes a shipment that a test saved, with its packages and materials.</summary>
+    Friend Shared Sub DeleteShipment(ByVal Sys As clsSystem, ByVal v_lngShipmentID As Long)
+        For Each strTable As String In {"ShipChemical", "ShipPackage", "ShipPackage_audit", "Shipments"}
+            Sys.objCommonDB.ExecuteSQL("DELETE FROM " & strTable & " WHERE ShipmentID = ?", v_lngShipmentID)
+        Next
+    End Sub
+
     ''' <summary>The text a form shows: its controls' texts, list rows and grid cells.</summary>
     Private Shared Function ShownText(ByVal c As Control) As String
         Dim str As String = c.Text & vbLf
@@ -145,9 +152,7 @@ Public Class ShipmentScreenTests
             Assert.Contains(v_strCode, strShown)
             Assert.Contains(v_strText, strShown)
         Finally
-            For Each strTable As String In {"ShipChemical", "ShipPackage", "ShipPackage_audit", "Shipments"}
-                Sys.objCommonDB.ExecuteSQL("DELETE FROM " & strTable & " WHERE ShipmentID = ?", ValidShip.Shipment.ShipmentID)
-            Next
+            DeleteShipment(Sys, ValidShip.Shipment.ShipmentID)
         End Try
     End Sub
 
@@ -227,9 +232,7 @@ Public Class ShipmentScreenTests
                 Assert.Equal(1, NC(ReadValue(Sys.objCommonDB, "SELECT ValidShip FROM Shipments WHERE ShipmentID = " & .Shipment.ShipmentID)))
             End With
         Finally
-            For Each strTable As String In {"ShipChemical", "ShipPackage", "ShipPackage_audit", "Shipments"}
-                Sys.objCommonDB.ExecuteSQL("DELETE FROM " & strTable & " WHERE ShipmentID = ?", ValidShip.Shipment.ShipmentID)
-            Next
+            DeleteShipment(Sys, ValidShip.Shipment.ShipmentID)
         End Try
     End Sub
 
