@@ -81,12 +81,15 @@ Module PrintSW
             ' set margins
             pd.DefaultPageSettings.Margins = New Printing.Margins(40, 40, 40, 40)
 
-            ' clear screen (the pause lets the window system report the area the dialog uncovered)
-            System.Threading.Thread.Sleep(250)
-            System.Windows.Forms.Application.DoEvents()
+            ' clear screen: the window system reports the area the closed dialog uncovered some time
+            ' later, so events are pumped for about a second before the capture copies the screen's
+            ' pixels; otherwise the dialog, or grey, can appear in the image.
+            Dim dtmClear As Date = Now.AddSeconds(1)
+            Do While Now < dtmClear
+                System.Windows.Forms.Application.DoEvents()
+                System.Threading.Thread.Sleep(10)
+            Loop
 
-            ' The capture copies pixels from the screen, so DoEvents first lets the area under the
-            ' closed dialog repaint; without it the dialog can appear in the image.
             If v_blnPrintScreen Then
                 GetScreenImage(r_frmParent)
             Else

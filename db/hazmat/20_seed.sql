@@ -35,12 +35,18 @@ INSERT INTO SeqNumbers (HazmatID) VALUES (3);
 INSERT INTO Regulations (RegType, RegulationID, Description, ShipPop)
   VALUES (1, '173.150', 'Exceptions for Class 3 (flammable and combustible liquids).', '0');
 -- The regulations the shipment screen, its wizard and Packaging Instructions (IATA) - Fast open (HazShipment.ShowRegulation):
--- 173.13, 173.25 (overpacks) and 173.308, and the IATA packing instructions the seeded materials name (35_shipment_data.sql).
+-- 173.13, 173.25 (overpacks) and 173.308, the 49-CFR exceptions, non-bulk and bulk sections the seeded materials name
+-- (173.154, 173.202, 173.203, 173.242; the shipment screen's Regulation button), and the IATA packing instructions the
+-- seeded materials name (35_shipment_data.sql).
 -- ShipPop '0': the wizard's package step shows none of them by itself.
 INSERT INTO Regulations (RegType, RegulationID, Description, ShipPop) VALUES
   (1, '173.13', 'Exceptions for small inner receptacles of some hazard classes, cushioned in a strong outer packaging.', '0'),
   (1, '173.25', 'Overpacks: marked OVERPACK, with the markings and labels of the packages inside unless they show.', '0'),
   (1, '173.308', 'Lighters and lighter refills: how they are packaged and shipped.', '0'),
+  (1, '173.154', 'Exceptions for Class 8 (corrosive materials).', '0'),
+  (1, '173.202', 'Non-bulk packagings for liquid hazardous materials in packing group II.', '0'),
+  (1, '173.203', 'Non-bulk packagings for liquid hazardous materials in packing group III.', '0'),
+  (1, '173.242', 'Bulk packagings for certain medium hazard liquids and solids, including solids with dual hazards.', '0'),
   (2, '353', 'Class 3 liquids, packing group II, on passenger and cargo aircraft: combination packagings.', '0'),
   (2, '364', 'Class 3 liquids, packing group II, on cargo aircraft only: combination packagings.', '0'),
   (2, '355', 'Class 3 liquids, packing group III, on passenger and cargo aircraft: combination packagings.', '0'),

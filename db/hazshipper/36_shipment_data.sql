@@ -126,7 +126,7 @@ UPDATE Shipments s INNER JOIN Customers cu ON cu.CompanyID = s.CompanyID AND cu.
       s.Portuguese = 0, s.VALVIDORShipment = 0
   WHERE s.ShipmentID BETWEEN 11 AND 14;
 UPDATE ShipPackage p INNER JOIN OuterPackaging o ON o.OuterPackID = p.OuterPackID
-  SET p.Boxtype = o.Description, p.OverPackType = CONCAT('All packed in One ', o.Description), p.GrossWeight = 3, p.ShowGrossWeight = 0,
+  SET p.Boxtype = o.Description, p.OverPackType = CONCAT('All packed in One ', o.Description), p.GrossWeight = 1.361, p.ShowGrossWeight = 0,
       p.NumOverPacks = 1, p.OverPackedID = 0, p.Expected = 0, p.Ship1732 = 0, p.Ship17313 = 0, p.QRequired = 0, p.NetWeight = 0,
       p.Label2 = 0, p.Label3 = 0, p.Label4 = 0, p.Label5 = 0, p.Label6 = 0, p.Label7 = 0, p.Label8 = 0, p.Label9 = 0,
       p.Class2 = '', p.Class3 = '', p.Class4 = '', p.Class5 = '', p.Class6 = '', p.Class7 = '', p.Class8 = '', p.Class9 = '',

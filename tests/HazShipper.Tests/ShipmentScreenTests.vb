@@ -119,10 +119,12 @@ Public Class ShipmentScreenTests
     ''' <summary>
     ''' The shipment screen's S. Provisions (49-CFR, IATA), and IMO's S.Provisions (the Regulations button) and P.
     ''' Instructions, on a shipment of a seeded material: the viewer each opens shows the material's special provisions
-    ''' with their texts (49-CFR in 172.102), IMO's P. Instructions also its packing instruction P001.
+    ''' with their texts (49-CFR in 172.102), IMO's P. Instructions also its packing instruction P001. 49-CFR's
+    ''' Regulation button on a material shipped non-bulk shows that material's non-bulk section.
     ''' </summary>
     <Theory>
     <InlineData(1, 5, 1, 1, "cmdSProvisions", "172.102", "IB2: IBCs")>
+    <InlineData(1, 5, 1, 3, "cmdRegulations", "173.202", "in packing group II.")>
     <InlineData(2, 201, 11, 102, "cmdSProvisions", "A3", "meets the criteria of no class or division")>
     <InlineData(3, 302, 21, 202, "cmdRegulations", "955", "2.3.2.5")>
     <InlineData(3, 302, 21, 202, "cmdSProvisions", "P001", "glass up to 10 L")>
@@ -137,7 +139,7 @@ Public Class ShipmentScreenTests
                 .Package.ShipmentID = .Shipment.ShipmentID : .Package.OuterQty = 1 : .Package.OuterPackID = v_lngOuterPackID
                 .Package.SavePackage()
                 .Chemical.ShipmentID = .Shipment.ShipmentID : .Chemical.PackageID = .Package.PackageID
-                .Chemical.HazmatID = v_lngHazmatID : .Chemical.IMOInstruction = "P001"
+                .Chemical.HazmatID = v_lngHazmatID : .Chemical.IMOInstruction = "P001" : .Chemical.ShipNonBulk = True
                 .Chemical.SaveChemical()
             End With
             HazShipment.ShowShipment(Sys, v_intRegType, ValidShip.Shipment.ShipmentID)
