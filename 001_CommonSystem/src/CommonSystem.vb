@@ -41,13 +41,13 @@ Module CommonSystem
 			' Only a non-empty list is cached, so an empty result is queried again on the next
 			' call.
 			If Not r_arsProperties.IsEmptySet Then
-				objPropertyDB.CloseConnection()
 				If Not v_blnWindowsApplication Then
 					Sys.WebParent.Application("arsProperties") = CType(r_arsProperties, Arrayset)
 				End If
 
 			End If
 		End If
+		objPropertyDB.CloseConnection()
 
 [Resume]:
 
