@@ -137,6 +137,7 @@ Public Class clsSystem
 			nHandle = FreeFile()
 			Dim fs As StreamReader
 			fs = File.OpenText(INIFile)
+			Try
 			Line = fs.ReadLine()
 			Do Until IsNothing(Line)
 				' Lines starting with an apostrophe are comments. Blank lines and lines
@@ -156,7 +157,9 @@ Public Class clsSystem
 				End If
 				Line = fs.ReadLine()
 			Loop
+			Finally
 			fs.Close()
+			End Try
 		End If
 	End Sub
 
@@ -212,7 +215,7 @@ Public Class clsSystem
 						For lIndex = 1 To .Fields.Count
 							' The hotel row's own key columns are skipped, so they never
 							' replace the PropertyID or HotelID entries.
-							If (InStr("PROPERTYID|HOTELID", UCase(arsHotel.Fields(lIndex).Name)) = 0) Then
+							If (InStr("|PROPERTYID|HOTELID|", "|" & UCase(arsHotel.Fields(lIndex).Name) & "|") = 0) Then
 								oSystemItem = New clsSystemItem
 								oSystemItem.Value = arsHotel.Fields(lIndex).Value
 								oSystemItem.Name = arsHotel.Fields(lIndex).Name
@@ -267,7 +270,7 @@ Public Class clsSystem
 					LoadHazCompanyConfiguration = True
 					With arsHazCompany
 						For lIndex = 1 To .Fields.Count
-							If (InStr("COMPANYID", UCase(arsHazCompany.Fields(lIndex).Name)) = 0) Then
+							If (UCase(arsHazCompany.Fields(lIndex).Name) <> "COMPANYID") Then
 								oSystemItem = New clsSystemItem
 								oSystemItem.Value = arsHazCompany.Fields(lIndex).Value
 								oSystemItem.Name = arsHazCompany.Fields(lIndex).Name
