@@ -69,12 +69,12 @@ Module CommonLookup
 		Dim fntQuestion As System.Drawing.Font
 
 		intCounter = FindPropRow(strField, arrDefinitions)
-		If arrDefinitions(intCounter, pDEFENCRYPT) = "Y" Then
+		If intCounter <= UBound(arrDefinitions) AndAlso arrDefinitions(intCounter, pDEFENCRYPT) = "Y" Then
 			CheckEncrypt = xx_crypt(CStr(varValue))
 			bolEncrypted = True
 		Else
 			CheckEncrypt = varValue
-			bolEncrypted = True
+			bolEncrypted = False
 		End If
 
 	End Function
