@@ -101,7 +101,7 @@ Public Class frmSearch
                             If arrDefinitions(intRowPtr, pDEFCTYPE) = "C" Or arrDefinitions(intRowPtr, pDEFCTYPE) = "M" Then
                                 wClause = wClause & arrSearch(intCount, pSRCHFIELDNAME) & " = '" & SQLFieldType(arrSearch(intCount, pSRCHTEXT), arrSearch(intCount, pSRCHFIELDNAME), intDBType, True) & "' AND "
                             Else
-                                wClause = wClause & arrSearch(intCount, pSRCHFIELDNAME) & " = " & SQLFieldType(arrSearch(intCount, pSRCHTEXT), arrSearch(intCount, pSRCHFIELDNAME), intDBType, True) & " AND "
+                                wClause = wClause & arrSearch(intCount, pSRCHFIELDNAME) & " = " & SQLFieldType(arrSearch(intCount, pSRCHTEXT), arrSearch(intCount, pSRCHFIELDNAME), intDBType) & " AND "
                             End If
                         End If
                     End If
