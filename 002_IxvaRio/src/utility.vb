@@ -161,12 +161,12 @@ Module Utility
 		ORADate = "Null"
 		If IsDate(varDate) Then
 			If IsNothing(varTime) Then
-				ORADate = "TO_DATE('" & Format(varDate, "dd-MMM-yyyy") & "','dd-MON-yyyy')"
+				ORADate = "TO_DATE('" & varDate.ToString("dd-MMM-yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','dd-MON-yyyy')"
 			Else
 				If IsDate(varTime) Then
 					varTime = CDate(varTime)
 				End If
-				ORADate = "TO_DATE('" & Format(varDate, "dd-MMM-yyyy") & " " & Format(varTime, "HH:mm:ss") & "','dd-MON-yyyy HH24:MI:SS')"
+				ORADate = "TO_DATE('" & varDate.ToString("dd-MMM-yyyy", System.Globalization.CultureInfo.InvariantCulture) & " " & Format(varTime, "HH:mm:ss") & "','dd-MON-yyyy HH24:MI:SS')"
 			End If
 		End If
 
@@ -179,12 +179,12 @@ Module Utility
 				varDate = DateAdd(Microsoft.VisualBasic.DateInterval.Year, 1898, varDate)
 			End If
 			If IsNothing(varTime) Then
-				SQLServerDate = "CONVERT(DateTime,'" & Format(varDate, "MM/dd/yyyy") & "',101)"
+				SQLServerDate = "CONVERT(DateTime,'" & varDate.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "',101)"
 			Else
 				If IsDate(varTime) Then
 					varTime = CDate(varTime)
 				End If
-				SQLServerDate = "CONVERT(DateTime,'" & Format(varDate, "MM/dd/yyyy") & " " & Format(varTime, "HH:mm:ss") & "',101)"
+				SQLServerDate = "CONVERT(DateTime,'" & varDate.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & " " & Format(varTime, "HH:mm:ss") & "',101)"
 			End If
 		End If
 

@@ -861,10 +861,10 @@ Public Module Utility
         If IsDate(varDate) Then
             varDate = CType(varDate, Date) 'convert Object to Date
             If IsNothing(varTime) Then
-                strDate = "TO_DATE('" & Format(varDate, "dd-MMM-yyyy") & "','dd-MON-yyyy')"
+                strDate = "TO_DATE('" & varDate.ToString("dd-MMM-yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','dd-MON-yyyy')"
             Else
                 If IsDate(varTime) Then varTime = CType(varTime, Date) 'convert Object to Date
-                strDate = "TO_DATE('" & Format(varDate, "dd-MMM-yyyy") & " " & Format(varTime, "HH:mm:ss") & "','dd-MON-yyyy HH24:MI:SS')"
+                strDate = "TO_DATE('" & varDate.ToString("dd-MMM-yyyy", System.Globalization.CultureInfo.InvariantCulture) & " " & Format(varTime, "HH:mm:ss") & "','dd-MON-yyyy HH24:MI:SS')"
             End If
         End If
         ORADate = strDate
@@ -892,10 +892,10 @@ Public Module Utility
                 varDate = DateAdd(DateInterval.Year, 1898, varDate)
             End If
             If IsNothing(varTime) Then
-                strDate = "CONVERT(DateTime,'" & Format(varDate, "MM/dd/yyyy") & "',101)"
+                strDate = "CONVERT(DateTime,'" & varDate.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "',101)"
             Else
                 If IsDate(varTime) Then varTime = CType(varTime, Date) 'convert Object to Date
-                strDate = "CONVERT(DateTime,'" & Format(varDate, "MM/dd/yyyy") & " " & Format(varTime, "HH:mm:ss") & "',101)"
+                strDate = "CONVERT(DateTime,'" & varDate.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & " " & Format(varTime, "HH:mm:ss") & "',101)"
             End If
         End If
         SQLServerDate = strDate
