@@ -437,6 +437,10 @@ Public Class Arrayset
         Dim lngTNStart As Integer
         Dim Position As Integer
         Dim intCount As Integer
+        Dim intFound As Integer
+        Dim strUpperSQL As String
+
+        strUpperSQL = UCase(m_strSQL)
 
         arrKeywords(0) = " WHERE "
         arrKeywords(1) = " ORDER BY "
@@ -444,16 +448,17 @@ Public Class Arrayset
         arrKeywords(3) = " GROUP BY "
 
         'Find the start of the table name
-        lngTNStart = InStr(m_strSQL, " FROM ") + 6
+        lngTNStart = InStr(strUpperSQL, " FROM ") + 6
 
+        Position = 0
         For intCount = 0 To UBound(arrKeywords)
-            Position = InStr(lngTNStart, m_strSQL, arrKeywords(intCount))
-            If Position > 0 Then Exit For
+            intFound = InStr(lngTNStart, strUpperSQL, arrKeywords(intCount))
+            If intFound > 0 And (Position = 0 Or intFound < Position) Then Position = intFound
         Next intCount
 
-        If intCount > UBound(arrKeywords) Then Position = Len(m_strSQL) + 1
+        If Position = 0 Then Position = Len(strUpperSQL) + 1
 
-        TableName = Mid(m_strSQL, lngTNStart, Position - lngTNStart)
+        TableName = Mid(strUpperSQL, lngTNStart, Position - lngTNStart)
 
     End Sub
 
@@ -519,7 +524,15 @@ Public Class Arrayset
                     End If
                 Next lngPos
 
+                If lngPos > lngFieldPos Then
+                    Err.Raise(vbObjectError + 513, "CommonDBLayer.ArraySet", "Primary Key Field Not Loaded")
+                End If
+
             Next intCount
+
+            If Len(GetPrimaryKey) = 0 Then
+                Err.Raise(vbObjectError + 513, "CommonDBLayer.ArraySet", "No Primary Key Defined")
+            End If
 
             GetPrimaryKey = Left(GetPrimaryKey, Len(GetPrimaryKey) - 5)
 
@@ -626,7 +639,7 @@ Public Class Arrayset
             SQL = m_strSQL
         End Get
         Set(ByVal value As String)
-            m_strSQL = UCase(value)
+            m_strSQL = value
             ParseTableName()
         End Set
     End Property
