@@ -133,7 +133,7 @@ Public Class Field
 					Case FieldType.adCurrency, FieldType.adCurrency, FieldType.adDouble, FieldType.adCurrency, FieldType.adSingle, FieldType.adChapter
 						SQLValue = "" & Utility.NCSQL(Me.GlobalFields.DataValue(Me.ArrPosition, Me.ColPos, Me.FType))
 					Case Else
-						SQLValue = "" & Me.GlobalFields.DataValue(Me.ArrPosition, Me.ColPos, Me.FType)
+						If Not IsNothing(Me.GlobalFields.DataValue(Me.ArrPosition, Me.ColPos, Me.FType)) Then SQLValue = "" & Me.GlobalFields.DataValue(Me.ArrPosition, Me.ColPos, Me.FType)
 				End Select
 			Else
 				SQLValue = "Null"
