@@ -52,7 +52,7 @@ Public Class clsCommonDBLayer
 		DAODatabaseConnection = DBNetwork
 	End Enum
 
-	Dim pintConnectionType As ConnectionTypeType
+	Dim pintConnectionType As ConnectionTypeType = ConnectionTypeType.DBInternet
 
 	Dim m_varDefNullString As Object
 	Dim m_varDefNullNumeric As Object
