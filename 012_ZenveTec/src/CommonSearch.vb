@@ -36,7 +36,7 @@ Public Module CommonSearch
                     Case "D"
                         GetWhereFromQuickSearch = GetWhereFromQuickSearch & " OR " & arrSearch(i, 12) & "." & arrSearch(i, 0) & " = " & SQLDate(intDBType, datToday, Nothing)
                 End Select
-                GetWhereFromQuickSearch = GetWhereFromQuickSearch & ") AND "
+                GetWhereFromQuickSearch = GetWhereFromQuickSearch & ")" & strSearchJoin
             Else
                 '   Only Fields with not-null conditions AND values (i.e. defined AND/OR empty similarly) have where clauses
                 If Not Trim(arrSearch(i, 1)) = Trim(arrSearch(i, 3)) And Not Trim(arrSearch(i, 1)) = "" And (arrSearch(i, 5) <> "D" Or (arrSearch(i, 5) = "D" And Not IsEmptyDate(arrSearch(i, 1)))) Then
