@@ -2,7 +2,7 @@ Partial Public Module CommonRef
     ''' <summary>
     ''' The HtmlHelpA entry point is the ANSI one, so pszFile is passed as an ANSI string.
     ''' </summary>
-    Declare Function HtmlHelp Lib "hhctrl.ocx" Alias "HtmlHelpA" (ByVal hwndCaller As Long, ByVal pszFile As String, ByVal uCommand As Long, ByVal dwData As Long) As Long
+    Declare Function HtmlHelp Lib "hhctrl.ocx" Alias "HtmlHelpA" (ByVal hwndCaller As IntPtr, ByVal pszFile As String, ByVal uCommand As Integer, ByVal dwData As IntPtr) As IntPtr
 
     ''' <summary>
     ''' With HH_DISPLAY_TOPIC, pszFile names the help file and may include a topic path.
