@@ -62,8 +62,8 @@ Public Class ListViewPrinter
     ''' left and right margins.
     ''' </summary>
     Private Sub Calculate(ByVal g As Graphics)
-        ' Skipped once PageNumber is nonzero; PageNumber only advances when paging is on.
-        If PageNumber <> 0 Then Exit Sub
+        ' Skipped once the bands have been calculated.
+        If mColumnPoints.Count <> 0 Then Exit Sub
         Dim TheSize As New SizeF
         Dim vCellSize As New SizeF
         TheDataGridViewWidth = 0
@@ -85,7 +85,7 @@ Public Class ListViewPrinter
                 ' font, so RowsHeight(row) gives that height for any row.
                 RowsHeight.Add(vCellSize.Height)
 
-                TheSize = g.MeasureString(TheDataGridView.Items(I).SubItems(J).Text, _
+                TheSize = g.MeasureString(CellText(I, J), _
                     TheCellFont)
                 ' keep the biggest cell size (width) in the column
                 If TheSize.Width > TheHeaderCellSize Then _
@@ -129,7 +129,7 @@ Public Class ListViewPrinter
             For I = 0 To TheDataGridView.Columns.Count - 1
                 If TheDataGridView.Columns.Item(I).Width > 3 Then
                     mCurrentWidth += ColumnsWidth(I)
-                    If mCurrentWidth > mMaxWidth Then
+                    If mCurrentWidth > mMaxWidth AndAlso I > mStartIndex Then
                         mCurrentWidth -= ColumnsWidth(I)
                         mColumnPoints.Add(New Integer() {mStartIndex, mEndIndex})
                         mColumnPointsWidth.Add(mCurrentWidth)
@@ -150,6 +150,10 @@ Public Class ListViewPrinter
     Private mColumnPoint As Integer
     Private mColumnPoints As List(Of Integer()) = New List(Of Integer())
     Private mColumnPointsWidth As List(Of Single) = New List(Of Single)
+    Private Function CellText(ByVal Row As Integer, ByVal Column As Integer) As String
+        If Column >= TheDataGridView.Items(Row).SubItems.Count Then Return ""
+        Return TheDataGridView.Items(Row).SubItems(Column).Text
+    End Function
     ''' <summary>
     ''' Draws the page number, title and column headers for the current band, and leaves CurrentY at
     ''' the top of the first row.
@@ -171,9 +175,11 @@ Public Class ListViewPrinter
             Dim PageNumRect As New RectangleF(LeftMargin, CurrentY, _
                 PageWidth - RightMargin - LeftMargin, _
                 g.MeasureString(PageNumText, PageNumFont).Height)
-            g.DrawString(PageNumText, PageNumFont, New SolidBrush(Color.Black), _
+            g.DrawString(PageNumText, PageNumFont, Brushes.Black, _
                 PageNumRect, PageNumStringFormat)
             CurrentY += g.MeasureString(PageNumText, PageNumFont).Height
+            PageNumFont.Dispose()
+            PageNumStringFormat.Dispose()
         End If
 
         ' print the title
@@ -187,9 +193,12 @@ Public Class ListViewPrinter
             Dim TitleRect As New RectangleF(LeftMargin, CurrentY, _
                 PageWidth - RightMargin - LeftMargin, _
                 g.MeasureString(TheTitleText, TheTitleFont).Height)
-            g.DrawString(TheTitleText, TheTitleFont, New SolidBrush(TheTitleColor), _
+            Dim TitleBrush As New SolidBrush(TheTitleColor)
+            g.DrawString(TheTitleText, TheTitleFont, TitleBrush, _
                 TitleRect, TitleStringFormat)
             CurrentY += g.MeasureString(TheTitleText, TheTitleFont).Height
+            TitleBrush.Dispose()
+            TitleStringFormat.Dispose()
         End If
         Dim CurrentX As Single
         CurrentX = LeftMargin
@@ -214,7 +223,7 @@ Public Class ListViewPrinter
 
         ' Band ends are exclusive, hence the - 1.
         For j As Integer = mColumnPoints.Item(mColumnPoint).GetValue(0) To mColumnPoints.Item(mColumnPoint).GetValue(1) - 1
-            If TheDataGridView.Columns(j).Width < 3 Then Continue For
+            If TheDataGridView.Columns(j).Width <= 3 Then Continue For
             HeaderCellSize = ColumnsWidth(j)
             If TheDataGridView.Columns(j).TextAlign = HorizontalAlignment.Right Then
                 CellStringFormat.Alignment = StringAlignment.Far
@@ -234,6 +243,10 @@ Public Class ListViewPrinter
             CurrentX += HeaderCellSize
         Next
         CurrentY += RowHeaderHeight
+        CellBrush.Dispose()
+        CellBackBrush.Dispose()
+        cellPen.Dispose()
+        CellStringFormat.Dispose()
     End Sub
     ''' <summary>
     ''' Draws rows from CurrentRow until the page is full. Returns True when another page is needed,
@@ -269,7 +282,7 @@ Public Class ListViewPrinter
             End If
 
             For J As Integer = mColumnPoints.Item(mColumnPoint).GetValue(0) To mColumnPoints.Item(mColumnPoint).GetValue(1) - 1
-                If TheDataGridView.Columns(J).Width < 3 Then Continue For
+                If TheDataGridView.Columns(J).Width <= 3 Then Continue For
                 If TheDataGridView.Columns(J).TextAlign = HorizontalAlignment.Right Then
                     CellStringFormat.Alignment = StringAlignment.Far
                 ElseIf TheDataGridView.Columns(J).TextAlign = HorizontalAlignment.Center Then
@@ -279,27 +292,35 @@ Public Class ListViewPrinter
                 End If
                 CellSize = ColumnsWidth(J)
                 Dim cellRect As New RectangleF(CurrentX, CurrentY, CellSize, RowsHeight(CurrentRow))
-                g.DrawString(TheDataGridView.Items(CurrentRow).SubItems(J).Text, _
+                g.DrawString(CellText(CurrentRow, J), _
                     TheCellFont, CellBrush, cellRect, CellStringFormat)
                 g.DrawRectangle(Pen1, CurrentX, CurrentY, CellSize, RowsHeight(CurrentRow))
                 CurrentX += CellSize
             Next
+            CellBrush.Dispose()
+            CellBackBrush.Dispose()
+            AlternatingCellBackBrush.Dispose()
             CurrentY += RowsHeight(CurrentRow)
 
             ' The row that crosses the limit is already drawn; the next page resumes with the row
             ' after it.
             If CInt(CurrentY) > (PageHeight - TopMargin - BottomMargin) Then
                 CurrentRow += 1
+                Pen1.Dispose()
+                CellStringFormat.Dispose()
                 Return True
             End If
             CurrentRow += 1
         End While
+        Pen1.Dispose()
+        CellStringFormat.Dispose()
         ' All rows are done for this band: restart rows and move to the next band, or reset the
         ' band and finish after the last one.
         CurrentRow = 0
         mColumnPoint += 1
         If mColumnPoint = mColumnPoints.Count Then
             mColumnPoint = 0
+            PageNumber = 0
             Return False
         Else
             Return True
