@@ -22,9 +22,7 @@ Module UtilityData
                  "AND LockID = '" & Utility.ApConv(strLockKey) & "'"
 
         'execute the delete
-        objSWCommonDB.ExecuteSQL(strSQL)
-
-        RowUnLock = FALSE_
+        RowUnLock = objSWCommonDB.ExecuteSQL(strSQL)
 
     End Function
 
