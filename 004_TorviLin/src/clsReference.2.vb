@@ -69,7 +69,7 @@ Partial Public Class clsReference
             strColumns = ""
             strFrom = WF2(strTableName, intDBType)
             strJoin = ""
-            intColPropsUBound = UBound(rstGridIDs)
+            intColPropsUBound = If(IsNothing(rstGridIDs), -1, UBound(rstGridIDs))
             intLinkCol = -1
             ' Each row has 30 slots, and this method fills 0 to 23.
             ReDim arrSearch(intColPropsUBound, 29)
