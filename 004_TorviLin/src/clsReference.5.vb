@@ -97,7 +97,7 @@ Partial Public Class clsReference
         Dim LookupControl As IxvaRio.ctlLookup
         Dim strDataType As String
 
-        ' Only an empty result returns False; a failed query still returns True, and both paths
+        ' An empty result or a failed query returns False, and both paths
         ' leave strActivity as "NOACT".
         Scatter = True  'Return value
         'Set selection criteria
@@ -116,6 +116,7 @@ Partial Public Class clsReference
         End If
 
         If Not objSWCommonDB.OpenArraySet(sel, arrData) Then
+            Scatter = False
             strActivity = "NOACT"
             Exit Function
         End If
