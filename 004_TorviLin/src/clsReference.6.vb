@@ -188,7 +188,7 @@ Partial Public Class clsReference
                     arrGridProp(intLastIndex, 19) = Utility.CC(arrData(intArrayIndex, 14)) 'Container column type
                     arrGridProp(intLastIndex, 20) = Utility.NC(arrData(intArrayIndex, 22)) 'UDF Tabs
                     arrGridProp(intLastIndex, 21) = Utility.NC(arrData(intArrayIndex, 23)) 'UDF in tabs per row
-                    arrGridProp(intLastIndex, 22) = IIf(Utility.CC(arrData(intArrayIndex, 24)) = "Y", "Y", "N")
+                    arrGridProp(intLastIndex, 22) = If(UBound(arrData, 2) >= 24 AndAlso Utility.CC(arrData(intArrayIndex, 24)) = "Y", "Y", "N")
 
                     'Additional Where Clause
                     sWhereClause1 = ""
