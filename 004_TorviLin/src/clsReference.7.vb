@@ -116,6 +116,7 @@ Partial Public Class clsReference
                             l_tabTabControl = arrFieldProp(intCtr, 44)
 
                             objField = New SWField
+                            objField.Index = intCtr
                             objField.Name = arrFieldProp(l_tabTabControl.Tag, 0)
                             ' Value holds the selected TabPage itself, not its position.
                             objField.Value = l_tabTabControl.SelectedTab
@@ -644,7 +645,7 @@ Partial Public Class clsReference
 
             For intCtr = 0 To intCount
                 objField = New SWField
-                objField.Index = intCtr
+                objField.Index = -1
                 objField.Name = Trim(arrGridProp(intCtr, 4))
                 objField.Value = Nothing
                 objField.Enabled = True
@@ -816,7 +817,7 @@ Partial Public Class clsReference
                             l_tabTabControl.TabPages(intIndex).Text = objField.TabCaption(intIndex + 1).Value
                         Next
 
-                        If (objField.Value < l_tabTabControl.TabPages.Count - 1) Then
+                        If TypeOf objField.Value Is TabPage AndAlso l_tabTabControl.TabPages.Contains(CType(objField.Value, TabPage)) Then
                             l_tabTabControl.SelectedTab = objField.Value
                         End If
 
@@ -1119,7 +1120,7 @@ Partial Public Class clsReference
                         'MemoBox
                         l_ctlMemo = arrFieldProp(objField.Index, 44)
                         l_ctlMemo.Text = objField.Value
-                        l_ctlMemo.Locked = objField.Enabled
+                        l_ctlMemo.Locked = Not objField.Enabled
                         arrFieldProp(l_ctlMemo.Tag, 30) = objField.Enabled
                         l_ctlMemo.BackColor = objField.ColColor
                         l_ctlMemo.BackColor = objField.BackColor
