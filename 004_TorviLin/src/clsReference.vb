@@ -121,7 +121,7 @@ Partial Public Class clsReference
             bolSuccess = False
         Else
             strSQL = "SELECT * FROM RefParent WHERE Tab_Linkid = " & CStr(TableNumber)
-            If Not objRefCommonDB.OpenArraySet(strSQL, rsData) Then
+            If Not objRefCommonDB.OpenArraySet(strSQL, rsData) OrElse rsData.IsEmptySet() Then
                 bolSuccess = False
             Else
                 strTableName = UCase(rsData.DefField("TableName").Value)
