@@ -126,9 +126,8 @@ Partial Public Class clsReference
                 If NC(objSettingsInfo(intCount, 69)) > NC(objSettingsInfo(intCount, 70)) Then
                     ' Works out how many rows of tabs the container needs, using its UDFTABS
                     ' (column 69) and UDFTABSPERROW (column 70). For example, 7 tabs at 3 per row
-                    ' gives 2.33 + 0.5, which rounds to 3. Math.Round rounds halves to even, so 6
-                    ' at 3 per row gives 2.5 and rounds to 2.
-                    arrFieldProp(intCount, 47) = Math.Round((NC(objSettingsInfo(intCount, 69)) / NC(objSettingsInfo(intCount, 70))) + 0.5)
+                    ' gives 2.33, which rounds up to 3, and 9 at 3 per row gives exactly 3.
+                    arrFieldProp(intCount, 47) = Math.Ceiling(NC(objSettingsInfo(intCount, 69)) / NC(objSettingsInfo(intCount, 70)))
                 End If
                 arrFieldProp(intCount, 27) = ""
                 If arrFieldProp(intCount, 1) = "N" Or arrFieldProp(intCount, 1) = "S" Or arrFieldProp(intCount, 1) = "A" Then

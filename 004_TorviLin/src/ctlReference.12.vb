@@ -125,10 +125,9 @@ Partial Public Class ctlReference
             arrFieldProp(intCurrRow, 43) = rsTemp(intCurrRow, 39)        'datadictionary flags
             arrFieldProp(intCurrRow, 50) = rsTemp(intCurrRow, 3)         'table name (for joined tables)
             arrFieldProp(intCurrRow, 47) = 1            '% movement
-            ' Slot 47 defaults to 1 and is raised only when column 69 exceeds column 70. Adding
-            ' 0.5 before rounding pushes fractions up: 10 and 4 give 2.5 + 0.5 = 3, and 10 and 3
-            ' give 3.83, which rounds to 4.
-            If Utility.NC(rsTemp(intCurrRow, 69)) > Utility.NC(rsTemp(intCurrRow, 70)) Then arrFieldProp(intCurrRow, 47) = Math.Round((Utility.NC(rsTemp(intCurrRow, 69)) / Utility.NC(rsTemp(intCurrRow, 70))) + 0.5)
+            ' Slot 47 defaults to 1 and is raised only when column 69 exceeds column 70. Fractions
+            ' round up: 10 and 4 give 2.5, which becomes 3, and 9 and 3 give exactly 3.
+            If Utility.NC(rsTemp(intCurrRow, 69)) > Utility.NC(rsTemp(intCurrRow, 70)) Then arrFieldProp(intCurrRow, 47) = Math.Ceiling(Utility.NC(rsTemp(intCurrRow, 69)) / Utility.NC(rsTemp(intCurrRow, 70)))
             arrFieldProp(intCurrRow, 27) = ""            'store original mask
             If arrFieldProp(intCurrRow, 1) = "N" Or arrFieldProp(intCurrRow, 1) = "S" Or arrFieldProp(intCurrRow, 1) = "A" Then
                 ' The numeric types get a stored mask of "0." followed by zeros, padded to the
