@@ -138,7 +138,7 @@ Partial Public Class clsReference
                             ' columns link to the same parent. The text match ignores case. The
                             ' trailing " AND " is removed at the end.
                             If Len(Trim$(CC(rstLink(0, 3)))) > 0 And InStr(UCase$(strJoin), UCase$(CC(rstLink(0, 3)))) = 0 Then
-                                strJoin = strJoin & Replace(CC(rstLink(0, 3)), WF2(rstLink(1, 0), intDBType), strNewTable, 1, -1) & " AND "
+                                strJoin = strJoin & Replace(CC(rstLink(0, 3)), CC(rstLink(1, 0)), strNewTable, 1, -1) & " AND "
                             End If
 
                             rstLink(1, 0) = strNewTable

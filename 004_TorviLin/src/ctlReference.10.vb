@@ -132,7 +132,7 @@ Partial Public Class ctlReference
 								' without regard to case. Each piece ends in " AND ", which is
 								' trimmed at the end.
 								If Len(Trim(CC(rsParent(0, 3)))) > 0 And InStr(UCase(strJoin), UCase(CC(rsParent(0, 3)))) = 0 Then
-									strJoin = (strJoin & Replace(CC(rsParent(0, 3)), WF2(rsParent(1, 0), intDBType), strTemp)) & " AND "
+									strJoin = (strJoin & Replace(CC(rsParent(0, 3)), CC(rsParent(1, 0)), strTemp)) & " AND "
 								End If
 								' The parent table name is overwritten with its WF2 form so that
 								' strColumns and arrSort use the same name as the join.
