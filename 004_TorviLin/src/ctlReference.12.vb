@@ -104,7 +104,7 @@ Partial Public Class ctlReference
             ' Only the raw row value is clamped to the tab count, after slot 17 was already taken
             ' from the unclamped value. With 4 tabs and TAB 6, slot 17 stays 5, while the row
             ' value becomes 4 and then 3 at the zero-basing step.
-            If CInt(rsTemp(intCurrRow, 20)) > tabReference.TabCount Then rsTemp(intCurrRow, 20) = tabReference.TabCount
+            If Utility.NC(rsTemp(intCurrRow, 20)) > tabReference.TabCount Then rsTemp(intCurrRow, 20) = tabReference.TabCount
             arrFieldProp(intCurrRow, 20) = IIf(Utility.CC(rsTemp(intCurrRow, 30)) = "Y", "Y", "N")    'Include time
             arrFieldProp(intCurrRow, 26) = IIf(Utility.CC(rsTemp(intCurrRow, 31)) = "Y", "Y", "N")    'Lowercase
             arrFieldProp(intCurrRow, 28) = IIf(Utility.CC(rsTemp(intCurrRow, 45)) = "Y", "Y", "N")    'UseRTF
