@@ -157,8 +157,8 @@ Partial Public Class ctlReference
             End Select
 
             .Width = Utility.Twips2Pixel(1000)
-            If Utility.NC(arrFieldProp(intRow, 50)) <> 0 Then
-                .Width = Utility.Twips2Pixel(arrFieldProp(intRow, 50))
+            If Utility.NC(arrColumns(intRow, 3)) <> 0 Then
+                .Width = Utility.Twips2Pixel(arrColumns(intRow, 3))
             End If
             .Height = Utility.Twips2Pixel(315)
             If Utility.NC(arrColumns(intRow, 4)) <> 0 Then
