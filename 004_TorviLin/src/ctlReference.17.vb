@@ -294,6 +294,7 @@ Partial Public Class ctlReference
                 ' the add-to-table prompt.
                 RaiseEvent CheckForAddOnTheFly(lngTemp, blnCancel)
                 If blnCancel Then
+                    blnGood = False
                     'Offer to open a ticket form here
                     strMsg = "Invalid " & arrFieldProp(v_intPropRow, 8) & "!" & Chr(13) & Chr(13) & "Add to Table!"
                     If MsgBox(strMsg, CType(MsgBoxStyle.DefaultButton1 + MsgBoxStyle.Question + MsgBoxStyle.YesNo, MsgBoxStyle), "Validation Error") = MsgBoxResult.Yes Then
@@ -339,6 +340,7 @@ Partial Public Class ctlReference
                         ' value back so it resolves against it.
                         objTemp.Refresh()
                         objTemp.Value(False) = objVariant
+                        blnGood = CommonRef.ValidComboText(objSWCommonDB, objRefCommonDB, lngTableNumber, arrFieldProp(v_intPropRow, 10), objVariant, arrFieldProp(v_intPropRow, 1), lngTemp, strSource, blnCancel)
                     End If
                 End If
             End If
@@ -410,6 +412,7 @@ Partial Public Class ctlReference
                         CancelReference(True)
                     End If
                 Else
+                    If bolBusLock Then UtilityData.RowUnLock(objSWCommonDB, strTableName, lstEntry.Tag)
                     MsgBox("This is a view only form!" & vbCr & "Editing is not allowed!")
                     g_bolValidated = False
                 End If
