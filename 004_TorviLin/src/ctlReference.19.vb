@@ -145,7 +145,7 @@ Partial Public Class ctlReference
                 ' grid's own filter in column 10 is put in front of it.
                 .objNewDefaults = GetNewDefaults(arrMasterGrids(Index, 6), arrMasterGrids(Index, 1), strWhere)
                 If Len(arrMasterGrids(Index, 10)) > 0 Then
-                    strWhere = arrMasterGrids(Index, 10) & " AND " & strWhere
+                    strWhere = arrMasterGrids(Index, 10) & IIf(strWhere <> "", " AND " & strWhere, "")
                 End If
                 .WhereClause = strWhere
                 .ExitLeft = Me.ExitLeft
@@ -184,6 +184,7 @@ Partial Public Class ctlReference
                 .objParent = Nothing
                 .objNewDefaults = Nothing
             End With
+            objForm.Dispose()
             objForm = Nothing
 
             ' The child editor may have changed data, so the selected grid row is reloaded into

@@ -75,7 +75,7 @@ Partial Public Class ctlReference
                     ' whatever strFilter holds at this point.
                     If Len(arrMasterGrids(Index, 10)) > 0 Then
                         'UPGRADE_WARNING: Couldn't resolve default property of object arrMasterGrids(.). Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
-                        strFilter = arrMasterGrids(Index, 10) & " AND " & strFilter
+                        strFilter = arrMasterGrids(Index, 10) & IIf(strFilter <> "", " AND " & strFilter, "")
                     End If
                     .WhereClause = strFilter
 
