@@ -129,6 +129,7 @@ Partial Public Class ctlReference
                     .objParent = Nothing
                     .objNewDefaults = Nothing
                 End With
+                sFrmRef.Dispose()
                 sFrmRef = Nothing
 
                 ' The dialog may have changed data, so the selected master item is passed to
