@@ -163,6 +163,7 @@ Partial Public Class ctlReference
 
                 strOrderBy = ""
                 rsChildTables = Nothing
+                rsTemp = Nothing
 
                 ' strJoin starts as the bare child table name and is wrapped in parenthesised
                 ' INNER JOINs as links are found.
@@ -485,6 +486,8 @@ Partial Public Class ctlReference
                         ReDim rsTemp(intLastField, 9)
                         For intFldCount = 0 To intLastField
                             bolMainColumn = True
+                            intColType = DataGridViewContentAlignment.MiddleLeft
+                            If InStr("A|S|N", rsGridField(intFldCount, 5)) > 0 Then intColType = DataGridViewContentAlignment.MiddleRight
                             ' Link 'Y' shows a column from the linked table in place of the grid's
                             ' own column.
                             If Utility.CC(rsGridField(intFldCount, 6)) = "Y" Then
