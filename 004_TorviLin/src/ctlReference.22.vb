@@ -312,7 +312,7 @@ Partial Public Class ctlReference
 
             ' This value is saved as the default width, so later sets ignore their value and use
             ' this unless it is 0.
-            lngDefWidth = Frame1.Width
+            lngDefWidth = Frame1.Width - IIf(IsWindowsVista, Twips2Pixel(350), 0)
 
             cmdExit2.Left = Frame1.Left + (Frame1.Width \ 2) - (cmdExit.Width \ 2)
             cmdExit2.Top = Frame1.Top + (Frame1.Height \ 2) - (cmdExit.Height \ 2)
