@@ -236,6 +236,7 @@ Partial Public Class ctlReference
             cmdAdd2.Visible = Not HideAdd And InStr(m_strFlags, "DPS") > 0
             cmdAddDup.Visible = Not HideAdd And Not HideReplicate
             cmdDelete.Visible = True
+            cmdFieldReplace.Visible = cmdReplace.Available
             cmdSave.Enabled = intState = 1 And Not intState = 2
             cmdCancel.Enabled = intState = 1 And Not intState = 2
             ' When Add or Delete is hidden, its button keeps whatever Enabled value it last had.
@@ -310,7 +311,7 @@ Partial Public Class ctlReference
                                 ' never while busy.
                                 arrFieldProp(i, 44).Enabled = ((intState = 0) Or CC(arrFieldProp(i, 4)) = "E") And Not intState = 2
                             Else
-                                arrFieldProp(i, 44).Enabled = Update2Enabled(i, intState) Or (CC(arrFieldProp(i, 4)) = "E" And arrFieldProp(i, 30))
+                                arrFieldProp(i, 44).Enabled = (Update2Enabled(i, intState) Or (CC(arrFieldProp(i, 4)) = "E" And arrFieldProp(i, 30))) And Not intState = 2
                             End If
                         Case "M"
                             ' "M" editors are locked rather than disabled.

@@ -220,4 +220,29 @@ Public Class TorviLinTests
         End Try
     End Sub
 
+    ' The replace button follows the screen's ReplaceMerge setting, also after the screen was view only.
+    <Theory>
+    <InlineData(0)>
+    <InlineData(2)>
+    Public Sub ReplaceButtonFollowsReplaceMergeAfterViewOnly(ByVal v_intReplaceMerge As Integer)
+        Dim db = OpenDB()
+        Dim host As New Form
+        Try
+            MakeScreen(db)
+            db.ExecuteSQL("UPDATE RefParent SET ReplaceMerge = " & v_intReplaceMerge & " WHERE Tab_LinkID = " & pTAB)
+            Dim ref = OpenScreen(db, host)
+            Dim mnu = CType(ref.Controls.Find("SWToolBar", True)(0), ToolStrip).Items("cmdFieldReplace")
+            Dim fld = GetType(TorviLin.ctlReference).GetField("bolViewOnly", BindingFlags.NonPublic Or BindingFlags.Instance)
+            Dim upd = GetType(TorviLin.ctlReference).GetMethod("UpdateControls", BindingFlags.NonPublic Or BindingFlags.Instance)
+            For Each blnViewOnly In {True, False}
+                fld.SetValue(ref, blnViewOnly)
+                upd.Invoke(ref, New Object() {False})
+            Next
+            Assert.Equal(v_intReplaceMerge > 0, mnu.Available)
+        Finally
+            host.Close()
+            DropScreen(db)
+        End Try
+    End Sub
+
 End Class
