@@ -240,6 +240,7 @@ Partial Public Class ctlReference
                                 SWField.ColColor = Col.BackColor
                                 SWField.BackColor = Col.BackColor
                                 SWField.ForeColor = Col.ForeColor
+                                SWField.PasswordChar = Col.PasswordChar
                                 SWField.SetFocus = False
                                 SWField.Visible = Col.Visible Or arrFieldProp(Col.Tag, 18) = "Y"
 
@@ -691,8 +692,9 @@ Partial Public Class ctlReference
         End If
 
         ' MAINTAB and DETAILSTATUS are fixed entries applied by name after the type switch; their
-        ' Index is never set here.
+        ' Index is set to -1 so the type switch passes over them.
         SWField = New SWField()
+        SWField.Index = -1
         SWField.Name = "MAINTAB"
         SWField.Value = tabReference.SelectedIndex + 1
         SWField.Enabled = False
@@ -731,8 +733,9 @@ Partial Public Class ctlReference
         sw.Fields.Add(SWField, SWField.Name)
 
         SWField = New SWField()
+        SWField.Index = -1
         SWField.Name = "DETAILSTATUS"
-        SWField.Value = lblDetailStatus.Text
+        SWField.Value = Replace(lblDetailStatus.Text, "&&", "&")
         SWField.Enabled = False
         SWField.Lookup = Nothing
         SWField.Changed = False
@@ -853,10 +856,10 @@ Partial Public Class ctlReference
                 If intColIndex = 90 Then
                     Debug.Print("")
                 End If
-                ' Only entries a handler marked Changed, with an Index that is not negative, are
-                ' written back. A handler that alters a property without setting Changed has no
-                ' effect.
-                If SWField.Changed And SWField.Index >= 0 Then
+                ' Only entries a handler marked Changed, with an Index that is not negative or named
+                ' MAINTAB or DETAILSTATUS, are written back. A handler that alters a property
+                ' without setting Changed has no effect.
+                If SWField.Changed And (SWField.Index >= 0 Or SWField.Name = "MAINTAB" Or SWField.Name = "DETAILSTATUS") Then
                     'fields has been changed in the screen wizard functions, update the corresponding controls
                     If IsNothing(arrGridProp) = False Then
                         intGCol = UBound(arrGridProp)
@@ -883,7 +886,7 @@ Partial Public Class ctlReference
                                 arrGridProp(intGRow, 7) = IIf(SWField.GridDeleteEnabled, "N", "Y")
                                 arrGridProp(intGRow, 0) = IIf(SWField.GridEditEnabled, "N", "Y")
                                 arrGridProp(intGRow, 6) = IIf(SWField.GridReplicateEnabled, "N", "Y")
-                                arrGridProp(intGRow, 7) = IIf(SWField.GridDeleteEnabled, "N", "Y")
+                                arrGridProp(intGRow, 8) = IIf(SWField.GridPrintEnabled, "N", "Y")
                                 ' The action controls in columns 14 to 18 are enabled by the same
                                 ' rules used to build the flags for the handlers, now read from
                                 ' the updated columns.
@@ -915,7 +918,7 @@ Partial Public Class ctlReference
                         Next
                     End If
 
-                    Select Case arrFieldProp(SWField.Index, 1)
+                    Select Case If(SWField.Index >= 0, arrFieldProp(SWField.Index, 1), "")
                         Case "F"
                             Ctrl = arrFieldProp(SWField.Index, 44)
                             Ctrl.Enabled = SWField.Enabled
@@ -954,7 +957,7 @@ Partial Public Class ctlReference
                             Next
                             arrFieldProp(tabTab.Tag, 48) = SWField.TabEnabled
                             arrFieldProp(tabTab.Tag, 49) = SWField.TabVisible
-                            If SWField.Value < tabTab.TabPages.Count - 1 Then
+                            If SWField.Value <= tabTab.TabPages.Count Then
                                 tabTab.SelectedIndex = SWField.Value - 1
                             End If
                             tabTab.Top = SWField.Top
@@ -1523,12 +1526,8 @@ Partial Public Class ctlReference
                         tabReference.Font = SWField.Font
                         For intLoop = 0 To tabReference.TabPages.Count - 1
                             tabPage = tabReference.TabPages.Item(intLoop)
-                            If Not SWField.TabEnabled(intLoop + 1).Value Then
-                                tabPage.Text = "xxx"
-                            End If
-                            If SWField.TabVisible(intLoop + 1).Value Then
-                                tabPage.Text = "xxx"
-                            End If
+                            tabPage.Enabled = SWField.TabEnabled(intLoop + 1).Value
+                            tabPage.Visible = SWField.TabVisible(intLoop + 1).Value
                         Next
                         m_colTabsEnabled = SWField.TabEnabled
                         m_colTabsVisible = SWField.TabVisible
