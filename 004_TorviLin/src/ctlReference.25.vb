@@ -174,6 +174,7 @@ Partial Public Class ctlReference
       pobjRow.DefaultCellStyle.BackColor = System.Drawing.SystemColors.Window
 
     Next pobjRow
+    pobjRow = Nothing
 
     ' Keeps the row of the first selected cell so it can be selected again after the switch to
     ' full-row mode below.
