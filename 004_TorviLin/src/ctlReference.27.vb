@@ -235,9 +235,8 @@ Partial Public Class ctlReference
 								End If
 							Next intContainerTab
 							' Every key term above ends in " AND " (5 characters), and this strips
-							' the last one, so at least one screen field must have matched a grid
-							' column before this point.
-							strCriteria = Strings.Left(strCriteria, Len(strCriteria) - 5)
+							' the last one when any screen field matched a grid column.
+							If Len(strCriteria) > 0 Then strCriteria = Strings.Left(strCriteria, Len(strCriteria) - 5)
 
 							' Database types 0 and 2 read the linked table alone. Other types also
 							' list strTableName in FROM and join through the WHERE clause.
@@ -250,7 +249,7 @@ Partial Public Class ctlReference
 							' Rows are limited to the selected record's SysRowID, then the grid's
 							' own filter in column 3, the key criteria, and any caller filter.
 							strSQL = strSQL & " WHERE " & CommonRef.ConvertSysRowID(strTableName, strSysRowID) & " = " & _
-							CommonRef.SQLSysRowIDType(intDBType, lvwItem.Tag, strSysRowIDType, "") & IIf(Len(strTableColumnTypes) > 0, " AND " & strTableColumnTypes, "") & " AND " & strCriteria
+							CommonRef.SQLSysRowIDType(intDBType, lvwItem.Tag, strSysRowIDType, "") & IIf(Len(strTableColumnTypes) > 0, " AND " & strTableColumnTypes, "") & IIf(Len(strCriteria) > 0, " AND " & strCriteria, "")
 
 							If Len(v_strSQLWhere) > 0 Then
 								strSQL = strSQL & " AND " & v_strSQLWhere
