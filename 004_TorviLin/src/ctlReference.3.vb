@@ -162,6 +162,7 @@ Partial Public Class ctlReference
                         Call UpdateControls(False)
                     End If
                 End With
+                frmReplaceThing.Dispose()
             End If
         End If
 
