@@ -96,7 +96,7 @@ Partial Public Class ctlReference
         ' TabText".
         PrintReportSubGrid(Me.lblTitle.Text & ":  " & _
                             Me.tabReference.TabPages.Item(Me.tabReference.SelectedIndex).Text, _
-                           arrGridProp(Index), True)
+                           arrGridProp(Index, 13), True)
     End Sub
 
     Private Sub GridAttr_Replicate_Click(ByVal sender As Object, ByVal e As System.EventArgs) _
