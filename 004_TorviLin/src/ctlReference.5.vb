@@ -137,6 +137,7 @@ Partial Public Class ctlReference
             frmTemp.Title = "Deletion Errors"
             frmTemp.Errors = strParentSQL
             frmTemp.ShowDialog(Me)
+            frmTemp.Dispose()
         Else
             blnOK = True
         End If
