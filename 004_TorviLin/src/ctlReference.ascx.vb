@@ -207,6 +207,7 @@ Partial Public Class ctlReference
                         frmRetr.ShowDialog(Me)
                         lngRetrieveRecords = frmRetr.MaxRows
                         frmRetr.Close()
+                        frmRetr.Dispose()
                         frmRetr = Nothing
                     End If
 
@@ -394,7 +395,7 @@ Partial Public Class ctlReference
                                         varTempValue = arrSummingCols(i)
                                         'Fault 4532 - Only display field on screen if listed on property screen
                                         k = FindPropRow(arrSearch(i, 0), arrFieldProp, -1)
-                                        If k > 0 Then
+                                        If k >= 0 Then
                                             If Len(arrFieldProp(k, 27)) > 0 Then
                                                 varTempValue = Format$(varTempValue, arrFieldProp(k, 27))
                                             End If
