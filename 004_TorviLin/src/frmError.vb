@@ -29,7 +29,7 @@ Public Class frmError
     End Sub
 
     Private Sub frmError_Resize(sender As Object, e As System.EventArgs) Handles Me.Resize
-        txtError.SetBounds(0, 0, Me.Width - (Me.Width - Me.ClientSize.Width) \ 2, Me.Height - cmdExit.Height - 53)
+        txtError.SetBounds(0, 0, Me.ClientSize.Width, Me.Height - cmdExit.Height - 53)
         Dim dummy As Long
         ' This centres both buttons with a 26-pixel gap. For a width of 423 and 114-wide buttons,
         ' 211-57-57-13 gives 84, so Print lands at 224.
@@ -96,6 +96,8 @@ Public Class frmError
                 ' Reset so the next Print starts again from the first character.
                 PageNo = 0
             End If
+            stringFmt.Dispose()
+            printfont.Dispose()
         End With
     End Sub
 End Class
