@@ -87,7 +87,7 @@ Public Class frmQueryBuilder
 
     Private Sub frmQueryBuilder_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
 
-        ctlQueryBuilder1.SetBounds(0, 0, Width, Height)
+        ctlQueryBuilder1.SetBounds(0, 0, ClientSize.Width, ClientSize.Height)
 
     End Sub
 End Class
