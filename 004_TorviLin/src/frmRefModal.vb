@@ -293,6 +293,7 @@ Public Class frmRefModal
             .MaxRows = MaxRows
             .UseSWFields = UseSWFields
             .SilentCount = SilentCount
+            .SilentSort = SilentSort
             .Flags = Flags
             .CustomTabs = CustomTabs
             .StationID = StationID
