@@ -76,6 +76,7 @@ Public Class clsDoubleBox
 				' point.
 				longPoint = InStr(MyBase.Text, CStr(m_strDecimal)) - 1
 				longX = -1
+				longLength = Me.SelectionStart
 				If longPoint = -1 Then longPoint = Len(MyBase.Text) Else longX = Len(MyBase.Text) - InStr(MyBase.Text, CStr(m_strDecimal))
 				If longX > -1 And (longLength >= InStr(MyBase.Text, CStr(m_strDecimal))) Then
 					If (longX + 1) > Me.DecimalPlaces Then
@@ -186,14 +187,14 @@ Public Class clsDoubleBox
 		End Set
 	End Property
 
+	Private m_ToolTip As New System.Windows.Forms.ToolTip
+
 	Public Property ToolTip() As String
 		Get
-			Dim newToolTip As New System.Windows.Forms.ToolTip
-			Return newToolTip.GetToolTip(Me)
+			Return m_ToolTip.GetToolTip(Me)
 		End Get
 		Set(ByVal Value As String)
-			Dim newToolTip As New System.Windows.Forms.ToolTip
-			newToolTip.SetToolTip(Me, Value)
+			m_ToolTip.SetToolTip(Me, Value)
 		End Set
 	End Property
 
@@ -243,7 +244,7 @@ Public Class clsDoubleBox
 			If Me.MoneyFormat = True Then
 				' Money format takes this path without AssignCustomFormat, so CustomFormat has no
 				' effect while MoneyFormat is on.
-				MyBase.Text = Format(Trim(CStr(value)), "0.00")
+				MyBase.Text = Format(value, "0.00")
 			Else
 				MyBase.Text = Trim(CStr(value))
 				'trim text so that just the value
@@ -434,7 +435,7 @@ Public Class clsDoubleBox
 		' Standardize value if cell should be formatted (we are tabbing away, so we need to display
 		' accurately any specified formatting), otherwise re-show the formatted value.
 		If Me.MoneyFormat = True Then
-			MyBase.Text = Format(CStr(MyBase.Text), "0.00")
+			MyBase.Text = Format(Me.Value, "0.00")
 		Else
 			If Me.DecimalPlaces > 0 Then
 				' Fixed decimals are applied first. A custom format, if set, then replaces the
@@ -462,7 +463,7 @@ Public Class clsDoubleBox
 		RaiseEvent OnDataChanged()
 	End Sub
 	Private Sub ctlDoubleBox_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
-
+		m_ToolTip.Dispose()
 	End Sub
 	Public Sub Unload()
 		MyBase.Dispose()
@@ -478,7 +479,7 @@ Public Class clsDoubleBox
 			' text with "%" or grouping symbols, raises InvalidCastException here.
 			dblVal = MyBase.Text
 			If Me.MoneyFormat = True Then
-				strText = Format(Trim(CStr(dblVal)), "0.00")
+				strText = Format(dblVal, "0.00")
 			Else
 				strText = Trim(CStr(dblVal))
 				If Me.DecimalPlaces > 0 Then
@@ -507,7 +508,11 @@ Public Class clsDoubleBox
 	End Property
 
 	Public Sub OnKeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
-		MyBase.Text = e.KeyChar.ToString()
-		Me.SelectionStart = 1
+		If m_blnEnterCell = True And Not Char.IsControl(e.KeyChar) Then
+			m_blnEnterCell = False
+			MyBase.Text = e.KeyChar.ToString()
+			Me.SelectionStart = 1
+			e.Handled = True
+		End If
 	End Sub
 End Class
