@@ -24,6 +24,7 @@ Public Class ctlMemo
     Private m_blnFocusSelect As Boolean
     Private m_blnUseRTF As Boolean
     Private StringToPrint As String
+    Private m_ctlToolTip As New ToolTip
 
     Public Sub LoadFile(ByVal v_strFileName As String, Optional ByVal v_intFileType As RichTextBoxStreamType = RichTextBoxStreamType.RichText)
 
@@ -98,6 +99,8 @@ Public Class ctlMemo
             e.HasMorePages = False
             CharsPrintedPreviously = 0
         End If
+
+        fntPrint.Dispose()
 
 
     End Sub
@@ -520,7 +523,7 @@ Public Class ctlMemo
     Public Property ToolTipText() As String
 
         Get
-            Dim ctlToolTip As New ToolTip
+            Dim ctlToolTip As ToolTip = m_ctlToolTip
 
             ToolTipText = ctlToolTip.GetToolTip(rtfMemo)
 
@@ -528,7 +531,7 @@ Public Class ctlMemo
 
         Set(ByVal Value As String)
 
-            Dim ctlToolTip As New ToolTip
+            Dim ctlToolTip As ToolTip = m_ctlToolTip
 
             ctlToolTip.SetToolTip(rtfMemo, Value)
 
