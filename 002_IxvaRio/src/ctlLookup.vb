@@ -611,13 +611,14 @@ Error_Handler:
     End Property
 
 
+    Private m_objToolTips As New System.Windows.Forms.ToolTip
     '----------------------------------------------------------------------------
     'Procedure Name : ToolTip Get/Let
     'Last Modified  : 7/97
     '----------------------------------------------------------------------------
     Public Property ToolTip() As String
         Get
-            Dim objToolTips As New System.Windows.Forms.ToolTip
+            Dim objToolTips As System.Windows.Forms.ToolTip = m_objToolTips
             Dim strReturn As String = ""
             Select Case intCtlType
                 Case pCOMBO
@@ -630,7 +631,7 @@ Error_Handler:
             Return strReturn
         End Get
         Set(ByVal v_strToolTip As String)
-            Dim objToolTips As New System.Windows.Forms.ToolTip
+            Dim objToolTips As System.Windows.Forms.ToolTip = m_objToolTips
             ' The text is set on all three inner controls, so it applies to whichever kind is
             ' shown.
             objToolTips.SetToolTip(cboField, v_strToolTip)

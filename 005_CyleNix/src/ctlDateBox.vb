@@ -741,13 +741,14 @@ Public Class ctlDateBox
             txtTextBox.SelLength = vNewValue
         End Set
     End Property
+    Private m_objToolTip As New System.Windows.Forms.ToolTip
     Public Property ToolTip() As String
         Get
-            Dim ttp As New System.Windows.Forms.ToolTip
+            Dim ttp As System.Windows.Forms.ToolTip = m_objToolTip
             ToolTip = ttp.GetToolTip(txtTextBox)
         End Get
         Set(ByVal vNewValue As String)
-            Dim ttp As New System.Windows.Forms.ToolTip
+            Dim ttp As System.Windows.Forms.ToolTip = m_objToolTip
             ttp.SetToolTip(txtTextBox, vNewValue)
             ttp.SetToolTip(cmdDropDown, vNewValue)
         End Set

@@ -259,13 +259,14 @@ Public Class ctlDoubleBox
             Me.txtTextBox.Cursor = value
         End Set
     End Property
+    Private m_objToolTip As New ToolTip
     Public Property [ToolTip]() As String
         Get
-            Dim t As New ToolTip()
+            Dim t As ToolTip = m_objToolTip
             Return t.GetToolTip(txtNumericBox)
         End Get
         Set(ByVal value As String)
-            Dim t As New ToolTip()
+            Dim t As ToolTip = m_objToolTip
             t.SetToolTip(Me.txtNumericBox, value)
             t.SetToolTip(Me.txtTextBox, value)
         End Set

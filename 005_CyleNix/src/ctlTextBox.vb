@@ -142,7 +142,7 @@ Public Class ctlTextBox
                       If strWords(intCounter) = strLastWord Then
                          txtTextBox.Text = Strings.Left(strText, intLastSpace) & LCase$(strWords(intCounter)) & Mid(strText, intSelStart + 1)
                          r_strText = Strings.Left(strText, intLastSpace) & LCase$(strWords(intCounter))
-                         SelStart = Len(txtTextBox.Text)
+                         SelStart = intSelStart
                          Exit For
                       End If
                    Next intCounter
@@ -470,14 +470,16 @@ Public Class ctlTextBox
         End Set
     End Property
 
+    Private ptipToolTip As New System.Windows.Forms.ToolTip()
+
     Public Property ToolTip() As String
         Get
-            Dim toolTip1 As New ToolTip()
+            Dim toolTip1 As System.Windows.Forms.ToolTip = ptipToolTip
 
             ToolTip = toolTip1.GetToolTip(txtTextBox)
         End Get
         Set(ByVal Value As String)
-            Dim toolTip1 As New ToolTip()
+            Dim toolTip1 As System.Windows.Forms.ToolTip = ptipToolTip
 
             ' Set up the ToolTip text for the Object.
 
@@ -516,8 +518,12 @@ Public Class ctlTextBox
        txtMask = txtTextBox
        If Len(Mask) > 0 Then
 
-          If KeyAscii = 46 Then
+          If KeyAscii = 127 Then
              pintLastKey = 0
+             intSelStart = SelStart
+             intSelLength = IIf(SelLength > 0, SelLength, 1)
+             txtMask.Text = DefaultMask(Mid$(txtMask.Text, 1, intSelStart) & Space$(intSelLength) & Mid$(txtMask.Text, intSelStart + intSelLength + 1), True)
+             SelStart = intSelStart
           ElseIf (KeyAscii >= 32 And KeyAscii <= 126) Or _
                (KeyAscii = 8) Then
              bolValidChar = False
@@ -570,10 +576,10 @@ Public Class ctlTextBox
                             bolValidChar = True
                             Exit While
                          Case "%"
-                            bolValidChar = (KeyAscii >= 48 And KeyAscii <= 57) Or KeyAscii = 109
+                            bolValidChar = (KeyAscii >= 48 And KeyAscii <= 57) Or KeyAscii = 45
                             Exit While
                          Case "#"
-                            bolValidChar = (KeyAscii >= 48 And KeyAscii <= 57) Or KeyAscii = 109 Or KeyAscii = 110
+                            bolValidChar = (KeyAscii >= 48 And KeyAscii <= 57) Or KeyAscii = 45 Or KeyAscii = 46
                             Exit While
                          ' U accepts A to Z and converts a to z by subtracting 32, so 97 becomes
                          ' 65; L does the reverse.
@@ -634,6 +640,7 @@ Public Class ctlTextBox
        ' pbolDoGotFocus is cleared around the Focus() call so the GotFocus raised again by it
        ' skips this block; only the outer call pads the text and sets the selection.
        If pbolDoGotFocus Then
+          pintSaveAlignment = Alignment
           Alignment = System.Windows.Forms.HorizontalAlignment.Left
           pbolDoGotFocus = False
           If (txtTextBox.Visible = True And txtTextBox.Enabled = True) Then
@@ -774,7 +781,7 @@ Public Class ctlTextBox
     Private m_blnDontTriggerChange As Boolean
 
     Private Sub ctlTextBox_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
-
+        ptipToolTip.Dispose()
     End Sub
 
     Public Sub Unload()
@@ -893,12 +900,13 @@ Public Class ctlTextBox
 
     Private Sub txtTextBox_KeyDown(sender As Object, e As KeyEventArgs) Handles txtTextBox.KeyDown
        ' pintLastKey is read by TextChanged. With a mask, Delete then goes through ValidateMask,
-       ' whose code-46 branch only clears pintLastKey, so masked text is not re-padded after a
-       ' delete.
+       ' which clears pintLastKey and blanks the placeholders at the caret itself, so the text
+       ' keeps the mask's length.
        pintLastKey = e.KeyCode
        RaiseEvent KeyDown(UniqueID, e)
        If Len(Mask) > 0 And e.KeyCode = Keys.Delete Then
-          ValidateMask(e.KeyCode)
+          ValidateMask(127)
+          e.Handled = True
        End If
     End Sub
 
@@ -936,8 +944,8 @@ Public Class ctlTextBox
        While InStr(Mask, strMaskChar) > 0 And (txtTextBox.SelectionStart < Len(txtTextBox.Text)) And InStr("*%#UL?", strMaskChar) = 0 And Not (IsCustomMaskChar(strMaskChar))
           If e.KeyCode = Keys.Left Then
              txtTextBox.SelectionStart = txtTextBox.SelectionStart - 1
-             If txtTextBox.SelectionStart - 1 >= 1 Then
-                strMaskChar = Mid$(txtTextBox.Text, txtTextBox.SelectionStart - 1, 1)
+             If txtTextBox.SelectionStart >= 1 Then
+                strMaskChar = Mid$(txtTextBox.Text, txtTextBox.SelectionStart + 1, 1)
              Else
                 Exit While
              End If
