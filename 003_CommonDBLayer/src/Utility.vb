@@ -211,7 +211,7 @@ Public Module Utility
         End If
     End Function
 
-    Public Sub ArrayCopy(ByVal arrFrom As Object, ByVal arrTo As Object)
+    Public Sub ArrayCopy(ByVal arrFrom As Object, ByRef arrTo As Object)
         '//////////////////////////////////////////////////////////////////////////////////////////
         '// Name:    Copies an array to another array
         '//_______________________________________________________________________________________
