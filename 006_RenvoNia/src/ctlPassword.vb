@@ -105,7 +105,7 @@ Public Class ctlPassword
                 .ConnectionType = ConnectionType
                 .ServerName = ServerName
                 strMSAccessName = ""
-                If Dir(ODBCDSN) = "" Then
+                If ODBCDSN = "" OrElse Dir(ODBCDSN) = "" Then
                     If ODBCDSN = "" Then
                         MsgBox("You must enter a Database name!")
                         Exit Sub
