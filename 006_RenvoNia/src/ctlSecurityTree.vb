@@ -60,7 +60,7 @@ Public Class ctlSecurityTree
         strSQL = "SELECT field1 FROM SecNodes WHERE field2 = '" & SqlText(xx_crypt(lngParent)) & "'"
 
         If objCommonDB.OpenSQL(strSQL, arrChild, Nothing, False) = False Then
-
+            Err.Raise(vbObjectError + 1, , "Unable to read child nodes")
         Else
 
             If IsNothing(arrChild) = False Then
@@ -68,13 +68,13 @@ Public Class ctlSecurityTree
                 intCount = UBound(arrChild)
 
                 For i = 0 To intCount
+                    Call DeleteAllChildNodes(Val(xx_uncrypt(arrChild(i, 0))))
+
                     strSQL = "DELETE FROM SecAccess WHERE field1 = '" & SqlText(arrChild(i, 0)) & "'"
-                    If objCommonDB.ExecuteSQL(strSQL) = False Then Exit For
+                    If objCommonDB.ExecuteSQL(strSQL) = False Then Err.Raise(vbObjectError + 1, , "Unable to delete child node")
 
                     strSQL = "DELETE FROM SecNodes WHERE field1 = '" & SqlText(arrChild(i, 0)) & "'"
-                    If objCommonDB.ExecuteSQL(strSQL) = False Then Exit For
-
-                    Call DeleteAllChildNodes(Val(xx_uncrypt(arrChild(i, 0))))
+                    If objCommonDB.ExecuteSQL(strSQL) = False Then Err.Raise(vbObjectError + 1, , "Unable to delete child node")
 
                 Next
 
@@ -258,17 +258,17 @@ Public Class ctlSecurityTree
                 End If
 
                 If bolRoot = True Then 'set the parent = 0
-                    nodNew = treeSecurity.Nodes.Add(ConvertKey(lngNewNode_ShortCode), frmTemp.strTitle)
-                    nodNew.Tag = lngNewNode_ShortCode
                     strSQL = "INSERT INTO SecNodes (field1, field2, field3, field4, field5, field6, field7, field8, field9, field10) VALUES ('" & SqlText(xx_crypt(lngNewNode_ShortCode)) & "', '" & SqlText(xx_crypt(0)) & "', '" & SqlText(xx_crypt(frmTemp.strTitle)) & "', '" & SqlText(xx_crypt(frmTemp.strDescript)) & "', '" & SqlText(xx_crypt(TreeType)) & "', " & lngMaxNode_SortOrder & ", " & frmTemp.intTab_LinkID & ", " & frmTemp.intBeginGroup & ", " & 0 & ", " & 0 & " )"
                     If objCommonDB.ExecuteSQL(strSQL) = False Then GoTo UnResolvedError
+                    nodNew = treeSecurity.Nodes.Add(ConvertKey(lngNewNode_ShortCode), frmTemp.strTitle)
+                    nodNew.Tag = lngNewNode_ShortCode
                 Else
                     If IsNothing(treeSecurity.SelectedNode) = False Then
                         nodCurrent = treeSecurity.SelectedNode
-                        nodNew = nodCurrent.Nodes.Add(ConvertKey(lngNewNode_ShortCode), frmTemp.strTitle)
-                        nodNew.Tag = lngNewNode_ShortCode
                         strSQL = "INSERT INTO SecNodes (field1, field2, field3, field4, field5, field6, Field7, Field8, Field9, field10) VALUES ('" & SqlText(xx_crypt(lngNewNode_ShortCode)) & "', '" & SqlText(xx_crypt(nodCurrent.Tag)) & "', '" & SqlText(xx_crypt(frmTemp.strTitle)) & "', '" & SqlText(xx_crypt(frmTemp.strDescript)) & "', '" & SqlText(xx_crypt(TreeType)) & "', " & lngMaxNode_SortOrder & ", " & frmTemp.intTab_LinkID & ", " & frmTemp.intBeginGroup & ", " & Val(frmTemp.intShortCut) & ", " & frmTemp.intSortOrder & ")"
                         If objCommonDB.ExecuteSQL(strSQL) = False Then GoTo UnResolvedError
+                        nodNew = nodCurrent.Nodes.Add(ConvertKey(lngNewNode_ShortCode), frmTemp.strTitle)
+                        nodNew.Tag = lngNewNode_ShortCode
                     Else
                         MsgBox("Please Select a Security Node!!", MsgBoxStyle.Exclamation, "Error")
                     End If
@@ -360,13 +360,17 @@ UnResolvedError:
         If IsNothing(treeSecurity.SelectedNode) = False Then
             nodCurrent = treeSecurity.SelectedNode
             If MsgBox("Delete " & nodCurrent.Text & "!!", MsgBoxStyle.Exclamation + MsgBoxStyle.YesNo, "Delete") = MsgBoxResult.Yes Then
+                Try
+                    Call DeleteAllChildNodes(UnConvertKey(nodCurrent.Tag))
+                Catch ex As Exception
+                    GoTo UnResolvedError
+                End Try
+
                 strSQL = "DELETE FROM SecAccess WHERE field1 = '" & SqlText(xx_crypt(UnConvertKey(nodCurrent.Tag))) & "'"
                 If objCommonDB.ExecuteSQL(strSQL) = False Then GoTo UnResolvedError
 
                 strSQL = "DELETE FROM SecNodes WHERE field1 = '" & SqlText(xx_crypt(UnConvertKey(nodCurrent.Tag))) & "'"
                 If objCommonDB.ExecuteSQL(strSQL) = False Then GoTo UnResolvedError
-
-                Call DeleteAllChildNodes(UnConvertKey(nodCurrent.Tag))
 
                 nodCurrent.Remove()
                 Redraw = True
