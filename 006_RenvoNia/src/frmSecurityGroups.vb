@@ -211,6 +211,7 @@ Public Class frmSecurityGroups
             UpdateControls()
             ' FillGroups only adds items, so both lists are cleared first to avoid duplicates.
             .ClearAll()
+            arrGrpProp = Nothing
             FillGroups()
         End With
     End Sub
