@@ -18,6 +18,7 @@ Public Class frmText
     Public intSortOrder As Integer
     Public objCommonDB As clsCommonDBLayer
     Public objRefCommonDB As clsCommonDBLayer
+    Private bolRefLoaded As Boolean
 
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
         Me.Close()
@@ -29,7 +30,7 @@ Public Class frmText
         ' bolButtonClicked is True.
         strTitle = Trim(txtTitle.Text)
         strDescript = Trim(txtDescript.Text)
-        intTab_LinkID = NC(cboRefParent.Value)
+        If bolRefLoaded Then intTab_LinkID = NC(cboRefParent.Value)
         ' Stored as 1 or 0 rather than as a Boolean.
         intBeginGroup = IIf(chkBeginGroup.Checked, 1, 0)
         intShortCut = NC(cboShortcut.Value)
@@ -70,9 +71,10 @@ Public Class frmText
                  "FROM RefParent " & _
                  "ORDER BY User_Reference"
 
-        ' If the query fails, loading stops here, so the shortcut list is never filled either and
-        ' its selection falls back to the designer default.
-        If Not objRefCommonDB.OpenSQL(strSQL, dataarray, Nothing, False) Then Exit Sub
+        ' If the query fails, the reference list stays empty and OK keeps the caller's link ID;
+        ' the shortcut list is still filled and preselected.
+        bolRefLoaded = objRefCommonDB.OpenSQL(strSQL, dataarray, Nothing, False)
+        If Not bolRefLoaded Then dataarray = Nothing
 
         If IsNothing(dataarray) = False Then
 
