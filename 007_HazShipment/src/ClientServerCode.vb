@@ -48,6 +48,7 @@ Public Module ClientServerCode
         ' The file is created, or overwritten, before the query runs. If the query fails or
         ' returns no rows, it is left empty.
         MyFile = File.CreateText(v_strFileName)
+        Try
 
         Fields = ", Shipments.ShipDate, Shipments.UserField"
         SelStr = UPSWorldShipDGSQL(Sys, Fields, v_strWhere)
@@ -87,7 +88,9 @@ Public Module ClientServerCode
                 End If
             End With
         End If
-        MyFile.Close()
+        Finally
+            MyFile.Close()
+        End Try
     End Sub
 
     Public Function GetCgiValue(ByRef Sys As CommonSystem.clsSystem, ByVal cgiName As String) As String
@@ -490,7 +493,7 @@ Err_Handler:
             ' unfiltered.
             If Sys.DBType = CommonSystem.clsSystem.DBTypeType.ttSQLServer Then
                 ' Single quotes are doubled so the value stays inside the SQL string literal.
-                .WhereClause = "Instr('" & Replace(r_arrFields("OperatorVar") & "", "'", "''") & "', Operators.CarrierVar)"
+                .WhereClause = "CHARINDEX(Operators.CarrierVar, '" & Replace(r_arrFields("OperatorVar") & "", "'", "''") & "') > 0"
             End If
             ' Editing is allowed only for ADMIN with the master password. Everyone else gets a
             ' view-only screen.
@@ -507,7 +510,7 @@ Err_Handler:
             ' The filter is set only for SQL Server. With any other DBType the screen opens
             ' unfiltered.
             If Sys.DBType = CommonSystem.clsSystem.DBTypeType.ttSQLServer Then
-                .WhereClause = "Instr('" & Replace(r_arrFields("StateVar") & "", "'", "''") & "', StateVars!StateVar)"
+                .WhereClause = "CHARINDEX(StateVars.StateVar, '" & Replace(r_arrFields("StateVar") & "", "'", "''") & "') > 0"
             End If
             .ViewOnly = Not (Sys.objSecurity.UserID = "ADMIN" And IsMasterPass(Sys, False))
             .TableNumber = 39
@@ -531,8 +534,8 @@ Err_Handler:
         v_strWhere = "UPDATE Shipments SET CertPrinted = 1 WHERE Log2Manifest <> 0"
         v_strWhere = v_strWhere & " AND " & r_objCert.WhereSQL
 
-        ' The update runs whether or not the report call returned True.
-        Sys.objCommonDB.ExecuteSQL(v_strWhere)
+        ' The update runs only when the report call returned True.
+        If v_blnRET Then Sys.objCommonDB.ExecuteSQL(v_strWhere)
 
         If v_blnRET Then
             Dim v_intRES As MsgBoxResult = MsgBoxResult.Yes
@@ -587,12 +590,12 @@ Err_Handler:
         Dim adoShips As Arrayset = Nothing
 
         If MsgBox("This Will Update and Clear Daily Files. Do you wish to continue?", MsgBoxStyle.YesNo, "Haz-Shipper") = MsgBoxResult.Yes Then
-            ' This has no company or date filter. Every non-held shipment with RegType 2 is posted
-            ' and marked printed.
+            ' This has no date filter. Every non-held, non-template, uncancelled, logged shipment
+            ' with RegType 2 for the current company is posted and marked printed.
             SelStr = "UPDATE Shipments SET Shipments.Posted = 1, CertPrinted = 1 " & _
-               "WHERE RegType = 2 AND Shipments.HoldShipment = 0"
+               "WHERE RegType = 2 AND Shipments.HoldShipment = 0 AND Shipments.CancelShipment = 0 AND Shipments.Template = 0 AND Shipments.Log2Manifest <> 0 AND Shipments.CompanyID = ?"
 
-            Sys.objCommonDB.ExecuteSQL(SelStr)
+            Sys.objCommonDB.ExecuteSQL(SelStr, Sys.objSecurity.CompanyID)
 
         End If
     End Sub
