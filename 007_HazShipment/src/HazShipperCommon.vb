@@ -247,6 +247,7 @@ Public Module HazShipperCommon
                 GetSP = GetSP & "------------------------------------------------" & vbCr
             End If
         End If
+        rtb.Dispose()
     End Function
     ''' <summary>
     ''' Uses the same framing as GetSP, giving "CarrierVar:  Variations" between the dashed
@@ -306,7 +307,7 @@ Public Module HazShipperCommon
                     On Error GoTo CantMessage
                     msg = New Mail.MailMessage
                     With msg
-                        .IsBodyHtml = True
+                        .IsBodyHtml = False
                         .To.Add(New Mail.MailAddress(ars("EMail").Value(-1)))
                         .From = New Mail.MailAddress(ars("EMail").Value(-1), "Haz-Shipper")
                         If Len(Trim(Sys.Value("EMailCC"))) > 0 Then
@@ -325,6 +326,8 @@ Public Module HazShipperCommon
                         End If
                         .Send(msg)
                     End With
+                    smtp.Dispose()
+                    msg.Dispose()
                 End If
             End If
         End If
@@ -467,6 +470,8 @@ CantMessage:
         Dim strSQL As String
         DeleteShipment = True
         Sys.objCommonDB.BeginTrans()
+        strSQL = SQLParams("DELETE FROM ShipOverPack WHERE ShipmentID = ?", v_lngShipmentID)
+        Sys.objCommonDB.ExecuteSQL(strSQL)
         strSQL = "DELETE FROM SpecialProvisions WHERE ShipmentID = " & v_lngShipmentID
         Sys.objCommonDB.ExecuteSQL(strSQL)
         strSQL = "DELETE FROM ShipChemical WHERE ShipmentID = " & v_lngShipmentID
@@ -680,7 +685,7 @@ CantMessage:
                     ' joined. With 41 stored, shipments get "42" and the counter saved below
                     ' becomes 42.
                     strSQL = "UPDATE Shipments SET Shipments.Posted = 1, Shipments.EODNumber = '" & arsEOD("FedExEODNumber").Value(-1) + 1 & "' " & _
-                        "WHERE Shipments.Posted = 0"
+                        "WHERE Shipments.Posted = 0" & SQLParams(" AND Shipments.CompanyID = ?", Sys.objSecurity.CompanyID)
                     If Len(Trim(Sys.objSecurity.Department)) > 0 And Not blnDepartment Then
                         strSQL = strSQL & " AND Department = '" & Sys.objSecurity.Department & "'"
                     End If
@@ -699,7 +704,10 @@ CantMessage:
                 ElseIf v_intCarrierType = 0 Or v_intCarrierType = 2 Or v_intCarrierType = 1 Then
                     ' Mod binds tighter than &, so EODNumber 23 is written as "23-2".
                     strSQL = "UPDATE Shipments SET Shipments.Posted = 1, Shipments.EODNumber = '" & arsEOD("EODNumber").Value(-1) & "-" & arsEOD("EODNumber").Value(-1) Mod 7 & "' " & _
-                        "WHERE Shipments.Posted = 0"
+                        "WHERE Shipments.Posted = 0" & SQLParams(" AND Shipments.CompanyID = ?", Sys.objSecurity.CompanyID)
+                    If Len(Trim(Sys.objSecurity.Department)) > 0 And Not blnDepartment Then
+                        strSQL = strSQL & SQLParams(" AND Department = ?", Sys.objSecurity.Department)
+                    End If
                     If Len(v_strWhere) > 0 Then
                         strSQL = strSQL & " AND " & v_strWhere
                     End If
