@@ -368,7 +368,8 @@ Partial Public Module HazShipperCommonAll
                 CheckQuantityIMO = False
             Else
                 'SWITCH THE SPECIAL CODE P520 NOT ALLOWED FOR GLASS/PORCELAIN OR STONE
-                If Chemical.IMOInstruction = "P520" And v_intInnerColumn = 3 And Not Left(Chemical.PackMethod, 3) = "OP7" And Not Chemical.PackMethod = "OP8" Then
+                If Chemical.IMOInstruction = "P520" And (v_intInnerColumn = 1 Or v_intInnerColumn = 8 Or v_intInnerColumn = 9) And Not Left(Chemical.PackMethod, 3) = "OP7" And Not Chemical.PackMethod = "OP8" Then
+                    CheckQuantityIMO = False
                     r_dblLimitCheck = 0
                     If Not v_blnCheckOnly Then Chemical.Qty = 0
                     r_strError = GetErrorDesc(Sys, 82, "") & Chemical.ChemicalTag() & vbCr

@@ -444,7 +444,7 @@ Partial Public Module HazShipperCommonAll
                     r_strError = GetErrorDesc(Sys, 42, "Your Shipment is Over the Package Weight Limit of " & Utility.Round(dblInnerLTDLimit, 3) & " kg!") & Chemical.ChemicalTag & vbCr
                     blnReturn = False
                     'Added Check for limited Quantity P520 and Class 7 per DOT 49 CFR 172.101(c)(12)
-                ElseIf Chemical.IMOInstruction = "P520" And v_intInnerColumn = 3 And Left(Chemical.PackMethod, 3) <> "OP7" _
+                ElseIf Chemical.IMOInstruction = "P520" And (v_intInnerColumn = 1 Or v_intInnerColumn = 8 Or v_intInnerColumn = 9) And Left(Chemical.PackMethod, 3) <> "OP7" _
                                                 And Chemical.PackMethod <> "OP8" Then
                     r_dblLimitCheck = 0
                     If Not v_blnCheckOnly Then Chemical.Qty = 0
