@@ -260,7 +260,7 @@ Partial Public Module HazShipperCommonAll
                     ' set.
                     If Package.Ship1734 = True Then
                         dblMaxInnerWeight = 0.03
-                        If Chemical.ClassDOT = "6.1" And (Chemical.PKGroup = "I" And (UCase(Chemical.HazardZone) = "ZONE A" Or UCase(Chemical.HazardZone) = "ZONE B")) Then dblMaxInnerWeight = 0.01
+                        If Chemical.ClassDOT = "6.1" And (Chemical.PKGroup = "I" And (UCase(Chemical.HazardZone) = "ZONE A" Or UCase(Chemical.HazardZone) = "ZONE B")) Then dblMaxInnerWeight = 0.001
                     End If
                     If Package.Ship17313 = True Then
                         If Chemical.RegUnits = "KG" Then dblMaxInnerWeight = 2.85 Else dblMaxInnerWeight = 1
