@@ -144,7 +144,7 @@ Partial Public Module HazShipperCommonAll
 								SilentShipmentImport = 0
 								Exit Function
 							Else
-								BaseShip.Shipment.ShipmentID = lngShipCreateTemplateID
+								BaseShip.Shipment.ShipmentID = lngShipmentID
 								BaseShip.Shipment.LoadShipment()
 								BaseShip.Package.PackageID = lngPackageID
 								BaseShip.Package.LoadPackage()
