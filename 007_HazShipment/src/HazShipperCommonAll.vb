@@ -449,6 +449,7 @@ Partial Public Module HazShipperCommonAll
                     r_dblLimitCheck = 0
                     If Not v_blnCheckOnly Then Chemical.Qty = 0
                     r_strError = GetErrorDesc(Sys, 82, "") & Chemical.ChemicalTag & vbCr
+                    blnReturn = False
                 Else
                 End If
             End If
