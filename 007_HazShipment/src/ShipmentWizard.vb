@@ -369,6 +369,7 @@ Done:
             ' new HazmatID is set.
             ValidShip.Chemical.NOS = (screenChemInfo.NOS) Or ValidShip.Chemical.NOSHazmatID
 
+            screenChemInfo.Dispose()
             screenChemInfo = Nothing
 
             If ValidShip.ValidChemical(strErrMsg) Then
@@ -385,6 +386,10 @@ Done:
         End If
 
 CleanUp:
+        If screenChemInfo IsNot Nothing Then
+            screenChemInfo.Dispose()
+            screenChemInfo = Nothing
+        End If
 
         Return blnOK2Continue
 
