@@ -17,14 +17,14 @@ Public Module VBP_Library
 
     Private Declare Function GetWindowsDirectory Lib "KERNEL32" Alias "GetWindowsDirectoryA" (ByVal lpBuffer As String, ByVal nSize As Long) As Long
 
-    Declare Function SHGetSpecialFolderLocation Lib "shell32" (ByVal hwnd As Long, ByVal nFolder As Long, ByVal ppidl As Long) As Long
+    Declare Function SHGetSpecialFolderLocation Lib "shell32" (ByVal hwnd As Long, ByVal nFolder As Long, ByRef ppidl As Long) As Long
     Declare Function SHGetPathFromIDList Lib "shell32" Alias "SHGetPathFromIDListA" (ByVal Pidl As Long, ByVal pszPath As String) As Long
     Declare Sub CoTaskMemFree Lib "ole32" (ByVal pvoid As Long)
     '*** End of Declares used in getting special folder location.
 
 
     'used for getting UserName of logon User
-    Public Declare Function GetUserName Lib "advapi32.dll" Alias "GetUserNameA" (ByVal lpBuffer As String, ByVal nSize As Long) As Long
+    Public Declare Function GetUserName Lib "advapi32.dll" Alias "GetUserNameA" (ByVal lpBuffer As String, ByRef nSize As Long) As Long
 
     '========================================================================================
     ' Routine: UserName
@@ -220,6 +220,7 @@ Public Module VBP_Library
                     End If
                 End If
 
+                SearchScreen.Dispose()
                 SearchScreen = Nothing
 
             End If
