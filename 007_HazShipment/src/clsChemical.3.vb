@@ -422,7 +422,7 @@ Partial Public Class clsChemical
 
       blnSpecial = False
       If Shipment.RegType = 1 Then
-         blnSpecial = (InStr(Special, "340,") > 0 Or (Special = "340"))
+         blnSpecial = (InStr("," & Replace(Special, " ", "") & ",", ",340,") > 0)
       ElseIf Shipment.RegType = 2 Then
          ' In VB, And binds tighter than Or, so the ModeNum = 2 and ModeID <> 12 conditions limit
          ' only the A1 clause; the A2, A106, A133, A176 and HazmatID 1885 clauses apply in every
@@ -445,9 +445,9 @@ Partial Public Class clsChemical
 
          Dim i As Integer
          For i = 0 To UBound(arrSTCC)
-            ' Spaces are removed only for the mid-list ",code," test. The exact-match test and the
-            ' leading "code," test use Special as given.
-            blnSpecial = (InStr(Replace(Special, " ", ""), "," & arrSTCC(i) & ",") > 0 Or (Special = arrSTCC(i))) Or (Left(Special, Len(arrSTCC(i)) + 1) = arrSTCC(i) & ",")
+            ' Spaces are removed and the list is wrapped in commas, so a code matches in any
+            ' position of the comma list.
+            blnSpecial = (InStr("," & Replace(Special, " ", "") & ",", "," & arrSTCC(i) & ",") > 0)
 
             ' Code 179 never counts unless ShipMarine is set.
             If arrSTCC(i) = "179" And (Shipment.RegType = 3 Or Shipment.RegType = 4) And Not ShipMarine Then

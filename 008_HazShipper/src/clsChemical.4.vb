@@ -393,9 +393,8 @@ Partial Public Class clsChemical
 
         Select Case Shipment.RegType
             Case 1
-                ' Matches 340 when it is followed by a comma or when it is the whole provision
-                ' list.
-                blnAns = InStr(Special, "340,") > 0 Or Special = "340"
+                ' Matches 340 in any position of the comma list.
+                blnAns = InStr("," & Replace(Special, " ", "") & ",", ",340,") > 0
             Case 2
                 blnAns = InStr(Special, "A2,") > 0 Or Special = "A2"   'IATA
                 blnAns = blnAns Or InStr(Special, "A106,") > 0 Or Special = "A106"   'IATA
@@ -424,12 +423,9 @@ Partial Public Class clsChemical
                 '*** Added NESHAP IMDG (924)
 
                 For intLoop = 0 To UBound(strAuth)
-                    ' A code matches when it is the whole list, when it is the first item followed
-                    ' by a comma, or when it has commas on both sides after spaces are removed.
-                    ' For example, "76, 288" matches 76.
-                    blnAns = InStr(Replace(Special, " ", ""), "," & strAuth(intLoop) & ",") > 0 _
-                        Or Special = strAuth(intLoop) _
-                        Or Left(Special, Len(strAuth(intLoop)) + 1) = strAuth(intLoop) & ","
+                    ' Spaces are removed and the list is wrapped in commas, so a code matches in
+                    ' any position. For example, "76, 288" matches 76 and 288.
+                    blnAns = InStr("," & Replace(Special, " ", "") & ",", "," & strAuth(intLoop) & ",") > 0
                     ' Provision 179 counts only for marine shipments. Clearing it here lets the
                     ' loop go on and test the remaining codes instead of exiting.
                     If strAuth(intLoop) = "179" And (Shipment.RegType = 3 Or Shipment.RegType = 4) And ShipMarine = False Then
