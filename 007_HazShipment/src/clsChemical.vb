@@ -729,7 +729,7 @@ Partial Public Class clsChemical
                        ClassDOT = "6.1" And (PKGroup = "I" Or PKGroup = "II") And Not InhaleHazard Or
                        ClassDOT = "6.1" And PKGroup = "III" Or
                        Subsidiary1 = "6.1" And PKGroup = "III" Or
-                       Subsidiary1 = "6.1" And PKGroup = "III" Or
+                       Subsidiary2 = "6.1" And PKGroup = "III" Or
                        Label1 = 5 Or Label2 = 5 Or Label3 = 5 Or Label4 = 5
         End If
     End Function

@@ -690,7 +690,7 @@ Partial Public Class clsChemical
                           (ClassDOT = "6.1" And (PKGroup = "I" Or PKGroup = "II") And Not InhaleHazard) Or _
                           (ClassDOT = "6.1" And PKGroup = "III") Or _
                           (Subsidiary1 = "6.1" And PKGroup = "III") Or _
-                          (Subsidiary1 = "6.1" And PKGroup = "III") Or _
+                          (Subsidiary2 = "6.1" And PKGroup = "III") Or _
                           Label1 = 5 Or _
                           Label2 = 5 Or _
                           Label3 = 5 Or _
