@@ -43,6 +43,10 @@ Public Class clsMisc
 
             MsgBox(strWarningMsg, MsgBoxStyle.Exclamation, "Login Error")
             CancelShipment = False
+            On Error Resume Next
+            objSystem.objCommonDB.CloseConnection()
+            objSystem.objRefCommonDB.CloseConnection()
+            On Error GoTo 0
             Exit Function
         End If
 
