@@ -185,10 +185,10 @@ Public Class clsPackage
 
                             If rs.DefField("UNNum").Value(-1) = "UN1845" Then
                                 IsBlkPl = True
-                                ' The loop stops at the first UN1845 row. Rows after it are not
-                                ' compared, not counted in NonExceptedCount and not checked for
-                                ' LTD QTY.
-                                Exit Do
+                                ' A UN1845 row is not counted in NonExceptedCount and not checked
+                                ' for LTD QTY. The loop goes on with the next row.
+                                rs.MoveNext()
+                                Continue Do
                             End If
 
                             ' A chemical is excepted only if its class starts with 2 or 9, it is
@@ -297,7 +297,7 @@ Public Class clsPackage
             OverPackType = "All packed in One " & OuterPapers
             ' The plural ending is stripped to name the single outer container. "BOXES" gives "All
             ' packed in One BOX" and "DRUMS" gives "All packed in One DRUM".
-            If Right(UCase(OuterPapers), 2) = "ES" Then
+            If Right(UCase(OuterPapers), 5) = "BOXES" Then
                 OverPackType = "All packed in One " & Left(OuterPapers, Len(OuterPapers) - 2)
             ElseIf Right(UCase(OuterPapers), 1) = "S" Then
                 OverPackType = "All packed in One " & Left(OuterPapers, Len(OuterPapers) - 1)
@@ -310,10 +310,6 @@ Public Class clsPackage
             ElseIf OuterQty > 1 Then
                 OverPackType = OverPackType & " x " & OuterQty
             End If
-            ' GrossWeight here still holds the value loaded or set before this save. It is
-            ' recomputed from Weight only on the next lines.
-            If LTDQTY Then OverPackType = OverPackType & vbNewLine & "Total Gross Weight: " & Round(GrossWeight, 3) & " kg G"
-
             ' GrossWeight always follows Weight and is held in kilograms. An "lbs" WeightType (any
             ' case) is multiplied by 0.4536 and rounded to 3 places, so 10 lbs gives 4.536 kg; any
             ' other WeightType copies Weight unchanged.
@@ -323,6 +319,9 @@ Public Class clsPackage
                 GrossWeight = Round(GrossWeight, 3)
 
             End If
+
+            ' GrossWeight here holds the value just computed from Weight for this save.
+            If LTDQTY Then OverPackType = OverPackType & vbNewLine & "Total Gross Weight: " & Round(GrossWeight, 3) & " kg G"
 
             Dim strUPSBuild As String, strSQL1 As String, strSQL2 As String, strSQL3 As String, strSQL4 As String, strSQL5 As String, strSQL6 As String, strSQL7 As String, strSQL8 As String
             'Now write information to ShipPackage (a record should already have been created)

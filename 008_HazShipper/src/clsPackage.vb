@@ -190,9 +190,10 @@ Public Class clsPackage
                   If (xasPack.DefField("UNNum").Value = "UN1845") Then
                      bln1845 = True
 
-                     ' Rows after the first UN1845 row are neither counted nor checked for the
-                     ' gross-weight rule.
-                     Exit Do
+                     ' A UN1845 row is neither counted nor checked for the gross-weight rule.
+                     ' The loop goes on with the next row.
+                     xasPack.MoveNext()
+                     Continue Do
                   End If
 
                   If Not ((Left(xasPack.DefField("Class").Value, 1) = "2" Or Left(xasPack.DefField("Class").Value, 1) = "9") And xasPack.DefField("LTDQTY").Value = "LTD QTY" And xasPack.DefField("UNNum").Value <> "UN2037") Then
@@ -310,12 +311,6 @@ Public Class clsPackage
          OverPackType = OverPackType & " x " & OuterQty
 
       End If
-      If blnGrossWeightLTDQTY Then
-         ' This uses GrossWeight as loaded, before the recomputation below.
-         OverPackType = OverPackType & vbCrLf & "Total Gross Weight: " & Round(GrossWeight, 3) & " kg G"
-
-      End If
-
       ' Gross weight is stored in kg. Pounds are converted at 0.4536 and rounded to 3 places,
       ' so 10 lbs gives 4.536. Any other unit is copied as is.
       GrossWeight = Weight
@@ -323,6 +318,12 @@ Public Class clsPackage
       If LCase(WeightType) = "lbs" Then
          GrossWeight = Weight * IIf(LCase(WeightType) = "lbs", 0.4536, 0)
          GrossWeight = Round(GrossWeight, 3)
+      End If
+
+      If blnGrossWeightLTDQTY Then
+         ' This uses GrossWeight as just computed from Weight for this save.
+         OverPackType = OverPackType & vbCrLf & "Total Gross Weight: " & Round(GrossWeight, 3) & " kg G"
+
       End If
 
       If OverPacked Then
