@@ -111,10 +111,9 @@ Partial Public Class clsValidShip
                 If Chemical.InnerQty * Chemical.Weight > System.Math.Round(Package.Weight * IIf(Package.WeightType = "kg", 2.205, 1.0), 2) Then
                     If Shipment.Importing Then
                         ' When importing, the package weight is raised to fit instead of failing,
-                        ' and is stored back in the package's own unit. Truncate drops each item's
-                        ' fractional weight: 4 items of 3.7 lb give 4 × 3 = 12 lb, stored as 12 /
-                        ' 2.205 = 5.44 kg.
-                        Package.Weight = (Chemical.InnerQty * System.Math.Truncate(Chemical.Weight)) / IIf(Package.WeightType = "kg", 2.205, 1.0)
+                        ' and is stored back in the package's own unit: 4 items of 3.7 lb give
+                        ' 4 × 3.7 = 14.8 lb, stored as 14.8 / 2.205 = 6.71 kg.
+                        Package.Weight = (Chemical.InnerQty * Chemical.Weight) / IIf(Package.WeightType = "kg", 2.205, 1.0)
                     Else
                         r_strError = GetErrorDesc(Sys, 133, "") & Chemical.ChemicalTag() & vbCr
                         blnReturn = False
@@ -344,16 +343,16 @@ Or (Shipment.ModeID = 12 And (Left(Chemical.ClassDOT, 3) = "1.3" Or Chemical.For
                                                         If Trim(UCase(Chemical.Exceptions)) = "NONE" And Trim(UCase(Chemical.NonBulk)) = "NONE" And Not Trim(UCase(Chemical.AirCargo)) = "NONE" And Len(Trim(Chemical.AirCargo)) > 0 And Chemical.ShipBulk = False And Chemical.GetAuth = False Then
                                                             Chemical.ShipBulk = True
                                                             blnReturn = ValidShipment(r_strError)
-                                                            r_strError = r_strError & "Material Allowed for Cargo Aircraft Only - Changing Package Instructions to Cargo Aircraft!" & Chemical.ChemicalTag() & Chemical.ChemicalTag() & vbCr & r_strError
+                                                            r_strError = r_strError & "Material Allowed for Cargo Aircraft Only - Changing Package Instructions to Cargo Aircraft!" & Chemical.ChemicalTag() & vbCr
                                                         End If
                                                     End If
 
                                                     ' 70 Only 3 materials per package allowed!
                                                     strSQL = "SELECT HazmatID FROM ShipChemical " & _
-                               "WHERE ShipmentID = " & Package.ShipmentID
+                               "WHERE ShipmentID = " & Package.ShipmentID & SQLParams(" AND PackageID = ?", Package.PackageID)
 
-                                                    ' Counts ShipChemical rows for the whole shipment
-                                                    ' ID, not per package. Adding 1 counts the current
+                                                    ' Counts ShipChemical rows for this package within
+                                                    ' the shipment. Adding 1 counts the current
                                                     ' chemical: 3 stored rows + 1 = 4 > 3 fails. A
                                                     ' failed query applies no limit.
                                                     If Sys.objCommonDB.OpenArraySet(strSQL, rsChemicalTemp) = True Then

@@ -307,10 +307,10 @@ Partial Public Class clsValidShip
                         End If
                     End If
 
-                    strSQL = "SELECT HazmatID FROM ShipChemical WHERE ShipmentID = " & Package.ShipmentID
-                    If Sys.objCommonDB.OpenArraySet(strSQL, arylstSet2) Then
+                    strSQL = "SELECT HazmatID FROM ShipChemical WHERE ShipmentID = " & Package.ShipmentID & " AND PackageID = ?"
+                    If Sys.objCommonDB.OpenArraySet(strSQL, arylstSet2, Package.PackageID) Then
                         If Not arylstSet2.IsEmptySet Then
-                            ' ArrayCount counts the chemicals already recorded for the shipment,
+                            ' ArrayCount counts the chemicals already recorded for the package,
                             ' and + 1 adds this one. Example: 3 recorded plus this one is 4, which
                             ' is more than 3 and fails.
                             If (Shipment.ModeNum = 6 Or Shipment.ModeNum = 7) AndAlso arylstSet2.ArrayCount + 1 > 3 Then
