@@ -329,7 +329,7 @@ SkipCheck:
             'Assign Variables for the future works
             CalcVariables(Shipment, Chemical)
 
-            l_dblTotalWeight = Chemical.Allowed
+            l_dblTotalWeight = GetInnerLimit(Sys, Shipment, Package, Chemical, Chemical.InnerPackID, Chemical.InnerPackaging, Chemical.InnerColumn, "", True)
 
             'If shipping as bulk, we don't want to use the excess limits.  This way if the
             ' bulk limit is 5000 (or whatever), then that has to be the maximum limit and not

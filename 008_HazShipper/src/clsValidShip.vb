@@ -360,7 +360,7 @@ Partial Public Class clsValidShip
             ' compared.
             CalcVariables(Shipment, Chemical)
 
-            dblLimit = Chemical.Allowed
+            dblLimit = GetInnerLimit(Sys, Shipment, Package, Chemical, Chemical.InnerPackID, Chemical.InnerPackaging, Chemical.InnerColumn, "", True)
 
             If dblLimit > Chemical.Allowed And Not Chemical.ShipBulk Then  '210623 - reset Limit to Quantity on Passenger Aircraft
                 dblLimit = Chemical.Allowed
