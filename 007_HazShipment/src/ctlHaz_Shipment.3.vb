@@ -77,9 +77,8 @@ Partial Public Class ctlHaz_Shipment
                 ' another validation pass.
                 Loading = True
                 LoadShipment()
-                Loading = False
-                cboModeID.ItemData(cboModeID.ListIndex) = m_prevModeID
                 cboModeID.Text = m_strPrevMode
+                Loading = False
             End If
             Me.Enabled = True
         End If
@@ -116,6 +115,10 @@ Partial Public Class ctlHaz_Shipment
         objvalidShip.Sys = Sys
         objvalidShip.Shipment.ShipmentID = ShipmentID
         objvalidShip.Shipment.LoadShipment()
+        If flxPackage.SelectedRows.Count = 0 Then
+            VB.MsgBox("Please Select a Package for Viewing!", MsgBoxStyle.Exclamation, "Haz-Shipper")
+            GoTo TheExit
+        End If
         objvalidShip.Package.PackageID = NC(flxPackage.SelectedRows(0).Cells(3).Value)
         objvalidShip.Package.LoadPackage()
         objvalidShip.Chemical.ChemicalID = NC(flxChemical.SelectedRows(0).Cells(7).Value)
@@ -144,7 +147,7 @@ Partial Public Class ctlHaz_Shipment
         cmd3DBox.Enabled = False
         System.Windows.Forms.Application.DoEvents()
 
-        If flxPackage.SelectedRows.Count >= 0 Then
+        If flxPackage.SelectedRows.Count > 0 Then
             ' The report is chosen by the package's FormType text. Only "BOX", "DRUM" and
             ' "CYLINDER" produce a report, and any other value does nothing.
             Select Case flxPackage.SelectedRows(0).Cells(4).Value
@@ -332,6 +335,7 @@ TheExit:
                         Sys.objCommonDB.ExecuteSQL(sSQL)
                         sSQL = "DELETE FROM ShipOverPack WHERE ShipmentID = " & CStr(ShipmentID)
                         Sys.objCommonDB.ExecuteSQL(sSQL)
+                        Sys.objCommonDB.CommitTrans()
 
 
                         Me.Enabled = True
@@ -344,6 +348,9 @@ TheExit:
                     If Not ValidShipment(Sys, ShipmentID, strError, Nothing, False, 0, "", "", "", "", 0, "", False, "", 0) Then
                         Me.Enabled = True
                         Sys.objCommonDB.RollBack()
+                        If Len(Trim(strError)) > 0 Then
+                            VB.MsgBox(strError, MsgBoxStyle.Exclamation, "Haz-Shipper")
+                        End If
                         Exit Sub
                     End If
                     Loading = True
@@ -524,6 +531,7 @@ TheExit:
                 With OpenFileDialog1
                     .InitialDirectory = "C:\"
                     .FilterIndex = 1
+                    .FileName = ""
 
                     'If No File was Selected no Path was chosen then the user canceled the dialog.
                     On Error Resume Next
