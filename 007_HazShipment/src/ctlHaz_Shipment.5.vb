@@ -14,8 +14,9 @@ Partial Public Class ctlHaz_Shipment
 
         ' The company row for the signed-in company supplies the LaserLabel layout setting.
         strSQL = "SELECT * FROM Company  WHERE CompanyID = '" & Sys.objSecurity.CompanyID & "'"
-        If (Sys.objCommonDB.OpenArraySet(strSQL, objRS)) Then
-            If objRS.IsEmptySet() Then Exit Sub
+        If Not (Sys.objCommonDB.OpenArraySet(strSQL, objRS)) OrElse objRS.IsEmptySet() Then
+            cmdPrintLabel.Enabled = True
+            Exit Sub
         End If
 
         With flxChemical
@@ -236,6 +237,7 @@ Partial Public Class ctlHaz_Shipment
 
             strTemplateName = frmTemplete.TemplateName
             strNotes = frmTemplete.TemplateNotes
+            frmTemplete.Dispose()
 
             cmdSaveTemplate.Enabled = True
             Application.DoEvents()
@@ -252,7 +254,7 @@ Partial Public Class ctlHaz_Shipment
             If SaveTemplate(Sys, m_intRegType, strTemplateName, ShipmentID, strNotes, lkpCustomer.Value(False)) Then Exit Do
             ' DefaultButton2 makes No the default. Answering No goes round the loop again and
             ' reopens the name dialog.
-            If MsgBox("OVERWRITE EXISTING TEMPLATE?", MsgBoxStyle.Question Or MsgBoxStyle.YesNo Or MsgBoxStyle.Critical Or MsgBoxStyle.DefaultButton2, "Haz-Shipper") = MsgBoxResult.Yes Then
+            If MsgBox("OVERWRITE EXISTING TEMPLATE?", MsgBoxStyle.Question Or MsgBoxStyle.YesNo Or MsgBoxStyle.DefaultButton2, "Haz-Shipper") = MsgBoxResult.Yes Then
                 ' The existing template is matched on the same regulation type, the name after
                 ' ApConv, and the current company.
                 strSQL = "SELECT ShipmentID FROM Shipments WHERE Template <> 0 AND RegType = " & m_intRegType & " AND TemplateName = '" & ApConv(strTemplateName) & "' AND CompanyID = '" & Sys.objSecurity.CompanyID & "'"
@@ -274,9 +276,9 @@ Partial Public Class ctlHaz_Shipment
                         ' If the retry also fails, the loop reopens the dialog so another name can
                         ' be entered.
                         If Not SaveTemplate(Sys, m_intRegType, strTemplateName, ShipmentID, strNotes, lkpCustomer.Value(False)) Then Continue Do
+                        Exit Do
                     End If
                 End If
-                Exit Do
             End If
 
         Loop
