@@ -293,7 +293,7 @@ Partial Public Class ctlHaz_Shipment
             ClientServerCode.MyMsgBox("You are trying to ship a chemical across the USA-Canadian border using UPS Ground or a UPS Domestic Air Service.  You must select the UPS Ground Crossborder Canada or an IATA mode of transportation.")
             Sys.objCommonDB.RollBack()
             blnOK = False
-        ElseIf cboModeID.ItemData(cboModeID.ListIndex) = 14 And (UCase(objShipment.CompanyCountry) = "USA" And UCase(objShipment.CustomerCountry) = "USA") Then
+        ElseIf cboModeID.ItemData(cboModeID.ListIndex) = 14 And ((UCase(objShipment.CompanyCountry) = "USA" And UCase(objShipment.CustomerCountry) = "USA") Or (UCase(objShipment.CompanyCountry) = "CANADA" And UCase(objShipment.CustomerCountry) = "CANADA")) Then
             ClientServerCode.MyMsgBox("You are trying to ship a chemical domestically inside the USA or Canada using UPS Ground Crossborder Canada.")
             Sys.objCommonDB.RollBack()
             blnOK = False
@@ -452,7 +452,7 @@ Partial Public Class ctlHaz_Shipment
                         If Sys.objCommonDB.OpenArraySet(strSQL, rstTemp) Then
                             If Not rstTemp.IsEmptySet Then
                                 If Len(Trim(rstTemp.DefField("TemplateNotes").Value(-1))) > 0 Then
-                                    MsgBox(rstTemp.DefField("TemplateNotes"), vbExclamation, "Compliance Checklist")
+                                    MsgBox(rstTemp.DefField("TemplateNotes").Value(-1), vbExclamation, "Compliance Checklist")
                                 End If
                             End If
                         End If
