@@ -105,6 +105,7 @@ Partial Public Class ctlHaz_Shipment
         frmReplicate.ShipmentID = ShipmentID
 
         frmReplicate.ShowDialog()
+        frmReplicate.Dispose()
     End Sub
 
 
@@ -118,6 +119,7 @@ Partial Public Class ctlHaz_Shipment
         loFrm.WhereClause = "ShipChemical.ShipmentID = " & ShipmentID
         loFrm.TableNumber = 61
         loFrm.ShowDialog()
+        loFrm.Dispose()
     End Sub
 
 
