@@ -64,8 +64,6 @@ Public Class frmFedExAirBill
         Else : RanReport = VBP_Library.RunReport(Sys, "FedExUSAAirBill", "FedEx USA Airbill", "FedEx USA Airbill", "", "PRINTPAPERWORK.SHIPMENTID = " & ShipmentID, "", "N", "N", "", "", False, False, "", ShipmentID, 0, 0, 0, "", 1)
         End If
 
-        ' Set True whatever RunReport returned.
-        RanReport = True
         Me.Close()
 	End Sub
 	
