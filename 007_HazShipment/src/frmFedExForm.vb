@@ -65,8 +65,6 @@ Public Class frmFedExForm
             RanReport = RunReport(Me.Sys, "FedExGround", "FedEx Ground", "FedEx Ground", "", "PRINTPAPERWORK.SHIPMENTID = " & Me.ShipmentID, "", "N", "N", "", "", False, False, "", Me.ShipmentID, 0, 0, 0, "", 1)
         End If
 
-        RanReport = True
-
         Me.Close()
 
     End Sub
