@@ -36,6 +36,8 @@ Partial Public Class frmFedExFormLarge
             If rs.IsEmptySet Then
                 Exit Sub
             End If
+        Else
+            Exit Sub
         End If
 
         ' The only difference between the two calls is the twelfth argument.
@@ -45,8 +47,6 @@ Partial Public Class frmFedExFormLarge
             RanReport = RunReport(Sys, "FEDEXGROUNDLARGE", "FedEx HazmatForm", "FedEx Hazmat Form", "", "PRINTPAPERWORK.SHIPMENTID = " & ShipmentID, "", "N", "N", "", "", False, False, "", ShipmentID, 0, 0, 0, "", 1)
         End If
 
-        ' RanReport ends True whatever RunReport returned.
-        RanReport = True
         Close()
     End Sub
 	
@@ -109,13 +109,15 @@ Partial Public Class frmFedExFormLarge
                             tempShippingName = tempShippingName & ", " & .DefField("PackageQty").Value(-1) & " " & .DefField("BOXTYPE").Value(-1) & " x " & IIf(.DefField("Qty").Value(-1) = 0, "Empty", .DefField("QtyAndUnits").Value(-1))
                             ' The slot follows the row position, not the count of shown materials,
                             ' so a hidden material leaves its slot blank. Only slots 0 to 2 exist.
-                            Image1.Controls("_lblShippingName_" & .AbsolutePosition).Text = tempShippingName
-                            Image1.Controls("_lblShippingName_" & .AbsolutePosition).Visible = True
+                            If Image1.Controls("_lblShippingName_" & .AbsolutePosition) IsNot Nothing Then
+                                Image1.Controls("_lblShippingName_" & .AbsolutePosition).Text = tempShippingName
+                                Image1.Controls("_lblShippingName_" & .AbsolutePosition).Visible = True
+                            End If
                         End If
 
                         .MoveNext()
 
-                        If Not .EOF = True Then
+                        If Not .EOF = True AndAlso Image1.Controls("_ShipLine_" & .AbsolutePosition - 1) IsNot Nothing Then
                             ' If it's the last record, End of file is hit and the switch would error. Therefore, I put it in the If loop.
                             Image1.Controls("_ShipLine_" & .AbsolutePosition - 1).Visible = True
                         End If
