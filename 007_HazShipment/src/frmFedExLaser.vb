@@ -54,7 +54,6 @@ Public Class frmFedExLaser
             End If
 
             'Print without showing the form
-            RanReport = True
             Me.Close()
         End If
     End Sub
