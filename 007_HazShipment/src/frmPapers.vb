@@ -78,7 +78,7 @@ Public Class frmPapers
 
     Private Sub cmdPrint_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdPrint.Click
         Dim strReport As String
-        Dim objShipWizard As New frmSW(Sys)
+        Dim objShipWizard As frmSW
         Dim strSQL As String
         Dim objRecordset As Arrayset = Nothing
 
@@ -139,6 +139,7 @@ Public Class frmPapers
                         .ShipmentID = ShipmentID
                         .ShowDialog()
                         RanReport = .RanReport
+                        .Dispose()
 
                     End With
 
@@ -157,6 +158,7 @@ Public Class frmPapers
                         .ShipmentID = ShipmentID
                         .ShowDialog()
                         RanReport = .RanReport
+                        .Dispose()
 
                     End With
 
@@ -172,6 +174,7 @@ Public Class frmPapers
                         .ShowDialog()
 
                         RanReport = .RanReport
+                        .Dispose()
                     End With
 
                 Case pLASERGROUNDBILL, pBILLOFLADING  '4, 6
@@ -181,6 +184,7 @@ Public Class frmPapers
                         .ShipmentID = ShipmentID
                         .ShowDialog()
                         RanReport = .RanReport
+                        .Dispose()
                     End With
 
 
@@ -201,6 +205,7 @@ Public Class frmPapers
                         .ShipmentID = ShipmentID
                         .ShowDialog()
                         RanReport = .RanReport
+                        .Dispose()
                     End With
 
 
@@ -214,6 +219,7 @@ Public Class frmPapers
                         .TableNumber = 92 'Airborne
                         .ShowDialog()
                         RanReport = .TagVariant
+                        .Dispose()
                     End With
 
             End Select
