@@ -192,6 +192,7 @@ Public Class frmSProvisions
                 End If
             End With
         End If
+        tempRTB.Dispose()
     End Sub
 	
     Private Sub grdSProvisions_DblClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdSProvisions.CellDoubleClick
