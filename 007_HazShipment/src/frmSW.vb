@@ -51,12 +51,12 @@ Public Class frmSW
             Exit Sub
         End If
         Call SWButtonClick(Sys, lngTableNumber, strColumnName, r_objSW, strNewWhereClause, TagVariant, Me, SomethingChanged)
-        ' A returned filter applies to this one reload only. It is cleared afterwards so later
-        ' refreshes show the full set again.
+        ' A returned filter applies to this one reload only. The caller's clause is restored
+        ' afterwards so later refreshes show the original set again.
         If Len(strNewWhereClause) > 0 Then
             CtlReference1.WhereClause = strNewWhereClause
             CtlReference1.RefreshGrid()
-            CtlReference1.WhereClause = ""
+            CtlReference1.WhereClause = WhereClause
         ElseIf SomethingChanged Then 'refreshing
             ' Only table 83 reloads its grid rows. Other tables just get Refresh.
             If lngTableNumber = 83 Then
