@@ -25,7 +25,7 @@ Partial Public Class frmShipReplicate
         cmdCancel.Enabled = False
         System.Windows.Forms.Application.DoEvents()
 
-        If txtNum.Value > 0 Then
+        If txtNum.Value > 0 AndAlso cboForm.SelectedIndex >= 0 Then
             Dim str212Form As String
             Dim s212Form As String
             Dim objThisShip As clsShipment
@@ -97,8 +97,10 @@ Partial Public Class frmShipReplicate
             prgReplicate.Visible = False
             System.Windows.Forms.Application.DoEvents()
             ' The form closes on success. The re-enabling below matters only when the count was
-            ' zero.
+            ' zero or no form is selected.
             Close()
+        ElseIf txtNum.Value > 0 Then
+            MsgBox("Please Select a Form!", MsgBoxStyle.Exclamation, "Haz-Shipper")
         Else
             MsgBox("Please Enter the # of Shipments to Replicate!", MsgBoxStyle.Exclamation, "Haz-Shipper")
         End If
