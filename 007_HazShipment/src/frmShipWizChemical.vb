@@ -66,6 +66,7 @@ Public Class frmShipWizChemical
             .TableNumber = 23
             .ShowDialog()
         End With
+        tempForm.Dispose()
         tempForm = Nothing
         If g_lngHazMatID > 0 Then
             FillGrid(g_lngHazMatID, "")
@@ -247,7 +248,7 @@ Public Class frmShipWizChemical
     Private Sub cmdCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
         Dim intAns As Integer
 
-        intAns = MsgBox("Are you Sure You Want to Cancel This Package!", vbYesNo Or vbCritical Or vbQuestion, "Cancel Package")
+        intAns = MsgBox("Are you Sure You Want to Cancel This Package!", vbYesNo Or vbQuestion, "Cancel Package")
         If intAns = vbYes Then
             Me.Close()
         End If
