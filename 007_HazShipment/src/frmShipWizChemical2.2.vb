@@ -128,7 +128,7 @@ Partial Public Class frmShipWizChemical2
         Dim Msg As String
         
         Msg = "Are you Sure You Want to Cancel This Package!"
-        If MsgBox(Msg, MsgBoxStyle.Critical Or MsgBoxStyle.Question Or MsgBoxStyle.YesNo, "Cancel Package") = MsgBoxResult.Yes Then
+        If MsgBox(Msg, MsgBoxStyle.Question Or MsgBoxStyle.YesNo, "Cancel Package") = MsgBoxResult.Yes Then
             ' The form closes with OK2Continue and BackOne left as they were.
             Me.Close()
         End If
@@ -168,6 +168,7 @@ Partial Public Class frmShipWizChemical2
             If ValidShip.Shipment.RegType = 1 And (ValidShip.Chemical.UNNum = "NA1911" Or ValidShip.Chemical.UNNum = "UN1828") _
                 And cboHazardZone.SelectedIndex > 0 Then
                 MsgBox("Per Special Provision 5, since this material meets the definition for a " & "material poisonous by inhalation, a shipping name must be selected which identifies the " & "inhalation hazard, in Division 2.3 or Division 6.1, as appropriate.")
+                OK2Continue = False
                 Exit Sub
             End If
             ' Cleared first so that having no selection removes any zone stored before.
