@@ -28,9 +28,9 @@ Partial Class frmShipWizChemical2
         ' blocks reorders the screen.
         TopPos = 64
         If ValidShip.Chemical.InhaleHazard Then
-            ' Any stored zone is overwritten before the list is filled. The text check below
-            ' therefore always applies "Zone A", and only when that text is among the items.
-            ValidShip.Chemical.HazardZone = "Zone A"
+            ' An empty stored zone defaults to "Zone A" before the list is filled. The text check
+            ' below applies the zone only when that text is among the items.
+            If Len(Trim$(ValidShip.Chemical.HazardZone)) = 0 Then ValidShip.Chemical.HazardZone = "Zone A"
             pnlInhallation.Visible = True
             pnlInhallation.Top = TopPos
             TopPos = pnlInhallation.Top + pnlInhallation.Height
@@ -459,6 +459,7 @@ Partial Class frmShipWizChemical2
 
         If ValidShip.Chemical.DeltaVariation Then
             pnlDeltaVar.Visible = True
+            pnlDeltaVar.Top = TopPos
             chkOK2Ship.Checked = ValidShip.Chemical.OK2ShipDelta
             TopPos = pnlDeltaVar.Top + pnlDeltaVar.Height
         End If
