@@ -54,7 +54,7 @@ Public Class frmShipWizLithium
     Private Sub cmdCancel_Click(sender As Object, e As EventArgs) Handles cmdCancel.Click
         ' Cancel leaves both OK2Continue and BackOne False, which the caller sees as an abandoned
         ' package.
-        If MsgBox("Are you Sure You Want to Cancel This Package!", MsgBoxStyle.YesNo Or MsgBoxStyle.Critical Or MsgBoxStyle.Question, "Cancel Package") = MsgBoxResult.Yes Then
+        If MsgBox("Are you Sure You Want to Cancel This Package!", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "Cancel Package") = MsgBoxResult.Yes Then
             Me.Close()
         End If
     End Sub
@@ -154,7 +154,7 @@ Public Class frmShipWizLithium
                 Me.txtNetWeight.Left = 332
                 Me.cboNetWeight.Left = 388
             Else
-                Me._lblLabel_0.Text = "Battery Net Weight"
+                Me._lblLabel_0.Text = "Net Weight"
                 Me._lblLabel_0.Width = 96
                 Me.txtNetWeight.Left = 282
                 Me.cboNetWeight.Left = 338
