@@ -120,7 +120,7 @@ Public Class frmShipWizLorneren
 
         '-- Display a warning message.
         If MsgBox("Are you Sure You Want to Cancel This Package!",
-                MsgBoxStyle.Question Or MsgBoxStyle.YesNo Or MsgBoxStyle.Critical, "Cancel Package") =
+                MsgBoxStyle.Question Or MsgBoxStyle.YesNo, "Cancel Package") =
                 MsgBoxResult.Yes Then
             Close()
         End If
@@ -152,7 +152,8 @@ Public Class frmShipWizLorneren
         ' shipment, and No keeps the dialog open.
         If lkpTemplateName.Value = 0 And Len(Trim(lkpTemplateName.Text)) > 0 Then
             If MsgBox("Template does not exist!  Create New Shipment?",
-            MsgBoxStyle.Question Or MsgBoxStyle.YesNo Or MsgBoxStyle.Critical, "Haz-Shipper") = MsgBoxResult.No Then
+            MsgBoxStyle.Question Or MsgBoxStyle.YesNo, "Haz-Shipper") = MsgBoxResult.No Then
+                OK2Continue = False
                 Me.lkpTemplateName.Focus()
                 Exit Sub
             End If
@@ -316,7 +317,7 @@ Public Class frmShipWizLorneren
         lblDetailStatus.Update()                                                       ' Give the label time to display.
     End Sub
 
-    Private Sub txtQty_GotFocus(ByVal UniqueID As Object) Handles txtExplosiveID.GotFocus
+    Private Sub txtQty_GotFocus(ByVal UniqueID As Object) Handles txtQty.GotFocus
 
         '-- Display the tool tip in the label at the bottom of the screen.
         lblDetailStatus.Text = ToolTip1.GetToolTip(txtQty)        ' Show tool tip.
