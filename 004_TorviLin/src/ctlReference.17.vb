@@ -124,7 +124,7 @@ Partial Public Class ctlReference
                 If cmdRefresh.Enabled Then Refresh()
             Case System.Windows.Forms.Keys.Escape
                 If cmdCancel.Enabled And Not bolGridOnly And Not ViewOnly Then
-                    lRtnValue = MsgBox("Do you wish to save your changes?", MsgBoxStyle.YesNoCancel + MsgBoxStyle.Critical + MsgBoxStyle.Question, "System Message")
+                    lRtnValue = MsgBox("Do you wish to save your changes?", MsgBoxStyle.YesNoCancel + MsgBoxStyle.Question, "System Message")
                     ' Answering Cancel matches neither case, so the edit stays open and Escape is
                     ' not suppressed.
                     Select Case lRtnValue

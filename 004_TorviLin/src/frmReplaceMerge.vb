@@ -79,7 +79,7 @@ Public Class frmReplaceMerge
 
         If bolGo Then
             ' Answering No leaves the dialog open with DoIt still False.
-            If MsgBox(IIf(ReplaceMerge = 1, "Replace ", "Merge ") & strMsg & "!", MsgBoxStyle.Question Or MsgBoxStyle.YesNo Or MsgBoxStyle.Critical, IIf(ReplaceMerge = 1, "Replace ", "Merge ") & " Confirmation") = MsgBoxResult.No Then Exit Sub
+            If MsgBox(IIf(ReplaceMerge = 1, "Replace ", "Merge ") & strMsg & "!", MsgBoxStyle.Question Or MsgBoxStyle.YesNo, IIf(ReplaceMerge = 1, "Replace ", "Merge ") & " Confirmation") = MsgBoxResult.No Then Exit Sub
             ' The caller reads DoIt and NewValue after the form closes. NewValue is assigned only
             ' here, so on Cancel it keeps whatever the caller set.
             DoIt = True

@@ -19,7 +19,7 @@ Public Class frmRetrieve
             MsgBox("Retrieving " & NC(lngMaxRows.Text) & " records may cause system errors depending on your hardware configuration!" & Chr(13) & _
             "Any errors you experience will not be the result of the current application!" & Chr(13) & _
             "If you experience errors please contact your hardware vendor!" & Chr(13) & Chr(13) & "CONTINUE?", _
-            MsgBoxStyle.Critical + MsgBoxStyle.Question + MsgBoxStyle.YesNo)
+            MsgBoxStyle.Question + MsgBoxStyle.YesNo)
         Else
             intMsgBoxAnswer = vbYes
         End If

@@ -29,7 +29,7 @@ Public Class frmShipWizExplosive
 	'**
 	'**********************************************************************
 	Private Sub cmdCancel_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdCancel.Click
-        If MsgBox("Are you Sure You Want to Cancel This Package!", MsgBoxStyle.Critical Or MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "Cancel Package") = MsgBoxResult.Yes Then
+        If MsgBox("Are you Sure You Want to Cancel This Package!", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "Cancel Package") = MsgBoxResult.Yes Then
             ' Cancel closes with OK2Continue still False, which Load sets.
             Me.Close()
         End If

@@ -56,7 +56,7 @@ Partial Class frmShipWizMain
 	End Sub
 
 	Private Sub cmdCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
-		If MsgBox("Are you Sure You Want to Cancel This Package!", vbQuestion + vbYesNo + vbCritical, "Cancel Package") = vbYes Then Close()
+		If MsgBox("Are you Sure You Want to Cancel This Package!", vbQuestion + vbYesNo, "Cancel Package") = vbYes Then Close()
 	End Sub
 
     Private Sub cmdCancel_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdCancel.GotFocus

@@ -62,7 +62,7 @@ Public Class frmShipWizMainIATA
 
         'always confirm cancels
         If MsgBox("Are you Sure You Want to Cancel This Package!", _
-                MsgBoxStyle.YesNo Or MsgBoxStyle.Question Or MsgBoxStyle.Critical, _
+                MsgBoxStyle.YesNo Or MsgBoxStyle.Question, _
                 "Cancel Package") = MsgBoxResult.No Then
             Exit Sub
         End If

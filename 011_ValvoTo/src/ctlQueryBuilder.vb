@@ -455,7 +455,7 @@ Public Class ctlQueryBuilder
                     ' before the full query runs.
                     If arsRS(0, 0) > 200 Then
                         strMsg = "There are " & arsRS(0, 0) & " Records to Retrieve!  Continue??"
-                        If MsgBox(strMsg, MsgBoxStyle.YesNo Or MsgBoxStyle.Critical Or MsgBoxStyle.Question, m_strTitle) = MsgBoxResult.No Then
+                        If MsgBox(strMsg, MsgBoxStyle.YesNo Or MsgBoxStyle.Question, m_strTitle) = MsgBoxResult.No Then
                             GoTo ExitRunQuery
                         End If
                     End If
@@ -915,7 +915,7 @@ ExitRunQuery:
         If flxSelect.SelectedRows.Count > 0 Then
 
             pRS = flxSelect.SelectedRows(0)
-            lngRowCount = MsgBox("Remove " & pRS.Cells(0).Value & "?", MsgBoxStyle.OkCancel Or MsgBoxStyle.Critical Or MsgBoxStyle.Question, "Remove Field")
+            lngRowCount = MsgBox("Remove " & pRS.Cells(0).Value & "?", MsgBoxStyle.OkCancel Or MsgBoxStyle.Question, "Remove Field")
 
             With flxSelect
 
@@ -1085,7 +1085,7 @@ ExitRunQuery:
         If flxWhere.SelectedRows.Count > 0 Then
 
             pRS = flxWhere.SelectedRows(0)
-            lngRowCount = MsgBox("Remove " & pRS.Cells(pFLXFILTERFIELDNAME).Value & "?", MsgBoxStyle.OkCancel Or MsgBoxStyle.Critical Or MsgBoxStyle.Question, "Remove Field")
+            lngRowCount = MsgBox("Remove " & pRS.Cells(pFLXFILTERFIELDNAME).Value & "?", MsgBoxStyle.OkCancel Or MsgBoxStyle.Question, "Remove Field")
             With flxWhere
 
                 If lngRowCount = MsgBoxResult.Ok Then
