@@ -55,7 +55,7 @@ Public Class frmShipWizMainIMO
   Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
 
     If MsgBox("Are you Sure You Want to Cancel This Package!", _
-      MsgBoxStyle.YesNo Or MsgBoxStyle.Question Or MsgBoxStyle.Critical, "Cancel Package") = MsgBoxResult.Yes Then
+      MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "Cancel Package") = MsgBoxResult.Yes Then
       Close()
     End If
 
