@@ -205,7 +205,7 @@ Public Class frmShipWizOrganic
     End Sub
 
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
-        If MsgBox("Are you Sure You Want to Cancel This Package!", MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.Question, "Cancel Package") = MsgBoxResult.Yes Then
+        If MsgBox("Are you Sure You Want to Cancel This Package!", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Cancel Package") = MsgBoxResult.Yes Then
             ' Clearing OrganicID on a confirmed cancel leaves the caller nothing selected. A "No"
             ' answer keeps the form open.
             OrganicID = 0
@@ -375,7 +375,6 @@ Public Class frmShipWizOrganic
 
     Private Sub txtProperName_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtProperName.Enter
         lblDetailStatus.Text = ToolTip1.GetToolTip(txtProperName)
-        MsgBox(ValidShip.Chemical.OrganicTable)
         lblDetailStatus.Update()
     End Sub
 End Class
