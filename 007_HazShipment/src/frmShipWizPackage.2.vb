@@ -491,6 +491,9 @@ Partial Public Class frmShipWizPackage
                 optShipExc.Checked = ValidShip.Chemical.ShipExc
                 optShipNonBulk.Checked = ValidShip.Chemical.ShipNonBulk
                 optAirCargo.Checked = ValidShip.Chemical.ShipBulk
+                optShip17313.Checked = ValidShip.Package.Ship17313
+                optShip1734.Checked = ValidShip.Package.Ship1734
+                optExcepted.Checked = ValidShip.Package.Excepted
             Else
                 SetVars()
                 ' The loading flag keeps combo change events raised by FillPackaging from calling
