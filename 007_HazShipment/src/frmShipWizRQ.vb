@@ -446,13 +446,15 @@ Public Class frmShipWizRQ
                 With arr
                     If Not .IsEmptySet Then
                         ' Slot Index - 1 holds the name for lookup row Index. It keeps the last
-                        ' name found until cmdClear empties it.
+                        ' name found until the lookup is cleared or cmdClear empties it.
                         m_arrRQDesc(Index - 1) = .DefField("TechnicalName").Value
                         txtWeight.Value = .DefField("RQValue").Value
                     End If
                 End With
             End If
 
+        Else
+            m_arrRQDesc(Index - 1) = ""
         End If
 
     End Sub
