@@ -245,7 +245,7 @@ Public Class frmShipWizTalvedex
     End Sub
     Private Sub cmdCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
         If MsgBox("Are you Sure You Want to Cancel This Package!", _
-           vbCritical + vbQuestion + vbYesNo, _
+           vbQuestion + vbYesNo, _
            "Cancel Package") = vbYes Then
             Me.Close()
         End If
@@ -261,11 +261,11 @@ Public Class frmShipWizTalvedex
         Dim rstChemical As CommonDBLayer.Arrayset = Nothing
         Dim l_strSQL As String
 
-        ' A selected row becomes the chosen template. With no row but search text, this runs the
-        ' search instead and stays open so the user can pick.
+        ' A selected row becomes the chosen template. With no row, this runs the search (or asks
+        ' for search text when the box is empty) instead and stays open so the user can pick.
         If flxTemplates.SelectedRows.Count > 0 Then
             ValidShip.Shipment.TemplateID = flxTemplates.SelectedRows(0).Cells(0).Value
-        ElseIf Len(Trim$(txtTemplateSearch.Text)) > 0 Then
+        Else
             cmdUNNum_Click(sender, e)
             Exit Sub
         End If
