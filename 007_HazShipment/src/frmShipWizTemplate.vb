@@ -154,7 +154,7 @@ Public Class frmShipWizTemplate
     '******************************************************
     Private Sub cmdCancel_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdCancel.Click
         ' The form closes only on Yes.
-        If MsgBox("Are you Sure You Want to Cancel This Package!", MsgBoxStyle.Critical + MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Cancel Package") = MsgBoxResult.Yes Then Close()
+        If MsgBox("Are you Sure You Want to Cancel This Package!", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Cancel Package") = MsgBoxResult.Yes Then Close()
     End Sub
     '******************************************************
     'Cancel GotFocus
