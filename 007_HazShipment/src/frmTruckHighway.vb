@@ -52,17 +52,16 @@ Public Class frmTruckHighway
 	Private Sub Form_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim objRoute As Arrayset
         Dim sSQL As String
+        Dim vRoute As Object = ""
 
         ' Single quotes in the company ID are doubled so they cannot end the SQL string literal.
         sSQL = "SELECT Route FROM Company " & _
                    " WHERE CompanyID = '" & Replace(Sys.objSecurity.CompanyID, "'", "''") & "'"
 
-        ' If the lookup fails or finds no company row, Shipment is never loaded.
-        If Sys.objCommonDB.OpenArraySet(sSQL, objRoute) = False Then
-            Exit Sub
+        ' If the lookup fails or finds no company row, there is no default route.
+        If Sys.objCommonDB.OpenArraySet(sSQL, objRoute) = True Then
+            If objRoute.IsEmptySet() = False Then vRoute = objRoute.DefField("Route").Value
         End If
-
-        If objRoute.IsEmptySet() = True Then Exit Sub
 
         ' Callers can read RanReport after the dialog closes. It stays False unless the print
         ' button ran the report.
@@ -74,7 +73,7 @@ Public Class frmTruckHighway
             .LoadShipment()
             ' A route already stored on the shipment wins; the company's default route fills in
             ' only when that is empty.
-            txtRoute.Text = IIf(Len(.Route) > 0, .Route, objRoute.DefField("Route").Value)
+            txtRoute.Text = IIf(Len(.Route) > 0, .Route, vRoute)
             txtPalletWeight.Value = .PalletWeight
             txtVehicle.Text = .Vehicle
             optTenderedYes.Checked = .Tendered
