@@ -57,9 +57,6 @@ Public Class frmUPSCanadaLaser
             Else
                 RanReport = RunReport(Sys, "UPSCanadaLaserForm", "UPS HazmatForm", "UPS Hazmat Form", "", "PRINTPAPERWORK.SHIPMENTID = " & ShipmentID, "", "N", "N", "", "", False, False, "", ShipmentID, 0, 0, 0, "", 1)
             End If
-            ' This replaces RunReport's result, so RanReport is True whenever a company row was
-            ' found.
-            RanReport = True
 
             Me.Close()
         End If
@@ -177,9 +174,6 @@ EventExitSub:
                     CurrentOverPackID = .DefField("OverPackID").Value(-1)
                     WorkStr = ""
                     While .EOF = False
-                        WorkStr = WorkStr & VB.RTrim(.DefField("ShippingName").Value(-1)) _
-                                  & IIf(VB.Len(.DefField("AddBasic").Value(-1)) > 0, ", " & .DefField("AddBasic").Value(-1), "") _
-                                  & IIf(.DefField("Qty").Value(-1) > 0, ", " & .DefField("QtyAndUnits").Value(-1), "")
                         If CurrentPackID <> .DefField("PackageID").Value(-1) _
                           And .DefField("ShipmentCount").Value(-1) > 1 Then
                             ' Carriage returns become spaces so the overpack type stays on one
@@ -202,7 +196,7 @@ EventExitSub:
                             WorkStr = WorkStr & .DefField("PackageQty").Value(-1) & " " & .DefField("BOXTYPE").Value(-1) _
                                   & " x " & IIf(.DefField("Qty").Value(-1) = 0, "Empty", .DefField("QtyAndUnits").Value(-1))
                         Else
-                            WorkStr = WorkStr & IIf(.DefField("Qty").Value(-1) = 0, "Empty", .DefField("QtyAndUnits"))
+                            WorkStr = WorkStr & IIf(.DefField("Qty").Value(-1) = 0, "Empty", .DefField("QtyAndUnits").Value(-1))
                         End If
 
                         ' Kept from the last row read, for the trailing package and overpack lines
