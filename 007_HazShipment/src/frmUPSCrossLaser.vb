@@ -49,7 +49,6 @@ Public Class frmUPSCrossLaser
             RanReport = RunReport(Sys, "UPSCrossLaserForm", "UPS HazmatForm", "UPS Hazmat Form", "", "PRINTPAPERWORK.SHIPMENTID = " & ShipmentID, "", "N", "N", "", "", False, False, "", ShipmentID, 0, 0, 0, "", 1)
         End If
 
-        RanReport = True
         Me.Close()
 
     End Sub
