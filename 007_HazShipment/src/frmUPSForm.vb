@@ -59,8 +59,6 @@ Public Class frmUPSForm
         Else
             RanReport = VBP_Library.RunReport(Sys, "UPSForm", "UPS HazmatForm", "UPS Hazmat Form", "", "PRINTPAPERWORK.SHIPMENTID = " & ShipmentID, "", "N", "N", "", "", False, False, "", ShipmentID, 0, 0, 0, "", 1)
         End If
-        ' This replaces whatever RunReport returned.
-        RanReport = True
         Me.Close()
     End Sub
 
@@ -151,39 +149,41 @@ Public Class frmUPSForm
                         If Not HazShipperCommon.IsMaterialHidden(Sys, objRSPrint2.DefField("ShipmentID").Value(-1), objRSPrint2.DefField("ChemicalID").Value(-1)) Then
                             ' Only slots _0 to _2 exist, and the row's AbsolutePosition picks the
                             ' slot.
-                            ctl = Image1.Controls.Item("_lblShippingName_" & .AbsolutePosition)
+                            ctl = Image1.Controls.Item("_lblShippingName_" & i)
                             If LastPkgQty <> .DefField("PackageID").Value(-1) Then
                                 ctl.Text = ctl.Text & vbCrLf & vbCrLf & VB.Space(17) &
                                 VB.Replace(.DefField("OverPackType").Value(-1), vbCr, " ")
                                 ' The separator line is taken from the slot one below this row's
                                 ' position.
-                                Image1.Controls.Item("_ShipLine_" & .AbsolutePosition - 1).Visible = True
+                                If Image1.Controls.Item("_ShipLine_" & .AbsolutePosition - 1) IsNot Nothing Then Image1.Controls.Item("_ShipLine_" & .AbsolutePosition - 1).Visible = True
                             End If
                             If LastCustID <> .DefField("OverPackID").Value(-1) Then
                                 ctl.Text = ctl.Text & vbCrLf & VB.Space(17) & "Overpack Used " &
                                 IIf(.DefField("NumOverPacks").Value(-1) > 1, " x " & .DefField("NumOverPacks").Value(-1), "")
                             End If
                             ctl = Image1.Controls.Item("_lblShippingName_" & .AbsolutePosition)
-                            ' A ShipmentCount of 1 adds the package count and box type. A Qty of 0
-                            ' prints "Empty" in either form.
-                            If .DefField("ShipmentCount").Value(-1) = 1 Then
-                                ctl.Text = .DefField("ShippingName").Value(-1) &
-                                           IIf(VB.Len(VB.Trim(.DefField("AddBasic").Value(-1))) > 0, ", " & .DefField("AddBasic").Value(-1), "") &
-                                           ", " & " " & .DefField("PackageQty").Value(-1) & " " & .DefField("BOXTYPE").Value(-1) & " x " & IIf(.DefField("Qty").Value(-1) = 0, "Empty", .DefField("QtyAndUnits").Value(-1))
-                            Else
-                                ctl.Text = .DefField("ShippingName").Value(-1) &
-                                           IIf(VB.Len(VB.Trim(.DefField("AddBasic").Value(-1))) > 0, ", " & .DefField("AddBasic").Value(-1), "") &
-                                           ", " & IIf(.DefField("Qty").Value(-1) = 0, "Empty", .DefField("QtyAndUnits").Value(-1))
+                            If ctl IsNot Nothing Then
+                                ' A ShipmentCount of 1 adds the package count and box type. A Qty of 0
+                                ' prints "Empty" in either form.
+                                If .DefField("ShipmentCount").Value(-1) = 1 Then
+                                    ctl.Text = .DefField("ShippingName").Value(-1) &
+                                               IIf(VB.Len(VB.Trim(.DefField("AddBasic").Value(-1))) > 0, ", " & .DefField("AddBasic").Value(-1), "") &
+                                               ", " & " " & .DefField("PackageQty").Value(-1) & " " & .DefField("BOXTYPE").Value(-1) & " x " & IIf(.DefField("Qty").Value(-1) = 0, "Empty", .DefField("QtyAndUnits").Value(-1))
+                                Else
+                                    ctl.Text = .DefField("ShippingName").Value(-1) &
+                                               IIf(VB.Len(VB.Trim(.DefField("AddBasic").Value(-1))) > 0, ", " & .DefField("AddBasic").Value(-1), "") &
+                                               ", " & IIf(.DefField("Qty").Value(-1) = 0, "Empty", .DefField("QtyAndUnits").Value(-1))
+                                End If
+
+                                ctl.Visible = True
+
+                                ' Hidden materials never update these, so the notes after the loop go
+                                ' to the last visible slot.
+                                LastPkgQty = .DefField("PackageID").Value(-1)
+                                LastCustID = .DefField("OverPackID").Value(-1)
+                                i = .AbsolutePosition
+                                k = .DefField("ShipmentCount").Value(-1)
                             End If
-
-                            ctl.Visible = True
-
-                            ' Hidden materials never update these, so the notes after the loop go
-                            ' to the last visible slot.
-                            LastPkgQty = .DefField("PackageID").Value(-1)
-                            LastCustID = .DefField("OverPackID").Value(-1)
-                            i = .AbsolutePosition
-                            k = .DefField("ShipmentCount").Value(-1)
 
                         End If
                         .MoveNext()
