@@ -56,9 +56,6 @@ Public Class frmUPSLaser
                 Else
                     RanReport = RunReport(Sys, "UPSLaserForm", "UPS HazmatForm", "UPS Hazmat Form", "", "PRINTPAPERWORK.SHIPMENTID = " & ShipmentID, "", "N", "N", "", "", False, False, "", ShipmentID, 0, 0, 0, "", 1)
                 End If
-                ' The caller sees True whenever the company record exists, whatever RunReport
-                ' returned.
-                RanReport = True
                 Me.Close()
             End If
         End If
@@ -78,6 +75,8 @@ Public Class frmUPSLaser
 		Dim PrintPaperDefs As String = ""
 		Dim OverPackID As Integer
         Dim ShipCount As Integer
+        Dim LastOverPackType As Object = Nothing
+        Dim LastNumOverPacks As Object = Nothing
 		' turn label mask into collection
 		For LabelCount = Me.Controls.Count - 1 To 0 Step -1
 			' Loop backwards because moving a label into Image1 removes it from Me.Controls and
@@ -176,6 +175,8 @@ Public Class frmUPSLaser
                 ' change.
                 PackageID = rsPrint.DefField("PackageID").Value(-1)
                 OverPackID = rsPrint.DefField("OverPackID").Value(-1)
+                LastOverPackType = rsPrint.DefField("OverPackType").Value(-1)
+                LastNumOverPacks = rsPrint.DefField("NumOverPacks").Value(-1)
                 PrintPaperDefs = ""
                 Found = False
 
@@ -231,18 +232,20 @@ Public Class frmUPSLaser
                         End If
                         PackageID = rsPrint.DefField("PackageID").Value(-1)
                         OverPackID = rsPrint.DefField("OverPackID").Value(-1)
+                        LastOverPackType = rsPrint.DefField("OverPackType").Value(-1)
+                        LastNumOverPacks = rsPrint.DefField("NumOverPacks").Value(-1)
                         LabelCount = rsPrint.AbsolutePosition
                         ShipCount = rsPrint.DefField("ShipmentCount").Value(-1)
                     End If
                     rsPrint.MoveNext()
                 End While
                 ' Closes the last group the same way the loop closes the earlier ones.
-                If ShipCount > 1 Then PrintPaperDefs = PrintPaperDefs & vbCrLf & "                 " & Replace(rsPrint.DefField("OverPackType").Value(-1), Chr(13), " ")
+                If ShipCount > 1 Then PrintPaperDefs = PrintPaperDefs & vbCrLf & "                 " & Replace(LastOverPackType, Chr(13), " ")
                 ' A non-zero OverPackID on the last processed row means an overpack line is still
                 ' owed.
                 If OverPackID <> 0 Then
                     'This is the last overpack
-                    PrintPaperDefs = PrintPaperDefs & vbCrLf & "                 Overpack Used " & IIf(rsPrint.DefField("NumOverPacks").Value(-1) > 1, " x " & rsPrint.DefField("NumOverPacks").Value(-1), "")
+                    PrintPaperDefs = PrintPaperDefs & vbCrLf & "                 Overpack Used " & IIf(LastNumOverPacks > 1, " x " & LastNumOverPacks, "")
                 End If
             End If
 

@@ -42,9 +42,6 @@ Public Class frmUPSLaserVALVIDOR
         Else
             RanReport = RunReport(Sys, "UPSLaserForm", "UPS HazmatForm", "UPS Hazmat Form", "", "PRINTPAPERWORK.SHIPMENTID = " & ShipmentID, "", "N", "N", "", "", False, False, "", ShipmentID, 0, 0, 0, "", 1)
         End If
-        ' After printing, RanReport is True whatever RunReport returned. Preview keeps the
-        ' returned value.
-        RanReport = True
         Me.Close()
     End Sub
 
