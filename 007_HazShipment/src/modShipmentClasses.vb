@@ -395,7 +395,7 @@ Partial Public Class clsChemical
             If Shipment.RegType = 1 Then
                 '19-AUG-2013
                 strSQL = "SELECT HazmatID FROM ShipChemical WHERE ShipChemical.PackageID = " & PackageID & " AND ShipChemical.ChemicalID <> " & ChemicalID
-                If Not Sys.objCommonDB.OpenArraySet(strSQL, rstShipChem) Then
+                If Sys.objCommonDB.OpenArraySet(strSQL, rstShipChem) Then
                     If Not rstShipChem.IsEmptySet() Then
                         strSQL = "SELECT PassLimits FROM HazMat WHERE Hazmat.RegType = " & Shipment.RegType & " AND Hazmat.HazmatID = " & rstShipChem.DefField("HazMatID").Value
                         If Sys.objHazCommonDB.OpenArraySet(strSQL, ratsRecords) Then
@@ -484,13 +484,13 @@ Partial Public Class clsChemical
             If Shipment.RegType = 1 Then
 
                 strSQL = "SELECT HazmatID FROM ShipChemical WHERE ShipChemical.PackageID = " & PackageID & " AND ShipChemical.ChemicalID <> " & ChemicalID
-                If Not Sys.objCommonDB.OpenArraySet(strSQL, rstShipChem) Then
+                If Sys.objCommonDB.OpenArraySet(strSQL, rstShipChem) Then
                     If Not rstShipChem.IsEmptySet() Then
 
                         ' ModeID 304 and 305 read the UPSCargoLimits column instead of
                         ' CargoLimits.
                         If Shipment.ModeID = 304 Or Shipment.ModeID = 305 Then
-                            strSQL = "SELECT UPSCargoLimits FROM HazMat WHERE Hazmat.RegType = " & Shipment.RegType & " AND Hazmat.HazmatID = " & rstShipChem.DefField("HazMatID").Value
+                            strSQL = "SELECT UPSCargoLimits AS CargoLimits FROM HazMat WHERE Hazmat.RegType = " & Shipment.RegType & " AND Hazmat.HazmatID = " & rstShipChem.DefField("HazMatID").Value
 
                         Else
                             strSQL = "SELECT CargoLimits FROM HazMat WHERE Hazmat.RegType = " & Shipment.RegType & " AND Hazmat.HazmatID = " & rstShipChem.DefField("HazMatID").Value
@@ -498,7 +498,7 @@ Partial Public Class clsChemical
 
                         If Sys.objHazCommonDB.OpenArraySet(strSQL, ratsRecords) Then
                             If Not ratsRecords.IsEmptySet() Then
-                                If (ratsRecords.DefField("CargoLimits").Value < m_dblPassLimits) And (ratsRecords.DefField("CargoLimits").Value > 0) Then
+                                If (ratsRecords.DefField("CargoLimits").Value < m_dblCargoLimits) And (ratsRecords.DefField("CargoLimits").Value > 0) Then
                                     dblCargoLimits = (ratsRecords.DefField("CargoLimits").Value)
                                 End If
                             End If
