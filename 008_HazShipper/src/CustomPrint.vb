@@ -7,22 +7,22 @@ Module CustomPrint
   ' Structs:
   Public Structure FORM_INFO_1
     ' This allows you to add/remove custom forms in the print queue
-    Public Flags As Long ' Is always zero
+    Public Flags As Integer ' Is always zero
     Public pName As String ' Allows the form name up to 31 characters.
     Public Size As SIZEL ' width and height of the form in microns. (1/1000 of a millimeter)
     Public ImageableArea As RECT ' top left and bottom  right in microns. (1/1000 of a millimeter)
   End Structure
 
   Public Structure RECT  ' used above
-    Public Left As Long
-    Public Top As Long
-    Public Right As Long
-    Public Bottom As Long
+    Public Left As Integer
+    Public Top As Integer
+    Public Right As Integer
+    Public Bottom As Integer
   End Structure
 
   Public Structure SIZEL  ' used above
-    Public cx As Long
-    Public cy As Long
+    Public cx As Integer
+    Public cy As Integer
   End Structure
 
   Public Structure PRINTER_INFO_2
@@ -60,11 +60,11 @@ Module CustomPrint
   Private Declare Function GetForm Lib "winspool.drv" _
         Alias "GetFormA" (ByVal hPrinter As IntPtr,
                           ByVal pFormName As String, ByVal Level As Long,
-                          ByVal pForm As Byte, ByVal cbBuf As Long, ByVal pcbNeeded As Long) _
+                          ByRef pForm As Byte, ByVal cbBuf As Long, ByRef pcbNeeded As Long) _
       As Long
 
   Private Declare Function AddForm Lib "winspool.drv" _
-        Alias "AddFormA" (ByVal hPrinter As IntPtr, ByVal Level As Long, ByVal pForm As FORM_INFO_1) _
+        Alias "AddFormA" (ByVal hPrinter As IntPtr, ByVal Level As Long, ByRef pForm As FORM_INFO_1) _
       As Long
 
   Public Declare Function OpenPrinter Lib "winspool.drv" _
