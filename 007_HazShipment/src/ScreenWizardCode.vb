@@ -1002,7 +1002,7 @@ Public Module ScreenWizardCode
                         If OK2DeleteShipment(Sys, CLng(l_rsShip.DefField("ShipmentID").Value)) Then
                             l_strSQL = "DELETE FROM ShipChemical WHERE PackageID = " & CLng(strKey)
                             Sys.objCommonDB.ExecuteSQL(l_strSQL)
-                            l_strSQL = "DELETE FROM SpecialProvisions WHERE ShipmentID = " & CLng(strKey)
+                            l_strSQL = "DELETE FROM SpecialProvisions WHERE PackageID = " & CLng(strKey)
                             Sys.objCommonDB.ExecuteSQL(l_strSQL)
                         Else
                             bolOK2Delete = False

@@ -1336,7 +1336,7 @@ Module ScreenWizardCode
     End Sub
 
 
-    Public Sub SWJustBeforeDelete(Sys As clsSystem, lngTableNumber As Long, strFieldKey As Object, strKey As String, bolOK2Delete As Boolean)
+    Public Sub SWJustBeforeDelete(Sys As clsSystem, lngTableNumber As Long, strFieldKey As Object, strKey As String, ByRef bolOK2Delete As Boolean)
 
         Dim l_strSQL As String
         Dim l_ObjArraySet1 As Arrayset = Nothing
@@ -1410,7 +1410,7 @@ Module ScreenWizardCode
                         If OK2DeleteShipment(Sys, l_ObjArraySet3.DefField("ShipmentID").Value(-1)) Then
                             l_strSQL = "DELETE FROM ShipChemical WHERE PackageID = " & CLng(strKey)
                             Sys.objCommonDB.ExecuteSQL(l_strSQL)
-                            l_strSQL = "DELETE FROM SpecialProvisions WHERE ShipmentID = " & CLng(strKey)
+                            l_strSQL = "DELETE FROM SpecialProvisions WHERE PackageID = " & CLng(strKey)
                             Sys.objCommonDB.ExecuteSQL(l_strSQL)
                         Else
                             bolOK2Delete = False
