@@ -23,8 +23,8 @@ ErrHandler:
 ErrHandler:
 		MsgBox("Error: " & Err.Number & " " & Err.Description)
 	End Sub
-	Private Sub frmSplash_ImeModeChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Me.ImeModeChanged
-        ' Runs only when the IME mode changes; otherwise the designer's fixed year stays shown.
+	Private Sub frmSplash_ImeModeChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+        ' Runs when the form loads, replacing the designer's fixed year with the current one.
         _lblLabel_2.Text = "Copyright ©" & Year(Now)
     End Sub
 End Class
