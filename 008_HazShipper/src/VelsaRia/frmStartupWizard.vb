@@ -70,6 +70,7 @@ Public Class frmStartupWizard
             End If
             .Text = "Users"
             .ShowDialog()
+            .Dispose()
         End With
     End Sub
 
