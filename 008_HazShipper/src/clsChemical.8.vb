@@ -412,7 +412,7 @@ Partial Public Class clsChemical
                 strSQL = "SELECT HazmatID FROM ShipChemical " & _
                          "WHERE ShipChemical.PackageID = " & PackageID & " " & _
                          "AND ShipChemical.ChemicalID <> " & ChemicalID
-                If Not objCommonDB.OpenArraySet(strSQL, objArray2) Then
+                If objCommonDB.OpenArraySet(strSQL, objArray2) Then
                     If Not objArray2.IsEmptySet Then
                         strSQL = "SELECT PassLimits FROM HazMat " & _
                                  "WHERE Hazmat.RegType = " & Shipment.RegType & " " & _
@@ -491,10 +491,10 @@ Partial Public Class clsChemical
                 strSQL = "SELECT HazmatID FROM ShipChemical " & _
                          "WHERE ShipChemical.PackageID = " & PackageID & " " & _
                          "AND ShipChemical.ChemicalID <> " & ChemicalID
-                If Not objCommonDB.OpenArraySet(strSQL, objArray2) Then
+                If objCommonDB.OpenArraySet(strSQL, objArray2) Then
                     If Not objArray2.IsEmptySet Then
                         If Shipment.ModeID = 304 Or Shipment.ModeID = 305 Then
-                            strSQL = "SELECT UPSCargoLimits FROM HazMat " & _
+                            strSQL = "SELECT UPSCargoLimits AS CargoLimits FROM HazMat " & _
                                      "WHERE Hazmat.RegType = " & Shipment.RegType & " " & _
                                      "AND Hazmat.HazmatID = " & objArray2.DefField("HazMatID").Value
                         Else
@@ -504,7 +504,7 @@ Partial Public Class clsChemical
                         End If
                         If objHazCommonDB.OpenArraySet(strSQL, objArray) Then
                             If Not objArray.IsEmptySet Then
-                                If objArray.DefField("CargoLimits").Value < m_dblPassLimits And objArray.DefField("CargoLimits").Value > 0 Then
+                                If objArray.DefField("CargoLimits").Value < m_dblCargoLimits And objArray.DefField("CargoLimits").Value > 0 Then
                                     CargoLimits = objArray.DefField("CargoLimits").Value
                                 End If
                             End If
