@@ -571,13 +571,11 @@ Public Class clsPackage
                             .MoveNext()
                         Loop
 
-                        If .DefField("Class").Value(-1) = "7" Then
-                            .MoveFirst()
-                            Do Until .EOF
-                                If Len(Trim(CStr(.DefField("RadioLabelType").Value(-1)))) > 0 And InStr(strParts, CStr(.DefField("RadioLabelType").Value(-1))) = 0 Then strParts = strParts & Microsoft.VisualBasic.IIf(Len(Trim(CStr(.DefField("RadioLabelType").Value(-1)))) > 0, .DefField("RadioLabelType").Value(-1) & ", ", "")
-                                .MoveNext()
-                            Loop
-                        End If
+                        .MoveFirst()
+                        Do Until .EOF
+                            If .DefField("Class").Value(-1) = "7" And Len(Trim(CStr(.DefField("RadioLabelType").Value(-1)))) > 0 And InStr(strParts, CStr(.DefField("RadioLabelType").Value(-1))) = 0 Then strParts = strParts & Microsoft.VisualBasic.IIf(Len(Trim(CStr(.DefField("RadioLabelType").Value(-1)))) > 0, .DefField("RadioLabelType").Value(-1) & ", ", "")
+                            .MoveNext()
+                        Loop
                     End If
 
                     ' Packages shipped under 173.13 or 173.4 get no LTD QTY, DOTE8249 or consumer

@@ -297,7 +297,7 @@ Public Class clsPackage
       ' Produces the singular for "All packed in One ...". For example, "Boxes" gives "Box" and
       ' "Drums" gives "Drum". Any name ending in S loses the last letter, whatever OuterQty is.
       OverPackType = "All packed in One " & OuterPapers
-      If Right(UCase(OuterPapers), 2) = "ES" Then
+      If Right(UCase(OuterPapers), 5) = "BOXES" Then
          OverPackType = "All packed in One " & Left(OuterPapers, Len(OuterPapers) - 2)
       ElseIf Right(UCase(OuterPapers), 1) = "S" Then
          OverPackType = "All packed in One " & Left(OuterPapers, Len(OuterPapers) - 1)
@@ -543,15 +543,13 @@ Public Class clsPackage
                   Loop
 
                   ' Radio label
-                  If .DefField("Class").Value = "7" Then
-                     .MoveFirst()
-                     Do Until .EOF
-                        If Len(Trim(.DefField("RadioLabelType").Value)) > 0 And InStr(strPaperLabel, .DefField("RadioLabelType").Value) = 0 Then
-                           strPaperLabel = strPaperLabel & IIf(Len(Trim(.DefField("RadioLabelType").Value)) > 0, .DefField("RadioLabelType").Value & ", ", "")
-                        End If
-                        .MoveNext()
-                     Loop
-                  End If
+                  .MoveFirst()
+                  Do Until .EOF
+                     If .DefField("Class").Value = "7" And Len(Trim(.DefField("RadioLabelType").Value)) > 0 And InStr(strPaperLabel, .DefField("RadioLabelType").Value) = 0 Then
+                        strPaperLabel = strPaperLabel & IIf(Len(Trim(.DefField("RadioLabelType").Value)) > 0, .DefField("RadioLabelType").Value & ", ", "")
+                     End If
+                     .MoveNext()
+                  Loop
                End If
                ' Packages shipped under 173.13 or 173.4 get no LTD QTY, exemption or consumer
                ' description text. Modes 6 and 7 also get no LTD QTY or exemption text.
