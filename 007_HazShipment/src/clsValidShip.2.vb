@@ -339,10 +339,10 @@ Or (Shipment.ModeID = 12 And (Left(Chemical.ClassDOT, 3) = "1.3" Or Chemical.For
                                                         ' instruction exists, the chemical is switched to
                                                         ' ShipBulk and revalidated. Setting ShipBulk before
                                                         ' the call makes this condition false on any later
-                                                        ' pass. blnReturn takes the result of ValidShipment.
+                                                        ' pass. A False set earlier is kept.
                                                         If Trim(UCase(Chemical.Exceptions)) = "NONE" And Trim(UCase(Chemical.NonBulk)) = "NONE" And Not Trim(UCase(Chemical.AirCargo)) = "NONE" And Len(Trim(Chemical.AirCargo)) > 0 And Chemical.ShipBulk = False And Chemical.GetAuth = False Then
                                                             Chemical.ShipBulk = True
-                                                            blnReturn = ValidShipment(r_strError)
+                                                            blnReturn = ValidShipment(r_strError) And blnReturn
                                                             r_strError = r_strError & "Material Allowed for Cargo Aircraft Only - Changing Package Instructions to Cargo Aircraft!" & Chemical.ChemicalTag() & vbCr
                                                         End If
                                                     End If

@@ -106,9 +106,8 @@ Partial Public Class clsValidShip
                 If Chemical.InnerQty * Chemical.Weight > Math.Round(Package.Weight * IIf(Package.WeightType = "kg", 2.205, 1), 2) Then
                     If Shipment.Importing Then
                         ' When importing, the package weight is raised instead of failing.
-                        ' Chemical.Weight is truncated first, so 4 units of 5.6 give 20 lb, which
-                        ' is 20 / 2.205 ≈ 9.07 kg.
-                        Package.Weight = Chemical.InnerQty * Fix(Chemical.Weight) / IIf(Package.WeightType = "kg", 2.205, 1)
+                        ' Example: 4 units of 5.6 give 22.4 lb, which is 22.4 / 2.205 ≈ 10.16 kg.
+                        Package.Weight = Chemical.InnerQty * Chemical.Weight / IIf(Package.WeightType = "kg", 2.205, 1)
                     Else
                         r_strError = GetErrorDesc(Sys, 133) & Chemical.ChemicalTag & vbCr
                         PackageFilled = False
@@ -300,10 +299,10 @@ Partial Public Class clsValidShip
                             AndAlso Len(Trim(Chemical.AirCargo)) > 0 AndAlso Chemical.ShipBulk = False AndAlso Chemical.GetAuth = False Then
                             'materials with only bulk and aircargo have access to cargo aircraft information
                             Chemical.ShipBulk = True
-                            ' The result overwrites ValidChemical, including a False set earlier
-                            ' by the HazmatID check.
-                            ValidChemical = ValidShipment(r_strError)
-                            r_strError &= "Material Allowed for Cargo Aircraft Only - Changing Package Instructions to Cargo Aircraft!" & Chemical.ChemicalTag() & Chemical.ChemicalTag() & vbCr & r_strError
+                            ' The result is combined with ValidChemical, so a False set earlier
+                            ' by the HazmatID check is kept.
+                            ValidChemical = ValidShipment(r_strError) And ValidChemical
+                            r_strError &= "Material Allowed for Cargo Aircraft Only - Changing Package Instructions to Cargo Aircraft!" & Chemical.ChemicalTag() & vbCr
                         End If
                     End If
 
