@@ -108,12 +108,12 @@ Partial Public Class clsValidShip
             ' 7 or 8 or ModeID 304.
             If Not Sys.g_strSysType = "G" And Sys.g_bln49CFR = True And Shipment.RegType = 1 And (Not Shipment.ModeNum = 6) _
             And (Not Shipment.ModeNum = 7) And Not Shipment.ModeNum = 8 And Not Shipment.ModeID = 304 Then
-                r_strError = "Only UPS Modes of Transportation Available with your System" & Chemical.ChemicalTag & Chr(13)
+                r_strError = r_strError & "Only UPS Modes of Transportation Available with your System" & Chemical.ChemicalTag & Chr(13)
                 ValidShipment = False
                 Exit Function
             End If
             If Sys.objSecurity.Flags = "UPSINTERFACE" And Len(Trim(Shipment.UserField)) = 0 Then
-                r_strError = "The Reference ID is required!" & Chemical.ChemicalTag & Chr(13)
+                r_strError = r_strError & "The Reference ID is required!" & Chemical.ChemicalTag & Chr(13)
                 ValidShipment = False
                 Exit Function
             End If
@@ -149,7 +149,7 @@ Partial Public Class clsValidShip
             ElseIf Not Shipment.ModeNum = 1 AndAlso Not Shipment.ModeNum = 2 AndAlso Not Shipment.ModeNum = 3 AndAlso Not Shipment.ModeNum = 5 AndAlso Not Shipment.ModeNum = 7 _
                     AndAlso Shipment.RegType = 1 AndAlso Shipment.CustomerCountry = "USA" AndAlso Shipment.CompanyCountry = "USA" AndAlso Not Shipment.State = Shipment.CompanyState AndAlso Len(Trim(Shipment.State)) > 0 AndAlso Len(Trim(Shipment.CompanyState)) > 0 _
                     AndAlso (InStr("HI|AK|PR", Shipment.State) > 0 OrElse InStr("HI|AK|PR", Shipment.CompanyState) > 0) Then
-                r_strError = "Ground shipments are not allowed using CFR to Hawaii, Alaska, or Puerto Rico!"
+                r_strError = r_strError & "Ground shipments are not allowed using CFR to Hawaii, Alaska, or Puerto Rico!" & Chemical.ChemicalTag & Chr(13)
                 ValidShipment = False
                 Exit Function
             Else

@@ -125,14 +125,14 @@ Partial Public Class clsValidShip
       ' For a non-"G" system with 49CFR on, RegType 1 allows only ModeNum 6, 7, 8 or ModeID 304.
       If Not Sys.g_strSysType = "G" And Sys.g_bln49CFR And Shipment.RegType = 1 _
          And Not Shipment.ModeNum = 6 And Not Shipment.ModeNum = 7 And Not Shipment.ModeNum = 8 And Not Shipment.ModeID = 304 Then
-        r_strError = "Only UPS Modes of Transportation Available with your System" & Chemical.ChemicalTag() & vbCr
+        r_strError = r_strError & "Only UPS Modes of Transportation Available with your System" & Chemical.ChemicalTag() & vbCr
         ValidShipment = False
 
       Else 'g sub
         ' This ElseIf chain reports only the first rule that matches, so the order decides which
         ' message the user sees.
         If Sys.objSecurity.Flags = "UPSINTERFACE" And Len(Trim(Shipment.UserField)) = 0 Then
-          r_strError = "The Reference ID is required!" & Chemical.ChemicalTag() & vbCr
+          r_strError = r_strError & "The Reference ID is required!" & Chemical.ChemicalTag() & vbCr
           ValidShipment = False
 
         ElseIf Shipment.ModeID = 10 And Len(Trim(Shipment.UserField)) = 0 And Not Shipment.Template _
@@ -175,7 +175,7 @@ Partial Public Class clsValidShip
           And (InStr("HI|AK|PR", Shipment.State, vbTextCompare) > 0 _
             Or InStr("HI|AK|PR", Shipment.CompanyState, vbTextCompare) > 0) Then
 
-          r_strError = "Ground shipments are not allowed using CFR to Hawaii, Alaska, or Puerto Rico!"
+          r_strError = r_strError & "Ground shipments are not allowed using CFR to Hawaii, Alaska, or Puerto Rico!" & Chemical.ChemicalTag() & vbCr
           ValidShipment = False
 
         End If
