@@ -317,8 +317,9 @@ SkipCheck:
         If Chemical.ClassDOT = "7" Then Exit Function
 
         If Not Chemical.SinglePack Then
-            ' This test uses Allowed as it stands before CalcVariables recomputes it below.
-            If v_dblTotalPackage > Chemical.Allowed Then
+            ' Allowed is recomputed first; non-bulk 173.171 is left to the checks below.
+            CalcVariables(Shipment, Chemical)
+            If v_dblTotalPackage > Chemical.Allowed And Not (Chemical.NonBulk = "173.171" And Chemical.ShipNonBulk) Then
                 CheckLowestNetQty = False
                 r_dblAllowed = Chemical.Allowed
                 Exit Function

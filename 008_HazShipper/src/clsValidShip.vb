@@ -345,9 +345,10 @@ Partial Public Class clsValidShip
 
         'Skip Single Package checks
         If Not Chemical.SinglePack Then
-            If v_dblTotalPackage > Chemical.Allowed Then
-                ' Non-single-pack chemicals fail at once when the package total exceeds their own
-                ' Allowed.
+            CalcVariables(Shipment, Chemical)
+            If v_dblTotalPackage > Chemical.Allowed And Not (Chemical.NonBulk = "173.171" And Chemical.ShipNonBulk) Then
+                ' Non-single-pack chemicals, other than non-bulk 173.171, fail at once when the
+                ' package total exceeds their own recalculated Allowed.
                 CheckLowestNetQty = False
                 r_dblAllowed = Chemical.Allowed
                 Exit Function
