@@ -18,6 +18,7 @@ Partial Friend Class frmBackupRestoreWizard
         ' Every normal exit below calls SetScreen(True) again, so add that call to any new exit
         ' path.
         SetScreen(False)
+        On Error GoTo BackupMDB_Err
         BackupMDB = True
 
         If MsgBox("Backup to " & m_strFileName & "?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "Haz-Shipper") = MsgBoxResult.No Then
@@ -145,11 +146,19 @@ Partial Friend Class frmBackupRestoreWizard
                 CopySQLData(oDB, "ShipOverPack", True, "")
             End If
 
+            oDB.CloseConnection()
             lblProgress.Text = "Done"
             Application.DoEvents()
             MsgBox("Backup Complete!", MsgBoxStyle.Exclamation, "Haz-Shipper")
             SetScreen(True)
         End If
+        Exit Function
+
+BackupMDB_Err:
+        Dim exErr As Exception = Err.GetException()
+        SetScreen(True)
+        If Not oDB Is Nothing Then oDB.CloseConnection()
+        Throw exErr
     End Function
 
 End Class

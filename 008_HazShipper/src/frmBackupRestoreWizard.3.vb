@@ -21,12 +21,14 @@ Partial Friend Class frmBackupRestoreWizard
         Dim ts As Integer
         Dim ti As Integer
         Dim strFnm As String
+        Dim exErr As Exception
 
         ' Takes the drive letter of the current directory and appends \HazShipper. For example, a
         ' current directory of D:\Apps gives D:\HazShipper. The source database is opened from
         ' this folder.
         strFnm = Strings.Left(CurDir(), 1) & ":\HazShipper"
         SetScreen(False)
+        On Error GoTo BackupMDB2_Err
         ' Starts as True, and only the two declined prompts change it.
         BackupMDB2 = True
 
@@ -120,7 +122,7 @@ Partial Friend Class frmBackupRestoreWizard
                 ' exists is ignored.
                 On Error Resume Next
                 db.TableDefs.Delete(tbls(ts) & "X")
-                On Error GoTo 0
+                On Error GoTo BackupMDB2_Err
                 tdf = db.CreateTableDef(tbls(ts) & "X")
                 With tdf
                     .Connect = ";DATABASE=" & m_strFileName & ";PWD=<BACKUP_DB_PASSWORD>;"
@@ -270,12 +272,34 @@ Partial Friend Class frmBackupRestoreWizard
             Application.DoEvents()
         End If
 
+        dblWSDatabases.Close()
+        db.Close()
+
         lblProgress.Text = "Done"
         Application.DoEvents()
 
         MsgBox("Backup Complete!", MsgBoxStyle.Exclamation, "Haz-Shipper")
 
         SetScreen(True)
+        Exit Function
+
+BackupMDB2_Err:
+        exErr = Err.GetException()
+        Resume BackupMDB2_Cleanup
+BackupMDB2_Cleanup:
+        SetScreen(True)
+        On Error Resume Next
+        If Not db Is Nothing Then
+            If ProjectMain.Sys.DBType = CommonSystem.clsSystem.DBTypeType.dbACCESS Then
+                For ts = 0 To UBound(tbls)
+                    db.TableDefs.Delete(tbls(ts) & "X")
+                Next ts
+            End If
+        End If
+        If Not dblWSDatabases Is Nothing Then dblWSDatabases.Close()
+        If Not db Is Nothing Then db.Close()
+        On Error GoTo 0
+        Throw exErr
     End Function
 
 End Class
