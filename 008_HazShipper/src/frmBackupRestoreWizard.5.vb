@@ -8,7 +8,8 @@ Partial Friend Class frmBackupRestoreWizard
     ''' <summary>
     ''' Copies the sections chosen by the check boxes from the backup file at m_strFileName into
     ''' the live database. Company-scoped rows are written under the current CompanyID. The
-    ''' function returns False only when the user declines the prompt, and otherwise True.
+    ''' function returns False when the user declines the prompt or an error reaches
+    ''' ImportError, and otherwise True.
     ''' SetScreen(False) is undone on both return paths.
     ''' </summary>
     Private Function RestoreMDB() As Boolean
@@ -73,6 +74,7 @@ Partial Friend Class frmBackupRestoreWizard
 
         Dim lngNewPackageID As Long
         Dim lngNewOverPackID As Long
+        Dim dicOverPackIDs As New System.Collections.Generic.Dictionary(Of Long, Long)
         Dim lngNewChemicalID As Long
 
         Dim objImportDB As CommonDBLayer.clsCommonDBLayer
@@ -120,14 +122,15 @@ Partial Friend Class frmBackupRestoreWizard
         objImportDB.DefNullNumeric = 0
         objImportDB.DefNullString = ""
         objCommonDB.Silent = True
+        On Error GoTo ImportError
 
         If chkBasic.Checked Or chkAll.Checked Then
 
             ' On Error Resume Next is reached only when this branch runs. From here to the end
             ' of the function, a failing statement is skipped and the next one runs. When
             ' chkBasic and chkAll are both clear it is never reached, so a runtime error in
-            ' the Company, Customers or Templates sections is not suppressed and goes to the
-            ' caller.
+            ' the Company, Customers or Templates sections is not suppressed and is handled
+            ' at ImportError.
             On Error Resume Next
             '===============================pack at=================================
             strSQL = "SELECT * FROM InnerPackaging WHERE InnerPackID = '99999'"
@@ -451,7 +454,13 @@ Partial Friend Class frmBackupRestoreWizard
                                 strSQL = "SELECT * FROM Customers WHERE CustomerID Like '" & Utility.ApConv(CType(rsInBoxCustomers.DefField("CustomerID").Value, String)) & Sys.DBWildChar & "' AND CompanyID = '" & Sys.objSecurity.CompanyID & "'"
                                 If Sys.objCommonDB.OpenArraySet(strSQL, rsTemp) Then
                                     If Not rsTemp.IsEmptySet() Then
-                                        .DefField("CustomerID").Value = .DefField("CustomerID").Value & "-" & (rsTemp.ArrayCount + 1)
+                                        Dim lngSuffix As Long = rsTemp.ArrayCount + 1
+                                        Do
+                                            strSQL = "SELECT CustomerID FROM Customers WHERE CustomerID = ? AND CompanyID = ?"
+                                            If Not (Sys.objCommonDB.OpenArraySet(strSQL, rsTemp, CStr(.DefField("CustomerID").Value) & "-" & lngSuffix, Sys.objSecurity.CompanyID) AndAlso Not rsTemp.IsEmptySet()) Then Exit Do
+                                            lngSuffix = lngSuffix + 1
+                                        Loop
+                                        .DefField("CustomerID").Value = .DefField("CustomerID").Value & "-" & lngSuffix
                                     End If
                                 End If
 
@@ -459,8 +468,8 @@ Partial Friend Class frmBackupRestoreWizard
                             End If
 
                             ' Without a rename, this replaces an existing customer with the
-                            ' same ID in the current company. After a rename it only removes a
-                            ' row that already holds the new ID.
+                            ' same ID in the current company. After a rename the new ID is
+                            ' unused, so nothing is removed.
                             strSQL = "DELETE FROM Customers WHERE CustomerID = '" & Utility.ApConv(CType(rsInBoxCustomers.DefField("CustomerID").Value, String)) & "' AND CompanyID = '" & Sys.objSecurity.CompanyID & "'"
                             objCommonDB.ExecuteSQL(strSQL)
 
@@ -533,8 +542,8 @@ Partial Friend Class frmBackupRestoreWizard
                             Dim lngTemplateShipID As Long = 0
                             ' An existing live template with the final name and the same
                             ' RegType is removed before the insert, so the backup template
-                            ' replaces it. Its special provisions, chemicals and packages are
-                            ' deleted first and the shipment row last.
+                            ' replaces it. Its special provisions, chemicals, packages and
+                            ' overpacks are deleted first and the shipment row last.
                             strSQL = "SELECT Shipments.ShipmentID FROM Shipments WHERE Shipments.CompanyID = '" & Sys.objSecurity.CompanyID & "' AND " & _
                                 "Shipments.TemplateName = '" & Utility.ApConv(CType(rsInBoxShipments.DefField("TemplateName").Value, String)) & "' AND Shipments.Template <> 0 AND " & _
                                 "Shipments.RegType = " & Val(rsInBoxShipments.DefField("RegType").Value)
@@ -547,6 +556,8 @@ Partial Friend Class frmBackupRestoreWizard
                                     Sys.objCommonDB.ExecuteSQL(strSQL)
                                     strSQL = "DELETE FROM ShipPackage WHERE ShipPackage.ShipmentID = " & lngTemplateShipID
                                     Sys.objCommonDB.ExecuteSQL(strSQL)
+                                    strSQL = "DELETE FROM ShipOverPack WHERE ShipOverPack.ShipmentID = ?"
+                                    Sys.objCommonDB.ExecuteSQL(strSQL, lngTemplateShipID)
                                     strSQL = "DELETE FROM Shipments WHERE Shipments.ShipmentID = " & lngTemplateShipID
                                     Sys.objCommonDB.ExecuteSQL(strSQL)
                                 End If
@@ -586,6 +597,7 @@ Partial Friend Class frmBackupRestoreWizard
                             ' without overpacks get OverPackID 0 instead of the previous
                             ' shipment's overpack.
                             lngNewOverPackID = 0
+                            dicOverPackIDs.Clear()
 
                             strSQL = "SELECT * FROM ShipOverPack WHERE ShipmentID = " & lngSourceShipID
                             If objImportDB.OpenArraySet(strSQL, rsInBoxOverPack) Then
@@ -608,6 +620,7 @@ Partial Friend Class frmBackupRestoreWizard
                                             If Sys.objCommonDB.OpenArraySet(strSQL, rsTemp) Then
                                                 If Not rsTemp.IsEmptySet() Then
                                                     lngNewOverPackID = rsTemp.DefField("RowID").Value
+                                                    dicOverPackIDs(CLng(Val(.DefField("OverPackID").Value))) = lngNewOverPackID
                                                 End If
                                             End If
 
@@ -624,10 +637,10 @@ Partial Friend Class frmBackupRestoreWizard
                                         .MoveFirst()
                                         Do While Not .EOF
 
-                                            ' Every package of this shipment gets
-                                            ' lngNewOverPackID. That is the last overpack
-                                            ' inserted above, or 0 when the backup shipment had
-                                            ' none.
+                                            ' Each package gets the new ID of the overpack it
+                                            ' belonged to in the backup, or 0 when it had none.
+                                            lngNewOverPackID = 0
+                                            dicOverPackIDs.TryGetValue(CLng(Val(.DefField("OverPackID").Value)), lngNewOverPackID)
                                             ReDim aValues(2, 1)
                                             aValues(0, 0) = "COMPANYID"
                                             aValues(0, 1) = "'" & Sys.objSecurity.CompanyID & "'"
