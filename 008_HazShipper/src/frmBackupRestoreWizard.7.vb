@@ -183,7 +183,7 @@ Partial Friend Class frmBackupRestoreWizard
                                 If UCase(strRegUnits) = "KG" And dblPackageWeight <= dblConversion * intInnerQty * dblQty Then
                                     dblPackageWeight = dblConversion * intInnerQty * dblQty + 1
                                 End If
-                                strSQLPackage = strSQLPackage & dblPackageWeight & ", "
+                                strSQLPackage = strSQLPackage & dblPackageWeight.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
 
                                 strSQL = Strings.Left(strSQL, Len(strSQL) - 2) & ")"
                                 strSQLPackage = Strings.Left(strSQLPackage, Len(strSQLPackage) - 2) & ")"
@@ -340,10 +340,10 @@ Partial Friend Class frmBackupRestoreWizard
                                 If Not objCommonDB.ExecuteSQL(strSQL) Then
                                     Exit Sub
                                 End If
+                                .MoveNext()
                             Else
-                                ' This is the only place the template cursor moves forward after
-                                ' an insert. The same row is counted again on the next pass, its
-                                ' new shipment is found, and the loop moves on from here.
+                                ' A template whose shipment already exists is skipped and the
+                                ' loop moves on from here.
                                 .MoveNext()
                             End If
                         Else
