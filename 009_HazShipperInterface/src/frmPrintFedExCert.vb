@@ -53,10 +53,10 @@ Public Class frmPrintFedExCert
 			m_blnUnload = Not blnSuccess
 
             ' If both flags are set, only the FedEx certificate prints; if neither is set, nothing
-            ' prints. The print runs whether or not InitNoShow succeeded.
-            If PrintFedExCert Then
+            ' prints. The print runs only if InitNoShow succeeded.
+            If blnSuccess And PrintFedExCert Then
                 .PrintFedExCert(PrinterName, SilentCert)
-            ElseIf PrintUPSCert Then
+            ElseIf blnSuccess And PrintUPSCert Then
                 .PrintUPSCert(PrinterName, SilentCert)
             End If
 

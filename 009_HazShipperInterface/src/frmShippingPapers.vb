@@ -36,9 +36,9 @@ Public Class frmShippingPapers
             '' If we do not unload when the form is activated then the form will appear once
             m_blnUnload = Not blnSuccess
 
-            ' Runs whether or not InitNoShow succeeded. After it, m_blnUnload is always True, so
+            ' Runs only if InitNoShow succeeded. After it, m_blnUnload is always True, so
             ' the form closes on its first activation.
-            .PrintShippingPapers(ShipmentID, PackageID, ChemicalID)
+            If blnSuccess Then .PrintShippingPapers(ShipmentID, PackageID, ChemicalID)
 
             ' If we do not unload when the form is activated then the form will appear once
             m_blnUnload = True
