@@ -47,8 +47,10 @@ Public Class frmUpdateCustomer
             m_blnUnload = Not blnSuccess
 
             ' The same CompanyID is used both for the control's login and as the record's
-            ' CompanyID. The update runs whether or not InitNoShow succeeded.
-            .UpdateCustomer(CustomerID, FirstName, LastName, Organization, Address, Address2, City, Region2, State, PostalCode, Country, ContactName, ContactTitle, PhoneNumber, FaxNumber, CustomerNote, CustBarCode, CompanyID, Inactive, EmergencyNum)
+            ' CompanyID. The update runs only if InitNoShow succeeded.
+            If blnSuccess Then
+                .UpdateCustomer(CustomerID, FirstName, LastName, Organization, Address, Address2, City, Region2, State, PostalCode, Country, ContactName, ContactTitle, PhoneNumber, FaxNumber, CustomerNote, CustBarCode, CompanyID, Inactive, EmergencyNum)
+            End If
 
             ' If we do not unload when the form is activated then the form will appear once
             m_blnUnload = True
