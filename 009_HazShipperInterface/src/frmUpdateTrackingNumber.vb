@@ -40,9 +40,9 @@ Public Class frmUpdateTrackingNumber
             ' If we do not unload when the form is activated then the form will appear once
             m_blnUnload = Not blnSuccess
 
-            ' Runs whether or not InitNoShow succeeded. After it, m_blnUnload is always True, so
+            ' Runs only if InitNoShow succeeded. After it, m_blnUnload is always True, so
             ' the form never stays shown.
-            .UpdateTrackRefNumber(ShipmentID, TrackingID)
+            If blnSuccess Then .UpdateTrackRefNumber(ShipmentID, TrackingID)
 
             ' If we do not unload when the form is activated then the form will appear once
             m_blnUnload = True
