@@ -99,6 +99,7 @@ Public Class CheckLists
         ' Clean up.
         graphicsText.Dispose()
         bmpTemp.Dispose()
+        fntBanner.Dispose()
 
         Return intBannerWidth
     End Function
@@ -191,7 +192,7 @@ Public Class CheckLists
 
                 ' ------code added to show the signature 24/2/2020------------
                 If Sys.objSecurity.CompanyID = "DELTA" Or Sys.objSecurity.CompanyID = "DELTAIATA" Or Sys.g_blnSignature Then
-                    If System.IO.File.Exists(Sys.SWServerPath & "Company\" & Sys.objSecurity.CompanyID & "\fsig\" & GetEmployeeID(Sys, Sys.objSecurity.UserID) & ".jpg") Then
+                    If m_arsCheckListsSaved.IsEmptySet = False AndAlso System.IO.File.Exists(Sys.SWServerPath & "Company\" & Sys.objSecurity.CompanyID & "\fsig\" & GetEmployeeID(Sys, m_arsCheckListsSaved.DefField("EmployeeID").Value()) & ".jpg") Then
                         Dim imgWidth As Double = Me.imgFacsig.Width
                         Dim imgHeight As Double = Me.imgFacsig.Height
                         Dim imgNewWidth As Double = 0
@@ -211,6 +212,7 @@ Public Class CheckLists
                         imgNewWidth = imgNewWidth * ratio
                         imgNewHeight = imgNewHeight * ratio
                         Dim bm As Bitmap = New Bitmap(CType(imgNewWidth * 200, Integer), CType(imgNewHeight * 200, Integer), System.Drawing.Imaging.PixelFormat.Format24bppRgb)
+                        bm.Dispose()
                         bm = New Bitmap(g, CType(imgNewWidth * 200, Integer), CType(imgNewHeight * 200, Integer))
                         ' At 200 dpi the scaled size converts back to pixels, e.g. 1.5x0.5 in
                         ' becomes 300x100 px.
