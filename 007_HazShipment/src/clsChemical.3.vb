@@ -191,7 +191,7 @@ Partial Public Class clsChemical
 
             If Shipment.RegType = 1 Or Shipment.RegType = 3 Or Shipment.RegType = 4 Then 'Us domestic and Mexico
                'Bare cells UN3480
-               If (InStr("UN3480|UN3481", UNNum)) > 0 Then
+               If (InStr("|UN3480|UN3481|", "|" & UNNum & "|")) > 0 Then
                   ' The first pair of limits applies in every mode. The wider pair (cell up to 60,
                   ' battery up to 300) applies only in modes 1, 4, 5, 6 and 8. Example: cell 30
                   ' with battery 200 is exempt in mode 4 but not in mode 2.

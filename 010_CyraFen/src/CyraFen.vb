@@ -113,19 +113,18 @@ Module CyraFen
                     ' returns False even when its UN number would otherwise qualify.
                     If Not w_objHazmatArrayset.IsEmptySet Then
                         ' Any one of the two branches is enough. The first needs regulation type
-                        ' 2, no A197 provision and a UN number found inside "UN3082|UN3077".
-                        ' Because InStr matches substrings, a fragment such as "3082" also
-                        ' matches, and so does an empty UN number, since InStr returns 1 for an
-                        ' empty search string.
+                        ' 2, no A197 provision and a UN number equal to UN3082 or UN3077.
+                        ' Each entry is compared whole, so a fragment such as "3082" or an
+                        ' empty UN number does not match.
                         If w_objArrayset.DefField("RegType").Value(-1) = 2 _
                             And Not IsSpecialProvUsed(Sys, v_lngChemicalID, "A197") _
-                            And InStr("UN3082|UN3077", CC(w_objArrayset.DefField("UNNum").Value(-1))) > 0 Then
+                            And InStr("|UN3082|UN3077|", "|" & CC(w_objArrayset.DefField("UNNum").Value(-1)) & "|") > 0 Then
                             IsEnvHazAndRegulated = True
                         ElseIf w_objArrayset.DefField("ModeNum").Value(-1) = 9 _
                             And (w_objArrayset.DefField("RegType").Value(-1) = 1 Or w_objArrayset.DefField("RegType").Value(-1) = 3) _
                             And w_objHazmatArrayset.DefField("Marine").Value(-1) <> 0 _
                             And (NC(w_objArrayset.DefField("Qty").Value(-1)) * NC(w_objArrayset.DefField("Multiplier").Value(-1)) > 5 _
-                                Or (w_objArrayset.DefField("RegType").Value(-1) = 1 And InStr(v_strQuantity, CStr(w_objArrayset.DefField("UNNum").Value(-1))) > 0)) _
+                                Or (w_objArrayset.DefField("RegType").Value(-1) = 1 And InStr("," & v_strQuantity & ",", "," & CStr(w_objArrayset.DefField("UNNum").Value(-1)) & ",") > 0)) _
                             And w_objArrayset.DefField("ShipMarine").Value(-1) = 0 Then
                             IsEnvHazAndRegulated = True
                         End If
