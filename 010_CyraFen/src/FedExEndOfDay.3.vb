@@ -115,7 +115,7 @@ Partial Public Class FedExEndOfDay
             txtLabels.Text = txtLabels.Text & ", " & Trim(Utility.CC(objRow("RadioLabelType")))
         End If
 
-        If (Len(Utility.CC(Trim(objRow("ExtendedDesc")))) > 0) Then
+        If (Len(Trim(Utility.CC(objRow("ExtendedDesc")))) > 0) Then
             txtLabels.Text &= ", " & objRow("ExtendedDesc")
         End If
 
