@@ -45,19 +45,20 @@ Public Class FedExGroundImage
         For lintRowNum = 0 To objDataTable.Rows.Count - 1
             objDataRow = objDataTable.Rows(lintRowNum)
 
-            ' The count is raised before the package-change check, so a reset to 0 also drops the
+            ' The count is raised after the package-change check, so a reset to 0 keeps the
             ' current row.
-            lintPackCnt = lintPackCnt + 1
 
             ' PackageID 0 means no previous row, so the first row never counts as a new package.
             If (llngPackageID <> 0 And llngPackageID <> objDataRow.Item("PackageID")) Then
                 'Must be a new package
                 If lintPackCnt > 1 Then
-                    lstrDisp = lstrDisp & "        " & Replace(objDataRow.Item("OverPackType"), vbCr, " ") & vbCrLf
+                    lstrDisp = lstrDisp & "        " & Replace(objDataTable.Rows(lintRowNum - 1).Item("OverPackType"), vbCr, " ") & vbCrLf
                 End If
 
                 lintPackCnt = 0
             End If
+
+            lintPackCnt = lintPackCnt + 1
 
             llngPackageID = objDataRow.Item("PackageID")
 
@@ -96,7 +97,7 @@ Public Class FedExGroundImage
                 ' A non-blank department ID makes the department number replace the company
                 ' number.
                 If Len(Trim(CC(objDataRow.Item("DeptCompanyID")))) > 0 Then
-                    txtFedExNum.Text = objDataRow.Item("DeptFedExNum")
+                    txtFedExNum.Text = CC(objDataRow.Item("DeptFedExNum"))
                 End If
             End If
 
@@ -105,9 +106,9 @@ Public Class FedExGroundImage
         If objDataTable.Rows.Count >= 1 Then
             objDataRow = objDataTable.Rows(0)
 
-            'Check if first package is overpack
-            If (objDataRow.Item("ShipmentCount") > 1 And lintPackCnt > 1) Then
-                lstrDisp = lstrDisp & "        " & Replace(objDataRow.Item("OverPackType"), vbCr, " ") & vbCrLf
+            'Check if last package is overpack
+            If (objDataTable.Rows(objDataTable.Rows.Count - 1).Item("ShipmentCount") > 1 And lintPackCnt > 1) Then
+                lstrDisp = lstrDisp & "        " & Replace(objDataTable.Rows(objDataTable.Rows.Count - 1).Item("OverPackType"), vbCr, " ") & vbCrLf
             End If
 
             If objDataRow.Item("OverPackID") > 1 Then
