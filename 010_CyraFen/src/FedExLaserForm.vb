@@ -45,6 +45,7 @@ Public Class FedExLaserForm
         Dim intCounter As Integer = 0
         Dim i As Integer
         Dim strShippingName As String = ""
+        Dim objPrevRow As DataRow = Nothing
 
         txtPrintDate1.Text = Format(Now, "yyyy-MM-dd")
         txtPrintDate2.Text = txtPrintDate1.Text
@@ -60,12 +61,13 @@ Public Class FedExLaserForm
                 ' added before package 6 starts. A PackageID of 0 never counts as a previous
                 ' package.
                 If (lngPackageID <> 0) And (lngPackageID <> objDataRow.Item("PackageID")) Then
-                    If (intCounter > 1) Then strShippingName = strShippingName & "       " & Replace(objDataRow.Item("OverPackType"), vbCr, " ") & vbCrLf
+                    If (intCounter > 1) Then strShippingName = strShippingName & "       " & Replace(objPrevRow.Item("OverPackType"), vbCr, " ") & vbCrLf
                     intCounter = 0
                 End If
 
                 intCounter = intCounter + 1
                 lngPackageID = objDataRow.Item("PackageID")
+                objPrevRow = objDataRow
                 strShippingName = strShippingName & objDataRow.Item("ShippingName")
                 If (Len(Trim(CC(objDataRow.Item("AddBasic")))) > 0) Then strShippingName = strShippingName & ", " & Trim(objDataRow.Item("AddBasic"))
                 If (Len(Trim(CC(objDataRow.Item("Labels")))) > 0) Then strShippingName = strShippingName & ", " & Trim(objDataRow.Item("Labels"))
@@ -103,11 +105,11 @@ Public Class FedExLaserForm
             End If
         Next i
 
-        ' Closes the last package with intCounter from the loop, but ShipmentCount and
-        ' OverPackType from row 0.
+        ' Closes the last package with intCounter, ShipmentCount and OverPackType of its last
+        ' shown row.
         If (objDataTable.Rows.Count >= 1) Then
             objDataRow = objDataTable.Rows(0)
-            If (objDataRow.Item("ShipmentCount") > 1) And (intCounter > 1) Then strShippingName = strShippingName & "       " & Replace(objDataRow.Item("OverPackType"), vbCr, " ") & vbCrLf
+            If (intCounter > 1) AndAlso (objPrevRow.Item("ShipmentCount") > 1) Then strShippingName = strShippingName & "       " & Replace(objPrevRow.Item("OverPackType"), vbCr, " ") & vbCrLf
 
             ' Only OverPackID values above 1 print "Overpack Used".
             If (objDataRow.Item("OverPackID") > 1) Then
