@@ -285,6 +285,7 @@ Partial Public Class LaserGroundBill
                 ' Inches times 200 gives pixels at 200 DPI, so 2 in becomes 400 px. SetResolution
                 ' below must use the same 200 or the printed size changes.
                 l_imgResized = New Bitmap(Math.Round((l_dblCurrentWidth * 200), 0), Math.Round((l_dblCurrentHeight * 200), 0), Imaging.PixelFormat.Format24bppRgb)
+                l_imgResized.Dispose()
                 l_imgResized = New Bitmap(l_imgOriginal, Math.Round((l_dblCurrentWidth * 200), 0), Math.Round((l_dblCurrentHeight * 200), 0))
 
                 l_imgResized.SetResolution(200, 200)
