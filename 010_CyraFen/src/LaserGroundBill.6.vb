@@ -30,9 +30,9 @@ Partial Public Class LaserGroundBill
                     "FROM PrintPaperWork2 " & _
                     "WHERE PrintPaperWork2.ShipmentID = " & ShipmentID
         Dim l_rsInfo As Arrayset = Nothing
-        If Sys.objCommonDB.OpenArraySet(l_strSQL, l_rsInfo) = True Then
-            ' Appends the shipper name after a comma. If the query fails, the field keeps its
-            ' bound text.
+        If Sys.objCommonDB.OpenArraySet(l_strSQL, l_rsInfo) = True AndAlso Not l_rsInfo.IsEmptySet Then
+            ' Appends the shipper name after a comma. If the query fails or finds no row, the field
+            ' keeps its bound text.
             Field16.Text = CC(Field16.Text) & ", " & l_rsInfo("FedExShipperName").Value
         End If
     End Sub
