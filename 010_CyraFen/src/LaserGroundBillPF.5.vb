@@ -280,6 +280,7 @@ Partial Public Class LaserGroundBillPF
 
                 ' The size is in pixels at 200 dpi, so the example above becomes 300x100 px.
                 l_objResizedBitMap = New Bitmap(Math.Round(OrigXResolution * 200), Math.Round(OrigYResolution * 200), Imaging.PixelFormat.Format24bppRgb)
+                l_objResizedBitMap.Dispose()
                 l_objResizedBitMap = New Bitmap(l_objBitmap, Math.Round(OrigXResolution * 200), Math.Round(OrigYResolution * 200))
                 l_objResizedBitMap.SetResolution(200, 200)
 
