@@ -38,10 +38,12 @@ Public Class LaserLabel
                 Me.txtTemplateName.Text = "*" & LaserLabelSet.DefField("CustomerID").Value & "*"
                 Me.txtTemplateName.Visible = (LaserLabelSet.DefField("RegType").Value = 1)
                 Me.txtLTDQTY.Text = LaserLabelSet.DefField("LTDQTY").Value
+                Me.txtLTDQTY.Visible = True 'Reset
                 Me.txtExplosiveID.Text = LaserLabelSet.DefField("ExplosiveID").Value
                 ' Controls keep their state between detail records, so text and visibility are
                 ' reset here to stop the previous package's values carrying over.
                 Me.txtAddText.Text = "" 'Reset
+                Me.txtAddText.Visible = True 'Reset
 
                 'Add SHIP1732 Warning if applicable
                 If (LaserLabelSet.DefField("RegType").Value = 1) And (LaserLabelSet.DefField("SHIP1732").Value <> 0) Then

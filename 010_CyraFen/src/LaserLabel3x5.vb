@@ -43,10 +43,12 @@ Public Class LaserLabel3x5
 
                 'Quantity
                 txtLTDQTY.Text = ArrPW.DefField("LTDQTY").Value
+                txtLTDQTY.Visible = True
                 'Explosive ID
                 txtExplosiveID.Text = ArrPW.DefField("ExplosiveID").Value
                 'Additional information
                 txtAddText.Text = ""
+                txtAddText.Visible = True
                 ' The 173.4 text takes precedence over 173.13 when both flags are set. Inhalation
                 ' Hazard is checked only when neither applies.
                 If (ArrPW.DefField("RegType").Value = e_RegulationListID.MDG) And ArrPW.DefField("SHIP1732").Value <> 0 Then

@@ -40,10 +40,12 @@ Public Class LaserLabelUPS
                 txtTemplateName.Visible = (myArr.DefField("RegType").Value() = 1)
 
                 txtLTDQTY.Text = CStr(myArr.DefField("LTDQTY").Value())
+                txtLTDQTY.Visible = True
                 Me.txtExplosiveID.Text = CStr(myArr.DefField("ExplosiveID").Value())
                 ' Text and visibility are reset on every row so that values from the previous row
                 ' do not carry over.
                 txtAddText.Text = ""
+                txtAddText.Visible = True
                 ' The 173.4 notice takes precedence over 173.13, and the Inhalation Hazard check
                 ' is reached only when neither notice applies.
                 If myArr.DefField("RegType").Value = 1 And myArr.DefField("SHIP1732").Value() <> 0 Then
