@@ -55,6 +55,8 @@ Public Class LaserLabel2X4
                 ' The same controls are reused for each record, so text and visibility are reset
                 ' here rather than carried over from the previous one.
                 txtAddText.Text = ""
+                txtAddText.Visible = True
+                txtLTDQTY.Visible = True
 
                 ' The order sets precedence: the 173.4 note wins over 173.13, which wins over
                 ' Inhalation Hazard.
