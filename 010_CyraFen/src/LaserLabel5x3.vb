@@ -261,10 +261,12 @@ Public Class LaserLabel5x3
                 txtTemplateName.Text = "*" & ar.DefField("CustomerID").Value & "*"
                 txtTemplateName.Visible = ar.DefField("RegType").Value = 1
                 txtLTDQTY.Text = ar.DefField("LTDQTY").Value
+                txtLTDQTY.Visible = True
                 txtExplosiveID.Text = ar.DefField("ExplosiveID").Value
                 ' Cleared first so a row that meets none of the cases below prints no additional
                 ' text.
                 txtAddText.Text = ""
+                txtAddText.Visible = True
                 ' The 173.4 text takes priority over 173.13 and the inhalation hazard.
                 If ar.DefField("RegType").Value = 1 And ar.DefField("SHIP1732").Value <> 0 Then
                     txtAddText.Text = "This Package conforms to 49 CFR 173.4"
