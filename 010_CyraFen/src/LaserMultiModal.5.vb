@@ -5,12 +5,20 @@ Imports CommonDBLayer
 Partial Public Class LaserMultiModal
     Inherits GrapeCity.ActiveReports.SectionReport
 
+    Private m_strDOTNameDataField As String = Nothing
+
     Private Sub LaserMultiModal_FetchData(ByVal sender As Object, ByVal eArgs As FetchEventArgs) Handles Me.FetchData
         'changed to use flag rather than fields so this will work with new multi records report
         m_intRegType = CInt(Utility.NC(Fields("RegType").Value))
 
+        If m_strDOTNameDataField Is Nothing Then
+            m_strDOTNameDataField = txtDOTName.DataField
+        End If
+
         If Utility.NC(Fields("RegType").Value) = 3 Then
             txtDOTName.DataField = "ShippingName"
+        Else
+            txtDOTName.DataField = m_strDOTNameDataField
         End If
 
         'changed to understand who the regulatory body is and format the shipper label correctly
@@ -108,9 +116,9 @@ Partial Public Class LaserMultiModal
             ' For example, 4 packages × 2.5 gives "Total gross wt: 10 kg".
             txtPackageGrossWeight.Text = "Total gross wt: " & Math.Round((Utility.NC(txtPackageQty.Value) * Utility.NC(txtGrossWeight.Value)), 2) & " kg"
             txtPackageGrossWeight.Visible = Not (Utility.NC(txtIMOShowGrossWeight.Value) = 0) And (m_intRegType = 3 Or m_intRegType = 4)
-            If Utility.NC(txtIMOShowGrossWeight.Value) = 0 Or m_intRegType <> 3 Then
+            If Utility.NC(txtIMOShowGrossWeight.Value) = 0 Or (m_intRegType <> 3 And m_intRegType <> 4) Then
                 grpPackageIDFooterC.CanGrow = False
-                ' The section collapses unless the gross-weight flag is set and RegType is 3.
+                ' The section collapses unless the gross-weight flag is set and RegType is 3 or 4.
                 grpPackageIDFooterC.Height = 0.01
             End If
 

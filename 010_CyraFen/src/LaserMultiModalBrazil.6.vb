@@ -130,9 +130,8 @@ Partial Public Class LaserMultiModalBrazil
             txtPackageGrossWeight.Text = "Total gross wt: " & Math.Round((Utility.NC(txtPackageQty.Value) * Utility.NC(txtGrossWeight.Value)), 2) & " kg"
             ' The label shows only when the IMO gross weight flag is set and RegType is 3 or 4.
             txtPackageGrossWeight.Visible = If(Utility.NC(txtIMOShowGrossWeight.Value) <> 0 And (m_intRegType = 3 Or m_intRegType = 4), True, False)
-            ' The section is collapsed to 0.01 unless RegType is 3 and the flag is set. For
-            ' RegType 4 the label is visible while the section is still collapsed here.
-            If Utility.NC(txtIMOShowGrossWeight.Value) = 0 Or m_intRegType <> 3 Then
+            ' The section is collapsed to 0.01 unless RegType is 3 or 4 and the flag is set.
+            If Utility.NC(txtIMOShowGrossWeight.Value) = 0 Or (m_intRegType <> 3 And m_intRegType <> 4) Then
                 grpPackageIDFooterC.CanGrow = False
                 grpPackageIDFooterC.Height = 0.01
             End If
