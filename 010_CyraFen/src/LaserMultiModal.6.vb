@@ -99,10 +99,12 @@ Partial Public Class LaserMultiModal
     If NC(txtIMOShowInnerQty.Value) <> 0 _
    And (m_intRegType = 3 Or m_intRegType = 4) Then
 
-      ' The per-inner-pack breakdown is skipped for UN1845 and for lithium batteries or cells.
+      ' The per-inner-pack breakdown is skipped for UN1845, for lithium batteries or cells, and
+      ' when no inner quantity is set.
       If Utility.CC(txtUNNum.Text) <> "UN1845" And
             NC(txtLithiumBatteries.Value) = 0 And
-            NC(txtLithiumCells.Value) = 0 Then
+            NC(txtLithiumCells.Value) = 0 And
+            NC(txtMaterialInnerQty.Value) <> 0 Then
         ' Quantity per inner pack, e.g. 10 over 4 inner packs gives ", 4x2.5" followed by units
         ' and the inner pack name.
         Punctuation = NC(txtQty.Value) / NC(txtMaterialInnerQty.Value)
@@ -173,6 +175,7 @@ Partial Public Class LaserMultiModal
         ImageHeight = ImageHeight * ZoomRatio
 
         resizedBMP = New System.Drawing.Bitmap(CInt(Math.Round(ImageWidth * 200, 0)), CInt(Math.Round(ImageHeight * 200, 0)), PixelFormat.Format24bppRgb) '200dpi
+        resizedBMP.Dispose()
 
         ' At 200 dpi, the 2 x 0.333 in example becomes 400 x 67 pixels.
         resizedBMP = New System.Drawing.Bitmap(objBitmap, CInt((Math.Round(ImageWidth * 200, 0))), CInt(Math.Round(ImageHeight * 200, 0))) '200dpi
