@@ -61,7 +61,7 @@ Partial Public Class LaserMultiModalBrazil
 		If NC(txtIMOShowInnerQty.Value) <> 0 And (m_intRegType = 3 Or m_intRegType = 4) Then
 			Dim dblQty As Double
 
-			If CC(txtUNNum.Text) <> "UN1845" And NC(txtLithiumBatteries.Value) = 0 And NC(txtLithiumCells.Value) = 0 Then
+			If CC(txtUNNum.Text) <> "UN1845" And NC(txtLithiumBatteries.Value) = 0 And NC(txtLithiumCells.Value) = 0 And NC(txtMaterialInnerQty.Value) <> 0 Then
 				' Splits the quantity evenly across the inner packs. For example, a quantity
 				' of 10 with 4 inner packs gives "4x2.5".
 				dblQty = NC(txtQty.Value) / NC(txtMaterialInnerQty.Value)
@@ -151,6 +151,7 @@ Partial Public Class LaserMultiModalBrazil
 				height = height * ratio
 
 				dstImg = New Bitmap(CInt(Math.Round(width * 200, 0)), CInt(Math.Round(height * 200, 0)), Imaging.PixelFormat.Format24bppRgb)
+				dstImg.Dispose()
 
 				' The pixel size is inches times 200, and SetResolution(200) below makes it
 				' print at exactly the box size. For example, 2 in becomes 400 px.
