@@ -112,7 +112,7 @@ Partial Public Class LaserMultiModalPF
             txtPackageGrossWeight.Text = "Total gross wt: " & Math.Round(NC(txtPackageQty.Value) * NC(txtGrossWeight.Value), 2) & " kg"
 
             txtPackageGrossWeight.Visible = (NC(txtIMOShowGrossWeight.Value) <> 0) And (m_intRegType = 3 Or m_intRegType = 4)
-            If NC(txtIMOShowGrossWeight.Value) = 0 Or Not m_intRegType = 3 Then
+            If NC(txtIMOShowGrossWeight.Value) = 0 Or Not (m_intRegType = 3 Or m_intRegType = 4) Then
                 grpPackageIDFooterC.CanGrow = False
                 grpPackageIDFooterC.Height = 0.01
             End If
