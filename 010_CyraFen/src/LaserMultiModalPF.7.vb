@@ -63,9 +63,9 @@ Partial Public Class LaserMultiModalPF
         If Not NC(txtIMOShowInnerQty.Value) = 0 And (m_intRegType = 3 Or m_intRegType = 4) Then
             ' This test reads the UN number before the RQ prefix is added further down, so it must
             ' stay above that step.
-            If Not CC(txtUNNum.Text) = "UN1845" And NC(txtLithiumBatteries.Value) = 0 And NC(txtLithiumCells.Value) = 0 Then
-                ' Double division does not throw: an inner quantity of 0 gives Infinity or NaN
-                ' here. Example: quantity 10 with inner quantity 4 prints ", 4x2.5" plus units.
+            If Not CC(txtUNNum.Text) = "UN1845" And NC(txtLithiumBatteries.Value) = 0 And NC(txtLithiumCells.Value) = 0 And NC(txtMaterialInnerQty.Value) <> 0 Then
+                ' The inner quantity text is skipped when the inner quantity is 0.
+                ' Example: quantity 10 with inner quantity 4 prints ", 4x2.5" plus units.
                 dblQty = NC(txtQty.Value) / NC(txtMaterialInnerQty.Value)
                 strTemp = strTemp & "," & " " & NC(txtMaterialInnerQty.Value) & "x" & (System.Math.Round(dblQty, 2))
                 strTemp = strTemp & CC(txtUnits.Text) & " per " & CC(txtInnerPack.Text)
@@ -151,6 +151,7 @@ Partial Public Class LaserMultiModalPF
                 dblImageHeightNow = dblImageHeightNow * dblScale
 
                 bmNewSig = New System.Drawing.Bitmap(CInt(System.Math.Round(dblImageWidthNow * 200, 0)), CInt(System.Math.Round(dblImageHeightNow * 200, 0)), System.Drawing.Imaging.PixelFormat.Format24bppRgb)
+                bmNewSig.Dispose()
 
                 ' The image is resampled at 200 DPI, so 2 in becomes 400 px.
                 bmNewSig = New System.Drawing.Bitmap(bmSig, CInt(System.Math.Round(dblImageWidthNow * 200, 0)), CInt(System.Math.Round(dblImageHeightNow * 200, 0)))
