@@ -200,6 +200,7 @@ Partial Public Class ThreeDBox
                                 intLabels(intLoop - 1) = objRS.Fields("Label" & intIDX).Value
                                 strClasses(intLoop - 1) = objRS.Fields("Class" & intIDX).Value
                                 intLoop += 1
+                                If intLoop > 9 Then Exit Sub
                             End If
                         Else
                             Exit For
