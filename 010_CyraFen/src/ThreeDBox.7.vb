@@ -206,7 +206,7 @@ Partial Public Class ThreeDBox
             Else
 
                 ' Gross-weight form, with the same multiplication but no "Net Qty" text.
-                LTDQty = NC(Mid(CStr(Me.Fields("QtyAndUnits").Value), 1, InStr(CStr(Me.Fields("QtyAndUnits").Value), " ") - 1))
+                LTDQty = NC(Mid(CStr(Me.Fields("QtyAndUnits").Value), 1, Max(InStr(CStr(Me.Fields("QtyAndUnits").Value), " ") - 1, 1)))
 
                 Me.Fields("PSName").Value &= ", " & Format(Max(NC(Me.Fields("NumOverPacks").Value), 1) * Me.Fields("PackageQty").Value * LTDQty, "0.########") & " " _
                                           & Mid(CStr(Me.Fields("QtyAndUnits").Value), InStr(CStr(Me.Fields("QtyAndUnits").Value), " ") + 1)
