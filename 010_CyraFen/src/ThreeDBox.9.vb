@@ -44,7 +44,7 @@ Partial Public Class ThreeDBox
         End If
         ' Runs after the grow decision so that it overrides it. Both the UN number match and the
         ' NoShippingPapers flag must hold.
-        If InStr("UN3090|UN3091|UN3480|UN3481", CC(RS.DefField("UNNum").Value(-1))) > 0 And CBool(NC(RS.DefField("NoShippingPapers").Value(-1))) Then
+        If InStr("|UN3090|UN3091|UN3480|UN3481|", "|" & CC(RS.DefField("UNNum").Value(-1)) & "|") > 0 And CBool(NC(RS.DefField("NoShippingPapers").Value(-1))) Then
             'Designated batteries, do not print name of company on shipper
             grpHeaderChemicalID_D.CanGrow = False
             grpHeaderChemicalID_D.Height = 0
