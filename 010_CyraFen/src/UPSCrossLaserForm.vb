@@ -48,6 +48,7 @@ Public Class UPSCrossLaserForm
         Dim dtmNow As Date
         Dim strChemFormat As String
         Dim lngPrevPackageID As Long
+        Dim strPrevOverPackType As String
 
         Dim dtbData As DataTable
         Dim drwData As DataRow
@@ -74,12 +75,13 @@ Public Class UPSCrossLaserForm
                 If lngPrevPackageID <> 0 And lngPrevPackageID <> NC(drwData.Item("PackageID")) Then
                     ' Carriage returns in OverPackType become spaces so the type does not break
                     ' mid-line.
-                    If intSCount > 1 Then strChemFormat = strChemFormat & "       " & Replace(CC(drwData.Item("OverPackType")), vbCr, " ") & vbCrLf
+                    If intSCount > 1 Then strChemFormat = strChemFormat & "       " & Replace(strPrevOverPackType, vbCr, " ") & vbCrLf
                     intSCount = 0
                 End If
 
                 intSCount += 1
                 lngPrevPackageID = CLng(NC(drwData.Item("PackageID")))
+                strPrevOverPackType = CC(drwData.Item("OverPackType"))
 
                 ' ShippingName <Shipment Count>, PackageQty BoxType, Qty QtyAndUnits, <Shipping Name> AddBasic, ShipMarine
                 strChemFormat = strChemFormat & CC(drwData.Item("ShippingName"))
