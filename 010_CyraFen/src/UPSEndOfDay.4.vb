@@ -41,7 +41,7 @@ Partial Public Class UPSEndOfDay
       ' Modes 14 and 15 also get the FedEx shipper name added, even though the shipper name above
       ' is set only for modes 6 to 10.
       If NC(!ModeID) = 6 Or NC(!ModeID) = 7 Or NC(!ModeID) = 8 Or NC(!ModeID) = 9 Or NC(!ModeID) = 14 Or NC(!ModeID) = 15 Then
-        txtEmergencyNum.Text &= ", " & txtFedExShipperName.Text
+        If Not txtEmergencyNum.Text.EndsWith(", " & txtFedExShipperName.Text) Then txtEmergencyNum.Text &= ", " & txtFedExShipperName.Text
       End If
     End With
   End Sub
@@ -95,8 +95,8 @@ Partial Public Class UPSEndOfDay
     Else
       txtShippingName.Text = CC(rowCurrent!DOTName)
     End If
-    If rowCurrent!RegType = 2 And Len(CC(Trim(rowCurrent!ExtendedDesc))) > 0 Then txtShippingName.Text &= ", " & rowCurrent!ExtendedDesc
-    If rowCurrent!RegType = 2 And Len(CC(Trim(rowCurrent!RadioPack))) > 0 Then txtShippingName.Text &= ", " & rowCurrent!RadioPack
+    If rowCurrent!RegType = 2 And Len(Trim(CC(rowCurrent!ExtendedDesc))) > 0 Then txtShippingName.Text &= ", " & rowCurrent!ExtendedDesc
+    If rowCurrent!RegType = 2 And Len(Trim(CC(rowCurrent!RadioPack))) > 0 Then txtShippingName.Text &= ", " & rowCurrent!RadioPack
     If Len(Trim(CC(rowCurrent!AddBasic))) > 0 Then txtShippingName.Text &= ", " & rowCurrent!AddBasic
     ' Package quantity and box type are added only when the shipment has exactly one line.
     If NC(rowCurrent!ShipmentCount) = 1 Then txtShippingName.Text &= ", " & rowCurrent!PackageQty & " " & rowCurrent!BoxType
