@@ -119,7 +119,7 @@ Partial Public Class UPSEndOfDay
 
                     ' For example, a sum of 0.31 becomes 0.36, which rounds to one decimal as 0.4.
                     ' Values near the cap round to at most 1.0.
-                    Me.txtQValue.Text = Math.Round(aryQPrint.DefField("SumOfQValue").Value + 0.05, 1)
+                    Me.txtQValue.Text = Math.Round(NC(aryQPrint.DefField("SumOfQValue").Value) + 0.05, 1)
 
                 End If
 
