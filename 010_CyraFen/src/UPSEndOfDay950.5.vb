@@ -27,11 +27,11 @@ Partial Public Class UPSEndOfDay950
         End If
 
         ' VB's And evaluates both sides, so ExtendedDesc is read even when RegType is not 2.
-        If objTopRow("RegType") = 2 And Len(CC(Trim(objTopRow("ExtendedDesc")))) > 0 Then
+        If objTopRow("RegType") = 2 And Len(Trim(CC(objTopRow("ExtendedDesc")))) > 0 Then
             txtShippingName.Text &= ", " & objTopRow("ExtendedDesc")
         End If
 
-        If objTopRow("RegType") = 2 And Len(CC(Trim(objTopRow("RadioPack")))) > 0 Then
+        If objTopRow("RegType") = 2 And Len(Trim(CC(objTopRow("RadioPack")))) > 0 Then
             txtShippingName.Text &= ", " & objTopRow("RadioPack")
         End If
 
@@ -161,7 +161,7 @@ Partial Public Class UPSEndOfDay950
                 If NC(objQuery.DefField("SumOfQValue").Value) + 0.05 > 1 Then
                     txtQValue.Text = "1.0"
                 Else
-                    txtQValue.Text = Math.Round(objQuery.DefField("SumOfQValue").Value + 0.05, 1)
+                    txtQValue.Text = Math.Round(NC(objQuery.DefField("SumOfQValue").Value) + 0.05, 1)
                 End If
             End If
         End If
