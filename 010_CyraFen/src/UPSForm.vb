@@ -299,10 +299,12 @@ Public Class UPSForm
         Dim i As Integer
         Dim nClassID As Long
         Dim strTmp As String
+        Dim objOverPackType As Object = Nothing
 
         nClassID = 0 : x = 0
         Me.txtPrintDate.Text = Format(Now, "Short Date")
         strTmp = ""
+        If m_objDataSet Is Nothing Then Exit Sub
 
         ' The header formats once, so the whole description is built here from every row rather
         ' than per detail record.
@@ -321,12 +323,13 @@ Public Class UPSForm
                             If x > 1 Then
                                 ' Carriage returns become spaces so the type stays on its indented
                                 ' line.
-                                strTmp = strTmp & Space(7) & Replace(.Item("OverPackType"), vbCr, " ") & vbCrLf
+                                strTmp = strTmp & Space(7) & Replace(objOverPackType, vbCr, " ") & vbCrLf
                             End If
                             x = 0
                         End If
                         x = x + 1
                         nClassID = .Item("PackageID")
+                        objOverPackType = .Item("OverPackType")
 
                         strTmp = strTmp & .Item("ShippingName")
                         strTmp = strTmp & ","
