@@ -59,6 +59,7 @@ Public Class UPSLaserForm
         Dim strSQL As String
         Dim objArray As CommonDBLayer.Arrayset
         Dim strSpecialProvision As String
+        Dim objOverPackType As Object
 
 
         lngPackageID = 0
@@ -80,13 +81,14 @@ Public Class UPSLaserForm
                     If (lngRowIndex > 1) Then
                         ' Carriage returns in OverPackType become spaces so the value stays on its
                         ' indented line.
-                        strText = strText & "       " & Replace(objRow("OverPackType"), vbCr, " ") & vbCrLf
+                        strText = strText & "       " & Replace(objOverPackType, vbCr, " ") & vbCrLf
                     End If
                     lngRowIndex = 0
                 End If
                 lngRowIndex = lngRowIndex + 1
 
                 lngPackageID = objRow("PackageID")
+                objOverPackType = objRow("OverPackType")
                 strText = strText & objRow("ShippingName")
                 If (Len(Trim(Utility.CC(objRow("AddBasic")))) > 0) Then
                     strText = strText & ", " & objRow("AddBasic")
