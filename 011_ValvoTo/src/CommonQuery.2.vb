@@ -15,8 +15,8 @@ Partial Public Module CommonQuery
 
     ' Only the remainder picks the letter, and the quotient repeats it. For example, 2 gives "B",
     ' 27 gives "AA" and 28 gives "BB". Quotients above 32767 overflow the Integer.
-    intMod = lngKey Mod 26
-    intIntQ = Int(lngKey / 26)
+    intMod = ((lngKey - 1) Mod 26) + 1
+    intIntQ = Int((lngKey - 1) / 26)
 
     ConvertKey = Chr(64 + intMod)
     For intLoop = 1 To intIntQ
