@@ -146,6 +146,7 @@ Partial Public Module CommonQuery
         If Not IsNothing(arrResults) Then
             objPL = New clsPL
             objPL.OpenFile(v_strFileName)
+            On Error GoTo CloseOnError
 
             ' Results are zero-based [row, column]. colSelect is a 1-based Collection whose order
             ' must match the query's columns, hence the +1 below.
@@ -253,9 +254,15 @@ Partial Public Module CommonQuery
                 objPL.PrintLine(strLine)
             Next intRow
 
+            On Error GoTo 0
             objPL.CloseFile()
             WriteTextFile = True
         End If
+        Exit Function
+
+CloseOnError:
+        objPL.CloseFile()
+        Throw Err.GetException()
 
     End Function
 
