@@ -181,7 +181,7 @@ Partial Public Module CommonQuery
 															' own category node, apart from the same table shown
 															' at child level.
 															objNewField.Category = objGrandChildField.DefField("Category").Value(-1) & " (1)"
-															objNewField.FieldDesc = objGrandChildField.DefField("Description").Value(-1)
+															objNewField.FieldDesc = objGrandChildField.DefField("FieldDesc").Value(-1)
 															objNewField.Description = objGrandChildField.DefField("Description").Value(-1)
 															objNewField.CCombo = objGrandChildField.DefField("CCombo").Value(-1)
 															objNewField.FieldType = objGrandChildField.DefField("FieldType").Value(-1)
@@ -339,11 +339,11 @@ Partial Public Module CommonQuery
 								objChildField.MoveFirst()
 
 								Do While Not objChildField.EOF
-									' Exit Do ends the whole lookup list at the first row
-									' belonging to the main table, so any rows after it are
-									' dropped too, not just that one.
+									' Rows belonging to the main table are skipped; the
+									' lookup rows after them are still read.
 									If objChildField.DefField("Tab_LinkID").Value(-1) = v_lngTableNumber Then
-										Exit Do
+										objChildField.MoveNext()
+										Continue Do
 									End If
 
 									objNewField = New clsQBField
