@@ -27,6 +27,7 @@ Public Module CommonQuery2
                 End If
 
             Case 43, 45, 74
+                If IsNothing(r_objLookup.arrDefinitions) = False Then
                 tmpArray = r_objLookup.arrDefinitions
                 ubnd = UBound(tmpArray, 1)
                 For i = 0 To ubnd
@@ -36,8 +37,10 @@ Public Module CommonQuery2
                     End If
                 Next i
                 r_objLookup.arrDefinitions = tmpArray
+                End If
 
             Case 27, 30
+                If IsNothing(r_objLookup.arrDefinitions) = False Then
                 tmpArray = r_objLookup.arrDefinitions
                 ubnd = UBound(tmpArray, 1)
                 For i = 0 To ubnd
@@ -47,6 +50,7 @@ Public Module CommonQuery2
                     End If
                 Next i
                 r_objLookup.arrDefinitions = tmpArray
+                End If
 
                 If v_lngTableNumber = 30 Then
                     If UCase(v_strTableName) = "RESULTS_PROJECTS" Then
