@@ -33,10 +33,10 @@ Public Class HSplit
         End With
         ' Must follow the bar move, because both panes are sized from the bar's new Top.
         With mTopPane
-            .SetBounds(0, 0, mHostPane.Width, mSplitBar.Top)
+            .SetBounds(0, 0, mHostPane.Width, Utility.Max(mSplitBar.Top, 0))
         End With
         With mBottomPane
-            .SetBounds(0, mSplitBar.Top + mSplitBar.Height, mHostPane.Width, mHostPane.Height - (mTopPane.Height + mSplitBar.Height))
+            .SetBounds(0, mSplitBar.Top + mSplitBar.Height, mHostPane.Width, Utility.Max(mHostPane.Height - (mTopPane.Height + mSplitBar.Height), 0))
         End With
     End Sub
 
