@@ -117,16 +117,20 @@ Public Property arrSearch() As Object
         If Not IsNothing(arrSearch) Then
             lvMax = UBound(arrSearch)
             For j = 0 To lvMax
-                Me.Controls.Remove(arrSearch(j, pSRCHLBLFIELD))
-                Me.Controls.Remove(arrSearch(j, pSRCHCONTROLSEARCH))
-                Me.Controls.Remove(arrSearch(j, pSRCHLBLTO))
-                Me.Controls.Remove(arrSearch(j, pSRCHCONTROLRANGE))
-                Me.Controls.Remove(arrSearch(j, pSRCHCONTROLCOMBO))
+                RemoveSearchControl(arrSearch(j, pSRCHLBLFIELD))
+                RemoveSearchControl(arrSearch(j, pSRCHCONTROLSEARCH))
+                RemoveSearchControl(arrSearch(j, pSRCHLBLTO))
+                RemoveSearchControl(arrSearch(j, pSRCHCONTROLRANGE))
+                RemoveSearchControl(arrSearch(j, pSRCHCONTROLCOMBO))
             Next
         End If
         m_arrSearch = value
     End Set
 End Property
+    Private Sub RemoveSearchControl(ByVal v_objControl As Object)
+        Me.Controls.Remove(v_objControl)
+        If TypeOf v_objControl Is IDisposable Then CType(v_objControl, IDisposable).Dispose()
+    End Sub
     ''' <summary>
     ''' Selects the last item whose ItemData equals v_intValue. If none matches, ListIndex is left
     ''' as it was; callers then fall back to the first item when it is still -1.
@@ -216,9 +220,9 @@ End Property
                             ElseIf strCurRange <> "" And Not (IsNumeric(strCurRange)) Then
                                 MsgBox("Invalid Number!!", MsgBoxStyle.Exclamation, "Validation Error")
                                 If arrSearch(intI, pSRCHCCOMBO) <> "Y" Then
-                                    arrSearch(intI, pSRCHCONTROLSEARCH).Focus()
+                                    arrSearch(intI, pSRCHCONTROLRANGE).Focus()
                                 Else
-                                    arrSearch(intI, pSRCHCONTROLSEARCH).Focus()
+                                    arrSearch(intI, pSRCHCONTROLRANGE).Focus()
                                 End If
                                 Exit Function
                             End If
@@ -486,7 +490,7 @@ End Property
             MaxRows = NC(txtMaxRows.Text)
             If SearchOnly = True Then
                 '   Search has been performed, satisfy secondary need for Where return
-                WhereClause = GetWhereFromQuickSearch(intDBType, m_arrSearch, optUnion.Checked, "%")
+                WhereClause = GetWhereFromQuickSearch(intDBType, m_arrSearch, optUnion.Checked, WildChar)
             End If
             ' Reached only when ValidSearch passes. On failure the panel stays open and no event
             ' is raised.
@@ -652,12 +656,14 @@ End Property
                                 lvTextBox = New ctlTextBox
                                 AddHandler lvTextBox.KeyPress, AddressOf Me.txtSearch_KeyPress
                                 lvTextBox.UniqueID = lvCnt
+                                If arrSearch(lvCnt, pSRCHCUCASE) = "Y" Then lvTextBox.CaseStyle = ctlTextBox.CaseStyleType.UpperCase
                                 Controls.Add(lvTextBox)
 
                                 lvTextBox1 = New ctlTextBox
                                 AddHandler lvTextBox1.KeyPress, AddressOf Me.txtRange_KeyPress
                                 AddHandler lvTextBox1.Change, AddressOf Me.txtRange_Change
                                 lvTextBox1.UniqueID = lvCnt
+                                If arrSearch(lvCnt, pSRCHCUCASE) = "Y" Then lvTextBox1.CaseStyle = ctlTextBox.CaseStyleType.UpperCase
                                 Controls.Add(lvTextBox1)
 
                                 lvSearch = lvTextBox
