@@ -28,6 +28,14 @@ Public Class CyleNixTests
         Next
         Assert.Equal("12/3 ", txtMask.TextRaw)
 
+        Dim txtDigits As New ctlTextBox
+        txtDigits.Mask = "##/##"
+        txtDigits.UseFillChar = True
+        For Each chrKey As Char In "1m2n3"
+            Press(txtDigits.Controls(0), chrKey)
+        Next
+        Assert.Equal("12/3 ", txtDigits.TextRaw)
+
         Dim txtFill As New ctlTextBox
         txtFill.MaxLength = 5
         txtFill.UseFillChar = True

@@ -119,6 +119,21 @@ Public Class CyraFenTests
         End Try
     End Sub
 
+    <Theory>
+    <InlineData("FedExEndOfDay")>
+    <InlineData("UPSEndOfDay")>
+    <InlineData("UPSEndOfDay950")>
+    Public Sub EndOfDayReportsPrintLinesWithNoExtendedDescRadioPackOrQValue(ByVal strName As String)
+        Dim Sys As clsSystem = NewSys("T010", "T010")
+        MakeShipment(Sys.objCommonDB)
+        Try
+            Sys.objCommonDB.ExecuteSQL("UPDATE ShipChemical SET ExtendedDesc = NULL, RadioPack = NULL, QValue = NULL WHERE ShipmentID = 810001")
+            Assert.Contains("Acetone", RunReport(Sys, strName, "PrintPaperWork.ShipmentID = 810001"))
+        Finally
+            DeleteShipment(Sys.objCommonDB)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub ThreeDBoxOfTheSeededShipments()
         Dim Sys As clsSystem = NewSys("1", "SHIPPER")
@@ -164,6 +179,37 @@ Public Class CyraFenTests
             Assert.Contains("UN1263" & vbCrLf & "Paint", strText)
             Sys.objCommonDB.ExecuteSQL("UPDATE ShipChemical SET UPSPackLimit = 0 WHERE PackageID = " & objPackage.PackageID)
             Assert.Contains("Total Gross Weight not to Exceed 70LBS", RunReport(Sys, "3DBox", "", 0, objPackage.PackageID, lngShipmentID))
+        Finally
+            DeleteShipment(Sys.objCommonDB)
+        End Try
+    End Sub
+
+    <Theory>
+    <InlineData("UPSLaserForm")>
+    <InlineData("UPSForm")>
+    <InlineData("UPSCrossLaserForm")>
+    <InlineData("FedExLaserForm")>
+    <InlineData("FedExGroundImage")>
+    Public Sub CarrierFormsCloseEachPackageWithItsOwnOverpackType(ByVal strName As String)
+        Dim Sys As clsSystem = NewSys("T010", "T010")
+        MakeShipment(Sys.objCommonDB)
+        Try
+            ' Acetone and Ethanol in a box, then Paint in a drum: the box's line comes before Paint.
+            Sys.objCommonDB.ExecuteSQL("UPDATE ShipPackage SET OverPackType = IF(PackageID = 810001, 'Box A', 'Drum B') WHERE ShipmentID = 810001")
+            Sys.objCommonDB.ExecuteSQL("INSERT INTO ShipChemical (ChemicalID, PackageID, ShipmentID, CompanyID, UNNum, DOTName, ShippingName, Class, ClassDOT, PkGroup, QtyAndUnits, Qty, RegType, LTDQTY, ShowSpecBox, UseBoxNetQty, UseGrossWeight, ShipMarine, HazardousWaste, ShipExc, ShipNonBulk, AirCargo, NoShippingPapers, ExtendedDesc, AddBasic, Labels, UnitsAbbr, Material) " &
+                                       "VALUES (810003, 810001, 810001, 'T010', 'UN1170', 'Ethanol', 'Ethanol', '3', '3', 'II', '2 L', 2, 1, '', 0, 0, 0, 0, 0, 0, 1, 0, 0, '', '', '3', 'L', 'Ethanol')")
+            ' The ground image is the FedExCFR papers' last page.
+            Dim fnRun = Function() As String
+                            If strName <> "FedExGroundImage" Then Return RunReport(Sys, strName, "", 0, 0, 810001)
+                            Dim objReport As New FedExGroundImage With {.Sys = Sys, .ShipmentID = 810001}
+                            objReport.Run()
+                            Return objReport.Document.Pages(0).ToString()
+                        End Function
+            Assert.Contains("Box A" & vbCrLf & "Paint", fnRun())
+            ' All three in the box: each copy of the form prints the box's line once.
+            Sys.objCommonDB.ExecuteSQL("UPDATE ShipChemical SET PackageID = 810001 WHERE ShipmentID = 810001")
+            Dim strText As String = fnRun()
+            Assert.Equal(Split(strText, "Ethanol").Length, Split(strText, "Box A").Length)
         Finally
             DeleteShipment(Sys.objCommonDB)
         End Try

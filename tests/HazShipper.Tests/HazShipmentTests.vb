@@ -191,6 +191,31 @@ Public Class HazShipmentTests
     End Sub
 
     <Fact>
+    Public Sub EndOfDayPostsOnlyTheSignedInCompanysShipments()
+        Dim Sys As clsSystem = NewSys("T007", "T007")
+        Try
+            Dim lngShipmentID As Long = MakeShipment(Sys)
+            Sys.objCommonDB.ExecuteSQL("INSERT INTO Shipments (ShipmentID, CompanyID, RegType, Posted) VALUES (?, 'T07X', 1, 0)", 90073)
+            HazShipperCommon.ProcessEndOfDay(Sys, 0)
+            Assert.Equal(1, NC(ReadValue(Sys.objCommonDB, "SELECT Posted FROM Shipments WHERE ShipmentID = " & lngShipmentID)))
+            Assert.Equal(0, NC(ReadValue(Sys.objCommonDB, "SELECT Posted FROM Shipments WHERE ShipmentID = 90073")))
+        Finally
+            Sys.objCommonDB.ExecuteSQL("DELETE FROM Shipments WHERE ShipmentID = 90073")
+            Cleanup(Sys)
+        End Try
+    End Sub
+
+    <Theory>
+    <InlineData(1, "340", True)>
+    <InlineData(1, "IB2, 340", True)>
+    <InlineData(1, "1340, IB2", False)>
+    <InlineData(3, "223, 16", True)>
+    Public Sub AMaterialNeedsAuthorizationForItsCodeAnywhereInItsSpecialProvisions(ByVal v_intRegType As Integer, ByVal v_strSpecial As String, ByVal v_blnAuth As Boolean)
+        Dim Chemical As New clsChemical With {.Shipment = New clsShipment With {.RegType = v_intRegType}, .Special = v_strSpecial}
+        Assert.Equal(v_blnAuth, Chemical.GetAuth())
+    End Sub
+
+    <Fact>
     Public Sub TheSeededGroundModeIsAMotorModeForTheDOTGroundRules()
         Dim ValidShip As New clsValidShip With {.Sys = NewSys("T007", "T007")}
         ValidShip.Shipment.RegType = 1
@@ -216,6 +241,24 @@ Public Class HazShipmentTests
                                               End Sub,
                                               Sub() Assert.True(HazShipment.ShowShippingPapers(Sys, lngShipmentID, 0, 0, lngNewID, False, Nothing)))
             Assert.Equal("1 7007", ReadValue(Sys.objCommonDB, "SELECT CONCAT(Log2Manifest, ' ', CertID) FROM Shipments WHERE ShipmentID = " & lngShipmentID))
+        Finally
+            Cleanup(Sys)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ClosingTheFedExGroundPreviewWithoutPrintingLogsNothing()
+        Dim Sys As clsSystem = NewSys("T007", "T007")
+        Dim blnPrinted As Boolean = True
+        Try
+            Dim lngShipmentID As Long = MakeShipment(Sys)
+            Sys.objCommonDB.ExecuteSQL("UPDATE Modes SET ModeNum = 8 WHERE ModeID = 7051")
+            Sys.objCommonDB.ExecuteSQL("UPDATE Company SET UseCRViewer = 1 WHERE CompanyID = 'T007'")
+            ' Print on the FedEx form opens the report viewer, which is closed without its Print.
+            Answer(Sub() blnPrinted = HazShipment.ShowShippingPapers(Sys, lngShipmentID, 0, 0, 0, False, Nothing),
+                   Sub(frm) If TypeOf frm Is frmFedExForm Then CType(frm.Controls.Find("cmdPrint", True)(0), Button).PerformClick() Else frm.Close())
+            Assert.False(blnPrinted)
+            Assert.Equal(0, NC(ReadValue(Sys.objCommonDB, "SELECT Log2Manifest FROM Shipments WHERE ShipmentID = " & lngShipmentID)))
         Finally
             Cleanup(Sys)
         End Try

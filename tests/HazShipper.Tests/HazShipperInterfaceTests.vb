@@ -89,6 +89,12 @@ Public Class HazShipperInterfaceTests
         objDB.ExecuteSQL("INSERT INTO Shipments (CompanyID, RegType, CustomerID, CustName, CancelShipment) VALUES ('1', 1, 'T009C', '', 0)")
         Dim lngShipmentID As Long = NC(ReadValue(objDB, "SELECT MAX(ShipmentID) FROM Shipments WHERE CustomerID = 'T009C'"))
 
+        ' A wrong password gets the login error and writes nothing.
+        objHaz.Password = "WRONG"
+        Assert.NotEmpty(Answer(Sub() objHaz.UpdateTrackNum(lngShipmentID, "1Z999AA10123456784")))
+        Assert.Equal("", CStr(ReadValue(objDB, "SELECT CustName FROM Shipments WHERE ShipmentID = " & lngShipmentID)))
+        objHaz.Password = "SHIPPER"
+
         Assert.Empty(Answer(Sub() objHaz.UpdateTrackNum(lngShipmentID, "1Z999AA10123456784")))
         Assert.Equal("1Z999AA10123456784 1Z999AA10123456784", CStr(ReadValue(objDB, "SELECT CONCAT(CustName, ' ', UserField) FROM Shipments WHERE ShipmentID = " & lngShipmentID)))
 

@@ -93,20 +93,21 @@ Public Class StartTests
                                       End Sub
         Dim ars As Arrayset = Nothing
         With ProjectMain.objCommonDB
-            .ExecuteSQL("DELETE FROM Shipments WHERE CompanyID = 'T008'")
-            .ExecuteSQL("INSERT INTO Shipments (CompanyID, RegType, HoldShipment, Posted, CertPrinted, CustName) VALUES " &
-                        "('T008', 2, 0, 0, 0, 'IATA'), ('T008', 2, 1, 0, 0, 'IATA held'), ('T008', 1, 0, 0, 0, '49-CFR')")
+            .ExecuteSQL("DELETE FROM Shipments WHERE UserField = 'T008'")
+            .ExecuteSQL("INSERT INTO Shipments (CompanyID, UserField, RegType, HoldShipment, CancelShipment, Template, Log2Manifest, Posted, CertPrinted, CustName) VALUES " &
+                        "('1', 'T008', 2, 0, 0, 0, 1, 0, 0, 'IATA'), ('1', 'T008', 2, 1, 0, 0, 1, 0, 0, 'IATA held'), ('1', 'T008', 1, 0, 0, 0, 1, 0, 0, '49-CFR'), " &
+                        "('T008', 'T008', 2, 0, 0, 0, 1, 0, 0, 'IATA T008')")
         End With
         AddHandler Application.Idle, objIdle
         Try
             MenuItem(frmMain.SOLLETROMenuStrip.Items, "&Shipments", "End of Day Update").PerformClick()
             Assert.Equal("Haz-Shipper", strAsked)
-            Assert.True(ProjectMain.objCommonDB.OpenArraySet("SELECT CustName, Posted, CertPrinted FROM Shipments WHERE CompanyID = 'T008' ORDER BY CustName", ars))
-            Assert.Equal({"49-CFR 0 0", "IATA 1 1", "IATA held 0 0"},
-                         Enumerable.Range(0, 3).Select(Function(i) ars("CustName").Value(i) & " " & ars("Posted").Value(i) & " " & ars("CertPrinted").Value(i)).ToArray())
+            Assert.True(ProjectMain.objCommonDB.OpenArraySet("SELECT CustName, Posted, CertPrinted FROM Shipments WHERE UserField = 'T008' ORDER BY CustName", ars))
+            Assert.Equal({"49-CFR 0 0", "IATA 1 1", "IATA held 0 0", "IATA T008 0 0"},
+                         Enumerable.Range(0, 4).Select(Function(i) ars("CustName").Value(i) & " " & ars("Posted").Value(i) & " " & ars("CertPrinted").Value(i)).ToArray())
         Finally
             RemoveHandler Application.Idle, objIdle
-            ProjectMain.objCommonDB.ExecuteSQL("DELETE FROM Shipments WHERE CompanyID = 'T008'")
+            ProjectMain.objCommonDB.ExecuteSQL("DELETE FROM Shipments WHERE UserField = 'T008'")
             frmMain.Dispose()
         End Try
     End Sub

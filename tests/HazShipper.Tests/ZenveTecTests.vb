@@ -64,4 +64,13 @@ Public Class ZenveTecTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub QuickSearchJoinsAnEmptyConditionLikeTheOtherLines()
+        Dim arr(1, 29) As Object
+        SetRow(arr, 0, "NAME", "C", "N")
+        SetRow(arr, 1, "CUSTID", "N", "E")
+        arr(1, 1) = "5"
+        Assert.Equal("((T012Cust.NAME Is Null OR T012Cust.NAME = '') OR T012Cust.CUSTID = 5)", GetWhereFromQuickSearch(2, arr, True))
+    End Sub
+
 End Class
