@@ -1,4 +1,0 @@
-Partial Public Class ThreeDBox
-    Inherits GrapeCity.ActiveReports.SectionReport
-
-End Class
