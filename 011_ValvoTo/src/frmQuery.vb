@@ -79,14 +79,8 @@ Public Class frmQuery
             ' dialog.
             MyPrintDocument.DefaultPageSettings = MyPrintDialog.PrinterSettings.DefaultPageSettings
             MyPrintDocument.DefaultPageSettings.Landscape = v_blnLandScape
-            For Each CustomPaper In MyPrintDocument.PrinterSettings.PaperSizes
-                If CustomPaper.Kind.ToString() = v_strPaperName Then
-                    MyPrintDocument.DefaultPageSettings.PaperSize = CustomPaper
-                    Exit For
-                End If
-            Next
-            ' Mono's print dialog keeps the 0 x 0 custom paper: the printer's paper of the kind it names (Letter) gives the size.
-            MyPrintDocument.DefaultPageSettings.PaperSize = If(MyPrintDocument.PrinterSettings.PaperSizes.Cast(Of PaperSize).FirstOrDefault(Function(p) p.Kind.ToString = MyPrintDocument.DefaultPageSettings.PaperSize.PaperName), MyPrintDocument.DefaultPageSettings.PaperSize)
+            ' The dialog keeps only a 0 x 0 custom paper: the printer's paper of the stored kind (Letter or Legal) gives the size.
+            MyPrintDocument.DefaultPageSettings.PaperSize = If(MyPrintDocument.PrinterSettings.PaperSizes.Cast(Of PaperSize).FirstOrDefault(Function(p) p.Kind.ToString = v_strPaperName), MyPrintDocument.DefaultPageSettings.PaperSize)
             ' Margins are set after copying the dialog page settings, so they override any margins
             ' chosen there.
             MyPrintDocument.DefaultPageSettings.Margins = _
