@@ -692,9 +692,8 @@ Partial Public Class ctlReference
         End If
 
         ' MAINTAB and DETAILSTATUS are fixed entries applied by name after the type switch; their
-        ' Index is set to -1 so the type switch passes over them.
+        ' Index stays at SWField's -1 so the type switch passes over them.
         SWField = New SWField()
-        SWField.Index = -1
         SWField.Name = "MAINTAB"
         SWField.Value = tabReference.SelectedIndex + 1
         SWField.Enabled = False
@@ -733,7 +732,6 @@ Partial Public Class ctlReference
         sw.Fields.Add(SWField, SWField.Name)
 
         SWField = New SWField()
-        SWField.Index = -1
         SWField.Name = "DETAILSTATUS"
         SWField.Value = Replace(lblDetailStatus.Text, "&&", "&")
         SWField.Enabled = False
