@@ -834,6 +834,7 @@ Retry_SQL:
                         l_cmdAdo = M_adoConn.CreateCommand
                         l_cmdAdo.CommandText = v_strSQL
                         l_cmdAdo.CommandTimeout = 600
+                        l_cmdAdo.Transaction = M_adoTrans
                         AddParams(l_cmdAdo, v_arrParams)
                         l_AdoDA = New SqlClient.SqlDataAdapter
                         l_AdoDA.SelectCommand = l_cmdAdo
@@ -843,6 +844,7 @@ Retry_SQL:
                         l_cmdOdbc = M_odbcConn.CreateCommand
                         l_cmdOdbc.CommandText = v_strSQL
                         l_cmdOdbc.CommandTimeout = 600
+                        l_cmdOdbc.Transaction = M_odbcTrans
                         AddParams(l_cmdOdbc, v_arrParams)
                         l_OdbcDA = New OdbcDataAdapter
                         l_OdbcDA.SelectCommand = l_cmdOdbc
@@ -863,6 +865,7 @@ Retry_SQL:
                     ' Execute the SQL.
                     l_cmdDao = M_daoConn.CreateCommand
                     l_cmdDao.CommandText = v_strSQL
+                    l_cmdDao.Transaction = M_daoTrans
                     AddParams(l_cmdDao, v_arrParams)
 
                     l_daoDA = New OleDbDataAdapter(l_cmdDao)

@@ -90,4 +90,18 @@ Public Class CommonDBLayerTests
         Assert.Equal("Name", WF("Name", clsSystem.DBTypeType.DBMySQL))
     End Sub
 
+    <Fact>
+    Public Sub DataSetReadsTheWorkOfThePendingTransaction()
+        Dim objDB As clsCommonDBLayer = OpenDB("HazShipper")
+        Dim ds As System.Data.DataSet = Nothing
+        objDB.BeginTrans()
+        Try
+            objDB.ExecuteSQL("INSERT INTO Customers (CompanyID, CustomerID, LastName) VALUES ('T092', '1', 'Pending')")
+            Assert.True(objDB.OpenDataSet("SELECT LastName FROM Customers WHERE CompanyID = ?", ds, "Customers", "T092"))
+            Assert.Equal("Pending", ds.Tables("Customers").Rows(0)(0))
+        Finally
+            objDB.RollBack()
+        End Try
+    End Sub
+
 End Class
