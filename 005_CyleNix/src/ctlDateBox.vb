@@ -28,7 +28,7 @@ Public Class ctlDateBox
     Private pbolShowCentury As Boolean
     Private pbolShowTime As Boolean
     Private pintHourFormat As HourFormatType
-    Private pintMinuteChange As Integer
+    Private pintMinuteChange As Integer = 1
     Private pintDateType As DateTypeType
     Private m_blnShowSpinner As Boolean
     Private m_blnShowDateDrop As Boolean

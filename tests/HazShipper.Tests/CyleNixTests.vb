@@ -89,6 +89,12 @@ Public Class CyleNixTests
 
             dteBox.Text = "not a date"
             Assert.Equal(dteValue, dteBox.Value)
+
+            ' Up on the minute part, with no step set by the host, moves one minute.
+            dteBox.Value = dteValue
+            dteBox.SelStart = 15
+            GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(dteBox.Controls("txtTextBox").Controls(0), New Object() {New KeyEventArgs(Keys.Up)})
+            Assert.Equal(dteValue.AddMinutes(1), dteBox.Value)
         Finally
             Thread.CurrentThread.CurrentCulture = objCulture
         End Try
