@@ -80,12 +80,13 @@ Public Class ctlDoubleBox
             y = Value
             ' "PERCENT" in any case, or any "%" in the format, selects percent. The value is not
             ' multiplied by 100; "%" is only appended. For example, 12.5 with 1 place shows
-            ' "12.5%". With 0 places the existing text is kept and only gets the "%".
+            ' "12.5%". With 0 places the existing text is kept, less any "%" it already has, and
+            ' gets one "%".
             If UCase(CustomFormat) = "PERCENT" Or InStr(CustomFormat, "%") > 0 Then
                 If Me.txtNumericBox.DecimalPlaces > 0 Then
                     Me.txtTextBox.Text = Format(Value, "0." & StrDup(Me.txtNumericBox.DecimalPlaces, "0") & "#####")
                 End If
-                Me.txtTextBox.Text = Me.txtTextBox.Text & "%"
+                Me.txtTextBox.Text = Replace(Me.txtTextBox.Text, "%", "") & "%"
             Else
                 ' Any other non-blank format goes straight to Format.
                 Me.txtTextBox.Text = Format(y, CustomFormat)

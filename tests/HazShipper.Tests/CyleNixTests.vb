@@ -51,6 +51,13 @@ Public Class CyleNixTests
         dblMoney.Value = 3.1
         Assert.Equal("3.10", dblMoney.Text)
 
+        ' A percent box without decimals keeps one "%" when focus leaves it.
+        Dim dblPercent As New ctlDoubleBox
+        dblPercent.CustomFormat = "PERCENT"
+        dblPercent.Value = 12
+        GetType(Control).GetMethod("OnLostFocus", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(dblPercent.Controls.OfType(Of TextBox)().First(), New Object() {EventArgs.Empty})
+        Assert.Equal("12%", dblPercent.Text)
+
         Dim dblBox As New ctlDoubleBox
         dblBox.Value = 3.14
         Dim txtInner As TextBox = dblBox.Controls.OfType(Of TextBox)().First()
