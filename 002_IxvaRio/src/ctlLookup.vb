@@ -842,7 +842,7 @@ Error_Handler:
     Private Sub cboField_KeyDown(ByVal v_blnUniqueID As Object, ByRef e As KeyEventArgs) Handles cboField.KeyDown
         RaiseEvent KeyDown(UniqueID, e)
     End Sub
-    Private Sub cboField_KeyPress(ByVal v_blnUniqueID As Object, ByVal KeyAscii As Integer) Handles cboField.KeyPress
+    Private Sub cboField_KeyPress(ByVal v_blnUniqueID As Object, ByRef KeyAscii As Integer) Handles cboField.KeyPress
         If InStr("N|A|S", arrDefinitions(0, 3)) > 0 Or CC(arrDefinitions(0, 3)) = "S" Then
             ' For a numeric first column, keys other than digits (48 to 57) and backspace (8) are
             ' passed on as 0. For example, '5' (53) passes and '.' (46) becomes 0.

@@ -64,7 +64,7 @@ Public Class ctlComboBox
     Public Shadows Event Click(ByVal UniqueID As Object)
     Public Shadows Event GotFocus(ByVal UniqueID As Object)
     Public Shadows Event KeyDown(ByVal UniqueID As Object, ByRef e As KeyEventArgs)
-    Public Shadows Event KeyPress(ByVal UniqueID As Object, ByVal KeyAscii As Integer)
+    Public Shadows Event KeyPress(ByVal UniqueID As Object, ByRef KeyAscii As Integer)
     Public Shadows Event MouseDown(ByVal UniqueID As Object, ByVal Button As Integer, ByVal x As Single, ByVal y As Single)
     Public Shadows Event MouseMove(ByVal UniqueID As Object, ByVal Button As Integer, ByVal x As Single, ByVal y As Single)
     Public Shadows Event MouseUp(ByVal UniqueID As Object, ByVal Button As Integer, ByVal x As Single, ByVal y As Single)
@@ -293,7 +293,10 @@ Public Class ctlComboBox
     End Sub
     Protected Overrides Sub OnKeyPress(ByVal e As KeyPressEventArgs)
         MyBase.OnKeyPress(e)
-        RaiseEvent KeyPress(UniqueID, AscW(e.KeyChar))
+        Dim intKeyAscii As Integer = AscW(e.KeyChar)
+        RaiseEvent KeyPress(UniqueID, intKeyAscii)
+        ' A code the host set to 0 drops the key; any other code replaces it.
+        If intKeyAscii = 0 Then e.Handled = True Else e.KeyChar = ChrW(intKeyAscii)
     End Sub
     Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
         MyBase.OnMouseDown(e)

@@ -63,6 +63,13 @@ Public Class IxvaRioTests
             lkpNum.TableName = "RefUDFCombo"
             lkpNum.Value = "A"
             Assert.Equal(2.0, CType(lkpNum.Controls("dblField"), CyleNix.ctlDoubleBox).Value)
+
+            ' The same column in the combo kind takes digits only: a typed letter never reaches it.
+            lkpNum.MaxRows = 5
+            lkpNum.Refresh()
+            Dim e As New KeyPressEventArgs("x"c)
+            GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(lkpNum.Controls("cboField"), {e})
+            Assert.True(e.Handled)
         Finally
             db.ExecuteSQL("DELETE FROM RefUDFCombo WHERE Tab_LinkID = 90002")
         End Try
