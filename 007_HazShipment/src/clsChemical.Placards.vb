@@ -341,8 +341,6 @@ Partial Public Class clsChemical
                  Or (Exceptions = "173.63" And Not Check173_63() Or Exceptions < "173.156" Or Exceptions = "173.306" Or Exceptions = "173.309" Or Exceptions = "173.230") _
                  And (ShipExc And Not ShipDOTESPEC() And (Not UPSDotAir Or Shipment.GroundShipment) _
                  And (Not UPSDotGround Or Not Shipment.ModeNum = clsShipment.Motor)) _
-                 Or (ShipExc And Not ShipDOTESPEC() And (Not UPSDotAir Or Shipment.GroundShipment) _
-                 And (Not UPSDotGround Or Not Shipment.ModeNum = clsShipment.Motor)) _
                  Or Package.Excepted _
                  Or UNNum = "ID8000"
             Else

@@ -215,6 +215,15 @@ Public Class HazShipmentTests
         Assert.Equal(v_blnAuth, Chemical.GetAuth())
     End Sub
 
+    ''' <summary>The 49-CFR combo's spec box hides for an excepted material only under the listed exception sections.</summary>
+    <Fact>
+    Public Sub TheDOTCombosSpecBoxShowsForAnExceptionOutsideTheListedSections()
+        Dim Chemical As New clsChemical With {.Shipment = New clsShipment With {.RegType = 1}, .Package = New clsPackage, .UNNum = "UN1090", .ShipExc = True, .Exceptions = "173.4"}
+        Assert.True(Chemical.ShowSpecBox(, , True))
+        Chemical.Exceptions = "173.150"
+        Assert.False(Chemical.ShowSpecBox(, , True))
+    End Sub
+
     <Fact>
     Public Sub TheSeededGroundModeIsAMotorModeForTheDOTGroundRules()
         Dim ValidShip As New clsValidShip With {.Sys = NewSys("T007", "T007")}
