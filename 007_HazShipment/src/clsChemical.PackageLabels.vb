@@ -215,14 +215,12 @@ Partial Public Class clsChemical
 
                             'Print 5
                             With rsChem
-                                ' Print 5 depends on the Plackard2 flag. It merges on the SubRisk
-                                ' value alone, with no label type or class check, and records the
-                                ' chemical's main Class.
-                                If .DefField("Plackard2").Value <> False And .DefField("RemoveLabels").Value = False And Not Package.LabelsExempt Then
+                                ' Print 5 runs for a chemical with a sub-risk label. It merges on the
+                                ' SubRisk value alone, with no label type or class check, and records
+                                ' the chemical's main Class.
+                                If NC(.DefField("SubRisk").Value) > 0 And .DefField("RemoveLabels").Value = False And Not Package.LabelsExempt Then
 
                                     For I = 1 To UBound(LabelA)
-                                        ' A SubRisk of 0 fills the first slot with 0, which still
-                                        ' counts as free for later labels.
                                         If LabelA(I) = 0 Or LabelA(I) = .DefField("SubRisk").Value Then
                                             LabelA(I) = .DefField("SubRisk").Value
                                             ClassA(I) = .DefField("Class").Value

@@ -250,7 +250,7 @@ Partial Public Class ctlHaz_Shipment
                                     End If
 
                                     'fifth
-                                    If rsPull.DefField("Plackard2").Value <> False And rsPull.DefField("RemoveLabels").Value = False Then
+                                    If NC(rsPull.DefField("SubRisk").Value) > 0 And rsPull.DefField("RemoveLabels").Value = False Then
                                         For lngCount = 1 To UBound(intLabels)
                                             ' Here the slot takes the chemical's own SubRisk value
                                             ' instead of a Hazmat label column. Matching is the

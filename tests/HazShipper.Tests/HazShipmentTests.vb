@@ -170,6 +170,21 @@ Public Class HazShipmentTests
     End Sub
 
     <Fact>
+    Public Sub AMaterialsSubRiskLabelIsAddedToItsPackage()
+        Dim Sys As clsSystem = NewSys("T007", "T007")
+        Dim objValid As New clsValidShip
+        Try
+            Dim lngShipmentID As Long = MakeShipment(Sys)
+            HazShipperCommon.ValidShipment(Sys, lngShipmentID, "", objValid)
+            objValid.Chemical.SubRisk = 8
+            objValid.Chemical.SaveChemical()
+            Assert.Equal("3 8", ReadValue(Sys.objCommonDB, "SELECT CONCAT(Label1, ' ', Label2) FROM ShipPackage WHERE ShipmentID = " & lngShipmentID))
+        Finally
+            Cleanup(Sys)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub EndOfDayPostsTheCertifiedShipmentsAndAdvancesTheBookNumber()
         Dim Sys As clsSystem = NewSys("T007", "T007")
         Try
