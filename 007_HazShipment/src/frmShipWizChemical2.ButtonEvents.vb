@@ -316,13 +316,13 @@ Partial Public Class frmShipWizChemical2
         End If
         
         If ValidShip.Chemical.ShowInHalationToxicity Then
-            ' If neither option is checked, the stored InhalationToxicity is left unchanged.
+            ' If neither vapour nor mist is checked, none is stored.
             If optVapour.Checked Then
                 ValidShip.Chemical.InhalationToxicity = clsChemical.InhalationToxicityTypeType.Vapour
             ElseIf optMist.Checked Then
                 ValidShip.Chemical.InhalationToxicity = clsChemical.InhalationToxicityTypeType.Mist
             Else
-                optNoneInHale.Checked= false
+                ValidShip.Chemical.InhalationToxicity = clsChemical.InhalationToxicityTypeType.None
             End If
         End If
         

@@ -205,6 +205,28 @@ Public Class ShipmentEntryTests
         Assert.Contains(".03 L!", strError)
     End Sub
 
+    ''' <summary>
+    ''' The wizard's material options step for sulphuric acid in packing group I under A4 by passenger aircraft asks for
+    ''' its inhalation toxicity: No, picked after an earlier Yes, is what the material keeps.
+    ''' </summary>
+    <Fact>
+    Public Sub TheWizardsOptionsStepKeepsNoInhalationToxicityPickedAfterAnEarlierYes()
+        Dim ValidShip As clsValidShip = ShippersMaterial(1, 2, 3)
+        ValidShip.Chemical.PKGroup = "I" : ValidShip.Chemical.Special = "A4"
+        ValidShip.Chemical.InhalationToxicity = clsChemical.InhalationToxicityTypeType.Mist
+        Dim frm As New frmShipWizChemical2 With {.Sys = ValidShip.Sys, .ValidShip = ValidShip}
+        frm.Show()
+        Try
+            Dim Find As Func(Of String, Object) = Function(v_strName) frm.Controls.Find(v_strName, True)(0)
+            Assert.True(Find("optMist").Checked)
+            Find("optNoneInHale").Checked = True
+            Find("cmdNext").PerformClick()
+            Assert.Equal(clsChemical.InhalationToxicityTypeType.None, ValidShip.Chemical.InhalationToxicity)
+        Finally
+            frm.Dispose()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub ATemplatesMaterialFromThePackageStepPrintsItsVolumeOnTheBarCodeList()
         Dim Sys As clsSystem = NewSys("T019", "T019")
