@@ -185,12 +185,13 @@ Public Class frmCompatibleExplosives
                             ' stored record shows empty.
                             flxGrid.Rows(intRow).Cells(intCol).Value = ""
                             flxGrid.Rows(intCol).Cells(intRow).Value = ""
-                            If Not .EOF Then
+                            .MoveFirst()
+                            Do Until .EOF
 
-                                ' The recordset advances only when its Group1 and Group2 equal
-                                ' this cell's headers. Records must therefore arrive in the same
-                                ' order as the upper-triangle walk. Under Option Compare Text the
-                                ' match ignores case.
+                                ' Each cell looks through every record for the one whose Group1
+                                ' and Group2 equal its headers, so records of groups no longer
+                                ' listed, or in another order, are passed over. Under Option
+                                ' Compare Text the match ignores case.
                                 If flxGrid.Rows(intRow).HeaderCell.Value = .DefField("Group1").Value() And _
                                    flxGrid.Columns(intCol).HeaderText = .DefField("Group2").Value() Then
 
@@ -200,9 +201,9 @@ Public Class frmCompatibleExplosives
                                             flxGrid.Rows(intCol).Cells(intRow).Value = .DefField("CompatibleCFR").Value()
                                     End Select
 
-                                    .MoveNext()
                                 End If
-                            End If
+                                .MoveNext()
+                            Loop
                         Next intCol
                         intColStart = intColStart + 1
                     Next intRow

@@ -42,4 +42,26 @@ Public Class SeedScreensTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Reference > Compatibility for Explosives on the seed's groups D and S, where the table also holds a pair of a
+    ''' group no longer listed (B): the D and S pair shows, and Save keeps it.
+    ''' </summary>
+    <Fact>
+    Public Sub TheExplosivesChartShowsAndKeepsItsPairPastAPairOfAGroupNoLongerListed()
+        Dim objOld = ProjectMain.Sys
+        ProjectMain.Sys = NewSys("1", "ADMIN")
+        Dim frm As New frmCompatibleExplosives
+        Try
+            ProjectMain.Sys.objHazCommonDB.ExecuteSQL("INSERT INTO CompatibleExplosives (Group1, Group2, CompatibleCFR) VALUES ('B', 'D', 'X'), ('D', 'S', 'X')")
+            frm.Show()
+            Assert.Equal("X", CType(frm.Controls.Find("flxGrid", True)(0), DataGridView).Rows(0).Cells(1).Value)
+            frm.cmdSave.PerformClick()
+            Assert.Equal("X", ReadValue(ProjectMain.Sys.objHazCommonDB, "SELECT CompatibleCFR FROM CompatibleExplosives WHERE Group1 = 'D' AND Group2 = 'S'"))
+        Finally
+            frm.Dispose()
+            ProjectMain.Sys.objHazCommonDB.ExecuteSQL("DELETE FROM CompatibleExplosives")
+            ProjectMain.Sys = objOld
+        End Try
+    End Sub
+
 End Class
