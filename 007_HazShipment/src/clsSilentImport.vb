@@ -83,6 +83,7 @@ Public Class clsSilentImport
                     If Not HazShipperCommon.ValidRegistration(Sys, strRegistration, lngReturn, strShortMesg, blnLine1, strErrMesg, Sys.objSecurity.CompanyID) Then
                         InterfaceErrorDescription = strErrMesg
                         ImportShipment = False
+                        Sys.objCommonDB.CloseConnection()
                         Exit Function
                     End If
 
