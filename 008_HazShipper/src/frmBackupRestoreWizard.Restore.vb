@@ -9,7 +9,7 @@ Partial Friend Class frmBackupRestoreWizard
     ''' Copies the sections chosen by the check boxes from the backup file at m_strFileName into
     ''' the live database. Company-scoped rows are written under the current CompanyID. The
     ''' function returns False when the user declines the prompt or an error reaches
-    ''' ImportError, and otherwise True.
+    ''' ImportError (as a refused insert or a failed identity read does), and otherwise True.
     ''' SetScreen(False) is undone on both return paths.
     ''' </summary>
     Private Function RestoreMDB() As Boolean
@@ -127,7 +127,8 @@ Partial Friend Class frmBackupRestoreWizard
         If chkBasic.Checked Or chkAll.Checked Then
 
             ' On Error Resume Next is reached only when this branch runs. From here to the end
-            ' of the function, a failing statement is skipped and the next one runs. When
+            ' of the function, a statement that raises an error is skipped and the next one
+            ' runs; inserts report failure by their return value instead. When
             ' chkBasic and chkAll are both clear it is never reached, so a runtime error in
             ' the Company, Customers or Templates sections is not suppressed and is handled
             ' at ImportError.
@@ -174,7 +175,7 @@ Partial Friend Class frmBackupRestoreWizard
                                 aValues(0, 0) = "COMPANYID"
                                 aValues(0, 1) = "'" & Sys.objSecurity.CompanyID & "'"
                                 strSQL = GetSameSQL(Sys, rsInBoxInnerPacks, rsInBoxInnerPacksOutBox, "InnerPackaging", aValues, "RowID")
-                                objCommonDB.ExecuteSQL(strSQL)
+                                If Not objCommonDB.ExecuteSQL(strSQL) Then GoTo ImportError
                                 .MoveNext()
                             Loop
                         End If
@@ -207,7 +208,7 @@ Partial Friend Class frmBackupRestoreWizard
                                 aValues(0, 0) = "COMPANYID"
                                 aValues(0, 1) = "'" & Sys.objSecurity.CompanyID & "'"
                                 strSQL = GetSameSQL(Sys, rsInBoxOuterPacks, rsInBoxOuterPacksOutBox, "OuterPackaging", aValues, "")
-                                objCommonDB.ExecuteSQL(strSQL)
+                                If Not objCommonDB.ExecuteSQL(strSQL) Then GoTo ImportError
 
                                 ' The check is on the generated SQL text. When it does not
                                 ' mention UNSPECBOX, the flag is set to 1 on every outer
@@ -252,7 +253,7 @@ Partial Friend Class frmBackupRestoreWizard
                                 aValues(0, 0) = "COMPANYID"
                                 aValues(0, 1) = "'" & Sys.objSecurity.CompanyID & "'"
                                 strSQL = GetSameSQL(Sys, rsInBoxUsers, rsOutBoxUsers, "SecUsers", aValues, "RowID")
-                                objCommonDB.ExecuteSQL(strSQL)
+                                If Not objCommonDB.ExecuteSQL(strSQL) Then GoTo ImportError
 
                                 .MoveNext()
                             Loop
@@ -282,7 +283,7 @@ Partial Friend Class frmBackupRestoreWizard
                                 objCommonDB.ExecuteSQL(strSQL)
 
                                 strSQL = GetSameSQL(Sys, rsInBoxCarriers, rsOutBoxCarriers, "Carriers", Nothing, "ROWID")
-                                objCommonDB.ExecuteSQL(strSQL)
+                                If Not objCommonDB.ExecuteSQL(strSQL) Then GoTo ImportError
 
                                 .MoveNext()
                             Loop
@@ -316,7 +317,7 @@ Partial Friend Class frmBackupRestoreWizard
                                 objCommonDB.ExecuteSQL(strSQL)
 
                                 strSQL = GetSameSQL(Sys, rsInBoxChemicalNamesOutBox, rsInBoxChemicalNames, "TechnicalNames", Nothing, "")
-                                objCommonDB.ExecuteSQL(strSQL)
+                                If Not objCommonDB.ExecuteSQL(strSQL) Then GoTo ImportError
 
                                 .MoveNext()
                             Loop
@@ -375,7 +376,7 @@ Partial Friend Class frmBackupRestoreWizard
                                 aValues(1, 0) = "REGISTRATION"
                                 aValues(1, 1) = "'" & Utility.ApConv(strRegistration) & "'"
                                 strSQL = GetSameSQL(Sys, rsInBoxCompanies, rsOutBoxCompanies, "Company", aValues, "")
-                                objCommonDB.ExecuteSQL(strSQL)
+                                If Not objCommonDB.ExecuteSQL(strSQL) Then GoTo ImportError
 
                                 .MoveNext()
                             Loop
@@ -414,7 +415,7 @@ Partial Friend Class frmBackupRestoreWizard
                                 aValues(0, 0) = "COMPANYID"
                                 aValues(0, 1) = "'" & Sys.objSecurity.CompanyID & "'"
                                 strSQL = GetSameSQL(Sys, rsInBoxCompanies, rsOutBoxCompanies, "Departments", aValues, "")
-                                objCommonDB.ExecuteSQL(strSQL)
+                                If Not objCommonDB.ExecuteSQL(strSQL) Then GoTo ImportError
 
                                 .MoveNext()
                             Loop
@@ -477,7 +478,7 @@ Partial Friend Class frmBackupRestoreWizard
                             aValues(0, 0) = "COMPANYID"
                             aValues(0, 1) = "'" & Sys.objSecurity.CompanyID & "'"
                             strSQL = GetSameSQL(Sys, rsInBoxCustomers, rsOutBoxCustomers, "Customers", aValues, "RowID")
-                            objCommonDB.ExecuteSQL(strSQL)
+                            If Not objCommonDB.ExecuteSQL(strSQL) Then GoTo ImportError
 
                             .MoveNext()
                         Loop
@@ -581,16 +582,17 @@ Partial Friend Class frmBackupRestoreWizard
                             If Sys.DBType = 2 Then
                                 strSQL = "SET NOCOUNT ON " & strSQL & " SELECT @@IDENTITY As RowID"
                             Else
-                                Sys.objCommonDB.ExecuteSQL(strSQL)
+                                If Not Sys.objCommonDB.ExecuteSQL(strSQL) Then GoTo ImportError
                                 strSQL = "SELECT @@IDENTITY As RowID"
                             End If
-                            ' If no row comes back, lngNewShipmentID keeps its value from the
-                            ' previous shipment, and the child rows below are attached to that
-                            ' value.
+                            ' A failed insert or identity read goes to ImportError, so the child
+                            ' rows below are never attached to the previous shipment's ID.
                             If Sys.objCommonDB.OpenArraySet(strSQL, rsTemp) Then
                                 If Not rsTemp.IsEmptySet() Then
                                     lngNewShipmentID = rsTemp.DefField("RowID").Value
                                 End If
+                            Else
+                                GoTo ImportError
                             End If
 
                             ' Reset for each shipment so that the packages of a shipment
@@ -613,7 +615,7 @@ Partial Friend Class frmBackupRestoreWizard
                                             If Sys.DBType = 2 Then
                                                 strSQL = "SET NOCOUNT ON " & strSQL & " SELECT @@IDENTITY As RowID"
                                             Else
-                                                Sys.objCommonDB.ExecuteSQL(strSQL)
+                                                If Not Sys.objCommonDB.ExecuteSQL(strSQL) Then GoTo ImportError
                                                 strSQL = "SELECT @@IDENTITY As RowID"
                                             End If
 
@@ -622,6 +624,8 @@ Partial Friend Class frmBackupRestoreWizard
                                                     lngNewOverPackID = rsTemp.DefField("RowID").Value
                                                     dicOverPackIDs(CLng(Val(.DefField("OverPackID").Value))) = lngNewOverPackID
                                                 End If
+                                            Else
+                                                GoTo ImportError
                                             End If
 
                                             .MoveNext()
@@ -652,7 +656,7 @@ Partial Friend Class frmBackupRestoreWizard
                                             If Sys.DBType = 2 Then
                                                 strSQL = "SET NOCOUNT ON " & strSQL & " SELECT @@IDENTITY As RowID"
                                             Else
-                                                Sys.objCommonDB.ExecuteSQL(strSQL)
+                                                If Not Sys.objCommonDB.ExecuteSQL(strSQL) Then GoTo ImportError
                                                 strSQL = "SELECT @@IDENTITY As RowID"
                                             End If
 
@@ -660,6 +664,8 @@ Partial Friend Class frmBackupRestoreWizard
                                                 If Not rsTemp.IsEmptySet() Then
                                                     lngNewPackageID = rsTemp.DefField("RowID").Value
                                                 End If
+                                            Else
+                                                GoTo ImportError
                                             End If
 
                                             ' Backup children are looked up by the backup's own
@@ -684,7 +690,7 @@ Partial Friend Class frmBackupRestoreWizard
                                                             If Sys.DBType = 2 Then
                                                                 strSQL = "SET NOCOUNT ON " & strSQL & " SELECT @@IDENTITY As RowID"
                                                             Else
-                                                                Sys.objCommonDB.ExecuteSQL(strSQL)
+                                                                If Not Sys.objCommonDB.ExecuteSQL(strSQL) Then GoTo ImportError
                                                                 strSQL = "SELECT @@IDENTITY As RowID"
                                                             End If
 
@@ -692,6 +698,8 @@ Partial Friend Class frmBackupRestoreWizard
                                                                 If Not rsTemp.IsEmptySet() Then
                                                                     lngNewChemicalID = rsTemp.DefField("RowID").Value
                                                                 End If
+                                                            Else
+                                                                GoTo ImportError
                                                             End If
 
                                                             strSQL = "SELECT * FROM SpecialProvisions WHERE ChemicalID = " & rsInBox_ShipChemicals.DefField("ChemicalID").Value
@@ -710,7 +718,7 @@ Partial Friend Class frmBackupRestoreWizard
                                                                             aValues(3, 0) = "CHEMICALID"
                                                                             aValues(3, 1) = lngNewChemicalID
                                                                             strSQL = GetSameSQL(Sys, rsInBoxSP, rsOutBoxSP, "SpecialProvisions", aValues, "")
-                                                                            objCommonDB.ExecuteSQL(strSQL)
+                                                                            If Not objCommonDB.ExecuteSQL(strSQL) Then GoTo ImportError
 
                                                                             .MoveNext()
                                                                         Loop
@@ -838,13 +846,15 @@ Partial Friend Class frmBackupRestoreWizard
                             If Sys.DBType = 2 Then
                                 strSQL = "SET NOCOUNT ON " & strSQL & " SELECT @@IDENTITY As RowID"
                             Else
-                                Sys.objCommonDB.ExecuteSQL(strSQL)
+                                If Not Sys.objCommonDB.ExecuteSQL(strSQL) Then GoTo ImportError
                                 strSQL = "SELECT @@IDENTITY As RowID"
                             End If
                             If Sys.objCommonDB.OpenArraySet(strSQL, rsTemp) Then
                                 If Not rsTemp.IsEmptySet() Then
                                     lngNewShipmentID = rsTemp.DefField("RowID").Value
                                 End If
+                            Else
+                                GoTo ImportError
                             End If
 
                             lngNewOverPackID = 0
@@ -863,7 +873,7 @@ Partial Friend Class frmBackupRestoreWizard
                                             If Sys.DBType = 2 Then
                                                 strSQL = "SET NOCOUNT ON " & strSQL & " SELECT @@IDENTITY As RowID"
                                             Else
-                                                Sys.objCommonDB.ExecuteSQL(strSQL)
+                                                If Not Sys.objCommonDB.ExecuteSQL(strSQL) Then GoTo ImportError
                                                 strSQL = "SELECT @@IDENTITY As RowID"
                                             End If
 
@@ -871,6 +881,8 @@ Partial Friend Class frmBackupRestoreWizard
                                                 If Not rsTemp.IsEmptySet() Then
                                                     lngNewOverPackID = rsTemp.DefField("RowID").Value
                                                 End If
+                                            Else
+                                                GoTo ImportError
                                             End If
 
                                             .MoveNext()
@@ -897,7 +909,7 @@ Partial Friend Class frmBackupRestoreWizard
                                             If Sys.DBType = 2 Then
                                                 strSQL = "SET NOCOUNT ON " & strSQL & " SELECT @@IDENTITY As RowID"
                                             Else
-                                                Sys.objCommonDB.ExecuteSQL(strSQL)
+                                                If Not Sys.objCommonDB.ExecuteSQL(strSQL) Then GoTo ImportError
                                                 strSQL = "SELECT @@IDENTITY As RowID"
                                             End If
 
@@ -905,6 +917,8 @@ Partial Friend Class frmBackupRestoreWizard
                                                 If Not rsTemp.IsEmptySet() Then
                                                     lngNewPackageID = rsTemp.DefField("RowID").Value
                                                 End If
+                                            Else
+                                                GoTo ImportError
                                             End If
 
                                             strSQL = "SELECT * FROM ShipChemical WHERE PackageID = " & rsInBoxShipPackage.DefField("PackageID").Value
@@ -925,7 +939,7 @@ Partial Friend Class frmBackupRestoreWizard
                                                             If Sys.DBType = 2 Then
                                                                 strSQL = "SET NOCOUNT ON " & strSQL & " SELECT @@IDENTITY As RowID"
                                                             Else
-                                                                Sys.objCommonDB.ExecuteSQL(strSQL)
+                                                                If Not Sys.objCommonDB.ExecuteSQL(strSQL) Then GoTo ImportError
                                                                 strSQL = "SELECT @@IDENTITY As RowID"
                                                             End If
 
@@ -933,6 +947,8 @@ Partial Friend Class frmBackupRestoreWizard
                                                                 If Not rsTemp.IsEmptySet() Then
                                                                     lngNewChemicalID = rsTemp.DefField("RowID").Value
                                                                 End If
+                                                            Else
+                                                                GoTo ImportError
                                                             End If
 
                                                             strSQL = "SELECT * FROM SpecialProvisions WHERE ChemicalID = " & rsInBox_ShipChemicals.DefField("ChemicalID").Value
@@ -951,7 +967,7 @@ Partial Friend Class frmBackupRestoreWizard
                                                                             aValues(3, 0) = "CHEMICALID"
                                                                             aValues(3, 1) = lngNewChemicalID
                                                                             strSQL = GetSameSQL(Sys, rsInBoxSP, rsOutBoxSP, "SpecialProvisions", aValues, "")
-                                                                            objCommonDB.ExecuteSQL(strSQL)
+                                                                            If Not objCommonDB.ExecuteSQL(strSQL) Then GoTo ImportError
 
                                                                             .MoveNext()
                                                                         Loop
@@ -1009,13 +1025,15 @@ Partial Friend Class frmBackupRestoreWizard
                             If Sys.DBType = 2 Then
                                 strSQL = "SET NOCOUNT ON " & strSQL & " SELECT @@IDENTITY As RowID"
                             Else
-                                Sys.objCommonDB.ExecuteSQL(strSQL)
+                                If Not Sys.objCommonDB.ExecuteSQL(strSQL) Then GoTo ImportError
                                 strSQL = "SELECT @@IDENTITY As RowID"
                             End If
                             If Sys.objCommonDB.OpenArraySet(strSQL, rsTemp) Then
                                 If Not rsTemp.IsEmptySet() Then
                                     lngNewShipmentID = rsTemp.DefField("RowID").Value
                                 End If
+                            Else
+                                GoTo ImportError
                             End If
 
                             lngNewOverPackID = 0
@@ -1034,7 +1052,7 @@ Partial Friend Class frmBackupRestoreWizard
                                             If Sys.DBType = 2 Then
                                                 strSQL = "SET NOCOUNT ON " & strSQL & " SELECT @@IDENTITY As RowID"
                                             Else
-                                                Sys.objCommonDB.ExecuteSQL(strSQL)
+                                                If Not Sys.objCommonDB.ExecuteSQL(strSQL) Then GoTo ImportError
                                                 strSQL = "SELECT @@IDENTITY As RowID"
                                             End If
 
@@ -1042,6 +1060,8 @@ Partial Friend Class frmBackupRestoreWizard
                                                 If Not rsTemp.IsEmptySet() Then
                                                     lngNewOverPackID = rsTemp.DefField("RowID").Value
                                                 End If
+                                            Else
+                                                GoTo ImportError
                                             End If
 
                                             .MoveNext()
@@ -1068,7 +1088,7 @@ Partial Friend Class frmBackupRestoreWizard
                                             If Sys.DBType = 2 Then
                                                 strSQL = "SET NOCOUNT ON " & strSQL & " SELECT @@IDENTITY As RowID"
                                             Else
-                                                Sys.objCommonDB.ExecuteSQL(strSQL)
+                                                If Not Sys.objCommonDB.ExecuteSQL(strSQL) Then GoTo ImportError
                                                 strSQL = "SELECT @@IDENTITY As RowID"
                                             End If
 
@@ -1076,6 +1096,8 @@ Partial Friend Class frmBackupRestoreWizard
                                                 If Not rsTemp.IsEmptySet() Then
                                                     lngNewPackageID = rsTemp.DefField("RowID").Value
                                                 End If
+                                            Else
+                                                GoTo ImportError
                                             End If
 
                                             strSQL = "SELECT * FROM ShipChemical WHERE PackageID = " & rsInBoxShipPackage.DefField("PackageID").Value
@@ -1096,7 +1118,7 @@ Partial Friend Class frmBackupRestoreWizard
                                                             If Sys.DBType = 2 Then
                                                                 strSQL = "SET NOCOUNT ON " & strSQL & " SELECT @@IDENTITY As RowID"
                                                             Else
-                                                                Sys.objCommonDB.ExecuteSQL(strSQL)
+                                                                If Not Sys.objCommonDB.ExecuteSQL(strSQL) Then GoTo ImportError
                                                                 strSQL = "SELECT @@IDENTITY As RowID"
                                                             End If
 
@@ -1104,6 +1126,8 @@ Partial Friend Class frmBackupRestoreWizard
                                                                 If Not rsTemp.IsEmptySet() Then
                                                                     lngNewChemicalID = rsTemp.DefField("RowID").Value
                                                                 End If
+                                                            Else
+                                                                GoTo ImportError
                                                             End If
 
                                                             strSQL = "SELECT * FROM SpecialProvisions WHERE ChemicalID = " & rsInBox_ShipChemicals.DefField("ChemicalID").Value
@@ -1122,7 +1146,7 @@ Partial Friend Class frmBackupRestoreWizard
                                                                             aValues(3, 0) = "CHEMICALID"
                                                                             aValues(3, 1) = lngNewChemicalID
                                                                             strSQL = GetSameSQL(Sys, rsInBoxSP, rsOutBoxSP, "SpecialProvisions", aValues, "")
-                                                                            objCommonDB.ExecuteSQL(strSQL)
+                                                                            If Not objCommonDB.ExecuteSQL(strSQL) Then GoTo ImportError
 
                                                                             .MoveNext()
                                                                         Loop
