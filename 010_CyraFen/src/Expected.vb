@@ -28,18 +28,20 @@ Partial Public Class Expected
 
         Dim lRst As CommonDBLayer.Arrayset = Nothing
 
-        If Sys.objCommonDB.OpenArraySet("SELECT RegType, DeptCompanyID, DeptAdd1, CompanyAdd1, DeptCity, DeptState, DeptZip, DeptCountry, CompanyCity, CompanyState, CompanyZip, CompanyCountry, Class As ClassDOT, SubsidiaryLabel, UNNum FROM PrintPaperWork WHERE ChemicalID = " & Utility.NC(Me.txtChemicalID.Value), lRst) Then
+        If Sys.objCommonDB.OpenArraySet("SELECT RegType, DeptCompanyID, DeptName, CompanyName, DeptAdd1, CompanyAdd1, DeptCity, DeptState, DeptZip, DeptCountry, CompanyCity, CompanyState, CompanyZip, CompanyCountry, Class As ClassDOT, SubsidiaryLabel, UNNum FROM PrintPaperWork WHERE ChemicalID = " & Utility.NC(Me.txtChemicalID.Value), lRst) Then
             If lRst.IsEmptySet() = False Then
 
                 ' Text is built by appending and controls keep their values between records, so it
                 ' must be cleared for each chemical.
                 txtCompanyAddress.Text = ""
 
-                ' A non-blank DeptCompanyID selects the department address; the city line below
-                ' must use the same test.
+                ' A non-blank DeptCompanyID selects the department name and address; the city line
+                ' below must use the same test.
                 If Len(Trim(lRst.DefField("DeptCompanyID").Value)) > 0 Then
+                    txtCompanyName.Text = lRst.DefField("DeptName").Value
                     txtCompanyAddress.Text &= lRst.DefField("DeptAdd1").Value
                 Else
+                    txtCompanyName.Text = lRst.DefField("CompanyName").Value
                     txtCompanyAddress.Text &= lRst.DefField("CompanyAdd1").Value
                 End If
 

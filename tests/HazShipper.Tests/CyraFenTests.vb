@@ -85,6 +85,8 @@ Public Class CyraFenTests
             Dim strLabel As String = RunReport(Sys, "LaserLabel", "", 810001)
             Assert.Contains("*810001*" & vbCrLf & "UN1090", strLabel)
             Assert.DoesNotContain("UN1263", strLabel)
+            ' The excepted-quantity label of a class 3 line names the shipper above its address.
+            Assert.Contains("T010 Chemicals", RunReport(Sys, "Expected"))
         Finally
             DeleteShipment(Sys.objCommonDB)
         End Try
