@@ -241,7 +241,7 @@ End Property
         Dim objCurCombo As ctlComboBox
         Dim objCurRange As ctlTextBox
         'If combo changes from select/empty then clear out range field
-        If arrSearch(UniqueID, 5) <> "D" And arrSearch(UniqueID, 5) <> "M" And arrSearch(UniqueID, pSRCHSORTSEARCH) <> "Y" Then
+        If arrSearch(UniqueID, 5) <> "D" And arrSearch(UniqueID, 5) <> "M" And arrSearch(UniqueID, 5) <> "B" And arrSearch(UniqueID, pSRCHCCOMBO) <> "Y" Then
             objCurCombo = arrSearch(UniqueID, pSRCHCONTROLCOMBO)
             objCurRange = arrSearch(UniqueID, pSRCHCONTROLRANGE)
             ' lFrmLoading is True while ShowSearch restores saved types, so restoring them does

@@ -59,6 +59,22 @@ Public Class ZenveTecTests
             ctl.Controls("txtSearchAll").Text = "ke"
             GetType(ctlSearch).GetMethod("cmdSearch_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(ctl, New Object() {Nothing, EventArgs.Empty})
             Assert.Equal("(T012Cust.NAME Like '%ke%' OR T012Cust.REGION Like '%ke%')", ctl.WhereClause)
+
+            ' Start of Field picked on a shown row whose range holds text is refused with a message: Exact Match stays.
+            Dim cboType As Object = arr(0, 26)
+            cboType.ListIndex = 0
+            arr(0, 25).Text = "Zed"
+            Dim lstTitles As New List(Of String)
+            SecurityAdminTests.WhileAnswering(Sub()
+                                                  For Each frmOpen As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                                                      If frmOpen.GetType().Name = "MessageBoxForm" AndAlso frmOpen.Visible AndAlso frmOpen.DialogResult = DialogResult.None Then
+                                                          lstTitles.Add(frmOpen.Text)
+                                                          frmOpen.DialogResult = DialogResult.OK
+                                                      End If
+                                                  Next
+                                              End Sub, Sub() cboType.ListIndex = 1)
+            Assert.Equal({"Search Error"}, lstTitles)
+            Assert.Equal(0, cboType.ItemData(cboType.ListIndex))
         Finally
             db.ExecuteSQL("DELETE FROM RefUDFCombo WHERE Tab_LinkID = 91201")
         End Try
