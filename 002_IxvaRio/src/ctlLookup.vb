@@ -1057,7 +1057,7 @@ Error_Handler:
             RaiseEvent Change(UniqueID)
         End If
     End Sub
-    Private Sub txtField_KeyPress(ByVal v_blnUniqueID As Object, ByVal KeyAscii As Integer) Handles txtField.KeyPress
+    Private Sub txtField_KeyPress(ByVal v_blnUniqueID As Object, ByRef KeyAscii As Integer) Handles txtField.KeyPress
         If InStr("N|A|S", arrDefinitions(0, 3)) > 0 Then
             If (KeyAscii < 48 Or KeyAscii > 57) And Not KeyAscii = 8 Then
                 KeyAscii = 0

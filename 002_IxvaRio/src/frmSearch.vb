@@ -636,7 +636,7 @@ RecFound:
 
     End Sub
 
-    Private Sub txtSearch_KeyPress(ByVal UniqueID As Object, ByVal KeyAscii As Integer) Handles txtSearch.KeyPress
+    Private Sub txtSearch_KeyPress(ByVal UniqueID As Object, ByRef KeyAscii As Integer) Handles txtSearch.KeyPress
         Dim intRowPtr As Integer
         ' 97 to 122 are the ASCII codes for "a" to "z". Subtracting 32 gives the upper case code,
         ' for example 97 to 65.

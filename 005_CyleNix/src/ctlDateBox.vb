@@ -621,7 +621,7 @@ Public Class ctlDateBox
                 e.SuppressKeyPress = True
         End Select
     End Sub
-    Private Sub txtTextBox_KeyPress(ByVal v_blnUniqueid As Object, ByVal KeyAscii As Integer) Handles txtTextBox.KeyPress
+    Private Sub txtTextBox_KeyPress(ByVal v_blnUniqueid As Object, ByRef KeyAscii As Integer) Handles txtTextBox.KeyPress
         RaiseEvent KeyPress(UniqueID, KeyAscii)
         If KeyAscii = Asc("a") Or KeyAscii = Asc("p") Or KeyAscii = Asc("A") Or KeyAscii = Asc("P") Or KeyAscii = Asc("+") Or KeyAscii = Asc("-") Then
             KeyAscii = 0

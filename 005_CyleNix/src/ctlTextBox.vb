@@ -19,7 +19,7 @@ Public Class ctlTextBox
     Public Delegate Sub KeyDownEventHandler(ByVal UniqueID As Object, ByRef e As System.Windows.Forms.KeyEventArgs)
     Public Event KeyDown As KeyDownEventHandler
 
-    Public Delegate Sub KeyPressEventHandler(ByVal UniqueID As Object, ByVal KeyAscii As Integer)
+    Public Delegate Sub KeyPressEventHandler(ByVal UniqueID As Object, ByRef KeyAscii As Integer)
     Public Event KeyPress As KeyPressEventHandler
 
     Public Delegate Sub KeyUpEventHandler(ByVal UniqueID As Object, ByVal KeyCode As Integer, ByVal Shift As Integer)

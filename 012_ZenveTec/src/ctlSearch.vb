@@ -935,7 +935,7 @@ End Property
             End If
         End If
     End Sub
-    Private Sub txtRange_KeyPress(ByVal UniqueID As Object, ByVal KeyAscii As Integer)
+    Private Sub txtRange_KeyPress(ByVal UniqueID As Object, ByRef KeyAscii As Integer)
         Dim intASCII As Integer
         intASCII = KeyAscii
         If intASCII >= 97 And intASCII <= 122 Then
@@ -945,7 +945,7 @@ End Property
         End If
     End Sub
 
-    Private Sub txtSearch_KeyPress(ByVal UniqueID As Object, ByVal KeyAscii As Integer)
+    Private Sub txtSearch_KeyPress(ByVal UniqueID As Object, ByRef KeyAscii As Integer)
         Dim intASCII As Integer
         intASCII = KeyAscii
         If intASCII >= 97 And intASCII <= 122 Then

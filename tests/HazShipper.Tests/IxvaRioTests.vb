@@ -57,6 +57,12 @@ Public Class IxvaRioTests
             LeaveBox(txt)
             Assert.Equal("", lkp.Value)
 
+            ' A column flagged upper-case puts a typed letter into the text box as its capital.
+            lkp.arrDefinitions(0, 6) = "Y"
+            Dim eKey As New KeyPressEventArgs("a"c)
+            GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(txt.Controls("txtTextBox"), {eKey})
+            Assert.Equal("A"c, eKey.KeyChar)
+
             ' A numeric shown column gives the number box.
             Dim lkpNum = NewLookup(db, "SortOrder", "N")
             lkpNum.MaxRows = 2
