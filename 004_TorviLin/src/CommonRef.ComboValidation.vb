@@ -130,10 +130,7 @@ Partial Public Module CommonRef
 
                 If CC(rsTmp(intOK, 3)) = "Y" Then
 
-                    varValue = "'" & xx_crypt(varValue) & "'"
-
-                ElseIf strFieldType = "C" Then
-                    varValue = "'" & ApConv(varValue) & "'"
+                    varValue = xx_crypt(varValue)
 
                 ElseIf strFieldType = "N" Then
                     varValue = NC(varValue)
@@ -141,14 +138,14 @@ Partial Public Module CommonRef
 
                 'Any default criteria?
                 strSQL = "SELECT Count(*) FROM " & rsTmp(intOK, 1) & " " & _
-                    "WHERE " & rsTmp(intOK, 2) & " = " & varValue
+                    "WHERE " & rsTmp(intOK, 2) & " = ?"
                 If Len(Trim(CC(rsTmp(intOK, 5)))) > 0 Then
                     strSQL = strSQL & " AND " & Trim(CC(rsTmp(intOK, 5)))
                 End If
 
                 If Len(strWhere) > 0 Then strSQL = strSQL & strWhere
 
-                If Not objSWCommonDB.OpenSQL(strSQL, rsTmp) Then
+                If Not objSWCommonDB.OpenSQL(strSQL, rsTmp, Nothing, False, New Object() {varValue}) Then
                     blnOK = False
 
                 ElseIf rsTmp(0, 0) <= 0 Then

@@ -220,6 +220,24 @@ Public Class TorviLinTests
         End Try
     End Sub
 
+    ' A memo field of screen 94001 checked against a list (TVLUSE.ITEM, screen 94002) finds a value that the list holds.
+    <Fact>
+    Public Sub MemoCheckedAgainstAListFindsTheListsValue()
+        Dim db = OpenDB()
+        Try
+            DropScreen(db)
+            db.ExecuteSQL("CREATE TABLE TVLUSE (ID INT, ITEM VARCHAR(40))")
+            db.ExecuteSQL("INSERT INTO TVLUSE VALUES (1, 'Acetone, pure')")
+            db.ExecuteSQL("INSERT INTO RefParent (Tab_LinkID, TableName, User_Reference) VALUES (" & pTAB + 1 & ", 'TVLUSE', 'Uses')")
+            db.ExecuteSQL("INSERT INTO RefColumn (Tab_LinkID, Col_ID, SLabel, CName, Description, CType, CCombo, Encrypt) VALUES (" & pTAB + 1 & ", 1, 'Item', 'ITEM', 'Item', 'C', 'N', 'N')")
+            db.ExecuteSQL("INSERT INTO RefCombo (Tab_LinkID, Col_ID, Combo_Tab_LinkID, Combo_Col_ID, Add_Col_ID, Col2Bind, Combo_Ref) VALUES (" & pTAB & ", 2, " & pTAB + 1 & ", 1, 0, 'Y', 1)")
+            Assert.True(TorviLin.CommonRef.ValidComboText(db, db, pTAB, 2, "Acetone, pure", "M"))
+            Assert.False(TorviLin.CommonRef.ValidComboText(db, db, pTAB, 2, "Benzene", "M"))
+        Finally
+            DropScreen(db)
+        End Try
+    End Sub
+
     ' The replace button follows the screen's ReplaceMerge setting, also after the screen was view only.
     <Theory>
     <InlineData(0)>
