@@ -226,7 +226,7 @@ Partial Public Class ctlReference
 
 
                             For intFieldCount = 0 To UBound(arrFieldProp, 1)
-                                If arrFieldProp(intFieldCount, ctlPropertyEnum.PublicField) = "N" Then
+                                If arrFieldProp(intFieldCount, ctlPropertyEnum.PublicField) = "N" And arrFieldProp(intFieldCount, 0) = UCase(arsTemp(lngDeadIndex, 1)) Then
 
                                     Select Case arrFieldProp(intFieldCount, ctlPropertyEnum.FieldType)
 

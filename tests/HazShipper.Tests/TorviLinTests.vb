@@ -31,7 +31,7 @@ Public Class TorviLinTests
     Private Shared Sub DropScreen(ByVal db As clsCommonDBLayer)
         db.ExecuteSQL("DROP TABLE IF EXISTS TVLITEM")
         db.ExecuteSQL("DROP TABLE IF EXISTS TVLUSE")
-        For Each t In {"RefParent", "RefDBSpecific", "RefTab", "RefColumn", "RefGrid", "RefCombo"}
+        For Each t In {"RefParent", "RefDBSpecific", "RefTab", "RefColumn", "RefGrid", "RefCombo", "RefDelete"}
             db.ExecuteSQL("DELETE FROM " & t & " WHERE Tab_LinkID IN (" & pTAB & ", " & pTAB + 1 & ")")
         Next
         db.ExecuteSQL("DELETE FROM QBWhere WHERE ScreenNum = " & pTAB)
@@ -213,6 +213,35 @@ Public Class TorviLinTests
             mnu.DropDownItems("cmdReplace").PerformClick()
             Assert.Equal("ZZZ,ZZZ,ZZZ", Scalar(db, "SELECT GROUP_CONCAT(ITEM ORDER BY ID) FROM TVLUSE"))
             Assert.Equal("ZZZ", Scalar(db, "SELECT GROUP_CONCAT(CODE) FROM TVLITEM"))
+        Finally
+            tmr.Stop()
+            host.Close()
+            DropScreen(db)
+        End Try
+    End Sub
+
+    ' RefDelete names TVLUSE.ITEM as using the code: a code in use there is not deleted, one not in use is.
+    <Fact>
+    Public Sub DeleteIsRefusedWhileTheCodeIsUsedElsewhere()
+        Dim db = OpenDB()
+        Dim host As New Form
+        Dim tmr As New Timer With {.Interval = 100}
+        Try
+            MakeScreen(db)
+            db.ExecuteSQL("CREATE TABLE TVLUSE (ID INT, ITEM VARCHAR(10))")
+            db.ExecuteSQL("INSERT INTO TVLUSE VALUES (1, 'AAA')")
+            db.ExecuteSQL("INSERT INTO RefDelete (Tab_LinkID, Col_ID, XRef_TableName, XRef_CName) VALUES (" & pTAB & ", 1, 'TVLUSE', 'ITEM')")
+            Dim ref = OpenScreen(db, host)
+            Dim grd = CType(ref.Controls.Find("grdReference", True)(0), ListView)
+            AddHandler tmr.Tick, Sub() AnswerYes(host)
+            tmr.Start()
+            grd.Items(0).Selected = True
+            ref.HotKeys(Keys.D, New KeyEventArgs(Keys.D Or Keys.Control))
+            Assert.Equal("AAA,BBB", Scalar(db, "SELECT GROUP_CONCAT(CODE ORDER BY CODE) FROM TVLITEM"))
+            grd.SelectedItems.Clear()
+            grd.Items(1).Selected = True
+            ref.HotKeys(Keys.D, New KeyEventArgs(Keys.D Or Keys.Control))
+            Assert.Equal("AAA", Scalar(db, "SELECT GROUP_CONCAT(CODE) FROM TVLITEM"))
         Finally
             tmr.Stop()
             host.Close()
