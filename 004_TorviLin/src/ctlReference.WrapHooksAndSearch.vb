@@ -55,7 +55,7 @@ Partial Public Class ctlReference
     Public Sub WrapBeforeNew(ByVal lngTableNumber As Object, ByVal r_objSW As TorviLin.clsSW, ByVal v_blnReplicate As Boolean)
         RaiseEvent BeforeNew(lngTableNumber, r_objSW, v_blnReplicate)
     End Sub
-    Public Sub WrapBeforeEdit(ByVal lngTableNumber As Long, ByVal r_objSW As TorviLin.clsSW, ByVal r_blnContinueWithEdit As Boolean)
+    Public Sub WrapBeforeEdit(ByVal lngTableNumber As Long, ByVal r_objSW As TorviLin.clsSW, ByRef r_blnContinueWithEdit As Boolean)
         RaiseEvent BeforeEdit(lngTableNumber, r_objSW, r_blnContinueWithEdit)
     End Sub
     Public Sub WrapDefaultSearch(ByVal lngTableNumber As Long, ByVal arrSearch As Object)

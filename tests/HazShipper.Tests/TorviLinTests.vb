@@ -249,6 +249,29 @@ Public Class TorviLinTests
         End Try
     End Sub
 
+    ' A screen opened over another (frmRefModal) hands its BeforeEdit to the other screen's host, whose veto stops the edit.
+    <Fact>
+    Public Sub BeforeEditVetoOfTheParentScreenStopsTheEditInTheScreenOverIt()
+        Dim db = OpenDB()
+        Dim host As New Form
+        Dim dlg As TorviLin.frmRefModal = Nothing
+        Try
+            MakeScreen(db)
+            Dim ref = OpenScreen(db, host)
+            AddHandler ref.BeforeEdit, Sub(t As Long, ByRef sw As TorviLin.clsSW, ByRef ok As Boolean) ok = False
+            dlg = New TorviLin.frmRefModal With {.objParent = ref, .objSWCommonDB = db, .objRefCommonDB = db, .intDBType = 3, .MaxRows = 1000, .TableNumber = pTAB}
+            dlg.Init()
+            dlg.Show()
+            Dim inner = CType(dlg.Controls.Find("ctlReference1", True)(0), TorviLin.ctlReference)
+            inner.HotKeys(Keys.E, New KeyEventArgs(Keys.E Or Keys.Control))
+            Assert.Equal("NOACT", inner.strActivity)
+        Finally
+            dlg?.Dispose()
+            host.Close()
+            DropScreen(db)
+        End Try
+    End Sub
+
     ' A memo field of screen 94001 checked against a list (TVLUSE.ITEM, screen 94002) finds a value that the list holds.
     <Fact>
     Public Sub MemoCheckedAgainstAListFindsTheListsValue()
