@@ -125,9 +125,9 @@ Partial Public Module CommonRef
 					End If
 				End If
 				
-				' varTab_LinkID is reused here for the display column from Col_ID in column 28.
-				' strOuterTable now holds the table from the last Add2Joins call, which is not
-				' always the first link table.
+				' varTab_LinkID is reused here for the display column from Col_ID in column 28, so
+				' the first link table's name, as written back above, is taken again for it.
+				strOuterTable = varTab_LinkID(0, 0)
 				strSQL = "SELECT RefParent.TableName, RefColumn.CName" & " FROM RefParent, RefColumn" & " WHERE RefParent.Tab_LinkID = " & NC(arrColumn(intRow, 26)) & " AND RefColumn.Tab_LinkID = RefParent.Tab_LinkID AND RefColumn.Col_ID = " & NC(arrColumn(intRow, 28))
 				If objRefCommonDB.OpenSQL(strSQL, varTab_LinkID, Nothing, False) Then
 					If Not IsNothing(varTab_LinkID) Then

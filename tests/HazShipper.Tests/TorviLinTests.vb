@@ -31,7 +31,7 @@ Public Class TorviLinTests
     Private Shared Sub DropScreen(ByVal db As clsCommonDBLayer)
         db.ExecuteSQL("DROP TABLE IF EXISTS TVLITEM")
         db.ExecuteSQL("DROP TABLE IF EXISTS TVLUSE")
-        For Each t In {"RefParent", "RefDBSpecific", "RefTab", "RefColumn", "RefGrid", "RefCombo", "RefDelete"}
+        For Each t In {"RefParent", "RefDBSpecific", "RefTab", "RefColumn", "RefGrid", "RefCombo", "RefDelete", "RefAddLinks"}
             db.ExecuteSQL("DELETE FROM " & t & " WHERE Tab_LinkID IN (" & pTAB & ", " & pTAB + 1 & ")")
         Next
         db.ExecuteSQL("DELETE FROM QBWhere WHERE ScreenNum = " & pTAB)
@@ -267,6 +267,36 @@ Public Class TorviLinTests
             Assert.Equal("NOACT", inner.strActivity)
         Finally
             dlg?.Dispose()
+            host.Close()
+            DropScreen(db)
+        End Try
+    End Sub
+
+    ' Screen 94002 over TVLUSE shows, beside GRP, the description of its ITEM from TVLITEM; an added link on the same
+    ' field joins TVLITEM again by GRP (as TVLITEM1). The shown description stays the ITEM's.
+    <Fact>
+    Public Sub ReferenceFieldShowsItsLinkTablesColumnBesideAnAddedLink()
+        Dim db = OpenDB()
+        Dim host As New Form
+        Try
+            MakeScreen(db)
+            db.ExecuteSQL("CREATE TABLE TVLUSE (ID INT AUTO_INCREMENT PRIMARY KEY, ITEM VARCHAR(10), GRP VARCHAR(10))")
+            db.ExecuteSQL("INSERT INTO TVLUSE (ITEM, GRP) VALUES ('AAA', 'BBB')")
+            db.ExecuteSQL("INSERT INTO RefParent (Tab_LinkID, TableName, User_Reference, AutoSize, Default2Search, UseTitle) VALUES (" & pTAB + 1 & ", 'TVLUSE', 'Uses', 'Y', 'N', 'Y')")
+            db.ExecuteSQL("INSERT INTO RefDBSpecific (Tab_LinkID, DBType, SysRowIDType, SysRowID) VALUES (" & pTAB + 1 & ", -1, 'N', 'ID')")
+            db.ExecuteSQL("INSERT INTO RefTab (Tab_LinkID, TabID, TabNumber, TabDescription) VALUES (" & pTAB + 1 & ", 1, 1, 'Main')")
+            db.ExecuteSQL("INSERT INTO RefColumn (Tab_LinkID, Col_ID, SLabel, CName, Description, CType, CReq, CProp, CCombo, Encrypt, Tab, Visible, Enabled, Reference, Link_Tab_LinkID, Link_Col_ID, Link_Disp_Col_ID, TabIndex) VALUES " &
+                "(" & pTAB + 1 & ", 1, 'Group', 'GRP', 'Group', 'C', 'N', 'E', 'N', 'N', 1, 'Y', 'Y', 'N', 0, 0, 0, 1), " &
+                "(" & pTAB + 1 & ", 2, 'Item', 'ITEM', 'Item', 'C', 'N', 'E', 'N', 'N', 1, 'Y', 'Y', 'Y', " & pTAB & ", 1, 2, 2)")
+            db.ExecuteSQL("INSERT INTO RefGrid (Tab_LinkID, Col_ID, SLabel, Sort, CSize, Link, Grid_Ref, Display, SortSearch, Link_Tab_LinkID) VALUES (" & pTAB + 1 & ", 1, 'Group', 'A', 900, 'N', 1, 'Y', 'Y', 0)")
+            db.ExecuteSQL("INSERT INTO RefAddLinks (Tab_LinkID, Parent_Col_ID, Col_ID, Column_Ref, LinkType, Link_Tab_LinkID, Link_Col_ID) VALUES (" & pTAB + 1 & ", 1, 2, 1, 'C', " & pTAB & ", 1)")
+            Dim ref As New TorviLin.ctlReference With {.intDBType = 2, .objCommonDB = db, .TableNumber = pTAB + 1}
+            host.Controls.Add(ref)
+            host.Show()
+            ref.InitReference()
+            Assert.Equal("BBB", Field(ref, 0).Text)
+            Assert.Equal("Acetone", Field(ref, 1).Text)
+        Finally
             host.Close()
             DropScreen(db)
         End Try
