@@ -371,6 +371,8 @@ Partial Public Class ctlReference
 			ValidCol("", 14, False, 0, Nothing, False)
 		End If
 
+		InitReference = True
+
 	End Function
 
 	''' <summary>

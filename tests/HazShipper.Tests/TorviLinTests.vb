@@ -47,7 +47,7 @@ Public Class TorviLinTests
         ref.intDBType = 3
         ref.objCommonDB = db
         ref.TableNumber = pTAB
-        ref.InitReference()
+        Assert.True(ref.InitReference())
         Assert.False(ref.UnloadForm)
         Return ref
     End Function
