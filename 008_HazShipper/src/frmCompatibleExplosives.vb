@@ -178,7 +178,6 @@ Public Class frmCompatibleExplosives
                 intCols = flxGrid.Columns.Count - 1
                 If Not .IsEmptySet Then
                     intColStart = 0
-                    .MoveFirst()
                     For intRow = 0 To intRows
                         For intCol = intColStart To intCols
                             ' Both mirror cells are blanked before filling, so a pair with no
