@@ -981,7 +981,7 @@ Error_Handler:
     'Procedure Name : GotFocus  
     'Last Modified  : 7/97
     '----------------------------------------------------------------------------
-    Private Sub dblField_GotFocus(ByVal UniqueID As Object) Handles dblField.GotFocus
+    Private Sub dblField_GotFocus(ByVal v_blnUniqueID As Object) Handles dblField.GotFocus
         RaiseEvent GotFocus(UniqueID)
     End Sub
     Private Sub dblField_KeyDown(ByVal v_blnUniqueID As Object, ByRef e As KeyEventArgs) Handles dblField.KeyDown

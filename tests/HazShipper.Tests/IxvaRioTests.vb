@@ -70,6 +70,16 @@ Public Class IxvaRioTests
             lkpNum.Value = "A"
             Assert.Equal(2.0, CType(lkpNum.Controls("dblField"), CyleNix.ctlDoubleBox).Value)
 
+            ' Focus on the text or number box is reported with the lookup's own UniqueID.
+            Dim lstFocus As New List(Of Object)
+            lkp.UniqueID = 7 : lkpNum.UniqueID = 8
+            AddHandler lkp.GotFocus, Sub(id) lstFocus.Add(id)
+            AddHandler lkpNum.GotFocus, Sub(id) lstFocus.Add(id)
+            For Each c In {txt.Controls("txtTextBox"), lkpNum.Controls("dblField").Controls("txtNumericBox")}
+                GetType(Control).GetMethod("OnGotFocus", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+            Next
+            Assert.Equal("7,8", String.Join(",", lstFocus.Distinct()))
+
             ' The same column in the combo kind takes digits only: a typed letter never reaches it.
             lkpNum.MaxRows = 5
             lkpNum.Refresh()
