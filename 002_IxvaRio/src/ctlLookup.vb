@@ -1043,7 +1043,7 @@ Error_Handler:
     'Procedure Name : GotFocus 
     'Last Modified  : 7/97
     '----------------------------------------------------------------------------
-    Private Sub txtField_GotFocus(ByVal UniqueID As Object) Handles txtField.GotFocus
+    Private Sub txtField_GotFocus(ByVal v_blnUniqueID As Object) Handles txtField.GotFocus
         RaiseEvent GotFocus(UniqueID)
     End Sub
 
