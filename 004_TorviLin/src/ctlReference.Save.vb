@@ -7,7 +7,7 @@ Partial Public Class ctlReference
     ''' Saves the record on screen. It builds an INSERT (for an add, or for the audit row) or an
     ''' UPDATE from arrFieldProp, runs it, writes oversized memo and picture data in chunks,
     ''' refreshes the list and restores the screen. It returns False when a check refuses the
-    ''' record or an edit has no selected row.
+    ''' record, an edit has no selected row or the INSERT or UPDATE fails.
     ''' </summary>
     Public Function SaveReference() As Boolean
         Dim strSQL As String
@@ -371,13 +371,16 @@ Partial Public Class ctlReference
                     End If
                 End If
 
-                ' The audit row is written after the main statement, and its result is not
+                ' The audit row is written after the main statement succeeds, and its result is not
                 ' checked.
-                If m_blnAuditTable Then
+                If m_blnAuditTable And blnTmp Then
                     objSWCommonDB.ExecuteSQL(strSQL2)
                 End If
 
-                If blnAdd Then
+                If Not blnTmp Then
+                    ' A failed INSERT or UPDATE leaves the record open, and the save returns False.
+                    blnSaved = False
+                ElseIf blnAdd Then
                     ' When the T-SQL branch did not run, the generated key is read with a separate
                     ' @@IDENTITY query.
                     If blnMinimum And IsNothing(rdoResults) Then

@@ -130,6 +130,16 @@ Public Class TorviLinTests
             CType(ref.Controls.Find("SWToolBar", True)(0), ToolStrip).Items("cmdExit").PerformClick()
             Assert.True(blnExit)
             Assert.True(ref.OK2Exit(True))
+
+            ' A quantity the table's check refuses: the save is not reported done (with the database
+            ' quiet, as a restore leaves it) and the new record stays open.
+            db.ExecuteSQL("ALTER TABLE TVLITEM ADD CHECK (QTY < 100)")
+            db.Silent = True
+            ref.HotKeys(Keys.A, New KeyEventArgs(Keys.A Or Keys.Control))
+            Field(ref, 0).Text = "DDD"
+            Field(ref, 2).Value = 500
+            Assert.False(ref.SaveReference())
+            Assert.Equal("ADD", ref.strActivity)
         Finally
             tmr.Stop()
             host.Close()
