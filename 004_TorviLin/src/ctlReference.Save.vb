@@ -358,10 +358,9 @@ Partial Public Class ctlReference
                 If strActivity = "EDIT" Then ValidCol("", 5, False, 0, Nothing, False)
 
                 ' SET NOCOUNT ON suppresses the INSERT's row count, so the SELECT result is what
-                ' OpenArraySet reads. IDENT_CURRENT returns the last identity generated for this
-                ' table.
+                ' OpenArraySet reads. SCOPE_IDENTITY returns the identity this INSERT generated.
                 If blnAdd And blnMinimum And intDBType = 2 Then
-                    strSQL = "SET NOCOUNT ON " & strSQL & " SELECT IDENT_CURRENT('" & strTableName & "') As RowID"
+                    strSQL = "SET NOCOUNT ON " & strSQL & " SELECT SCOPE_IDENTITY() As RowID"
                     blnTmp = objSWCommonDB.OpenArraySet(strSQL, rdoResults)
                 Else
                     If strActivity = "ADD" Then
