@@ -126,6 +126,7 @@ Partial Public Class ThreeDBox
             txtPSName1.Visible = True : txtUNNum1.Visible = True
         End If
 
+        txtNonSpillableBattery.Visible = False
         If txtUNNum2.Text = "UN2800" And NC(txtNoShippingPapers1.Value) <> 0 Then
             txtNonSpillableBattery.Visible = True
             txtPSName1.Visible = False : txtUNNum2.Visible = False : txtUNNum1.Visible = False

@@ -154,6 +154,7 @@ Partial Public Class ThreeDBox
             txtPSName.Visible = False
         End If
 
+        txtNonSpillableBattery1.Visible = False
         If txtUNNum2.Text = "UN2800" And NC(txtNoShippingPapers1.Value) <> 0.0# Then
             txtNonSpillableBattery1.Visible = True
         End If
