@@ -251,7 +251,7 @@ Partial Public Class ThreeDBox
             txt202_2.Visible = True
         End If
 
-        txtRQ1.Visible = (Len(Trim(CC(txtRQ1.Text))) = 0)
+        txtRQ1.Visible = (Len(Trim(CC(txtRQ1.Text))) > 0)
 
     End Sub
 #End Region

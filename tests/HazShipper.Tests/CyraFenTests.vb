@@ -275,10 +275,11 @@ Public Class CyraFenTests
         Dim Sys As clsSystem = NewSys("T010", "T010")
         MakeShipment(Sys.objCommonDB)
         Try
-            ' One box: a non-spillable UN2800 battery, then LTD QTY paint; the paint's own marking section still prints.
+            ' One box: a non-spillable UN2800 battery, then LTD QTY paint; the paint's own marking section still prints, with its RQ.
             Sys.objCommonDB.ExecuteSQL("UPDATE ShipChemical SET PackageID = 810001, UNNum = IF(ChemicalID = 810001, 'UN2800', UNNum), NoShippingPapers = IF(ChemicalID = 810001, 1, 0), LTDQTY = IF(ChemicalID = 810002, 'LTD QTY', ''), RQ = IF(ChemicalID = 810002, 'RQ', '') WHERE ShipmentID = 810001")
             Dim strText As String = RunReport(Sys, "3DBox", "", 0, 810001, 810001)
             Assert.Contains("3" & vbCrLf & "1" & vbCrLf & "UN1263", strText)
+            Assert.Contains(vbCrLf & "RQ" & vbCrLf, strText)
         Finally
             DeleteShipment(Sys.objCommonDB)
         End Try
