@@ -183,7 +183,7 @@ Partial Public Class ThreeDBox
         End If
 
         If NC(txtNoShippingPapers.Value) <> 0 And
-          (txtUNNum2.Text = "UN3090" Or txtUNNum2.Text = "UN3091" Or txtUNNum7.Text = "UN3480" Or txtUNNum7.Text = "UN3481") Then
+          (txtUNNum2.Text = "UN3090" Or txtUNNum2.Text = "UN3091" Or txtUNNum2.Text = "UN3480" Or txtUNNum2.Text = "UN3481") Then
             txtUNNum1.Visible = False : txtUNNum2.Visible = False : txtExplosiveID1.Visible = False : boxExplosiveID1.Visible = False
             lblORMD1.Visible = False : boxORMD1.Visible = False : txtPSName1.Visible = False : LTDQTY1.Visible = False
         End If

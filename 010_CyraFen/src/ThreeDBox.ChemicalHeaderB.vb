@@ -112,7 +112,7 @@ Partial Public Class ThreeDBox
 
         ' This runs last so that the no-shipping-papers battery case hides these fields no matter
         ' what the earlier rules decided.
-        If NC(txtNoShippingPapers.Value) <> 0 And (txtUNNum2.Text = "UN3090" Or txtUNNum2.Text = "UN3091" Or txtUNNum7.Text = "UN3480" Or txtUNNum7.Text = "UN3481") Then
+        If NC(txtNoShippingPapers.Value) <> 0 And (txtUNNum2.Text = "UN3090" Or txtUNNum2.Text = "UN3091" Or txtUNNum2.Text = "UN3480" Or txtUNNum2.Text = "UN3481") Then
             txtUNNum3.Visible = False : txtPSName.Visible = False : txtNonBulk2.Visible = False
             txtBulkShip.Visible = False : txtExceptions.Visible = False : txtBulkShip1.Visible = False
             txtExceptions1.Visible = False : txtNonBulk1.Visible = False

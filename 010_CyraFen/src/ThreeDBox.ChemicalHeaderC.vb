@@ -236,7 +236,7 @@ Partial Public Class ThreeDBox
         ' This runs after the collapse decision, so hiding these markings for lithium battery
         ' entries does not change the section height chosen above.
         If NC(txtNoShippingPapers1.Value) <> 0.0# And (txtUNNum4.Text = "UN3090" Or txtUNNum4.Text = "UN3091" Or
-            txtUNNum7.Text = "UN3480" Or txtUNNum7.Text = "UN3481") Then
+            txtUNNum4.Text = "UN3480" Or txtUNNum4.Text = "UN3481") Then
             txtUNNum4.Visible = False
             txtExplosiveID.Visible = False
             boxExplosiveID.Visible = False

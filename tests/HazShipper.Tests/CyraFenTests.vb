@@ -280,6 +280,10 @@ Public Class CyraFenTests
             Dim strText As String = RunReport(Sys, "3DBox", "", 0, 810001, 810001)
             Assert.Contains("3" & vbCrLf & "1" & vbCrLf & "UN1263", strText)
             Assert.Contains(vbCrLf & "RQ" & vbCrLf, strText)
+            ' Acetone, then UN3480 batteries with no shipping papers (ICAO, to Canada): the batteries' name is hidden, as a metal battery's is.
+            Sys.objCommonDB.ExecuteSQL("UPDATE ShipChemical SET UNNum = IF(ChemicalID = 810002, 'UN3480', 'UN1090'), Material = IF(ChemicalID = 810002, 'Lithium ion batteries', Material), NoShippingPapers = IF(ChemicalID = 810002, 1, 0), RegType = IF(ChemicalID = 810002, 2, 1), LTDQTY = '', RQ = '' WHERE ShipmentID = 810001")
+            Sys.objCommonDB.ExecuteSQL("UPDATE Customers SET Country = 'CAN' WHERE CustomerID = 810001")
+            Assert.DoesNotContain("Lithium ion batteries", RunReport(Sys, "3DBox", "", 0, 810001, 810001))
         Finally
             DeleteShipment(Sys.objCommonDB)
         End Try
