@@ -94,6 +94,7 @@ Public Class clsSilentImport
         If Not Sys.g_blnInterface Then
             InterfaceErrorDescription = "This machine has not been activated for the Haz-Shipper Interface!"
             ImportShipment = False
+            Sys.objCommonDB.CloseConnection()
             Exit Function
         End If
 
@@ -102,6 +103,7 @@ Public Class clsSilentImport
         If Not Sys.g_blnSilentInterface Then
             InterfaceErrorDescription = "This machine has not been activated for the Haz-Shipper Silent Interface!"
             ImportShipment = False
+            Sys.objCommonDB.CloseConnection()
             Exit Function
         End If
 

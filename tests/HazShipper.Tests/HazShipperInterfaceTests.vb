@@ -40,6 +40,7 @@ Public Class HazShipperInterfaceTests
         objDB.ExecuteSQL("DELETE FROM HazShipper_Import WHERE CustomerID = 'T009C'")
         objDB.ExecuteSQL("DELETE FROM Customers WHERE CustomerID LIKE 'T009%'")
         objDB.ExecuteSQL("DELETE FROM Modes WHERE ModeID = 9051")
+        objDB.ExecuteSQL("DELETE FROM SecUsers WHERE CompanyID = 'T009'")
     End Sub
 
     ''' <summary>
@@ -101,6 +102,18 @@ Public Class HazShipperInterfaceTests
         ' CancelShipment answers False once the shipment is cancelled, as the code has it.
         Assert.False(objHaz.CancelShipment(lngShipmentID))
         Assert.Equal(1, NC(ReadValue(objDB, "SELECT CancelShipment FROM Shipments WHERE ShipmentID = " & lngShipmentID)))
+    End Sub
+
+    <Fact>
+    Public Sub SilentShowOnAMachineNotActivatedForTheInterfaceAnswersSoAndClosesItsConnection()
+        ' SHIPPER of company 'T009', which has no Company row and so no registration that activates the interface.
+        objDB.ExecuteSQL("INSERT INTO SecUsers (UserNbr, CompanyID, Field1, Field4, Field6, GroupNbr) SELECT UserNbr, 'T009', Field1, Field4, Field6, GroupNbr FROM SecUsers WHERE CompanyID = '1'")
+        objHaz.CompanyID = "T009" : objHaz.Silent = True
+        GC.Collect() : GC.WaitForPendingFinalizers()
+        Dim lngConnections As Long = NC(ReadValue(objDB, "SELECT COUNT(*) FROM information_schema.PROCESSLIST WHERE DB = DATABASE()"))
+        objHaz.Show()
+        Assert.Equal("This machine has not been activated for the Haz-Shipper Interface!", objHaz.InterfaceErrorDescription)
+        Assert.Equal(lngConnections, NC(ReadValue(objDB, "SELECT COUNT(*) FROM information_schema.PROCESSLIST WHERE DB = DATABASE()")))
     End Sub
 
     <Fact>
