@@ -123,12 +123,20 @@ Public Class HazShipperInterfaceTests
         objDB.ExecuteSQL("INSERT INTO Modes (RegType, ModeID, ModeNum, ModeDesc) VALUES (1, 9051, 2, 'T009 Air')")
         With objHaz
             .xCustomerID = "T009C" : .xModeID = 9051 : .xHazmatID = 1 : .xOuterQty = 1 : .xOuterPackID = 1 : .xWeight = 5 : .xWeightType = "lbs"
-            .xShipNonBulk = "Y" : .xInnerQty = 1 : .xQty = 1 : .xInnerPackID = "1" : .xUnitsAbbr = "L" : .xChemicalWeight = 2 : .xUserField = "PO 9"
+            .xShipNonBulk = "Y" : .xInnerQty = 1 : .xQty = 1 : .xInnerPackID = "1" : .xUnitsAbbr = "L" : .xChemicalWeight = 2.5 : .xUserField = "PO 9"
         End With
 
-        ' The shipment screen opens on the shipment imported from the staged line; the user leaves it.
-        Assert.Empty(Answer(Sub() objHaz.Show(), Sub(frm) If TypeOf frm Is frmShipments Then CType(frm.Controls("CtlHaz_Shipment1"), Haz_Shipment.ctlHaz_Shipment).ExitShipment() Else frm.Close()))
+        ' The shipment screen opens on the shipment imported from the staged line (staged where a comma is the decimal
+        ' separator); the user leaves it.
+        Dim objCulture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            Assert.Empty(Answer(Sub() objHaz.Show(), Sub(frm) If TypeOf frm Is frmShipments Then CType(frm.Controls("CtlHaz_Shipment1"), Haz_Shipment.ctlHaz_Shipment).ExitShipment() Else frm.Close()))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = objCulture
+        End Try
         Assert.True(objHaz.ShipmentID > 0, objHaz.InterfaceErrorNumber & " " & objHaz.InterfaceErrorDescription)
+        Assert.Equal(2.5, NC(ReadValue(objDB, "SELECT ChemicalWeight FROM HazShipper_Import WHERE ImportNum = " & objHaz.ImportNum)))
         Assert.Equal(objHaz.ImportNum, NC(ReadValue(objDB, "SELECT ImportNum FROM Shipments WHERE ShipmentID = " & objHaz.ShipmentID)))
         Assert.Equal("T009C PO 9", CStr(ReadValue(objDB, "SELECT CONCAT(CustomerID, ' ', UserField) FROM Shipments WHERE ShipmentID = " & objHaz.ShipmentID)))
 
