@@ -911,7 +911,7 @@ Module ProjectMain
                                 Shell(AppPath() & "\Dconv.exe SILENT DBACCESS DCONVPASS=<DCONV_PASSWORD> MDB={" & Sys.Value("MDBPath") & "} DCONVMDB={" & strDir & "\HAZDCONV.MDB}", , True)
                             End If
                         ElseIf Sys.DBType = clsSystem.DBTypeType.DBSqlServer Then
-                            Shell(AppPath() & "\Dconv.exe SILENT " & " clsSystem.DBTypeType.DBSqlServer DCONVPASS=<DCONV_PASSWORD> DSNLESS=Y USERID=" & Sys.Value("SQLServerUserID") & " PASSWORD=" & Sys.Value("SQLServerPassword") & " DBNAME=" & Sys.Value("SQLSERVERDB") & " SERVERNAME=" & Sys.Value("SQLServerName") & " DCONVMDB={" & strDir & "\HAZDCONV.MDB}", , True)
+                            Shell(AppPath() & "\Dconv.exe SILENT DBSQLSERVER DCONVPASS=<DCONV_PASSWORD> DSNLESS=Y USERID=" & Sys.Value("SQLServerUserID") & " PASSWORD=" & Sys.Value("SQLServerPassword") & " DBNAME=" & Sys.Value("SQLSERVERDB") & " SERVERNAME=" & Sys.Value("SQLServerName") & " DCONVMDB={" & strDir & "\HAZDCONV.MDB}", , True)
 
                         End If
                         Cursor.Current = Cursors.WaitCursor
