@@ -59,16 +59,16 @@ Module CustomPrint
   ' API Declarations:
   Private Declare Function GetForm Lib "winspool.drv" _
         Alias "GetFormA" (ByVal hPrinter As IntPtr,
-                          ByVal pFormName As String, ByVal Level As Long,
-                          ByRef pForm As Byte, ByVal cbBuf As Long, ByRef pcbNeeded As Long) _
-      As Long
+                          ByVal pFormName As String, ByVal Level As Integer,
+                          ByRef pForm As Byte, ByVal cbBuf As Integer, ByRef pcbNeeded As Integer) _
+      As Integer
 
   Private Declare Function AddForm Lib "winspool.drv" _
-        Alias "AddFormA" (ByVal hPrinter As IntPtr, ByVal Level As Long, ByRef pForm As FORM_INFO_1) _
-      As Long
+        Alias "AddFormA" (ByVal hPrinter As IntPtr, ByVal Level As Integer, ByRef pForm As FORM_INFO_1) _
+      As Integer
 
   Public Declare Function OpenPrinter Lib "winspool.drv" _
-        Alias "OpenPrinterA" (ByVal pPrinterName As String, ByRef phPrinter As IntPtr, ByVal pDefault As PRINTER_DEFAULTS) _
+        Alias "OpenPrinterA" (ByVal pPrinterName As String, ByRef phPrinter As IntPtr, ByRef pDefault As PRINTER_DEFAULTS) _
       As IntPtr
 
   Public Declare Auto Function ClosePrinter Lib "winspool.drv" _
@@ -76,8 +76,8 @@ Module CustomPrint
 
   Public Structure PRINTER_DEFAULTS
     Public pDatatype As String
-    Public pDevMode As Long
-    Public DesiredAccess As Long
+    Public pDevMode As IntPtr
+    Public DesiredAccess As Integer
   End Structure
   Public Const PRINTER_ACCESS_ADMINISTER = 4
   '--------------------------------------------------------------
