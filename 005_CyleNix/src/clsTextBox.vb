@@ -666,9 +666,10 @@ Public Class clsTextBox
 
             If Len(Mask) > 0 Then
 
-                ' A Delete passed on from KeyDown only clears pintLastKey so TextChanged does not
+                ' A Delete passed on from KeyDown as 127 (ASCII DEL, unlike the period's 46, which
+                ' is also the Delete key code) only clears pintLastKey so TextChanged does not
                 ' re-pad; the TextBox still performs the deletion itself.
-                If KeyAscii = Keys.Delete Then
+                If KeyAscii = 127 Then
 
                     pintLastKey = 0
 
@@ -1188,7 +1189,7 @@ Public Class clsTextBox
         RaiseEvent KeyDown(UniqueID, e)
 
         If Len(Mask) > 0 And e.KeyCode = Keys.Delete Then
-            ValidateMask(e.KeyCode)
+            ValidateMask(127)
         End If
 
     End Sub

@@ -42,6 +42,14 @@ Public Class CyleNixTests
         Assert.True(Press(txtFill.Controls(0), "a"c).Handled)
         Assert.Equal("a____", txtFill.TextRaw)
         Assert.Equal("a", txtFill.Text)
+
+        ' The inner clsTextBox: a period is a key, not Delete.
+        Dim clsMask As New clsTextBox
+        clsMask.Mask = "***"
+        For Each chrKey As Char In "1.2"
+            Press(clsMask, chrKey)
+        Next
+        Assert.Equal("1.2", clsMask.TextRaw)
     End Sub
 
     <Fact>
