@@ -137,7 +137,7 @@ Public Class clsTextBox
                                     If arrWords(intLoop) = strKeyWord Then
                                         MyBase.Text = Strings.Left(strText, intLastSpacePos) & LCase$(arrWords(intLoop)) & Mid$(strText, intSelStart + 1)
                                         r_strText = Strings.Left(strText, intLastSpacePos) & LCase$(arrWords(intLoop))
-                                        Me.SelStart = Len(MyBase.Text)
+                                        Me.Select(intSelStart, 0)
                                         Exit For
 
                                     End If

@@ -50,6 +50,15 @@ Public Class CyleNixTests
             Press(clsMask, chrKey)
         Next
         Assert.Equal("1.2", clsMask.TextRaw)
+
+        ' A space after a short word in mid-text lowers it and leaves the caret where it was.
+        Dim clsProper As New clsTextBox
+        clsProper.CaseStyle = clsTextBox.CaseStyleType.ProperCase
+        CType(clsProper, TextBox).Text = "The Cat Of Dog"
+        clsProper.SelectionStart = 10
+        Press(clsProper, " "c)
+        Assert.Equal("The Cat of Dog", clsProper.TextRaw)
+        Assert.Equal(10, clsProper.SelectionStart)
     End Sub
 
     <Fact>
