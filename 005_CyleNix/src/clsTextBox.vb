@@ -903,6 +903,8 @@ Public Class clsTextBox
         ' skips its clean-up in that state.
         If pbolDoGotFocus Then
 
+            pintSaveAlignment = Me.Alignment
+
             Me.Alignment = 0
 
             pbolDoGotFocus = False

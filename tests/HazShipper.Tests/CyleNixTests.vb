@@ -59,6 +59,14 @@ Public Class CyleNixTests
         Press(clsProper, " "c)
         Assert.Equal("The Cat of Dog", clsProper.TextRaw)
         Assert.Equal(10, clsProper.SelectionStart)
+
+        ' Focus in and out keeps a right alignment.
+        Dim clsRight As New clsTextBox
+        clsRight.Alignment = HorizontalAlignment.Right
+        For Each strEvent As String In {"OnGotFocus", "OnLostFocus"}
+            GetType(Control).GetMethod(strEvent, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(clsRight, New Object() {EventArgs.Empty})
+        Next
+        Assert.Equal(HorizontalAlignment.Right, clsRight.Alignment)
     End Sub
 
     <Fact>
