@@ -298,7 +298,9 @@ Public Class ctlDateBox
             End If
             intPrevTotal = intPrevTotal + arrDatePos(i, pLENGTH)
         Next i
-        If intSelected > -1 Then
+        ' Keys above 9, such as the AM/PM keys, meet no digit limits; only the minute part looks
+        ' at them, on its second digit.
+        If intSelected > -1 And (KeyCode <= 57 Or intSelected = pMINUTE) Then
             intPos = 0
             For i = 0 To intSelected - 1
                 intPos = intPos + arrDatePos(i, pLENGTH)
@@ -384,7 +386,7 @@ Public Class ctlDateBox
                 Case pMINUTE
                     If txtTextBox.SelStart = intPos Then
                         ' Minute tens run 0-5, so 6-9 get a leading 0.
-                        If KeyCode > 53 Then
+                        If KeyCode > 53 And KeyCode <= 57 Then
                             txtTextBox.Text = Mid(txtTextBox.Text, 1, intPos) & "0" & Mid(txtTextBox.Text, intPos + lngChars)
                             txtTextBox.SelStart = intPos + 1
                         End If

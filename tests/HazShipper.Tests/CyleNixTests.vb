@@ -127,6 +127,11 @@ Public Class CyleNixTests
             dteBox.SelStart = 15
             GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(dteBox.Controls("txtTextBox").Controls(0), New Object() {New KeyEventArgs(Keys.Up)})
             Assert.Equal(dteValue.AddMinutes(1), dteBox.Value)
+
+            ' A with the month selected sets the marker and leaves the month alone.
+            dteBox.SelStart = 0
+            GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(dteBox.Controls("txtTextBox").Controls(0), New Object() {New KeyEventArgs(Keys.A)})
+            Assert.Equal("12/25/2023  02:31 A", dteBox.Text)
         Finally
             Thread.CurrentThread.CurrentCulture = objCulture
         End Try
