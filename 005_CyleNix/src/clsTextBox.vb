@@ -783,13 +783,13 @@ Public Class clsTextBox
 
                                         Case "%"
                                             'Number Only
-                                            bolValidateOK = (KeyAscii >= Asc("0") And KeyAscii <= Asc("9")) Or (KeyAscii = Asc("m"))
+                                            bolValidateOK = (KeyAscii >= Asc("0") And KeyAscii <= Asc("9")) Or (KeyAscii = Asc("-"))
 
                                             Exit Do
 
                                         Case "#"
                                             'Number Only plus special characters
-                                            bolValidateOK = (KeyAscii >= Asc("0") And KeyAscii <= Asc("9")) Or (KeyAscii = Asc("m")) Or (KeyAscii = Asc("n"))
+                                            bolValidateOK = (KeyAscii >= Asc("0") And KeyAscii <= Asc("9")) Or (KeyAscii = Asc("-")) Or (KeyAscii = Asc("."))
 
                                             Exit Do
 

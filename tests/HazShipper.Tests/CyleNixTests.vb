@@ -50,6 +50,11 @@ Public Class CyleNixTests
             Press(clsMask, chrKey)
         Next
         Assert.Equal("1.2", clsMask.TextRaw)
+        clsMask.Mask = "##/##"
+        For Each chrKey As Char In "1m2n-"
+            Press(clsMask, chrKey)
+        Next
+        Assert.Equal("12/- ", clsMask.TextRaw)
 
         ' A space after a short word in mid-text lowers it and leaves the caret where it was.
         Dim clsProper As New clsTextBox
