@@ -667,11 +667,17 @@ Public Class clsTextBox
             If Len(Mask) > 0 Then
 
                 ' A Delete passed on from KeyDown as 127 (ASCII DEL, unlike the period's 46, which
-                ' is also the Delete key code) only clears pintLastKey so TextChanged does not
-                ' re-pad; the TextBox still performs the deletion itself.
+                ' is also the Delete key code) clears pintLastKey so TextChanged does not re-pad,
+                ' and blanks the selection, or the character at the caret, in place so that later
+                ' characters keep their mask positions.
                 If KeyAscii = 127 Then
 
                     pintLastKey = 0
+
+                    intPos = SelStart
+                    intLength = IIf(SelLength > 0, SelLength, 1)
+                    .Text = DefaultMask(Mid$(.Text, 1, intPos) & Space$(intLength) & Mid$(.Text, intPos + intLength + 1), True)
+                    SelStart = intPos
 
                 Else
 
@@ -1192,6 +1198,7 @@ Public Class clsTextBox
 
         If Len(Mask) > 0 And e.KeyCode = Keys.Delete Then
             ValidateMask(127)
+            e.Handled = True
         End If
 
     End Sub

@@ -55,6 +55,9 @@ Public Class CyleNixTests
             Press(clsMask, chrKey)
         Next
         Assert.Equal("12/- ", clsMask.TextRaw)
+        clsMask.SelectionStart = 0
+        GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(clsMask, New Object() {New KeyEventArgs(Keys.Delete)})
+        Assert.Equal(" 2/- ", clsMask.TextRaw)
 
         ' A space after a short word in mid-text lowers it and leaves the caret where it was.
         Dim clsProper As New clsTextBox
