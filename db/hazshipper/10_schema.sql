@@ -742,7 +742,7 @@ CREATE TABLE ShipChemical (
   Material TEXT NULL,
   Multiplier DOUBLE NULL,
   NetWeight DOUBLE NULL,
-  NetWeightType DOUBLE NULL,
+  NetWeightType VARCHAR(100) NULL,
   NoExplosiveReq INT NULL,
   NonBulk TEXT NULL,
   NoRQ INT NULL,

@@ -284,6 +284,10 @@ Public Class CyraFenTests
             Sys.objCommonDB.ExecuteSQL("UPDATE ShipChemical SET UNNum = IF(ChemicalID = 810002, 'UN3480', 'UN1090'), Material = IF(ChemicalID = 810002, 'Lithium ion batteries', Material), NoShippingPapers = IF(ChemicalID = 810002, 1, 0), RegType = IF(ChemicalID = 810002, 2, 1), LTDQTY = '', RQ = '' WHERE ShipmentID = 810001")
             Sys.objCommonDB.ExecuteSQL("UPDATE Customers SET Country = 'CAN' WHERE CustomerID = 810001")
             Assert.DoesNotContain("Lithium ion batteries", RunReport(Sys, "3DBox", "", 0, 810001, 810001))
+            ' To the USA the batteries' weight is read in its unit, lbs, for the lithium marks.
+            Sys.objCommonDB.ExecuteSQL("UPDATE ShipChemical SET NetWeight = 20, NetWeightType = 'lbs' WHERE ChemicalID = 810002")
+            Sys.objCommonDB.ExecuteSQL("UPDATE Customers SET Country = 'USA' WHERE CustomerID = 810001")
+            Assert.Contains("UN1090", RunReport(Sys, "3DBox", "", 0, 810001, 810001))
         Finally
             DeleteShipment(Sys.objCommonDB)
         End Try
