@@ -76,6 +76,7 @@ Public Class clsCommonDB
     Dim M_daoTrans As OleDbTransaction
 
     Dim m_blnLastContinuousConnection As Boolean
+    Dim M_blnInTrans As Boolean
 
     Private Sub LogSQLTime(v_strSQL As String, v_intSQLTimeInSeconds As Integer)
         ' Errors are swallowed so a failed log write never reaches the caller.
@@ -220,12 +221,14 @@ Public Class clsCommonDB
             Else
                 M_daoTrans = M_daoConn.BeginTransaction(Data.IsolationLevel.ReadCommitted)
             End If
+            M_blnInTrans = True
         End If
 
     End Sub
 
     Public Sub CommitTrans()
 
+        M_blnInTrans = False
         If OpenConnection() Then
             If M_intDBType = DB_ADO Then
                 If Len(Trim(ODBCDSName)) = 0 Then
@@ -402,8 +405,9 @@ Retry_SQL:
             l_strErr = Err.Description & vbCr & vbCr & "SQL STATEMENT: " & vbCr & v_strSQL
             ' One retry only. The first failure closes the connection so the next pass reopens it;
             ' the second failure leaves the loop to log and report. A False from OpenConnection
-            ' also lands here.
-            If l_intRetry < 1 Then
+            ' also lands here. A failure inside a transaction is not retried, as the new
+            ' connection would run the statement outside it; the transaction is rolled back instead.
+            If l_intRetry < 1 And Not M_blnInTrans Then
                 CloseConnection()
                 M_blnConnEstablished = False
                 l_intRetry = l_intRetry + 1
@@ -412,6 +416,7 @@ Retry_SQL:
             End If
         Loop
 
+        If M_blnInTrans Then RollBack()
         On Error GoTo 0
         Err.Clear()
         LogSQLError(l_lngErr, l_strErr, v_strSQL)
@@ -759,9 +764,9 @@ Retry_SQL:
             R_arrRows = Nothing
             R_arrColDefs = Nothing
             OpenSQL = False
-            ' Same single retry as ExecuteSQL. The outputs are cleared first, so a failed pass
-            ' never leaves partial rows behind.
-            If l_intRetry < 1 Then
+            ' Same single retry as ExecuteSQL, and the same rollback inside a transaction. The
+            ' outputs are cleared first, so a failed pass never leaves partial rows behind.
+            If l_intRetry < 1 And Not M_blnInTrans Then
                 CloseConnection()
                 M_blnConnEstablished = False
                 l_intRetry = l_intRetry + 1
@@ -774,7 +779,7 @@ Retry_SQL:
         l_strSource = Err.Source
         l_strError = Err.Description & vbCr & vbCr & "SQL STATEMENT: " & vbCr & v_strSQL
 
-
+        If M_blnInTrans Then RollBack()
         On Error GoTo 0
         Err.Clear()
         LogSQLError(l_lngErr, l_strError, v_strSQL)
@@ -970,9 +975,14 @@ Err_Handler:
         Return l_arrResult
     End Function
 
+    ''' <summary>
+    ''' Rolls back the pending transaction. With none, as once a failed statement has rolled it
+    ''' back, it only does the ContinuousConnection restore below.
+    ''' </summary>
     Sub RollBack()
 
-        If OpenConnection() Then
+        If M_blnInTrans AndAlso OpenConnection() Then
+            M_blnInTrans = False
             If M_intDBType = DB_ADO Then
                 If Len(Trim(ODBCDSName)) = 0 Then
                     M_adoTrans.Rollback()

@@ -99,9 +99,17 @@ Public Class CommonDBLayerTests
             objDB.ExecuteSQL("INSERT INTO Customers (CompanyID, CustomerID, LastName) VALUES ('T092', '1', 'Pending')")
             Assert.True(objDB.OpenDataSet("SELECT LastName FROM Customers WHERE CompanyID = ?", ds, "Customers", "T092"))
             Assert.Equal("Pending", ds.Tables("Customers").Rows(0)(0))
+            ' A failed statement is not retried outside the transaction; it rolls the transaction
+            ' back, and the caller's RollBack then has nothing left to do.
+            objDB.Silent = True
+            Assert.False(objDB.ExecuteSQL("INSERT INTO NoSuchTable VALUES (1)"))
         Finally
             objDB.RollBack()
         End Try
+        Assert.Null(ReadValue(objDB, "SELECT LastName FROM Customers WHERE CompanyID = 'T092'"))
+        objDB.BeginTrans()
+        Assert.False(objDB.OpenSQL("SELECT * FROM NoSuchTable", Nothing))
+        objDB.RollBack()
     End Sub
 
 End Class
