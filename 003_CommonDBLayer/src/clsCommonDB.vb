@@ -654,10 +654,10 @@ Retry_SQL:
                 If MinRowToRetrieve > 0 Then
                     MinRowToRetrieve = MinRowToRetrieve - 1
                 End If
-                ' MaxRecords caps the absolute upper index, not the count from the start index.
-                ' With 500 rows, no window and MaxRecords 100, the upper index becomes 100.
-                If MaxRecords > 0 And (l_lngArrHighBound - MinRowToRetrieve > MaxRecords) Then
-                    l_lngArrHighBound = MaxRecords
+                ' MaxRecords caps the count from the start index. With 500 rows, no window and
+                ' MaxRecords 100, the upper index becomes 99.
+                If MaxRecords > 0 And (l_lngArrHighBound - MinRowToRetrieve >= MaxRecords) Then
+                    l_lngArrHighBound = MinRowToRetrieve + MaxRecords - 1
                 End If
 
                 l_lngArrHighBound = Utility.Min(l_lngArrHighBound, 20000)

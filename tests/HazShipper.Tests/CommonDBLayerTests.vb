@@ -112,4 +112,19 @@ Public Class CommonDBLayerTests
         objDB.RollBack()
     End Sub
 
+    <Fact>
+    Public Sub RowWindowAndMaxRecordsGiveTheRowsAskedForOnEveryCall()
+        Dim objDB As clsCommonDBLayer = OpenDB("HazShipper")
+        Dim arrRows As Object = Nothing
+        Dim strSQL As String = "WITH RECURSIVE n (i) AS (SELECT 1 UNION ALL SELECT i + 1 FROM n WHERE i < 500) SELECT i FROM n ORDER BY i"
+        objDB.MaxRecords = 100
+        Assert.True(objDB.OpenSQL(strSQL, arrRows))
+        Assert.Equal(99, UBound(arrRows, 1))
+        ' MinRowToRetrieve is 1-based: rows 200 to 299.
+        objDB.MinRowToRetrieve = 200
+        Assert.True(objDB.OpenSQL(strSQL, arrRows))
+        Assert.Equal(200, CInt(arrRows(0, 0)))
+        Assert.Equal(299, CInt(arrRows(99, 0)))
+    End Sub
+
 End Class
