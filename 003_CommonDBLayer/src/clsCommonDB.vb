@@ -561,6 +561,7 @@ Retry_SQL:
         Dim m_l_lngReturned As Long
         Dim l_objRow As DataRow
         Dim l_lngArrHighBound As Long
+        Dim l_lngArrLowBound As Long
         Dim l_objTable As DataTable
 
         Dim l_cmdAdo As SqlCommand = Nothing
@@ -648,26 +649,25 @@ Retry_SQL:
                 If MaxRowToRetrieve > 0 And l_lngArrHighBound > MaxRowToRetrieve Then
                     l_lngArrHighBound = MaxRowToRetrieve - 1
                 End If
-                ' MinRowToRetrieve is taken as 1-based and turned into a zero-based index by
-                ' changing the public field itself, so after the call it holds one less than the
-                ' caller set.
+                ' MinRowToRetrieve is taken as 1-based and turned into a zero-based start index;
+                ' the public field keeps the value the caller set.
                 If MinRowToRetrieve > 0 Then
-                    MinRowToRetrieve = MinRowToRetrieve - 1
+                    l_lngArrLowBound = MinRowToRetrieve - 1
                 End If
                 ' MaxRecords caps the count from the start index. With 500 rows, no window and
                 ' MaxRecords 100, the upper index becomes 99.
-                If MaxRecords > 0 And (l_lngArrHighBound - MinRowToRetrieve >= MaxRecords) Then
-                    l_lngArrHighBound = MinRowToRetrieve + MaxRecords - 1
+                If MaxRecords > 0 And (l_lngArrHighBound - l_lngArrLowBound >= MaxRecords) Then
+                    l_lngArrHighBound = l_lngArrLowBound + MaxRecords - 1
                 End If
 
                 l_lngArrHighBound = Utility.Min(l_lngArrHighBound, 20000)
                 l_lngCols = l_objTable.Columns.Count - 1
-                If l_lngCols >= 0 And l_lngArrHighBound - MinRowToRetrieve >= 0 Then
+                If l_lngCols >= 0 And l_lngArrHighBound - l_lngArrLowBound >= 0 Then
                     ' Results are laid out column first, as R_arrRows(column, row). When there are
                     ' no columns or the window is empty, R_arrRows stays Nothing.
-                    ReDim R_arrRows(l_lngCols, l_lngArrHighBound - MinRowToRetrieve)
+                    ReDim R_arrRows(l_lngCols, l_lngArrHighBound - l_lngArrLowBound)
                     l_lngRow = -1
-                    For m_l_lngReturned = MinRowToRetrieve To l_lngArrHighBound
+                    For m_l_lngReturned = l_lngArrLowBound To l_lngArrHighBound
                         l_objRow = l_objTable.Rows.Item(m_l_lngReturned)
                         l_lngRow = l_lngRow + 1
                         For l_lngCol = 0 To l_lngCols

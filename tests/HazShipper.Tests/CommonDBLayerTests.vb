@@ -120,11 +120,13 @@ Public Class CommonDBLayerTests
         objDB.MaxRecords = 100
         Assert.True(objDB.OpenSQL(strSQL, arrRows))
         Assert.Equal(99, UBound(arrRows, 1))
-        ' MinRowToRetrieve is 1-based: rows 200 to 299.
+        ' MinRowToRetrieve is 1-based: rows 200 to 299, on each call.
         objDB.MinRowToRetrieve = 200
-        Assert.True(objDB.OpenSQL(strSQL, arrRows))
-        Assert.Equal(200, CInt(arrRows(0, 0)))
-        Assert.Equal(299, CInt(arrRows(99, 0)))
+        For intCall As Integer = 1 To 2
+            Assert.True(objDB.OpenSQL(strSQL, arrRows))
+            Assert.Equal(200, CInt(arrRows(0, 0)))
+            Assert.Equal(299, CInt(arrRows(99, 0)))
+        Next
     End Sub
 
 End Class
