@@ -646,7 +646,7 @@ Retry_SQL:
                 ' the upper index becomes 19 and the start index 10. Ten rows land in array rows 0
                 ' to 9.
                 l_lngArrHighBound = l_objTable.Rows.Count - 1
-                If MaxRowToRetrieve > 0 And l_lngArrHighBound > MaxRowToRetrieve Then
+                If MaxRowToRetrieve > 0 And l_lngArrHighBound >= MaxRowToRetrieve Then
                     l_lngArrHighBound = MaxRowToRetrieve - 1
                 End If
                 ' MinRowToRetrieve is taken as 1-based and turned into a zero-based start index;

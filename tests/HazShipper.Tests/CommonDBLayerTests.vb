@@ -127,6 +127,9 @@ Public Class CommonDBLayerTests
             Assert.Equal(200, CInt(arrRows(0, 0)))
             Assert.Equal(299, CInt(arrRows(99, 0)))
         Next
+        objDB.MaxRecords = 0 : objDB.MinRowToRetrieve = 0 : objDB.MaxRowToRetrieve = 499
+        Assert.True(objDB.OpenSQL(strSQL, arrRows))
+        Assert.Equal(498, UBound(arrRows, 1))
     End Sub
 
 End Class
