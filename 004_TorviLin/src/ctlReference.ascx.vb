@@ -243,9 +243,10 @@ Partial Public Class ctlReference
                             End If
                         Case Else 'Not using Access
                             ' MaxRecords stays set only for the next OpenArraySet. It is reset to
-                            ' 0 on both outcomes so that later queries are not capped.
+                            ' 0 on both outcomes so that later queries are not capped. MySQL has no
+                            ' TOP, so there MaxRecords alone caps the rows.
                             objSWCommonDB.MaxRecords = lngRetrieveRecords
-                            strCountSQL = strSelect & "TOP " & lngRetrieveRecords & " " & ConvertSysRowID(strTableName, strSysRowID) & " AS SysRowID" & ", " & strColumns & " FROM " & strFromTemp & " " & strWhere & " " & strOrderBy
+                            strCountSQL = strSelect & IIf(intDBType = 3, "", "TOP " & lngRetrieveRecords & " ") & ConvertSysRowID(strTableName, strSysRowID) & " AS SysRowID" & ", " & strColumns & " FROM " & strFromTemp & " " & strWhere & " " & strOrderBy
                     End Select
 
                 Else 'lngTotalRecords <= MaxRows

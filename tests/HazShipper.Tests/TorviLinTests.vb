@@ -123,6 +123,11 @@ Public Class TorviLinTests
             ref.HotKeys(Keys.D, New KeyEventArgs(Keys.D Or Keys.Control))
             Assert.Equal(0, CInt(Scalar(db, "SELECT COUNT(*) FROM TVLITEM WHERE CODE = 'AAA'")))
             Assert.Equal(2, grd.Items.Count)
+            ' With more records than MaxRows, the list shows MaxRows of them.
+            ref.MaxRows = 1
+            ref.SilentCount = True
+            ref.RefreshGrid()
+            Assert.Equal(1, grd.Items.Count)
 
             ' The exit button asks the host to close, and with nothing open the screen may go.
             Dim blnExit As Boolean
